@@ -1,0 +1,51 @@
+Partial Class Add_newOrder_Row
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents MetroSetTile1 As MetroSet_UI.Controls.MetroSetTile
+    Friend WithEvents MetroSetLabel1 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents MetroSetLabel3 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents MetroSetComboBox2 As MetroSet_UI.Controls.MetroSetComboBox
+    Friend WithEvents MetroSetLabel2 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents MetroSetComboBox1 As MetroSet_UI.Controls.MetroSetComboBox
+    Friend WithEvents MetroSetButton1 As MetroSet_UI.Controls.MetroSetButton
+    Friend WithEvents MetroDefaultSetButton2 As MetroSet_UI.Controls.MetroDefaultSetButton
+    Friend WithEvents MetroSetLabel7 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents Ctl_buttonBorder1 As Ctl_buttonBorder
+    Friend WithEvents Ctl_PanelBorder3 As Ctl_PanelBorder
+    Friend WithEvents MetroSetLabel4 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents Ctl_PanelBorder4 As Ctl_PanelBorder
+    Friend WithEvents Ctl_PanelBorder2 As Ctl_PanelBorder
+    Friend WithEvents MetroSetLabel5 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents Ctl_PanelBorder1 As Ctl_PanelBorder
+    Friend WithEvents Ctl_PanelBorder5 As Ctl_PanelBorder
+    Friend WithEvents MetroSetLabel6 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents Ctl_PanelBorder6 As Ctl_PanelBorder
+    Friend WithEvents sog As Ctl_TextBoxBorder
+    Friend WithEvents koter As Ctl_TextBoxBorder
+    Friend WithEvents ebud As Ctl_TextBoxBorder
+    Friend WithEvents qtw As Ctl_TextBoxBorder
+    Friend WithEvents MetroSetLabel8 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents DRW As Ctl_PictureBoxBorder
+    Friend WithEvents Tzora As Ctl_TextBoxBorder
+    Friend WithEvents zehui As Ctl_TextBoxBorder
+    Friend WithEvents MetroSetLabel9 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label1 As Label
+    Friend WithEvents FL As FlowLayoutPanel
+    Friend WithEvents lRow As Ctl_LabelBorder
+    Friend WithEvents MetroSetLabel10 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents MetroSetComboBox3 As MetroSet_UI.Controls.MetroSetComboBox
+    Friend WithEvents MetroSetLabel11 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents Ctl_buttonBorder2 As Ctl_buttonBorder
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents Ctl_LabelBorder2 As Ctl_LabelBorder
+    Friend WithEvents MetroSetLabel13 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents Ctl_LabelBorder1 As Ctl_LabelBorder
+    Friend WithEvents MetroSetLabel12 As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents BtnHelp As Button
+    Friend WithEvents Button1 As Button
+    Friend WithEvents MetroSetComboBox4 As MetroSet_UI.Controls.MetroSetComboBox
+End Class

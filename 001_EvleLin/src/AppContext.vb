@@ -1,0 +1,59 @@
+Public Class AppContext
+    Inherits ApplicationContext
+
+    Private _splash As SplashScreen
+    Private _login As Login
+    Private _main As StartUP
+
+    Public Sub New(splash As SplashScreen)
+        _splash = splash
+        ShowLogin()
+    End Sub
+
+    Private Sub CloseSplashIfOpen()
+        If _splash Is Nothing Then Return
+        If _splash.IsDisposed Then
+            _splash = Nothing
+        Else
+            If _splash.InvokeRequired Then
+                ' When called from another thread, this re-runs itself on the splash form's
+                ' thread.
+                _splash.BeginInvoke(New MethodInvoker(AddressOf CloseSplashIfOpen))
+            Else
+                _splash.Close()
+                _splash.Dispose()
+                _splash = Nothing
+            End If
+        End If
+    End Sub
+
+    Private Sub ShowLogin()
+        _login = New Login()
+        AddHandler _login.FormClosed, AddressOf OnLoginClosed
+        _login.Show()
+        ' The login form is shown before the splash closes, so a window stays visible.
+        CloseSplashIfOpen()
+    End Sub
+
+    Private Sub OnLoginClosed(sender As Object, e As FormClosedEventArgs)
+        ' The handler is removed before Dispose.
+        RemoveHandler _login.FormClosed, AddressOf OnLoginClosed
+        ' Only a Tag of "OK" opens the main form. Any other way of closing login ends the
+        ' application thread.
+        If _login.Tag IsNot Nothing AndAlso CStr(_login.Tag) = "OK" Then
+            ShowMain()
+        Else
+            ExitThread()
+        End If
+        _login.Dispose()
+        _login = Nothing
+    End Sub
+
+    Private Sub ShowMain()
+        _main = New StartUP()
+        ' Closing the main form ends the message loop.
+        MainForm = _main
+        AddHandler _main.FormClosed, Sub() ExitThread()
+        _main.Show()
+    End Sub
+End Class

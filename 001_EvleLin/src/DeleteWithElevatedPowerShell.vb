@@ -1,0 +1,23 @@
+Imports System.Diagnostics
+
+Public Class DeleteWithElevatedPowerShell
+    Public Function ha(filePath As String) As Boolean
+        Try
+            Dim psPath As String = "powershell.exe"
+            Dim args As String = String.Format("-NoProfile -ExecutionPolicy Bypass -Command ""$p='{0}'; ", filePath.Replace("'", "''").Replace("""", "`"""))
+            args &= "If (Test-Path $p) {   $f = Get-Item $p;   If ($f.Attributes -band [IO.FileAttributes]::ReadOnly) { $f.Attributes = $f.Attributes -bxor [IO.FileAttributes]::ReadOnly }   Remove-Item -LiteralPath $p -Force -ErrorAction Stop }"""
+
+            Dim psi As New ProcessStartInfo With {
+                .FileName = psPath,
+                .Arguments = args,
+                .Verb = "runas",
+                .UseShellExecute = True,
+                .WindowStyle = ProcessWindowStyle.Hidden
+            }
+            Process.Start(psi)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+End Class

@@ -1,0 +1,55 @@
+Partial Class StartUP
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripMenuItem34 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem35 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem36 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem37 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem15 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem27 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem28 As ToolStripMenuItem
+    Friend WithEvents T10 As Timer
+    Friend WithEvents DoCheckAuth As System.ComponentModel.BackgroundWorker
+    Friend WithEvents ToolStripMenuItem38 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem39 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem41 As ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents Cu As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents Em As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As ToolStripStatusLabel
+    Friend WithEvents So As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As ToolStripStatusLabel
+    Friend WithEvents Tokef As ToolStripStatusLabel
+    Friend WithEvents xNet As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As ToolStripStatusLabel
+    Friend WithEvents T_chk_net As Timer
+    Friend WithEvents wrk_chkNet As System.ComponentModel.BackgroundWorker
+    Friend WithEvents ToolStripMenuItem43 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem44 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem42 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem45 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem40 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem46 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem47 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem48 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem49 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem50 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem52 As ToolStripMenuItem
+    Friend WithEvents FToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FdToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EnglishToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem53 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem54 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem55 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem56 As ToolStripMenuItem
+End Class
