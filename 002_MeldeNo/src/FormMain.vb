@@ -54,7 +54,7 @@ Public Class FormMain
         End If
 
         If _elevatedInstall Then
-            BeginInvoke(New MethodInvoker(Sub() RunElevatedInstallFlow()))
+            AddHandler Shown, Sub() RunElevatedInstallFlow()
         End If
     End Sub
 

@@ -53,6 +53,7 @@ Public Class FormMain
         pnlBody.Padding = New Padding(16)
         pnlBody.BackColor = Color.FromArgb(243, 244, 246)
         Me.Controls.Add(pnlBody)
+        pnlBody.BringToFront()
 
         ' Card
         card.BackColor = Color.White
