@@ -19,9 +19,9 @@ Module PayPal_Do
 
         Dim MyresltId As Long = SQcommands.get_DS_TBL_users_Recipt_Paypal53(Declares.UsrInfo.UserID).Rows(0)("ID")
 
-        Dim payment As Payment
+        Dim payment As PayPal.Api.Payment
 
-        Dim payment_ As New Payment With {
+        Dim payment_ As New PayPal.Api.Payment With {
             .intent = "order",
             .payer = New Payer() With {.payment_method = "paypal"}}
 
