@@ -1912,9 +1912,9 @@ Public Class Renderer
         ' "x2.5" stay unchanged, while "L 250" becomes "L 25". Comma-grouped values are converted
         ' piece by piece: "1,200" becomes "0.1,20".
         If String.IsNullOrEmpty(input) Then Return input
-        Dim numberRegex As New Text.RegularExpressions.Regex("(?<![\w\.])([0-9]+(?:\.[0-9]+)?)(?![\w\.])")
+        Dim numberRegex As New System.Text.RegularExpressions.Regex("(?<![\w\.])([0-9]+(?:\.[0-9]+)?)(?![\w\.])")
         Return numberRegex.Replace(input,
-            Function(m As Text.RegularExpressions.Match) As String
+            Function(m As System.Text.RegularExpressions.Match) As String
                 Dim v As Double
                 If Not Double.TryParse(m.Groups(1).Value,
                                        Globalization.NumberStyles.Float,
