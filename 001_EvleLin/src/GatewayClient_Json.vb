@@ -19,7 +19,7 @@ Public Module GatewayClient_Json
         EX = 1
     End Enum
 
-    Private Const GatewayBaseUrl As String = "https://gateway.example/Miledex"
+    Private ReadOnly GatewayBaseUrl As String = My.Settings.GatewayBaseUrl
 
     Private Const UserID As Long = 0
     Private Const UserName As String = "YOUR_GATEWAY_USER"

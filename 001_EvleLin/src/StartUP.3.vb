@@ -204,7 +204,7 @@ Partial Public Class StartUP
 
         Try
             Dim check = GatewaySoftwareClient.CheckForUpdatesGetOnly(
-        "https://gateway.vendor.example/miledex", Nothing, 15000)
+        My.Settings.UpdateBaseUrl, Nothing, 15000)
 
             If check Is Nothing Then Return result
             If Not check.Ok Then Return result
@@ -264,7 +264,7 @@ Partial Public Class StartUP
     End Sub
     Public Sub checkUpdateMSI(isWorkstation As Boolean, ByRef HasUpdate As Boolean, ByRef IsMandatory As Boolean)
 
-        Dim check = GatewaySoftwareClient.CheckForUpdatesGetOnly("https://gateway.vendor.example/miledex", Nothing, 15000)
+        Dim check = GatewaySoftwareClient.CheckForUpdatesGetOnly(My.Settings.UpdateBaseUrl, Nothing, 15000)
 
         If check.Ok Then
             Dim currentVersion As String = My.Application.Info.Version.ToString()

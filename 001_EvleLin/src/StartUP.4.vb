@@ -486,7 +486,7 @@ Partial Public Class StartUP
         If UsrInfo.IsDemo = 0 Then
             ' Only a non-demo admin reaches the import form.
             If UsrInfo.IsAdmin = 1 Then
-                Dim SQLserver As String = "203.0.113.10,3433"
+                Dim SQLserver As String = My.Settings.OldDbServer
                 Dim SQLcat As String = "BAR2010"
                 Dim SQLUSR As String = "<SQL_USER>"
                 Dim SQLpass As String = "<SQL_PASSWORD>"
