@@ -13,9 +13,10 @@ Namespace ws
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
         ' The five operations the program calls whose methods were missing (their callback fields,
-        ' events and event args are in STSVS.vb and Reference*.vb). They stood just before the
-        ' rebarservice.example operations of STSVS.8.vb, which holds the tail of W_GetSapakCard, so
-        ' they take that namespace. Parameters follow the callers; the names are the wire names.
+        ' events and event args are in STSVS.vb and Reference*.vb). The only trace of their
+        ' namespace is that STSVS.8.vb, a rebarservice.example piece, holds the completion callback
+        ' of W_GetSapakCard, so all five take that namespace. Parameters follow the callers; the
+        ' parameter names are the element names on the wire.
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://rebarservice.example/SendEmail", RequestNamespace:="http://rebarservice.example/", ResponseNamespace:="http://rebarservice.example/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function SendEmail(ByVal UserID As String, ByVal EmailJson As String) As Boolean
