@@ -15,10 +15,10 @@ Namespace HelixToolkit.Wpf
         Private ReadOnly _indices As New Int32Collection()
 
         ''' <summary>
-        ''' The callers ask for no normals and no texture coordinates (WPF derives the normals from the
-        ''' triangles), so the stand-in builds positions and triangle indices only.
+        ''' The flags ask for extra vertex data (normals, texture coordinates); the callers ask for none
+        ''' (WPF derives the normals from the triangles), so the stand-in builds positions and triangle indices only.
         ''' </summary>
-        Public Sub New(generateNormals As Boolean, generateTextureCoordinates As Boolean, generateTangents As Boolean)
+        Public Sub New(generateNormals As Boolean, generateTextureCoordinates As Boolean, otherVertexData As Boolean)
         End Sub
 
         ''' <summary>
