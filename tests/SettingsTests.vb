@@ -5,8 +5,8 @@ Namespace EvleLin.Tests
     Public Class SettingsTests
 
         ''' <summary>
-        ''' Every setting EvleLin reads, as My.Settings gives it and as its own config file ships it,
-        ''' names this machine (the stand-in server), never an outside address.
+        ''' Every setting EvleLin reads, as My.Settings gives it (under Mono's test host: the defaults
+        ''' of Settings.Designer.vb) and as EvleLin's own config file ships it, names this machine.
         ''' </summary>
         <Fact>
         Public Sub EveryOutsideAddressSettingPointsAtThisMachine()
