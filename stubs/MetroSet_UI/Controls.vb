@@ -83,6 +83,7 @@ Namespace Global.MetroSet_UI.Controls
         Inherits ComboBox
 
         Private _backgroundColor As Color = Color.FromArgb(238, 238, 238)
+        Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
 
         Public Property Style As Design.Style = Design.Style.Light
         Public Property StyleManager As Components.StyleManager
@@ -130,11 +131,16 @@ Namespace Global.MetroSet_UI.Controls
 
         Protected Overrides Sub WndProc(ByRef m As Message)
             MyBase.WndProc(m)
-            If m.Msg = &HF Then ' WM_PAINT: frame and arrow go over what the box painted
-                Using g = CreateGraphics(), p As New Pen(If(Enabled, BorderColor, DisabledBorderColor)), a As New SolidBrush(ArrowColor)
-                    g.DrawRectangle(p, 0, 0, Width - 1, Height - 1)
-                    Dim cx = If(RightToLeft = RightToLeft.Yes, 10, Width - 10), cy = Height \ 2
+            If m.Msg = &HF Then ' WM_PAINT: the frame and a flat arrow button go over what the box painted
+                Dim bw = SystemInformation.VerticalScrollBarWidth
+                Dim onLeft = RightToLeft = RightToLeft.Yes AndAlso Not OnMono ' Mono keeps the button on the right
+                Dim btn = New Rectangle(If(onLeft, 1, Width - 3 - bw), 1, bw + 2, Height - 2)
+                Using g = CreateGraphics(), p As New Pen(If(Enabled, BorderColor, DisabledBorderColor)),
+                      b As New SolidBrush(If(Enabled, _backgroundColor, DisabledBackColor)), a As New SolidBrush(ArrowColor)
+                    g.FillRectangle(b, btn)
+                    Dim cx = btn.X + btn.Width \ 2, cy = Height \ 2
                     g.FillPolygon(a, {New Point(cx - 4, cy - 2), New Point(cx + 4, cy - 2), New Point(cx, cy + 3)})
+                    g.DrawRectangle(p, 0, 0, Width - 1, Height - 1)
                 End Using
             End If
         End Sub

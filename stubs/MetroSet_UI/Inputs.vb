@@ -16,6 +16,13 @@ Namespace Global.MetroSet_UI.Controls
         Protected Sub New()
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or
                      ControlStyles.UserPaint Or ControlStyles.SupportsTransparentBackColor, True)
+            SetStyle(ControlStyles.StandardDoubleClick, False) ' quick clicks on the numeric, check box and switch each count
+        End Sub
+
+        ''' <summary>Where the second of two quick clicks still comes as a double click (Mono), it counts as a click too.</summary>
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            If e.Clicks > 1 AndAlso ClientRectangle.Contains(e.Location) Then OnClick(e) : OnMouseClick(e)
+            MyBase.OnMouseUp(e)
         End Sub
 
         ''' <summary>The colour given, or the control's BackColor when it is Empty.</summary>

@@ -1,5 +1,5 @@
 ' Stand-in for the MetroSet_UI library's message box (MetroSet_UI.Forms.MetroSetMessageBox): a modal, flat dialog
-' with a coloured band for the icon kind, the caption, the text (right to left when it is Hebrew/Arabic or the owner
+' with a coloured band for the icon kind, the caption, the text (right-aligned when it is Hebrew/Arabic or the owner
 ' is right to left) and the buttons asked for; Show returns the DialogResult of the button pressed.
 
 Namespace Global.MetroSet_UI.Forms
@@ -41,23 +41,18 @@ Namespace Global.MetroSet_UI.Forms
             Font = New Font("Segoe UI", 10.0F)
 
             Dim rtl = (owner IsNot Nothing AndAlso owner.RightToLeft = RightToLeft.Yes) OrElse IsRightToLeftText(text & caption)
-            If rtl Then RightToLeft = RightToLeft.Yes
 
-            Select Case icon
-                Case MessageBoxIcon.Error : _band = Color.FromArgb(210, 50, 45)
-                Case MessageBoxIcon.Warning : _band = Color.FromArgb(236, 151, 31)
-                Case MessageBoxIcon.Information, MessageBoxIcon.Question : _band = Color.FromArgb(65, 177, 225)
-                Case Else : _band = Color.FromArgb(150, 150, 150)
-            End Select
             Dim sysIcon As Icon = Nothing
+            _band = Color.FromArgb(150, 150, 150)
             Select Case icon
-                Case MessageBoxIcon.Error : sysIcon = SystemIcons.Error
-                Case MessageBoxIcon.Warning : sysIcon = SystemIcons.Warning
-                Case MessageBoxIcon.Information : sysIcon = SystemIcons.Information
-                Case MessageBoxIcon.Question : sysIcon = SystemIcons.Question
+                Case MessageBoxIcon.Error : sysIcon = SystemIcons.Error : _band = Color.FromArgb(210, 50, 45)
+                Case MessageBoxIcon.Warning : sysIcon = SystemIcons.Warning : _band = Color.FromArgb(236, 151, 31)
+                Case MessageBoxIcon.Information : sysIcon = SystemIcons.Information : _band = Color.FromArgb(65, 177, 225)
+                Case MessageBoxIcon.Question : sysIcon = SystemIcons.Question : _band = Color.FromArgb(65, 177, 225)
             End Select
 
-            ' Layout, mirrored by hand for right-to-left so it looks the same with or without RightToLeftLayout support.
+            ' Right-to-left text is right-aligned and the layout mirrored by hand; the form keeps RightToLeft.No, as the
+            ' callers' punctuation (e.g. a leading "?") is written for that, and the result is the same on every runtime.
             Const pad = 20, iconSize = 32
             Dim width = Math.Max(420, Math.Min(720, If(owner IsNot Nothing AndAlso owner.Visible, owner.Width, 560)))
             Dim textLeft = pad + If(sysIcon Is Nothing, 0, iconSize + 12)
