@@ -238,8 +238,9 @@ Namespace Global.MetroSet_UI.Controls
         Inherits MetroSetDrawnControl
 
         Private WithEvents Box As New TextBox With {.BorderStyle = BorderStyle.None}
+        Private WithEvents Watermark As New Label With {.ForeColor = SystemColors.GrayText, .AutoSize = False, .Visible = False,
+                                                        .RightToLeft = RightToLeft.No} ' aligned by hand below
         Private _hover As Boolean
-        Private _watermark As String = ""
 
         Public Property BorderColor As Color = Color.FromArgb(155, 155, 155)
         Public Property HoverColor As Color = Color.FromArgb(102, 102, 102)
@@ -251,7 +252,10 @@ Namespace Global.MetroSet_UI.Controls
         Public Sub New()
             BackColor = Color.White
             Size = New Size(135, 30)
+            SetStyle(ControlStyles.Selectable, False) ' the focus goes to the inner box
             Controls.Add(Box)
+            Controls.Add(Watermark)
+            Watermark.BringToFront()
         End Sub
 
         Public Overrides Property Text As String
@@ -265,10 +269,10 @@ Namespace Global.MetroSet_UI.Controls
 
         Public Property WatermarkText As String
             Get
-                Return _watermark
+                Return Watermark.Text
             End Get
             Set(value As String)
-                _watermark = If(value, "") : ShowBox()
+                Watermark.Text = value : ShowWatermark()
             End Set
         End Property
 
@@ -353,32 +357,31 @@ Namespace Global.MetroSet_UI.Controls
             End Set
         End Property
 
-        ''' <summary>The inner box is hidden while the watermark shows.</summary>
-        Private Sub ShowBox()
-            Box.Visible = Box.Focused OrElse Box.TextLength > 0 OrElse _watermark = ""
+        ''' <summary>The watermark lies over the inner box while that is empty and not focused.</summary>
+        Private Sub ShowWatermark()
+            Watermark.Visible = Not Box.Focused AndAlso Box.TextLength = 0 AndAlso Watermark.Text <> ""
             Invalidate()
         End Sub
 
         Private Sub Box_TextChanged(sender As Object, e As EventArgs) Handles Box.TextChanged
-            ShowBox() : OnTextChanged(e)
+            ShowWatermark() : OnTextChanged(e)
         End Sub
 
         Private Sub Box_FocusChanged(sender As Object, e As EventArgs) Handles Box.GotFocus, Box.LostFocus
-            ShowBox()
+            ShowWatermark()
+        End Sub
+
+        Private Sub Watermark_MouseDown(sender As Object, e As MouseEventArgs) Handles Watermark.MouseDown
+            Box.Focus()
         End Sub
 
         Private Sub Box_MouseHover(sender As Object, e As EventArgs) Handles Box.MouseEnter, Box.MouseLeave
             _hover = Box.ClientRectangle.Contains(Box.PointToClient(MousePosition)) : Invalidate()
         End Sub
 
-        Protected Overrides Sub OnGotFocus(e As EventArgs)
-            MyBase.OnGotFocus(e)
-            Box.Visible = True : Box.Focus()
-        End Sub
-
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
-            Box.Visible = True : Box.Focus()
+            Box.Focus()
         End Sub
 
         Protected Overrides Sub OnMouseEnter(e As EventArgs)
@@ -391,6 +394,7 @@ Namespace Global.MetroSet_UI.Controls
 
         Protected Overrides Sub OnEnabledChanged(e As EventArgs)
             Box.BackColor = If(Enabled, BackColor, DisabledBackColor) : Box.ForeColor = If(Enabled, ForeColor, DisabledForeColor)
+            Watermark.BackColor = Box.BackColor
             Invalidate() : MyBase.OnEnabledChanged(e)
         End Sub
 
@@ -401,6 +405,8 @@ Namespace Global.MetroSet_UI.Controls
             Else
                 Box.SetBounds(5, (Height - Box.PreferredHeight) \ 2, Width - 10, Box.PreferredHeight)
             End If
+            Watermark.SetBounds(Box.Left, 1, Box.Width, Height - 2)
+            Watermark.TextAlign = If(RightToLeft = RightToLeft.Yes, ContentAlignment.MiddleRight, ContentAlignment.MiddleLeft)
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
@@ -410,11 +416,6 @@ Namespace Global.MetroSet_UI.Controls
                 g.FillRectangle(b, ClientRectangle)
                 g.DrawRectangle(p, 0, 0, Width - 1, Height - 1)
             End Using
-            If Not Box.Visible Then
-                Dim flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine
-                If RightToLeft = RightToLeft.Yes Then flags = flags Or TextFormatFlags.Right Or TextFormatFlags.RightToLeft
-                TextRenderer.DrawText(g, _watermark, Font, New Rectangle(5, 0, Width - 10, Height), SystemColors.GrayText, flags)
-            End If
         End Sub
     End Class
 
