@@ -53,7 +53,7 @@ Partial Public Class Add_newOrder_DGV
                 End If
                 If isElement Then
                     Dim serNum = Trim(MyR.ZehuiBarzel.Split("|")(1))
-                    SQcommands.EX_TBL_users_Orders_Elements = serNum
+                    SQcommands.set_EX_TBL_users_Orders_Elements(serNum)
 
                 End If
                 RecalculateSums(False)
@@ -156,13 +156,13 @@ Partial Public Class Add_newOrder_DGV
                     If frm.DialogResult = DialogResult.OK Then
                         Dim ln = frm.wLN
                         If ln <> "" Then
-                            Dim DT_chk = SQcommands.DS_TBL_users_customers_groups_UCG(UsrInfo.UserID, Tcust.Text, "N'" & Str_hndlr(ln) & "'")
+                            Dim DT_chk = SQcommands.get_DS_TBL_users_customers_groups_UCG(UsrInfo.UserID, Tcust.Text, "N'" & Str_hndlr(ln) & "'")
                             If DT_chk.Rows.Count Then
                                 MsgBox("קבוצה זו קיימת עבור לקוח/פרויקט זה")
                             Else
                                 Dim GID = Guid.NewGuid.ToString
-                                SQcommands.EX_TBL_users_customers_groups79(UsrInfo.UserID, Tcust.Text, "N'" & Str_hndlr(ln) & "'") = "N'" & Str_hndlr(GID) & "'"
-                                Dim iserd As String = SQcommands.DS_TBL_users_customers_groups_By_iser("N'" & GID & "'").Rows(0)("ID")
+                                SQcommands.set_EX_TBL_users_customers_groups79(UsrInfo.UserID, Tcust.Text, "N'" & Str_hndlr(ln) & "'", "N'" & Str_hndlr(GID) & "'")
+                                Dim iserd As String = SQcommands.get_DS_TBL_users_customers_groups_By_iser("N'" & GID & "'").Rows(0)("ID")
                                 LoadGrpx(iserd)
                             End If
                         End If
@@ -395,7 +395,7 @@ Partial Public Class Add_newOrder_DGV
 
         Dim serNum = Trim(MyR.ZehuiBarzel.Split("|")(1))
 
-        Dim kls = SQcommands.DS_TBL_users_Orders_Klonas_ser32("N'" & Str_hndlr(serNum) & "'")
+        Dim kls = SQcommands.get_DS_TBL_users_Orders_Klonas_ser32("N'" & Str_hndlr(serNum) & "'")
         If kls.Rows.Count Then
             Dim DR = kls.Rows(0)
             Dim imgz = ImageFromDataRow(DR, "Img_frt_image")
@@ -418,7 +418,7 @@ Partial Public Class Add_newOrder_DGV
         Dim MyR = Rows(inxd)
         Dim serNum = Trim(MyR.ZehuiBarzel.Split("|")(1))
 
-        Dim kls = SQcommands.DS_TBL_users_Orders_Klonas_ser32("N'" & Str_hndlr(serNum) & "'")
+        Dim kls = SQcommands.get_DS_TBL_users_Orders_Klonas_ser32("N'" & Str_hndlr(serNum) & "'")
         If kls.Rows.Count Then
             Dim DR = kls.Rows(0)
             Dim imgz = ImageFromDataRow(DR, "Img_top_image")
@@ -433,7 +433,7 @@ Partial Public Class Add_newOrder_DGV
         Dim MyR = Rows(inxd)
         Dim serNum = Trim(MyR.ZehuiBarzel.Split("|")(1))
 
-        Dim kls = SQcommands.DS_TBL_users_Orders_Klonas_Img_3d_base64("N'" & Str_hndlr(serNum) & "'")
+        Dim kls = SQcommands.get_DS_TBL_users_Orders_Klonas_Img_3d_base64("N'" & Str_hndlr(serNum) & "'")
         If kls.Rows.Count Then
             Dim DR = kls.Rows(0)
             Dim imgz = ImageFromDataRow(DR, "Img_3d_base64")

@@ -1,6 +1,10 @@
 Partial Public Class Add_newOrder_Row
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' The steel mark of the last saved row, shared by every row form of this session.
+    ''' </summary>
+    Private Shared tekenstr As String = ""
 
     Private Sub Add_newOrder_Row_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' RowID is tested as a Boolean, so any nonzero ID means edit mode. Edit mode is checked

@@ -20,4 +20,22 @@ Public Class DeleteWithElevatedPowerShell
             Return False
         End Try
     End Function
+
+    ''' <summary>
+    ''' Deletes through the elevated PowerShell of ha. Where PowerShell can't be started (no
+    ''' elevation on this machine), the file is deleted through the plain file API.
+    ''' </summary>
+    Public Function Delete(filePath As String) As Boolean
+        If ha(filePath) Then Return True
+        Try
+            If System.IO.File.Exists(filePath) Then System.IO.File.Delete(filePath)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    Public Function DeleteWithElevatedPowerShell(filePath As String) As Boolean
+        Return Delete(filePath)
+    End Function
 End Class

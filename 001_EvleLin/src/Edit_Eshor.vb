@@ -88,7 +88,7 @@ Public Class Edit_Eshor
                 Case "ar", "he"
                     Dim rg As String = ""
                     Dim bytes = Convert.FromBase64String(Row.IMG)
-                    Dim image = Image.FromStream(New MemoryStream(bytes))
+                    Dim image As Image = System.Drawing.Image.FromStream(New MemoryStream(bytes))
                     Dim BitMap = New Bitmap(970, 81) ' define width and height
                     Dim TxtLoc As Rectangle = New Rectangle(550, 5, 100, 21)
                     Dim strFormat = New StringFormat() ' It will allow you to set text alignment
@@ -231,7 +231,7 @@ Public Class Edit_Eshor
                 Case "en"
                     Dim rg As String = ""
                     Dim bytes = Convert.FromBase64String(Row.IMG)
-                    Dim image = Image.FromStream(New MemoryStream(bytes))
+                    Dim image As Image = System.Drawing.Image.FromStream(New MemoryStream(bytes))
                     Dim BitMap = New Bitmap(970, 81) ' define width and height
                     Dim TxtLoc As Rectangle = New Rectangle(550, 5, 100, 21)
                     Dim strFormat = New StringFormat() ' It will allow you to set text alignment

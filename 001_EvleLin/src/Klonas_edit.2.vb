@@ -9,18 +9,6 @@ Partial Public Class Klonas_edit
     Inherits System.Windows.Forms.Form
 
 
-    ' što bendro padydinti ar sumažinti Harama  sukibančius vamzdžius, t.y. nuo 12 iki 16 storis
-    Public Property HaramaUThickness As Single
-
-
-    Public Property HaramaUColor As Color
-
-
-    Public Property OmegaSupportColor As Color
-
-
-    Public Property LocationOfUpMark As UpMarkLocation
-
     ' Dimension text font family (persistent; default Arial if blank)
     Private ReadOnly Property DimensionsFontFamilyName As String
         Get

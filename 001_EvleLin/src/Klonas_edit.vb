@@ -125,6 +125,11 @@ Partial Public Class Klonas_edit
     Public omega_bars_lenght As Integer = 30
     Public Gridthickness As Integer = 2
     Public Grid_squaresize As Integer = 15
+    Public Enum GridLineStyle
+        Solid
+        Dotted
+        Dashed
+    End Enum
     Public Grid_style As GridLineStyle = GridLineStyle.Dotted
     Public Grid_Linecolor As Color = Color.LightBlue
     '=============drawing settings===================

@@ -191,8 +191,8 @@ Public Class Klonas_edit_Spiral
         Dim maxDecimals = 0
         ' Decimal keeps the scale it was parsed with, so "8.50" counts as two decimal places. The
         ' count is capped at 4.
-        For Each val In _allowedKotarim
-            Dim s = val.ToString(CultureInfo.InvariantCulture)
+        For Each kv In _allowedKotarim
+            Dim s = kv.ToString(CultureInfo.InvariantCulture)
             Dim idx = s.IndexOf("."c)
             If idx >= 0 Then
                 Dim decCount = s.Length - idx - 1

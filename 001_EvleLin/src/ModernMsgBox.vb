@@ -30,6 +30,13 @@ Public NotInheritable Class ModernMsgBox
 
     Public Shared Function Show(ByVal owner As IWin32Window,
                                 ByVal title As String,
+                                ByVal body As String) As DialogResult
+        ' An information message with an OK button.
+        Return Show(owner, title, body, MsgKind.Information, MsgButtons.OK)
+    End Function
+
+    Public Shared Function Show(ByVal owner As IWin32Window,
+                                ByVal title As String,
                                 ByVal body As String,
                                 ByVal kind As MsgKind,
                                 ByVal buttons As MsgButtons) As DialogResult

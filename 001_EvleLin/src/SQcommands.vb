@@ -242,6 +242,32 @@ Module SQcommands
         Return res
     End Function
 
+    ''' <summary>
+    ''' The approvals of an order. OrderUid may carry a further condition after the uid, as
+    ''' List_eshor_tm_by_Project sends " and ID<>n".
+    ''' </summary>
+    Public Function get_DS_TBL_users_delivery_Approvals(OrderUid As String) As DataTable
+        Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals", {New KeyValuePair(Of String, String)("OrderUid", OrderUid)})
+        Dim res As DataTable = xDS_template(cmd)
+        Return res
+    End Function
+
+    ''' <summary>
+    ''' The approved items under a where clause built by the caller, sent under prm as in
+    ''' get_DS_TBL_users_delivery_Approvals_Items52.
+    ''' </summary>
+    Public Function get_DS_TBL_users_delivery_Approvals_Items(prm As String) As DataTable
+        Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals_Items", {New KeyValuePair(Of String, String)("prm", prm)})
+        Dim res As DataTable = xDS_template(cmd)
+        Return res
+    End Function
+
+    Public Function get_DS_TBL_users_ProDuct_exportTable(UserID As String) As DataTable
+        Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_ProDuct_exportTable", {New KeyValuePair(Of String, String)("UserID", UserID)})
+        Dim res As DataTable = xDS_template(cmd)
+        Return res
+    End Function
+
     Public Function get_DS_TBL_users_Orders_Rows_PARM_By_UOrderID(UOrderID As String, SID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Rows_PARM_By_UOrderID", {New KeyValuePair(Of String, String)("UOrderID", UOrderID), New KeyValuePair(Of String, String)("SID", SID)})
         Dim res As DataTable = xDS_template(cmd)

@@ -10,8 +10,6 @@ Imports EvleLin.Declares
 Partial Public Class StartUP
     Inherits System.Windows.Forms.Form
 
-    Private Const InternetConnectionIsConfigured As Integer = 64
-
     Dim WithEvents bg As System.ComponentModel.BackgroundWorker
 
     Private Sub bg_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bg.DoWork

@@ -14,9 +14,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class StartUP
     Inherits System.Windows.Forms.Form
 
-    <DllImport("wininet.dll", SetLastError:=True)>
-    Private Shared Function InternetGetConnectedState(ByRef lpdwFlags As Integer, ByVal dwReserved As Integer) As Integer
-    End Function
     Private Sub ToolStripMenuItem36_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem36.Click
         Dim vh As New View_HtmlFile
         vh.MetroSetTile1.Text = ToolStripMenuItem36.Text
@@ -443,7 +440,7 @@ Partial Public Class StartUP
                     ' A .Brz file is Base64 text holding UTF-8 JSON of a ws.Order. Bad Base64 or
                     ' JSON throws and is swallowed by the Catch below.
                     Dim comByte() As Byte = Convert.FromBase64String(tmps)
-                    ToRet = Text.Encoding.UTF8.GetString(comByte)
+                    ToRet = System.Text.Encoding.UTF8.GetString(comByte)
                     Dim x As ws.Order = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ws.Order)(ToRet)
                     ' The imported order keeps no row id or employee from its source. The current
                     ' employee is set in their place.

@@ -9,7 +9,7 @@ Public Class UpdateProducts_for_order
 
     Public Function SaveProductsFrom_order(ord As Order)
         Dim dt As DataTable
-        dt = OrderFuncs.OrderSikum(ord)
+        dt = OrderFuncs.OrderSikumbyClientProID(ord)
 
         Dim strex As String = ""
         strex += "delete from TBL_users_Orders where ID=" & ord.RowID

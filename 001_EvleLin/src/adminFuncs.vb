@@ -9,6 +9,11 @@ Module adminFuncs
     Public KlonasMoudlePremission As Integer = 0
     Public KlonasMoudlePremissionExpireDate As Date
     ''' <summary>
+    ''' Set by CheckKlonassPermission once the cage module was allowed, so later calls skip the
+    ''' database.
+    ''' </summary>
+    Public IsCheckKlonassPermission As Boolean = False
+    ''' <summary>
     ''' This returns False after warning when TBL_Shapes has no rows, and callers should stop there.
     ''' </summary>
     Public Function CheckTzorot(owner As Form) As Boolean
