@@ -43,14 +43,14 @@ Public Class ModernMsgBoxForm
         bodyBlock.Location = New Point(titleBlock.Left, titleBlock.Bottom + 8)
         Controls.AddRange(New Control() {bar, icon, titleBlock, bodyBlock})
 
-        ' The first button is the primary one and answers Enter; the last answers Esc.
+        ' The buttons sit at the end of the reading direction, the first one leading. The first is
+        ' the primary one and answers Enter; the last answers Esc.
         Dim list As List(Of Tuple(Of String, DialogResult)) = ButtonList(buttons)
-        Dim x As Integer = ClientSize.Width - 20
+        Dim groupLeft As Integer = If(rtl, 20, ClientSize.Width - 20 - (list.Count * 120 - 10))
         For i As Integer = 0 To list.Count - 1
             Dim b As New ModernButton(_style) With {.Text = TrnsLN(list(i).Item1, LN), .DialogResult = list(i).Item2, .Size = New Size(110, 40), .IsPrimary = (i = 0)}
-            x -= b.Width
-            b.Location = New Point(If(rtl, ClientSize.Width - x - b.Width, x), ClientSize.Height - 16 - b.Height)
-            x -= 10
+            Dim slot As Integer = If(rtl, list.Count - 1 - i, i)
+            b.Location = New Point(groupLeft + slot * 120, ClientSize.Height - 16 - b.Height)
             Controls.Add(b)
             If i = 0 Then AcceptButton = b
             If i = list.Count - 1 Then CancelButton = b
