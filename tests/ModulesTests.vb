@@ -73,6 +73,10 @@ Namespace EvleLin.Tests
                 Assert.Equal(json, Global.EvleLin.Func_Security.Dec(Global.EvleLin.Funcs.ReadFile(file), serial))
                 ' A folder that can't be written gives False, which permissionChecker acts on.
                 Assert.False(Global.EvleLin.Funcs.WritenewFile(Path.Combine(dir, "missing", "ctf.sfx"), "x"))
+
+                ' Without Windows elevation the delete helper falls back to the plain file API.
+                Assert.True(New Global.EvleLin.DeleteWithElevatedPowerShell().DeleteWithElevatedPowerShell(file))
+                Assert.False(IO.File.Exists(file))
             Finally
                 Directory.Delete(dir, True)
             End Try

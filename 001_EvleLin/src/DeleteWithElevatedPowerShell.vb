@@ -22,11 +22,12 @@ Public Class DeleteWithElevatedPowerShell
     End Function
 
     ''' <summary>
-    ''' Deletes through the elevated PowerShell of ha. Where PowerShell can't be started (no
-    ''' elevation on this machine), the file is deleted through the plain file API.
+    ''' Deletes through the elevated PowerShell of ha on Windows. Where there is no such
+    ''' elevation (another system, or PowerShell can't be started), the file is deleted through the
+    ''' plain file API.
     ''' </summary>
     Public Function Delete(filePath As String) As Boolean
-        If ha(filePath) Then Return True
+        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso ha(filePath) Then Return True
         Try
             If System.IO.File.Exists(filePath) Then System.IO.File.Delete(filePath)
             Return True
