@@ -146,6 +146,12 @@ Namespace ws
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.example/")>  _
     Partial Public Class LANG
 
+        ' One text of the program: the Hebrew original and its translations, one per language
+        ' code (Funcs.TrnsLN looks them up by these names).
+        Public Property he As String
+        Public Property en As String
+        Public Property ar As String
+
     End Class
 
     '''<remarks>W_TBL_users_Order_get and the other Order_get operations</remarks>
