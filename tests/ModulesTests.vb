@@ -22,12 +22,10 @@ Namespace EvleLin.Tests
         Public Sub TrnsLNPassesHebrewThroughAndTranslatesThroughTheLangTable()
             Dim saved As DataTable = Global.EvleLin.Declares.TBL_LANG
             Try
-                Dim lang As New DataTable
-                lang.Columns.Add("he", GetType(String))
-                lang.Columns.Add("en", GetType(String))
-                lang.Columns.Add("ar", GetType(String))
-                lang.Rows.Add("ק''ג", "kg", "")
-                Global.EvleLin.Declares.TBL_LANG = lang
+                ' The table is made as the program makes it: the LANG rows of the web service
+                ' as JSON, read back as a DataTable.
+                Dim rows() As Global.EvleLin.ws.LANG = {New Global.EvleLin.ws.LANG With {.he = "ק''ג", .en = "kg", .ar = ""}}
+                Global.EvleLin.Declares.TBL_LANG = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(Newtonsoft.Json.JsonConvert.SerializeObject(rows))
 
                 Assert.Equal("ק''ג", Global.EvleLin.Funcs.TrnsLN("ק''ג", "he-IL"))
                 Assert.Equal("kg", Global.EvleLin.Funcs.TrnsLN("ק''ג", "en"))
