@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.Net
-Imports System.Security.Cryptography
 
 ''' <summary>
 ''' The software update of this program through the update server (My.Settings.UpdateBaseUrl):
@@ -41,43 +39,23 @@ Public Module Updates
             Dim check As SoftwareCheckResult = CheckNow()
             If Not IsNewer(check) Then Return False
 
-            Dim url As String = My.Settings.UpdateBaseUrl.TrimEnd("/"c) & "/software/download?productCode=EvleLin" &
-                                "&userId=" & Uri.EscapeDataString(CStr(UsrInfo.UserID)) &
-                                "&computerName=" & Uri.EscapeDataString(Environment.MachineName)
+            Dim url As String = UpdateClient.BuildDownloadUrl(My.Settings.UpdateBaseUrl, "EvleLin", UsrInfo.UserID, Environment.MachineName)
             Dim folder As String = Path.Combine(Path.GetTempPath(), "MiledexUpdates")
             Directory.CreateDirectory(folder)
             Dim name As String = If(String.IsNullOrWhiteSpace(check.FileName), "MiledexUpdate.msi", Path.GetFileName(check.FileName))
             dest = Path.Combine(folder, name)
 
-            Dim req As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
-            req.Timeout = 30000
-            req.ReadWriteTimeout = 30000
-            Using resp As WebResponse = req.GetResponse()
-                Dim total As Long = If(check.FileSizeBytes > 0, check.FileSizeBytes, resp.ContentLength)
-                Using src As Stream = resp.GetResponseStream(), fs As FileStream = File.Create(dest)
-                    Dim buf(81919) As Byte
-                    Dim done As Long = 0
-                    Dim lastPct As Integer = -1
-                    Do
-                        Dim n As Integer = src.Read(buf, 0, buf.Length)
-                        If n <= 0 Then Exit Do
-                        fs.Write(buf, 0, n)
-                        done += n
-                        If total > 0 AndAlso progress IsNot Nothing Then
-                            Dim pct As Integer = CInt(Math.Min(100L, done * 100L \ total))
-                            If pct <> lastPct Then progress.Report(pct) : lastPct = pct
-                        End If
-                    Loop
-                End Using
-            End Using
-
-            Dim ok As Boolean = True
-            If check.FileSizeBytes > 0 AndAlso New FileInfo(dest).Length <> check.FileSizeBytes Then ok = False
+            Dim lastPct As Integer = -1
+            Dim ok As Boolean = UpdateClient.DownloadFile(url, dest,
+                Sub(done As Long, total As Long, speed As Double)
+                    If check.FileSizeBytes > 0 Then total = check.FileSizeBytes
+                    If total <= 0 OrElse progress Is Nothing Then Return
+                    Dim pct As Integer = CInt(Math.Min(100L, done * 100L \ total))
+                    If pct <> lastPct Then progress.Report(pct) : lastPct = pct
+                End Sub)
+            If ok AndAlso check.FileSizeBytes > 0 AndAlso New FileInfo(dest).Length <> check.FileSizeBytes Then ok = False
             If ok AndAlso Not String.IsNullOrWhiteSpace(check.Sha256) Then
-                Using sha As SHA256 = SHA256.Create(), fs As FileStream = File.OpenRead(dest)
-                    Dim hex As String = BitConverter.ToString(sha.ComputeHash(fs)).Replace("-", "").ToLowerInvariant()
-                    ok = String.Equals(hex, check.Sha256.Trim().ToLowerInvariant(), StringComparison.Ordinal)
-                End Using
+                ok = String.Equals(UpdateClient.Sha256FileLower(dest), check.Sha256.Trim().ToLowerInvariant(), StringComparison.Ordinal)
             End If
             If Not ok Then
                 File.Delete(dest)
