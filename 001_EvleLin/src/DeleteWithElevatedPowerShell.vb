@@ -20,4 +20,23 @@ Public Class DeleteWithElevatedPowerShell
             Return False
         End Try
     End Function
+
+    ''' <summary>
+    ''' Deletes through the elevated PowerShell of ha on Windows. Where there is no such
+    ''' elevation (another system, or PowerShell can't be started), the file is deleted through the
+    ''' plain file API.
+    ''' </summary>
+    Public Function Delete(filePath As String) As Boolean
+        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso ha(filePath) Then Return True
+        Try
+            If System.IO.File.Exists(filePath) Then System.IO.File.Delete(filePath)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    Public Function DeleteWithElevatedPowerShell(filePath As String) As Boolean
+        Return Delete(filePath)
+    End Function
 End Class

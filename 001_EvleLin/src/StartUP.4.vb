@@ -14,9 +14,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class StartUP
     Inherits System.Windows.Forms.Form
 
-    <DllImport("wininet.dll", SetLastError:=True)>
-    Private Shared Function InternetGetConnectedState(ByRef lpdwFlags As Integer, ByVal dwReserved As Integer) As Integer
-    End Function
     Private Sub ToolStripMenuItem36_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem36.Click
         Dim vh As New View_HtmlFile
         vh.MetroSetTile1.Text = ToolStripMenuItem36.Text
@@ -443,7 +440,7 @@ Partial Public Class StartUP
                     ' A .Brz file is Base64 text holding UTF-8 JSON of a ws.Order. Bad Base64 or
                     ' JSON throws and is swallowed by the Catch below.
                     Dim comByte() As Byte = Convert.FromBase64String(tmps)
-                    ToRet = Text.Encoding.UTF8.GetString(comByte)
+                    ToRet = System.Text.Encoding.UTF8.GetString(comByte)
                     Dim x As ws.Order = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ws.Order)(ToRet)
                     ' The imported order keeps no row id or employee from its source. The current
                     ' employee is set in their place.
@@ -486,7 +483,7 @@ Partial Public Class StartUP
         If UsrInfo.IsDemo = 0 Then
             ' Only a non-demo admin reaches the import form.
             If UsrInfo.IsAdmin = 1 Then
-                Dim SQLserver As String = "203.0.113.10,3433"
+                Dim SQLserver As String = My.Settings.OldDbServer
                 Dim SQLcat As String = "BAR2010"
                 Dim SQLUSR As String = "<SQL_USER>"
                 Dim SQLpass As String = "<SQL_PASSWORD>"
