@@ -20,9 +20,9 @@ Public Class Ctl_ListView_List_Orders_ItemBase(Of TRow As New)
     Friend WithEvents tmrMouseLeave As New Timer With {.Interval = 10}
     Friend WithEvents PictureBox1 As New PictureBox With {.Dock = DockStyle.Right, .Width = 56, .SizeMode = PictureBoxSizeMode.CenterImage, .BackColor = Color.Transparent, .Cursor = Cursors.Hand}
     Friend WithEvents btnMenu As New Button With {.Dock = DockStyle.Left, .Width = 32, .Text = "...", .Visible = False, .FlatStyle = FlatStyle.Flat, .BackColor = Color.White, .Cursor = Cursors.Hand}
-    Friend ReadOnly Title As New Label With {.Dock = DockStyle.Top, .Height = 24, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = Color.Transparent, .ForeColor = Color.FromArgb(65, 177, 225), .Font = New Font("Segoe UI", 10.0F, FontStyle.Bold)}
-    Friend ReadOnly Line1 As New Label With {.Dock = DockStyle.Top, .Height = 17, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = Color.Transparent, .ForeColor = Color.Gray}
-    Friend ReadOnly Line2 As New Label With {.Dock = DockStyle.Top, .Height = 17, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = Color.Transparent, .ForeColor = Color.Gray}
+    Friend ReadOnly Title As New Label With {.Dock = DockStyle.Top, .Height = 24, .TextAlign = ContentAlignment.MiddleRight, .BackColor = Color.Transparent, .ForeColor = Color.FromArgb(65, 177, 225), .Font = New Font("Segoe UI", 10.0F, FontStyle.Bold)}
+    Friend ReadOnly Line1 As New Label With {.Dock = DockStyle.Top, .Height = 17, .TextAlign = ContentAlignment.MiddleRight, .BackColor = Color.Transparent, .ForeColor = Color.Gray}
+    Friend ReadOnly Line2 As New Label With {.Dock = DockStyle.Top, .Height = 17, .TextAlign = ContentAlignment.MiddleRight, .BackColor = Color.Transparent, .ForeColor = Color.Gray}
     Friend ReadOnly mnuActions As New ContextMenuStrip With {.RightToLeft = RightToLeft.Yes}
 
     Private m_row As New TRow
@@ -34,13 +34,13 @@ Public Class Ctl_ListView_List_Orders_ItemBase(Of TRow As New)
         MyBase.New()
         DoubleBuffered = True
         BackColor = Color.White
-        RightToLeft = RightToLeft.Yes
         Padding = New Padding(4)
         Size = New Size(400, 66)
         PictureBox1.Image = icon
         btnMenu.FlatAppearance.BorderColor = Color.FromArgb(35, 147, 195)
-        ' Docking runs from the last added control back, so the icon and the menu button take
-        ' their sides first and the text lines fill the middle, title on top.
+        ' Right-to-left by placement, as in the other list items: the icon docks right and the
+        ' text lines end at it. Docking runs from the last added control back, so the icon and
+        ' the menu button take their sides first and the text lines fill the middle.
         Controls.AddRange(New Control() {Line2, Line1, Title, btnMenu, PictureBox1})
         For Each c As Control In New Control() {Title, Line1, Line2, PictureBox1}
             AddHandler c.MouseEnter, AddressOf metroRadioGroup_MouseEnter
