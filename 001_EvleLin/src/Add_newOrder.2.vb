@@ -102,7 +102,7 @@ Partial Public Class Add_newOrder
 
     Public Sub openCustList()
 
-        Dim cListresult As New List_Customers
+        Dim cListresult As New List_Customers_DG
         cListresult.isToSelectCustomer = True
         cListresult.ShowDialog()
         If cListresult.DialogResult = DialogResult.OK Then

@@ -224,6 +224,7 @@ Namespace ws
     Partial Public Class OrderListInbox
 
         Public Property ID As Long
+        Public Property OrderUid As Long
 
     End Class
 
@@ -591,6 +592,10 @@ Namespace ws
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.co.il/")>  _
     Partial Public Class W_SendOrder
+
+        Public Property UorderID As Long
+        Public Property ToUserID As Long
+        Public Property EmployeeID As Integer
 
     End Class
 

@@ -1,0 +1,54 @@
+''' <summary>
+''' The customer / project list (Customers → List). Each card offers edit, a new order and the
+''' customer's orders. With isToSelectCustomer the same list serves as the picker of the order
+''' forms: the cards show no buttons and a click returns the customer in Result_cust with OK.
+''' </summary>
+Public Class List_Customers_DG
+    Public isToSelectCustomer As Boolean = False
+    Public Result_cust As ws.Customer = Nothing
+    Dim Custs() As ws.Customer = {}
+    Dim ser As String = Guid.NewGuid.ToString
+
+    Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
+        Me.Close()
+    End Sub
+
+    Private Sub List_Customers_DG_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        If isToSelectCustomer Then MetroSetTile1.Text = TrnsLN("בחר לקוח / פרויקט", LN)
+        loaddata()
+        Tsrch.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Srch stays empty: the service reads it as an exact customer number, as the order forms
+    ''' send it. The typed text goes in filter, matched against number, name, phone and e-mail.
+    ''' </summary>
+    Public Sub loaddata()
+        Custs = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, "", Tsrch.Text.Trim, "", 0, "CustName", "", 0)
+        FL.Clear()
+        For Each c As ws.Customer In Custs
+            ' The service answers an empty search with one Nothing element.
+            If c IsNot Nothing Then FL.Add(c, Not isToSelectCustomer)
+        Next
+        L1.Text = FL.Count
+    End Sub
+
+    Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
+        loaddata()
+    End Sub
+
+    Private Sub Tsrch_KeyDown(sender As Object, e As KeyEventArgs) Handles Tsrch.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            loaddata()
+        End If
+    End Sub
+
+    Private Sub FL_ItemClick(ByVal sender As Object, ByVal Index As Integer) Handles FL.ItemClick
+        If Not isToSelectCustomer OrElse Index < 0 Then Exit Sub
+        Dim it As Ctl_ListView_List_Customers_Item = FL.flpListBox.Controls(Index)
+        Result_cust = it.cust
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+    End Sub
+End Class

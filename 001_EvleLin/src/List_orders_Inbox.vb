@@ -1,0 +1,75 @@
+Imports MetroSet_UI.Forms
+
+''' <summary>
+''' Orders other accounts sent to this one (Orders → Inbox). Opening one starts a new order of
+''' this account with its rows; deleting removes it from the inbox.
+''' </summary>
+Public Class List_orders_Inbox
+    Dim Orders() As ws.OrderListInbox = {}
+    Dim ser As String = Guid.NewGuid.ToString
+
+    Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
+        Me.Close()
+    End Sub
+
+    Private Sub List_orders_Inbox_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        loaddata()
+        Tsrch.Focus()
+    End Sub
+
+    Public Sub loaddata()
+        Orders = wsxi.W_TBL_users_Orders_get_inbox(CStr(UsrInfo.UserID), Tsrch.Text.Trim, "", "", 0, "", "")
+        FL.Clear()
+        For Each o As ws.OrderListInbox In Orders
+            If o IsNot Nothing Then FL.Add(o, True)
+        Next
+        L1.Text = FL.Count
+    End Sub
+
+    Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
+        loaddata()
+    End Sub
+
+    Private Sub Tsrch_KeyDown(sender As Object, e As KeyEventArgs) Handles Tsrch.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            loaddata()
+        End If
+    End Sub
+
+    Private Sub FL_onMenuOptionSelected(sender As Object, e As EventArgs, item As String, rowToDelete As ws.OrderListInbox, Opt As Integer, parm1 As String, parm2 As String, parm3 As String, order As ws.Order) Handles FL.onMenuOptionSelected
+        Select Case Opt
+            Case 1
+                OpenOrder(rowToDelete)
+            Case 2
+                Dim r = MetroSetMessageBox.Show(Me, TrnsLN("האם למחוק את ההזמנה?", LN) & " " & rowToDelete.ID, TrnsLN("מחיקת הזמנה", LN), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                If r <> DialogResult.Yes Then Exit Sub
+                If wsxi.W_DeleteSendOrderToOtherCustomer(Enc(CStr(UsrInfo.UserID), ser), ser, rowToDelete.ID) Then
+                    FL.Remove(item)
+                    L1.Text = FL.Count
+                End If
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' As an order file opens (Orders → Open order file): a new order with the received rows and
+    ''' charges, counted against the trial limit.
+    ''' </summary>
+    Private Sub OpenOrder(row As ws.OrderListInbox)
+        If Not checkOrdersDemo() Then
+            MsgBox(TrnsLN("הגעת למגבולת ההזמנות שאתה יכול לייצר במנוי נסיון", LN))
+            Exit Sub
+        End If
+        If Not CheckTzorot(Me) Then Exit Sub
+        Dim x As ws.Order = wsxi.W_TBL_users_Order_get(CStr(row.OrderUid), CompanyInfo.HzmnaOrder)
+        x.RowID = 0
+        x.OrderMEshloah = Format(Date.Today, "MM/d/yyyy")
+        x.EmployeeID = UsrInfo.EmployeeID
+        Dim pf As New Add_newOrder_DGV
+        pf.LoadOnlyRows = 1
+        pf.ord = x
+        pf.OrderID = GetInum(x.OrderID, False)
+        pf.MdiParent = Application.OpenForms("StartUP")
+        pf.Show()
+    End Sub
+End Class
