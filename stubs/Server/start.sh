@@ -35,7 +35,7 @@ TMPDIR="$run/tmp" EVLELIN_SERVER_OUTBOX="$run/outbox" nohup mono "$exe" "$port" 
 echo $! >"$run/server.pid"
 
 for _ in $(seq 1 120); do
-  if curl -sf -o /dev/null "http://127.0.0.1:$port/STSVS.asmx?wsdl"; then
+  if (exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null; then
     echo "stand-in server on http://127.0.0.1:$port/ (database 127.0.0.1:$pgport, run folder $run)"
     exit 0
   fi
