@@ -52,7 +52,7 @@ Public Module Gateway
             Try
                 For Each act As JObject In root("Action")
                     Dim sqlText As String = Nothing
-                    Dim id = CStr(act("CommandID"))
+                    Dim id = CStr(If(act("CommandID"), act("CommandId")))
                     If Not String.IsNullOrEmpty(id) Then
                         If Not _commands.TryGetValue(id, sqlText) Then
                             tx.Rollback()
