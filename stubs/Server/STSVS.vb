@@ -14,6 +14,7 @@ Public Class STSVS
     Private Const NsOrders As String = "http://orders.service.example/"
     Private Const NsGalv As String = "http://miledex.galvolin.example/"
     Private Const NsService As String = "http://service.example/"
+    Private Const NsRebar As String = "http://rebarservice.example/"
 
     Public Const PasswordChanged As String = "סיסמה שונתה בהצלחה"
 
@@ -94,14 +95,14 @@ Public Class STSVS
             "@u", ToLong(Dec(xUserID, gser)), "@e", EmployeeID))
     End Function
 
-    <WebMethod, SoapDocumentMethod(NsIL & "W_LogAcx", RequestNamespace:=NsIL, ResponseNamespace:=NsIL)>
-    Public Function W_LogAcx(UserID As String, EmployeeID As String, ActionID As Integer, Msg As String, Workstation As String) As String
-        LogAction(ToLong(UserID), ToLong(EmployeeID), ActionID, Msg, Workstation)
+    <WebMethod, SoapDocumentMethod(NsRebar & "W_LogAcx", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
+    Public Function W_LogAcx(UserID As String, EmployeeID As Integer, actID As Integer, msg As String, ComputerName As String) As String
+        LogAction(ToLong(UserID), EmployeeID, actID, msg, ComputerName)
         Return ""
     End Function
 
     ''' <summary>Renders the named template (body "@Name") with its {Params} into the outbox folder.</summary>
-    <WebMethod, SoapDocumentMethod(NsIL & "SendEmail", RequestNamespace:=NsIL, ResponseNamespace:=NsIL)>
+    <WebMethod, SoapDocumentMethod(NsRebar & "SendEmail", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
     Public Function SendEmail(UserID As String, EmailJson As String) As Boolean
         Dim env = JObject.Parse(EmailJson)
         Dim subject = CStr(env("subject")), body = CStr(env("body"))
@@ -123,13 +124,31 @@ Public Class STSVS
         File.WriteAllText(Path.Combine(outbox, name & ".eml"),
                           "From: " & CStr(env("SenderBounceAddress")) & vbCrLf & "To: " & CStr(env("toAddress")) & vbCrLf &
                           "Subject: " & subject & vbCrLf & "X-UserID: " & UserID & vbCrLf &
-                          "Content-Type: text/html; charset=utf-8" & vbCrLf & vbCrLf & body, Encoding.UTF8)
+                          "Content-Type: text/html; charset=utf-8" & vbCrLf & vbCrLf & body, New UTF8Encoding(False))
         If TypeOf env("AttachmentFiles") Is JArray Then
             For Each f As JObject In env("AttachmentFiles")
                 File.WriteAllBytes(Path.Combine(outbox, name & "_" & Path.GetFileName(CStr(f("FileName")))), Convert.FromBase64String(CStr(f("FileData"))))
             Next
         End If
         Return True
+    End Function
+
+    ''' <summary>The order report templates; demo users print the sample file of the same name from the site (DATA/rpt).</summary>
+    <WebMethod, SoapDocumentMethod(NsOrders & "ReportOutPut_get", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
+    Public Function ReportOutPut_get(UserID As String) As ws.RepOutPut()
+        Return Db.Rows(Of ws.RepOutPut)(Db.Query("select * from ReportOutPut order by ID"))
+    End Function
+
+    ''' <summary>
+    ''' Billing stays unpaid here: no card is cleared. The attempt (amount only) is recorded and declined.
+    ''' CardInfo is Enc("name^id^cardNo^expiry^cvv^amount^installments", DeviceID).
+    ''' </summary>
+    <WebMethod, SoapDocumentMethod(NsOrders & "W_DoPaymentByCreditCard", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
+    Public Function W_DoPaymentByCreditCard(DeviceID As String, UserID As Long, CardInfo As String, MobileNum As String, saveKevaa As Integer, CurrencyID As Integer) As ws.PaymentResponse
+        Dim parts = If(Dec(CardInfo, DeviceID), "").Split("^"c)
+        Dim id = Db.Scalar("insert into TBL_users_card_charges(DeviceID, UserID, SumToPay, Statusx) values(@d, @u, @s, '0') returning ID",
+                           "@d", If(DeviceID, ""), "@u", UserID, "@s", If(parts.Length > 5, parts(5), ""))
+        Return New ws.PaymentResponse With {.Statusx = "0", .CreditStatusisText = "העסקה נדחתה - החיוב לא בוצע", .DebitApproveNumber = "", .iser = CStr(id)}
     End Function
 
     ' ---- shape catalogue ----
@@ -154,8 +173,8 @@ Public Class STSVS
         Return Db.Rows(Of ws.ShapelistParameters)(Db.Query("select * from Shape_Parameters order by SID, ORDR"))
     End Function
 
-    <WebMethod, SoapDocumentMethod(NsService & "TBL_Shapes_Groups", RequestNamespace:=NsService, ResponseNamespace:=NsService)>
-    Public Function TBL_Shapes_Groups(UserID As String, x As String) As ws.ShapeGroups()
+    <WebMethod, SoapDocumentMethod(NsRebar & "TBL_Shapes_Groups", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
+    Public Function TBL_Shapes_Groups(UserID As String, Srch As String) As ws.ShapeGroups()
         Return Db.Rows(Of ws.ShapeGroups)(Db.Query("select * from Shapes_Groups order by ID"))
     End Function
 

@@ -50,25 +50,29 @@ CREATE TABLE TBL_users_Admin_Contact (
 CREATE TABLE TBL_users_Employees_Shapes_Favorite (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, EmpID bigint NOT NULL, TzoraID text NOT NULL);
 CREATE TABLE TBL_users_seefTakziv (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, Uid text, Uname text);
 CREATE TABLE TBL_users_customers_GRP (GRPID bigserial PRIMARY KEY, UserID bigint NOT NULL, Uname text NOT NULL);
-CREATE TABLE TBL_users_DRW_CFG (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, DRWID text, KF int, KT int, AD int, LMT text);
+CREATE TABLE TBL_users_DRW_CFG (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, DRWID int, KF int, KT int, AD int, LMT text);
 CREATE TABLE TBL_users_windows_Workstations_pth (ID bigserial PRIMARY KEY, Wrkstation text NOT NULL, Pth text);
 CREATE TABLE TBL_users_Updates_config (UserID bigint PRIMARY KEY, IsToDoUpdateOnLoad int DEFAULT 0, IfUpdateAvailableShowMsg int DEFAULT 1);
 CREATE TABLE TBL_users_Employees_saved_Klonas (
   ID bigserial PRIMARY KEY, UserID bigint NOT NULL, EmpID bigint NOT NULL, Tit text, Notes text, JsonData text,
   AllowOthersToSeeIT int DEFAULT 0, dateadd timestamp NOT NULL DEFAULT now());
-CREATE TABLE TBL_users_TYP_Kotarim (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, Barzeltyp text, Koter text, Meshkal numeric(10,3));
+CREATE TABLE TBL_users_TYP_Kotarim (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, Barzeltyp int, Koter numeric(6,2), Meshkal numeric(10,3));
 
 CREATE TABLE Gateway_err_log (ID bigserial PRIMARY KEY, url text, jsonBody text, headers text, err text, dateadd timestamp NOT NULL DEFAULT now());
 CREATE TABLE AppInstallLog (
   ID bigserial PRIMARY KEY, PackId text, Version text, EventType text, InstallId text, UserID text, EmployeeID text,
   MachineName text, UserName text, DomainName text, dateadd timestamp NOT NULL DEFAULT now());
+-- card charges tried through W_DoPaymentByCreditCard (the stand-in clears none)
+CREATE TABLE TBL_users_card_charges (
+  ID bigserial PRIMARY KEY, DeviceID text, UserID bigint, SumToPay text, Statusx text NOT NULL, dateadd timestamp NOT NULL DEFAULT now());
+CREATE TABLE ReportOutPut (ID int PRIMARY KEY, Uname text NOT NULL, Decr text, FileName text NOT NULL);
 CREATE TABLE gateway_apps (username text NOT NULL, passkey text NOT NULL, application text NOT NULL);
 CREATE TABLE gateway_keys (authkey text PRIMARY KEY, clientid text, expires timestamp NOT NULL);
 
 -- shape catalogue (vendor data)
-CREATE TABLE Shapes (NID int PRIMARY KEY, SID text NOT NULL, ID int NOT NULL, IMG text, IMG_Viw text, tblGroup int);
-CREATE TABLE Shape_Parameters (ID serial PRIMARY KEY, SID text NOT NULL, ParamName text NOT NULL, L int, T int, bold int DEFAULT 0, ORDR int, xColor text);
+CREATE TABLE Shapes (NID int PRIMARY KEY, tblGroup int, IMG text, IMG_Viw text);
+CREATE TABLE Shape_Parameters (ID serial PRIMARY KEY, SID int NOT NULL, ParamName text NOT NULL, L int, T int, bold int DEFAULT 0, ORDR int, xColor text);
 CREATE TABLE Shapes_Groups (ID int PRIMARY KEY, Uname text NOT NULL);
-CREATE TABLE TYP_Kotarim (ID serial PRIMARY KEY, Barzeltyp text NOT NULL, Koter text NOT NULL, Meshkal numeric(10,3) NOT NULL);
-CREATE TABLE DRW_CFG (DRWID text PRIMARY KEY, KF int, KT int, AD int, LMT text);
+CREATE TABLE TYP_Kotarim (ID serial PRIMARY KEY, Barzeltyp int NOT NULL, Koter numeric(6,2) NOT NULL, Meshkal numeric(10,3) NOT NULL);
+CREATE TABLE DRW_CFG (DRWID int PRIMARY KEY, KF int, KT int, AD int, LMT text);
 CREATE TABLE LANG (ID serial PRIMARY KEY, HE text, EN text, AR text);

@@ -26,21 +26,24 @@ INSERT INTO gateway_apps (username, passkey, application) VALUES ('YOUR_GATEWAY_
 
 -- shape catalogue
 INSERT INTO Shapes_Groups (ID, Uname) VALUES (1, 'ישרים'), (2, 'כפופים'), (3, 'חישוקים');
-INSERT INTO Shapes (NID, SID, ID, IMG, IMG_Viw, tblGroup) VALUES
- (1, '1', 1, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFklEQVR42mM4YcNAEmIY1TCqYfhqAAACcQQQ+fqwAAAAAABJRU5ErkJggg==', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFklEQVR42mM4YcNAEmIY1TCqYfhqAAACcQQQ+fqwAAAAAABJRU5ErkJggg==', 1),
- (2, '2', 2, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFklEQVR42mM4YcNAEmIY1TCqYfhqAAACcQQQ+fqwAAAAAABJRU5ErkJggg==', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFklEQVR42mM4YcNAEmIY1TCqYfhqAAACcQQQ+fqwAAAAAABJRU5ErkJggg==', 2),
- (3, '3', 3, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 2),
- (4, '4', 4, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 3),
- (116, '116', 116, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 1);
+INSERT INTO Shapes (NID, tblGroup, IMG, IMG_Viw) VALUES
+ (1, 1, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFklEQVR42mM4YcNAEmIY1TCqYfhqAAACcQQQ+fqwAAAAAABJRU5ErkJggg==', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFklEQVR42mM4YcNAEmIY1TCqYfhqAAACcQQQ+fqwAAAAAABJRU5ErkJggg=='),
+ (2, 2, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFklEQVR42mM4YcNAEmIY1TCqYfhqAAACcQQQ+fqwAAAAAABJRU5ErkJggg==', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFklEQVR42mM4YcNAEmIY1TCqYfhqAAACcQQQ+fqwAAAAAABJRU5ErkJggg=='),
+ (3, 2, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC'),
+ (4, 3, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC'),
+ (116, 1, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC');
 INSERT INTO Shape_Parameters (SID, ParamName, L, T, bold, ORDR, xColor) VALUES
- ('1', 'A', 60, 10, 1, 1, 'Black'),
- ('2', 'A', 60, 10, 1, 1, 'Black'), ('2', 'B', 10, 40, 1, 2, 'Black'),
- ('3', 'A', 10, 40, 1, 1, 'Black'), ('3', 'B', 60, 70, 1, 2, 'Black'), ('3', 'C', 110, 40, 1, 3, 'Black'),
- ('4', 'A', 60, 10, 1, 1, 'Black'), ('4', 'B', 110, 40, 1, 2, 'Black'), ('4', 'C', 60, 70, 1, 3, 'Black'), ('4', 'D', 10, 40, 1, 4, 'Black'),
- ('116', 'A', 60, 10, 1, 1, 'Black'), ('116', 'B', 10, 40, 1, 2, 'Black');
+ (1, 'A', 60, 10, 1, 1, 'Black'),
+ (2, 'A', 60, 10, 1, 1, 'Black'), (2, 'B', 10, 40, 1, 2, 'Black'),
+ (3, 'A', 10, 40, 1, 1, 'Black'), (3, 'B', 60, 70, 1, 2, 'Black'), (3, 'C', 110, 40, 1, 3, 'Black'),
+ (4, 'A', 60, 10, 1, 1, 'Black'), (4, 'B', 110, 40, 1, 2, 'Black'), (4, 'C', 60, 70, 1, 3, 'Black'), (4, 'D', 10, 40, 1, 4, 'Black'),
+ (116, 'A', 60, 10, 1, 1, 'Black'), (116, 'B', 10, 40, 1, 2, 'Black');
 INSERT INTO TYP_Kotarim (Barzeltyp, Koter, Meshkal) VALUES
- ('1', '6', 0.222), ('1', '8', 0.395), ('1', '10', 0.617), ('1', '12', 0.888), ('1', '14', 1.208), ('1', '16', 1.578),
- ('1', '18', 1.998), ('1', '20', 2.466), ('1', '22', 2.984), ('1', '25', 3.853), ('1', '28', 4.834), ('1', '32', 6.313),
- ('2', '6', 0.222), ('2', '8', 0.395), ('2', '10', 0.617), ('2', '12', 0.888), ('2', '14', 1.208), ('2', '16', 1.578);
-INSERT INTO DRW_CFG (DRWID, KF, KT, AD, LMT) VALUES ('1', 0, 1, 0, ''), ('2', 1, 1, 0, ''), ('3', 2, 1, 0, ''), ('4', 4, 1, 0, ''), ('116', 1, 1, 0, '');
+ (1, 6, 0.222), (1, 8, 0.395), (1, 10, 0.617), (1, 12, 0.888), (1, 14, 1.208), (1, 16, 1.578),
+ (1, 18, 1.998), (1, 20, 2.466), (1, 22, 2.984), (1, 25, 3.853), (1, 28, 4.834), (1, 32, 6.313),
+ (2, 6, 0.222), (2, 8, 0.395), (2, 10, 0.617), (2, 12, 0.888), (2, 14, 1.208), (2, 16, 1.578);
+INSERT INTO DRW_CFG (DRWID, KF, KT, AD, LMT) VALUES (1, 0, 1, 0, ''), (2, 1, 1, 0, ''), (3, 2, 1, 0, ''), (4, 4, 1, 0, ''), (116, 1, 1, 0, '');
 INSERT INTO LANG (HE, EN, AR) VALUES ('לקוח', 'Customer', 'زبون'), ('הזמנה', 'Order', 'طلب'), ('צורה', 'Shape', 'شكل'), ('קוטר', 'Diameter', 'قطر');
+INSERT INTO ReportOutPut (ID, Uname, Decr, FileName) VALUES
+ (1, 'הזמנה מלאה', 'הזמנה עם שורות, צורות ומשקלים', 'R_Order_Full'),
+ (2, 'סיכום הזמנה', 'סיכום משקלים לפי קוטר', 'R_Order_Summary');
