@@ -8,7 +8,7 @@ VALUES (1001, 'ברזל הדגמה בע"מ', 'demo@example.com', '050-0000000', 
 SELECT setval(pg_get_serial_sequence('tbl_users', 'id'), 1001);
 
 INSERT INTO TBL_users_Company (UserID, Title_company, Title_Line1, InvoCompany, InvoHP, TEL, Email, DefaultPhat, DefaultMihirFor1TON, HzmnaOrder)
-VALUES (1001, 'ברזל הדגמה', 'אזור התעשייה', 'ברזל הדגמה בע"מ', '510000000', '03-0000000', 'demo@example.com', 3, 3500, 'RowID');
+VALUES (1001, 'ברזל הדגמה', 'אזור התעשייה', 'ברזל הדגמה בע"מ', '510000000', '03-0000000', 'demo@example.com', 3, 3500, '');
 
 INSERT INTO TBL_users_Employees (UserID, EmpName, EmpUserName, EmpPassword, Email, IsAdmin)
 VALUES (1001, 'מנהל', 'admin', 'demo1234', 'admin@example.com', 1);
