@@ -1,6 +1,5 @@
 Imports System.Net
 Imports System.Text
-Imports System.Xml.Linq
 Imports Newtonsoft.Json.Linq
 
 Namespace EvleLin.Tests
@@ -52,42 +51,32 @@ Namespace EvleLin.Tests
             Assert.Null(Global.EvleLin.GatewayJsonParser.ParseGatewayResultToDataTable(RunDS(AuthKey(), "DS_NoSuchCommand", New JObject())))
         End Sub
 
-        ' SOAP 1.1 call in the proxy's form (namespace and SOAPAction of ws.STSVS); values Enc'd with the program's cipher.
-        Private Shared Function Soap(ns As String, op As String, ParamArray args As String()) As XElement
-            Dim x As XNamespace = ns
-            Dim body As New XElement(x + op)
-            For i = 0 To args.Length - 2 Step 2
-                body.Add(New XElement(x + args(i), args(i + 1)))
-            Next
-            Dim env = "<?xml version=""1.0"" encoding=""utf-8""?><soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>" &
-                      body.ToString() & "</soap:Body></soap:Envelope>"
-            Dim r = Post(Base & "/STSVS.asmx", env, "text/xml; charset=utf-8", New Dictionary(Of String, String) From {{"SOAPAction", """" & ns & op & """"}})
-            Return XDocument.Parse(r).Descendants(x + (op & "Result")).Single()
-        End Function
-
-        Private Shared Function Login(pass As String) As XElement
+        ' Through the program's proxy (its URL comes from My.Settings, tests/app.config); values Enc'd with the program's cipher.
+        Private Shared Function Login(pass As String) As Global.EvleLin.ws.W_LoginIfno
             Dim k = Guid.NewGuid().ToString()
             Dim c As New Global.EvleLin.Crypto(k)
-            Return Soap("http://miledex.galvolin.co.il/", "W_CheckUserLogin", "UserID", c.EncryptData("1001"), "Usr", c.EncryptData("admin"),
-                        "Pass", c.EncryptData(pass), "WrkSta", c.EncryptData("TEST-WORKSTATION"), "Guser", k, "OS", "Linux",
-                        "ComputerName", "ci", "iaction", "0", "ProductsVersion", "1.0", "spth", "/tmp")
+            Return New Global.EvleLin.ws.STSVS().W_CheckUserLogin(c.EncryptData("1001"), c.EncryptData("admin"), c.EncryptData(pass),
+                c.EncryptData("TEST-WORKSTATION"), k, "Linux", "ci", 0, "1.0", "/tmp")
         End Function
 
         <Fact>
         Public Sub SeededUserLogsInAndAWrongPasswordIsRefused()
-            Dim ns As XNamespace = "http://miledex.galvolin.co.il/"
             Dim ok = Login("demo1234")
-            Assert.Equal("", CStr(ok.Element(ns + "Err")))
-            Assert.Equal("1", CStr(ok.Element(ns + "IsDemo")))
-            Assert.NotEqual("", CStr(Login("wrong").Element(ns + "Err")))
+            Assert.Equal("", ok.Err)
+            Assert.Equal("admin", ok.EmployeeUser)
+            Assert.Equal(1, ok.IsDemo)
+            Assert.NotEqual("", Login("wrong").Err)
         End Sub
 
         <Fact>
         Public Sub ShapeCatalogueDownloads()
-            Dim ns As XNamespace = "http://service.example/"
-            Dim shapes = Soap("http://service.example/", "TBL_Shapes_get", "DeviceID", "TEST-WORKSTATION").Elements(ns + "Shapelist").ToList()
+            Dim w As New Global.EvleLin.ws.STSVS()
+            Dim shapes = w.TBL_Shapes_get("TEST-WORKSTATION")
             Assert.NotEmpty(shapes)
-            Assert.True(Convert.FromBase64String(CStr(shapes(0).Element(ns + "IMG"))).Length > 0)
+            Assert.True(Convert.FromBase64String(shapes(0).IMG).Length > 0)
+            Dim nid = shapes(0).NID
+            Assert.Contains(w.W_TBL_Shape_Parameters_get("TEST-WORKSTATION"), Function(p) p.SID = nid)
+            Assert.NotEmpty(w.TBL_TYP_Kotarim_get("TEST-WORKSTATION"))
         End Sub
 
     End Class
