@@ -49,7 +49,7 @@ Public Module Program
                 Gateway.Auth(ctx)
             ElseIf p.Equals("/Miledex/apps/DS", StringComparison.OrdinalIgnoreCase) Then
                 Gateway.DS(ctx)
-            ElseIf p.StartsWith("/miledex/", StringComparison.OrdinalIgnoreCase) AndAlso UpdateRoutes(ctx) Then
+            ElseIf p.StartsWith("/miledex/", StringComparison.OrdinalIgnoreCase) AndAlso SoftwareRoutes.TryHandle(ctx, UpdatesFolder) Then
             ElseIf p.StartsWith("/site/", StringComparison.OrdinalIgnoreCase) Then
                 ServeFile(ctx, p.Substring("/site/".Length))
             Else
@@ -63,11 +63,6 @@ Public Module Program
             End Try
         End Try
     End Sub
-
-    ''' <summary>The update routes come from SoftwareRoutes.vb (another part); until it is merged nothing answers them.</summary>
-    Private Function UpdateRoutes(ctx As HttpListenerContext) As Boolean
-        Return False
-    End Function
 
     Public Sub Reply(ctx As HttpListenerContext, status As Integer, contentType As String, body As String)
         Dim bytes = Encoding.UTF8.GetBytes(body)
