@@ -1,54 +1,38 @@
-Imports System.Net
-Imports System.Text
-Imports Newtonsoft.Json.Linq
 
 Namespace EvleLin.Tests
 
     ''' <summary>Needs the stand-in server (stubs/Server/start.sh; CI starts it) on 127.0.0.1:18080.</summary>
     Public Class ServerTests
 
-        Private Const Base As String = "http://127.0.0.1:18080"
-
-        Private Shared Function Post(url As String, body As String, contentType As String, Optional headers As Dictionary(Of String, String) = Nothing) As String
-            Using wc As New WebClient()
-                wc.Encoding = Encoding.UTF8
-                wc.Headers(HttpRequestHeader.ContentType) = contentType
-                If headers IsNot Nothing Then
-                    For Each h In headers
-                        wc.Headers(h.Key) = h.Value
-                    Next
-                End If
-                Try
-                    Return wc.UploadString(url, body)
-                Catch ex As WebException When ex.Response IsNot Nothing
-                    Return New IO.StreamReader(ex.Response.GetResponseStream()).ReadToEnd()
-                End Try
-            End Using
-        End Function
-
-        Private Shared Function AuthKey() As String
-            Dim r = Post(Base & "/Miledex/apps/auth", "{""UserID"":0,""UserName"":""YOUR_GATEWAY_USER"",""PassKey"":""YOUR_GATEWAY_PASSKEY"",""Application"":""Miledex-Client-Software"",""expiresInMinutes"":25,""ClientID"":1001}", "application/json")
-            Return CStr(JObject.Parse(r)("authKey"))
-        End Function
-
-        Private Shared Function RunDS(key As String, commandId As String, params As JObject) As String
-            Dim payload As New JObject From {{"Action", New JArray(New JObject From {{"type", "DS"}, {"CommandID", commandId}, {"Params", params}})}}
-            Return Post(Base & "/Miledex/apps/DS", payload.ToString(), "application/json", New Dictionary(Of String, String) From {{"X-Auth-Key", key}})
+        ' The gateway calls go through the program's SQcommands, Funcs.xDS_template and GatewayClient_Json
+        ' (base URL from My.Settings, tests/app.config); the auth call names the logged-in account.
+        Private Shared Function AsAccount(Of T)(f As Func(Of T)) As T
+            Dim was = Global.EvleLin.Declares.UsrInfo.UserID
+            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+            Try
+                Return f()
+            Finally
+                Global.EvleLin.Declares.UsrInfo.UserID = was
+            End Try
         End Function
 
         <Fact>
         Public Sub GatewayDsCommandReturnsItsTable()
-            Dim dt = Global.EvleLin.GatewayJsonParser.ParseGatewayResultToDataTable(
-                RunDS(AuthKey(), "DS_TBL_users_Admin_Contact_By_UserID", New JObject From {{"UserID", "1001"}}))
+            Dim dt = AsAccount(Function() Global.EvleLin.SQcommands.get_DS_TBL_users_Admin_Contact_By_UserID(1001))
 
             Assert.Equal(1, dt.Rows.Count)
             Assert.Equal("admin@example.com", dt.Rows(0)("Admin_Email"))
         End Sub
 
         <Fact>
-        Public Sub GatewayRefusesAnUnknownKeyAndAnUnknownCommand()
-            Assert.StartsWith("2001-", CStr(JObject.Parse(RunDS("no-such-key", "DS_TBL_users_Admin_Contact_By_UserID", New JObject()))("ErrorCode")))
-            Assert.Null(Global.EvleLin.GatewayJsonParser.ParseGatewayResultToDataTable(RunDS(AuthKey(), "DS_NoSuchCommand", New JObject())))
+        Public Sub GatewayRenewsAStaleKeyAndAnswersNoTableForAnUnknownCommand()
+            Global.EvleLin.Declares._cachedAuthKey = "stale-key"
+            Dim klonas = AsAccount(Function() Global.EvleLin.SQcommands.get_DS_TBL_users_By_ID_Klonas("1001"))
+            Assert.Equal(0, CInt(klonas.Rows(0)("KlonasMoudle")))
+
+            Dim unknown = AsAccount(Function() Global.EvleLin.Funcs.xDS_template(
+                Global.EvleLin.JsonBuilders_forSQLcommandsTemplate.BuildActionJson("DS", "DS_NoSuchCommand")))
+            Assert.Equal(0, unknown.Columns.Count)
         End Sub
 
         ' Through the program's proxy (its URL comes from My.Settings, tests/app.config); values Enc'd with the program's cipher.
