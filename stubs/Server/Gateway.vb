@@ -24,12 +24,22 @@ Public Module Gateway
         Return New JObject From {{"ok", False}, {"ErrorCode", code}, {"error", msg}}
     End Function
 
+    ''' <summary>
+    ''' A refused sign-in answers 200 with ok:false, the form GatewayClient_Json.GetAuthKey reads as "no key";
+    ''' the client logs an HTTP error through the gateway itself, which would ask for a key again.
+    ''' </summary>
     Public Sub Auth(ctx As HttpListenerContext)
-        Dim req = JObject.Parse(Encoding.UTF8.GetString(ReadBody(ctx)))
+        Dim req As JObject
+        Try
+            req = JObject.Parse(Encoding.UTF8.GetString(ReadBody(ctx)))
+        Catch ex As JsonException
+            ReplyJson(ctx, 200, Fail("1000-0000", "Request is not JSON: " & ex.Message))
+            Return
+        End Try
         Dim ok = Db.Scalar("select count(*) from gateway_apps where username=@u and passkey=@p and application=@a",
                            "@u", CStr(req("UserName")), "@p", CStr(req("PassKey")), "@a", CStr(req("Application")))
         If CLng(ok) = 0 Then
-            ReplyJson(ctx, 401, Fail("1001-0000", "Unknown application or pass key"))
+            ReplyJson(ctx, 200, Fail("1001-0000", "Unknown application or pass key"))
             Return
         End If
         Dim minutes = If(req("expiresInMinutes") Is Nothing, 25, CInt(req("expiresInMinutes")))
