@@ -76,3 +76,29 @@ CREATE TABLE Shapes_Groups (ID int PRIMARY KEY, Uname text NOT NULL);
 CREATE TABLE TYP_Kotarim (ID serial PRIMARY KEY, Barzeltyp int NOT NULL, Koter numeric(6,2) NOT NULL, Meshkal numeric(10,3) NOT NULL);
 CREATE TABLE DRW_CFG (DRWID int PRIMARY KEY, KF int, KT int, AD int, LMT text);
 CREATE TABLE LANG (ID serial PRIMARY KEY, HE text, EN text, AR text);
+
+-- customers / projects of an account, and each one's sub-groups (GRPs_edit)
+CREATE TABLE TBL_users_customers (
+  ID bigserial PRIMARY KEY, UserID bigint NOT NULL, CustID bigint NOT NULL, CustName text NOT NULL, CustType text DEFAULT '',
+  mo1 text DEFAULT '', Email text DEFAULT '', Phat float8 DEFAULT 0, MihirFor1TON float8 DEFAULT 0, mihirFor1TONKifuf float8 DEFAULT 0,
+  mihirFor1TONHituch float8 DEFAULT 0, mihirForyeheda float8 DEFAULT 0, mihiron bigint DEFAULT 0, GRPID bigint DEFAULT 0,
+  EmployeeID bigint DEFAULT 0, DateAdd timestamp NOT NULL DEFAULT now(), UNIQUE (UserID, CustID));
+CREATE TABLE TBL_users_customers_groups (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, CustID bigint NOT NULL, GrpName text NOT NULL, iser text NOT NULL);
+
+-- orders: the JSON the client saves, beside the columns the lists search; supply status for "awaiting supply"
+CREATE TABLE TBL_users_Orders (
+  ID bigserial PRIMARY KEY, UserID bigint NOT NULL, OrderID bigint NOT NULL, EmployeeID bigint DEFAULT 0, CustID bigint DEFAULT 0,
+  UCustID bigint DEFAULT 0, CustName text DEFAULT '', Atar text DEFAULT '', Kesher text DEFAULT '', OrderMEshloah text DEFAULT '',
+  DeliveryDay date, meskkal float8 DEFAULT 0, SumAll float8 DEFAULT 0, Json text NOT NULL, AspakaStat int NOT NULL DEFAULT 0,
+  AspakaDate text, dateadd timestamp NOT NULL DEFAULT now());
+-- orders sent to another account (its inbox)
+CREATE TABLE TBL_users_Orders_Sent (
+  ID bigserial PRIMARY KEY, FromUserID bigint NOT NULL, ToUserID bigint NOT NULL, UorderID bigint NOT NULL, EmployeeID bigint DEFAULT 0,
+  dateadd timestamp NOT NULL DEFAULT now());
+-- delivery-note approvals of an order and their rows
+CREATE TABLE TBL_users_delivery_Approvals (
+  ID bigserial PRIMARY KEY, UserID bigint NOT NULL, dateadd timestamp NOT NULL DEFAULT now(), DeliveryASM text, DeliveryDate text,
+  DeliveryQtw float8 DEFAULT 0, OrderQtw float8 DEFAULT 0, OrderID text, OrderUid bigint NOT NULL, Diff float8 DEFAULT 0, ApprovalName text, SapakName text);
+CREATE TABLE TBL_users_delivery_Approvals_Items (
+  ID bigserial PRIMARY KEY, DeliviryID bigint NOT NULL, RowID bigint, Qtw float8 DEFAULT 0, QtwApproved float8 DEFAULT 0, Diff float8 DEFAULT 0,
+  meshkalyeheda float8 DEFAULT 0);

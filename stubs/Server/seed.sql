@@ -47,3 +47,8 @@ INSERT INTO LANG (HE, EN, AR) VALUES ('לקוח', 'Customer', 'زبون'), ('ה�
 INSERT INTO ReportOutPut (ID, Uname, Decr, FileName) VALUES
  (1, 'הזמנה מלאה', 'הזמנה עם שורות, צורות ומשקלים', 'R_Order_Full'),
  (2, 'סיכום הזמנה', 'סיכום משקלים לפי קוטר', 'R_Order_Summary');
+
+-- a second account, the target of "send an order to another account" (List_orders_DG)
+INSERT INTO TBL_users (ID, username, Email, IsDemo, MamoiType, Tokef) VALUES (1002, 'ברזל שותף בע"מ', 'partner@example.com', 1, 'מנוי רב משתמשים', current_date + 14);
+SELECT setval(pg_get_serial_sequence('tbl_users', 'id'), 1002);
+INSERT INTO TBL_users_Employees (UserID, EmpName, EmpUserName, EmpPassword, IsAdmin) VALUES (1002, 'מנהל', 'admin', 'partner1234', 1);
