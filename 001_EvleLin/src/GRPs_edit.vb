@@ -35,6 +35,8 @@ Public Class GRPs_edit
         Dim TBLROW As DataRow
         For Each TBLROW In dt.Rows
             If GetInum(TBLROW(ColID), False) = 0 Then
+                ' A row without a name is a blank new grid row (Mono's grid adds them when the current cell moves): nothing to add.
+                If GetIStr(TBLROW(ColUname), False) = "" Then Continue For
                 Dim exNewG As String = Guid.NewGuid.ToString
                 SQcommands.set_EX_TBL_users_customers_groups79(UsrInfo.UserID, custIDx, "N'" + Str_hndlr(TBLROW(ColUname)) + "'", "N'" + Str_hndlr(exNewG) + "'")
             Else

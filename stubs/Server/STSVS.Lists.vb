@@ -54,6 +54,14 @@ Partial Public Class STSVS
         Return num
     End Function
 
+    ''' <summary>The account's suppliers (price lists) as JSON rows, "" when it has none.</summary>
+    <WebMethod, SoapDocumentMethod(NsRebar & "W_getsapakim", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
+    Public Function W_getsapakim(UserID As String, Gser As String) As String
+        Dim dt = Db.Query("select ID, SapakNum, Uname, Mo1, Email, phat, LintCMToCalcAsUnitCM, sog from TBL_users_Sapakim where UserID=@u order by SapakNum",
+                          "@u", ToLong(Dec(UserID, Gser)))
+        Return If(dt.Rows.Count = 0, "", JsonConvert.SerializeObject(dt))
+    End Function
+
     ' ---- order lists ----
 
     Private Shared Function OrderListOf(userId As Long, srch As String, custId As Long) As ws.OrderList()

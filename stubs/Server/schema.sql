@@ -102,3 +102,7 @@ CREATE TABLE TBL_users_delivery_Approvals (
 CREATE TABLE TBL_users_delivery_Approvals_Items (
   ID bigserial PRIMARY KEY, DeliviryID bigint NOT NULL, RowID bigint, Qtw float8 DEFAULT 0, QtwApproved float8 DEFAULT 0, Diff float8 DEFAULT 0,
   meshkalyeheda float8 DEFAULT 0);
+-- suppliers (price lists) of an account, as List_Sapak and the customer / order price-list pickers read them
+CREATE TABLE TBL_users_Sapakim (
+  ID bigserial PRIMARY KEY, UserID bigint NOT NULL, SapakNum bigint NOT NULL, Uname text NOT NULL, Mo1 text DEFAULT '', Email text DEFAULT '',
+  phat float8 DEFAULT 0, LintCMToCalcAsUnitCM float8 DEFAULT 0, sog int DEFAULT 0);

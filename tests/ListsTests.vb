@@ -1,0 +1,195 @@
+Imports System.Data
+Imports System.Windows.Forms
+Imports EvleLin
+
+Namespace EvleLin.Tests
+
+    ''' <summary>
+    ''' Customers and order lists through their screens. Needs the stand-in server (stubs/Server/start.sh) with its
+    ''' seeded accounts 1001 and 1002.
+    ''' </summary>
+    <Collection("WinForms")>
+    Public Class ListsTests
+
+        Public Sub New()
+            Declares.UsrInfo.UserID = "1001"
+            Declares.UsrInfo.EmployeeID = "1"
+            Declares.UsrInfo.EmployeeName = "מנהל"
+            Declares.UsrInfo.IsAdmin = 1
+        End Sub
+
+        Private Shared Function Unique(prefix As String) As String
+            Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        End Function
+
+        ''' <summary>Runs act on the form called name once it shows (inside the modal loop that shows it).</summary>
+        Private Shared Sub OnDialog(name As String, act As Action(Of Form))
+            Dim t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Name = name AndAlso x.Visible)
+                                   If f Is Nothing Then Return
+                                   t.Stop()
+                                   t.Dispose()
+                                   act(f)
+                               End Sub
+            t.Start()
+        End Sub
+
+        Private Shared Function SaveCustomer(f As Add_customer, name As String) As Add_customer
+            f.Show()
+            f.MetroSetTextBox3.Text = name
+            f.MetroSetButton1.PerformClick()
+            Return f
+        End Function
+
+        Private Shared Function SearchCustomers(text As String) As List_Customers_DG
+            Dim l As New List_Customers_DG
+            l.Tsrch.Text = text
+            l.loaddata()
+            Return l
+        End Function
+
+        ''' <summary>An order saved as the order editor saves it (Base64 of its JSON), then listed by its site.</summary>
+        Private Shared Function SavedOrderList(ByRef atar As String) As List_orders_DG
+            atar = Unique("אתר")
+            Dim o As New ws.Order With {.CustID = 1, .CustName = "לקוח", .Atar = atar, .Kesher = "איש קשר", .OrderMEshloah = "03/5/2026", .meskkal = 20,
+                .Rows = {New ws.OrderRows With {.RowID = 1, .SID = 1, .koter = 10, .qtw = 10, .lnth = 1, .meshkal = 2, .meshkalall = 20, .PARMS = {}}}}
+            Declares.wsxi.W_TBL_users_Orders_InsertOrder(Declares.UsrInfo.UserID, Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(o))), 0)
+            Dim l As New List_orders_DG
+            l.Tsrch.Text = atar
+            l.loaddata()
+            Return l
+        End Function
+
+        Private Shared Function Item(Of T)(fl As Control, i As Integer) As T
+            Return CType(CObj(fl.Controls(0).Controls(i)), T)
+        End Function
+
+        <Fact>
+        Public Sub CustomerAddedShowsInTheListSearchAndItsCardEditsIt()
+            Dim name = Unique("לקוח")
+            Dim f = SaveCustomer(New Add_customer, name)
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+
+            Dim l = SearchCustomers(name)
+            Assert.Equal(1, l.FL.Count)
+            Dim card = Item(Of Ctl_ListView_List_Customers_Item)(l.FL, 0)
+            Assert.Equal(name, card.cust.CustName)
+
+            ' The card's edit button opens Add_customer in edit mode.
+            Dim renamed = Unique("פרויקט")
+            OnDialog("Add_customer", Sub(d)
+                                         CType(d, Add_customer).MetroSetTextBox3.Text = renamed
+                                         CType(d, Add_customer).MetroSetButton1.PerformClick()
+                                     End Sub)
+            l.Show()
+            card.Panel3.Visible = True
+            card.Button1.PerformClick()
+            Assert.Equal(renamed, card.cust.CustName)
+            Assert.Equal(1, SearchCustomers(renamed).FL.Count)
+            Assert.Equal(0, SearchCustomers(name).FL.Count)
+            l.Dispose()
+        End Sub
+
+        <Fact>
+        Public Sub CustomerWithoutANameIsRefused()
+            Dim msg As String = Nothing
+            OnDialog("MetroSetMessageBox", Sub(b)
+                                               msg = b.Controls("MessageText").Text
+                                               b.Close()
+                                           End Sub)
+            Dim f = SaveCustomer(New Add_customer, "")
+            Assert.Contains("לא הקלדת כל הפרטים הדרושים", msg)
+            Assert.NotEqual(DialogResult.OK, f.DialogResult)
+            f.Dispose()
+        End Sub
+
+        <Fact>
+        Public Sub CustomerSubGroupSavedComesBack()
+            Dim f = SaveCustomer(New Add_customer, Unique("לקוח"))
+            Dim g As New GRPs_edit With {.custIDx = CLng(f.cust.CustID)}
+            g.Show()
+            CType(g.DataGridView1.DataSource, DataTable).Rows.Add(0, "קבוצת עבודה")
+            g.MetroSetButton1.PerformClick()
+
+            Dim back = SQcommands.get_DS_TBL_users_customers_groups_39("ID", "Uname", Declares.UsrInfo.UserID, f.cust.CustID)
+            Assert.Equal("קבוצת עבודה", back.Rows(0)("Uname"))
+        End Sub
+
+        <Fact>
+        Public Sub SavedOrderIsFoundThenDuplicatedThenDeleted()
+            Dim atar As String = Nothing
+            Dim l = SavedOrderList(atar)
+            Assert.Equal(1, l.FL.Count)
+            Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
+
+            ' The trial's order cap is the job of checkOrdersDemo; here the account is taken as paid.
+            Declares.UsrInfo.IsDemo = 0
+            l.DuplicateOrder(row)
+            Assert.Equal(2, l.FL.Count)
+
+            For i = 1 To 2
+                OnDialog("MetroSetMessageBox", Sub(b) b.DialogResult = DialogResult.Yes)
+                Dim it = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0)
+                l.DeleteOrder(it.row, it.Name)
+            Next
+            Assert.Equal(0, l.FL.Count)
+            l.loaddata()
+            Assert.Equal(0, l.FL.Count)
+            Declares.UsrInfo.IsDemo = 1
+        End Sub
+
+        <Fact>
+        Public Sub SentOrderArrivesInTheOtherAccountsInboxAndAnUnknownAccountIsRefused()
+            Dim atar As String = Nothing
+            Dim l = SavedOrderList(atar)
+            Dim it = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0)
+            Dim refusal As String = Nothing
+            OnDialog("Menu_select_cust", Sub(d)
+                                             Dim m = CType(d, Menu_select_cust)
+                                             OnDialog("MetroSetMessageBox", Sub(b)
+                                                                                refusal = b.Controls("MessageText").Text
+                                                                                b.Close()
+                                                                            End Sub)
+                                             m.KEY.Text = "999999"
+                                             m.MetroSetButton1.PerformClick()
+                                             OnDialog("MetroSetMessageBox", Sub(b) b.Close())
+                                             m.KEY.Text = "1002"
+                                             m.MetroSetButton1.PerformClick()
+                                         End Sub)
+            l.DoAction(it.row, 8, it.Name)
+            Assert.Contains("מס' לקוח שבחרת אינו קיים", refusal)
+
+            Declares.UsrInfo.UserID = "1002"
+            Dim inbox As New List_orders_Inbox
+            inbox.loaddata()
+            Assert.Contains(inbox.FL.Controls(0).Controls.Cast(Of Ctl_ListView_List_OrdersInbox_Item)(), Function(x) x.row.OrderUid = it.row.ID)
+            Declares.UsrInfo.UserID = "1001"
+        End Sub
+
+        <Fact>
+        Public Sub DeliveryApprovalSavedComesBackInTheReport()
+            Dim atar As String = Nothing
+            Dim l = SavedOrderList(atar)
+            Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
+            Dim asm = Guid.NewGuid().ToString("N").Substring(0, 8)
+
+            Dim e As New Edit_Eshor With {.ord = l.GetOrder(row), .OrderUid = row.ID}
+            e.Show()
+            e.MetroSetSwitch1.Switched = False
+            e.sapakname.Text = "ספק בדיקה"
+            e.Ctl_TextBoxBorder1.Text = asm
+            e.Ctl_TextBoxBorder3.Text = "0.02"
+            e.MetroSetButton1.PerformClick()
+            Assert.Equal(DialogResult.OK, e.DialogResult)
+
+            Dim rpt As New List_eshor_rpt
+            rpt.LoadDt()
+            Dim dt = CType(rpt.DataGridView1.DataSource, DataTable)
+            Assert.Single(dt.Select("DeliveryASM='" & asm & "'"))
+            rpt.Dispose()
+        End Sub
+
+    End Class
+
+End Namespace
