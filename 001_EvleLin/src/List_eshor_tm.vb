@@ -17,7 +17,7 @@ Public Class List_eshor_tm
         dt = get_DS_TBL_users_delivery_Approvals51(OrderUid)
         Dim json As String = JsonConvert.SerializeObject(cust)
         DataGridView1.DataSource = dt
-        CNT.Text = cust.Length
+        CNT.Text = dt.Rows.Count
     End Sub
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
         Dispose()
