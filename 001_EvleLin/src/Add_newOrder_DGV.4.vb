@@ -257,9 +257,11 @@ Partial Public Class Add_newOrder_DGV
         Using frm As New FrmMergePreview(dt)
             If frm.ShowDialog(Me) = DialogResult.OK Then
                 ' The ids to delete are read before MergeRows replaces Rows. The grid index is
-                ' RowID - 1, which relies on RowIDs being 1..n. Any failure while deleting grid
-                ' rows is ignored, so the merge is still written and totalled.
+                ' RowID - 1, which relies on RowIDs being 1..n; the highest goes first, so each
+                ' delete leaves the lower indexes in place. Any failure while deleting grid rows
+                ' is ignored, so the merge is still written and totalled.
                 Dim toDel As List(Of Long) = OrderRowsMergeEngine.GetDeletedRowIDsAfterMerge(Rows)
+                toDel.Reverse()
                 Rows = OrderRowsMergeEngine.MergeRows(Rows)
                 Try
                     For Each t As Long In toDel

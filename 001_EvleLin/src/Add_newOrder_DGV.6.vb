@@ -9,7 +9,7 @@ Partial Public Class Add_newOrder_DGV
     Inherits System.Windows.Forms.Form
 
 #Region "On Row Click Menus"
-    Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         inxd = e.RowIndex
     End Sub
     Sub menuActions(opt As Integer, Optional isKlonas As Boolean = False, Optional isElement As Boolean = False)
@@ -65,7 +65,7 @@ Partial Public Class Add_newOrder_DGV
         End Select
 
     End Sub
-    Private Sub DataGridView1_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub DataGridView1_DoubleClick(sender As Object, e As EventArgs) Handles DataGridView1.DoubleClick
         Dim frmMenu As New Menu_NewOrder_Row_Selected()
         frmMenu.ShowDialog()
         If frmMenu.DialogResult = DialogResult.OK Then
@@ -146,7 +146,7 @@ Partial Public Class Add_newOrder_DGV
     Private Sub Tcust_LostFocus(sender As Object, e As EventArgs) Handles Tcust.LostFocus
         LoadGrpx(0)
     End Sub
-    Private Sub MetroSetComboBox1_SelectedIndexChanged_2(sender As Object, e As EventArgs)
+    Private Sub MetroSetComboBox1_SelectedIndexChanged_2(sender As Object, e As EventArgs) Handles MetroSetComboBox1.SelectedIndexChanged
         Try
             Dim selRow = CType(DirectCast(MetroSetComboBox1, ComboBox).SelectedItem, DataRowView)
             Select Case CInt(selRow("ID"))
@@ -178,11 +178,11 @@ Partial Public Class Add_newOrder_DGV
         End Try
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
         AddNewRow()
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
 
         If Not CheckKlonassPermission(Me) Then
             Exit Sub
@@ -344,7 +344,7 @@ Partial Public Class Add_newOrder_DGV
 
     End Function
 
-    Private Sub DataGridView1_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs)
+    Private Sub DataGridView1_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseDown
         If e.Button = MouseButtons.Right Then
             If e.RowIndex >= 0 Then
 
@@ -369,27 +369,27 @@ Partial Public Class Add_newOrder_DGV
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem7_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem7.Click
         menuActions(1)
     End Sub
 
-    Private Sub ToolStripMenuItem11_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem11_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem11.Click
         menuActions(1)
     End Sub
 
-    Private Sub ToolStripMenuItem10_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem10.Click
         menuActions(2)
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
         menuActions(3)
     End Sub
 
-    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem9.Click
         menuActions(2, True) 'Klonas
     End Sub
 
-    Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
 
         Dim MyR = Rows(inxd)
 
@@ -414,7 +414,7 @@ Partial Public Class Add_newOrder_DGV
             End Using
         End Using
     End Function
-    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click
         Dim MyR = Rows(inxd)
         Dim serNum = Trim(MyR.ZehuiBarzel.Split("|")(1))
 
@@ -429,7 +429,7 @@ Partial Public Class Add_newOrder_DGV
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
         Dim MyR = Rows(inxd)
         Dim serNum = Trim(MyR.ZehuiBarzel.Split("|")(1))
 
@@ -444,7 +444,7 @@ Partial Public Class Add_newOrder_DGV
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem13_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem13_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem13.Click
         Dim newmsh As New Add_newOrder_mesh_add()
         newmsh.ShowDialog()
         If newmsh.DialogResult = DialogResult.OK Then

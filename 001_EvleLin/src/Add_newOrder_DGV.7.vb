@@ -16,7 +16,7 @@ Imports VisualPlus.Toolkit.Controls.Data
 Partial Public Class Add_newOrder_DGV
     Inherits System.Windows.Forms.Form
 
-    Private Sub ToolStripMenuItem17_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem17_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem17.Click
         If Not CheckKlonassPermission(Me) Then Exit Sub
 
         loadelement990()
@@ -166,35 +166,35 @@ Partial Public Class Add_newOrder_DGV
         ele990.Dispose()
 
     End Sub
-    Private Sub ToolStripMenuItem18_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem18_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem18.Click
         If Not CheckKlonassPermission(Me) Then Exit Sub
 
 
     End Sub
 
-    Private Sub ToolStripMenuItem16_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem16_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem16.Click
         If Not CheckKlonassPermission(Me) Then Exit Sub
 
 
     End Sub
 
-    Private Sub ToolStripMenuItem15_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem15_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem15.Click
         If Not CheckKlonassPermission(Me) Then Exit Sub
 
 
     End Sub
 
-    Private Sub ToolStripMenuItem14_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem14_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem14.Click
         If Not CheckKlonassPermission(Me) Then Exit Sub
 
 
     End Sub
 
-    Private Sub ToolStripMenuItem20_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem20_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem20.Click
         menuActions(1, False, False)
 
     End Sub
-    Private Sub ToolStripMenuItem24_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem24_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem24.Click
         menuActions(2, False, True)
     End Sub
 
@@ -536,6 +536,8 @@ Partial Public Class Add_newOrder_DGV
 
                 End Try
             End If
+            ' The order is kept in the same form an order file has (Orders > Open reads it back).
+            Funcs.WritenewFile(LocalDataPath & "\TmpOrders\" & lll, jkl)
 
 
         End If

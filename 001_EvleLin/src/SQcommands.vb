@@ -121,7 +121,7 @@ Module SQcommands
 
 
     Public Function get_DS_TBL_users_customers_groups_UCG(UserID As String, CustID As String, GrpName As String) As DataTable
-        Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_customers_GRP_byUserID", {New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("CustID", CustID), New KeyValuePair(Of String, String)("GrpName", GrpName)})
+        Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_customers_groups_UCG", {New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("CustID", CustID), New KeyValuePair(Of String, String)("GrpName", GrpName)})
         Dim res As DataTable = xDS_template(cmd)
         Return res
     End Function

@@ -1,0 +1,52 @@
+''' <summary>
+''' Shows what merging the duplicate rows will do (OrderRowsMergeEngine.PreviewMergeChanges: one
+''' line per group of equal rows) and returns OK when the user confirms the merge.
+''' </summary>
+Public Class FrmMergePreview
+
+    Private ReadOnly dtPreview As DataTable
+
+    Public Sub New(dt As DataTable)
+        InitializeComponent()
+        dtPreview = dt
+    End Sub
+
+    Private Sub FrmMergePreview_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Text = TrnsLN("מזג כפולים", LN)
+        MetroSetTile1.Text = TrnsLN("מזג כפולים - השורות שימוזגו", LN)
+        MetroSetButton1.Text = TrnsLN("מזג שורות", LN)
+        MetroDefaultSetButton1.Text = TrnsLN("ביטול", LN)
+
+        DataGridView1.DataSource = dtPreview
+        ' Only these columns are shown, in this order; the rest of the preview stays hidden.
+        Dim shown As String(,) = {{"KeepRowID", "שורה נשמרת"}, {"MergedRowIDs", "שורות ממוזגות"}, {"RowsRemoved", "שורות שיימחקו"},
+                                  {"koter", "קוטר"}, {"qtw_Old", "כמות לפני"}, {"qtw_New", "כמות אחרי"},
+                                  {"meshkalall_Old", "משקל לפני"}, {"meshkalall_New", "משקל אחרי"}}
+        For Each col As DataGridViewColumn In DataGridView1.Columns
+            col.Visible = False
+        Next
+        For i As Integer = 0 To shown.GetLength(0) - 1
+            Dim col As DataGridViewColumn = DataGridView1.Columns(shown(i, 0))
+            If col Is Nothing Then Continue For
+            col.HeaderText = TrnsLN(shown(i, 1), LN)
+            col.DisplayIndex = i
+            col.Visible = True
+        Next
+
+        If dtPreview Is Nothing OrElse dtPreview.Rows.Count = 0 Then
+            L1.Text = TrnsLN("לא נמצאו שורות כפולות", LN)
+            MetroSetButton1.Enabled = False
+        Else
+            L1.Text = TrnsLN("קבוצות", LN) & ": " & dtPreview.Rows.Count & "   " & TrnsLN("שורות שיימחקו", LN) & ": " & dtPreview.Compute("sum(RowsRemoved)", "")
+        End If
+    End Sub
+
+    Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
+        Me.Close()
+    End Sub
+End Class
