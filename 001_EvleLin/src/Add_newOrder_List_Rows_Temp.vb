@@ -20,7 +20,6 @@ Public Class Add_newOrder_List_Rows_Temp
         FL.Clear()
         For Each ro As ws.OrderRows In Temp_Rows
             FL.Add(ro, 0, True)
-            Application.DoEvents()
         Next
         L1.Text = Temp_Rows.Length
         Calc()

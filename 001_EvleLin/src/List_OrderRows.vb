@@ -25,7 +25,6 @@ Public Class List_OrderRows
                 Catch ex As Exception
                     ' A row whose picture can't be read stays in the order; it is only not listed.
                 End Try
-                Application.DoEvents()
             Next
         End If
         ShowCount()

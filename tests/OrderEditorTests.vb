@@ -1,0 +1,219 @@
+Imports System.Data
+Imports System.Drawing
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports EvleLin.ws
+
+Namespace EvleLin.Tests
+
+    ''' <summary>
+    ''' The order editor (Add_newOrder_DGV): the pricing its sums rest on and the jobs of its grid,
+    ''' through the form's own members and buttons.
+    ''' </summary>
+    <Collection("WinForms")>
+    Public Class OrderEditorTests
+
+        ''' <summary>
+        ''' Company defaults: 5% waste, 3000 a ton of bar, 400 a ton for bending, 200 for cutting, 2
+        ''' a piece; 17% VAT. Shape 1 is bent and cut (no cutting at the stock length 12), shape 2 is
+        ''' charged by the piece.
+        ''' </summary>
+        Private Shared Function NewEditor() As Global.EvleLin.Add_newOrder_DGV
+            Global.EvleLin.Declares.CompanyInfo = New TBL_users_Company_info With {.DefaultPhat = 5, .DefaultMihirFor1TON = 3000,
+                .DefaultmihirFor1TONKifuf = 400, .DefaultmihirFor1TONHituch = 200, .DefaultmihirForyeheda = 2}
+            Global.EvleLin.Declares.UsrInfo = New W_LoginIfno With {.UserID = "1", .EmployeeID = 1, .IsDemo = 0, .IsAdmin = 1}
+            Global.EvleLin.Declares.vat = 17
+            ' A folder of its own, so no order kept by an earlier run is found.
+            Global.EvleLin.Declares.LocalDataPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(Global.EvleLin.Declares.LocalDataPath)
+            Dim cfg As New DataTable
+            cfg.Columns.Add("DRWID", GetType(String))
+            cfg.Columns.Add("KF", GetType(Integer))
+            cfg.Columns.Add("KT", GetType(Integer))
+            cfg.Columns.Add("AD", GetType(Integer))
+            cfg.Columns.Add("LMT", GetType(String))
+            cfg.Rows.Add("1", 1, 1, 0, "12")
+            cfg.Rows.Add("2", 0, 0, 1, "")
+            Global.EvleLin.Declares.TBL_DRW_CFG = cfg
+            Return New Global.EvleLin.Add_newOrder_DGV
+        End Function
+
+        Private Shared Function Row(id As Long, sid As Long, koter As Double, lnth As Double, qtw As Double, kg As Double) As OrderRows
+            Dim png As String
+            Using bmp As New Bitmap(20, 10), ms As New MemoryStream
+                bmp.Save(ms, Imaging.ImageFormat.Png)
+                png = Convert.ToBase64String(ms.ToArray)
+            End Using
+            Return New OrderRows With {.RowID = id, .SID = sid, .koter = koter, .lnth = lnth, .qtw = qtw, .lnthall = lnth * qtw,
+                .meshkal = kg / qtw, .meshkalall = kg, .Sogbarzel = 2, .RagelRatich = 1, .BarzelTeken = "S500W", .xlifttyp = "S",
+                .ZehuiBarzel = "", .IMG = png, .PARMS = {}}
+        End Function
+
+        ''' <summary>Answers the first dialog of that name to open, from inside its modal loop.</summary>
+        Private Shared Sub WhenShown(formName As String, act As Action(Of Form))
+            Dim t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Name = formName AndAlso f.Visible Then
+                                           t.Stop()
+                                           act(f)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+        End Sub
+
+        <Fact>
+        Public Sub SumsPriceWeightWorkWasteAndVat()
+            Using f = NewEditor()
+                f.Rows = {Row(1, 1, 12, 6, 10, 1000), Row(2, 1, 12, 12, 5, 500), Row(3, 2, 8, 1, 4, 200)}
+                f.RecalculateSums(True)
+
+                ' Weight 3000 a ton; bending 400 and cutting 200 a ton where the shape has them,
+                ' but no cutting at the stock length; 2 a piece for shape 2.
+                Assert.Equal({3000.0, 1500.0, 600.0}, f.Rows.Select(Function(r) r.summishkal).ToArray)
+                Assert.Equal({400.0, 200.0, 0.0}, f.Rows.Select(Function(r) r.Sumkefuf).ToArray)
+                Assert.Equal({200.0, 0.0, 0.0}, f.Rows.Select(Function(r) r.SumHetoch).ToArray)
+                Assert.Equal({0.0, 0.0, 8.0}, f.Rows.Select(Function(r) r.SumYehedot).ToArray)
+
+                ' 1.7 t plus 5% waste; the waste is priced like the bar: 5100 * 1.05 + 808 work,
+                ' then 17% VAT.
+                Dim shekel = Global.EvleLin.Funcs.TrnsLN("₪", "he")
+                Assert.Equal(Global.EvleLin.Funcs.formatCurr(1.785, 3, True, 2, Global.EvleLin.Funcs.TrnsLN("ט'", "he")), f.lsumandPhat.Text)
+                Assert.Equal(Global.EvleLin.Funcs.formatCurr(5355, 2, True, 2, shekel), f.lsumXXmeshkalall.Text)
+                Assert.Equal(Global.EvleLin.Funcs.formatCurr(808, 2, True, 2, shekel), f.lsumXXavoda.Text)
+                Assert.Equal(Global.EvleLin.Funcs.formatCurr(6163 * 1.17, 2, True, 2, shekel), f.lsumXXmeshkalallAndAvodaAndvat.Text)
+                Assert.Equal("3", f.LNc.Text)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub SupplierPriceListPricesByDiameterShapeAndGroup()
+            Using f = NewEditor()
+                ' The price list as getmihiron leaves it (the stand-in server's W_GetSapakCard is
+                ' not reached here): 12 mm at 2800 a ton, bending 500; shape 7 at 4000 a ton with
+                ' bending 10% of that; group 3 at 1.5 a piece; 3% waste.
+                Dim sapak As New Sapak With {.ID = 9, .phat = 3,
+                    .KoterRows = {New KoterItems With {.Koter = 12, .val = 2800, .typ = 1}, New KoterItems With {.Koter = 12, .val = 500, .typ = 2}},
+                    .YehedaRows = {New YehedaItems With {.yeheda = 3, .val = 1.5}},
+                    .SIDItems = {New SIDItem With {.SID = 7, .Valton = 4000, .percentKefuf = 10}}}
+                Dim shapes As New DataTable
+                shapes.Columns.Add("NID", GetType(String))
+                shapes.Columns.Add("tblGroup", GetType(Integer))
+                shapes.Rows.Add("1", 3)
+                Global.EvleLin.Declares.TBL_Shapes = shapes
+                SetField(f, "mihironid", 9L)
+                f.sapak = sapak
+                Dim koter As New DataTable
+                koter.Columns.Add("Koter", GetType(Double)) : koter.Columns.Add("val", GetType(Double)) : koter.Columns.Add("typ", GetType(Integer))
+                For Each k In sapak.KoterRows : koter.Rows.Add(k.Koter, k.val, k.typ) : Next
+                SetField(f, "dt_Mihiron_koter", koter)
+                Dim yeh As New DataTable
+                yeh.Columns.Add("yeheda", GetType(Integer)) : yeh.Columns.Add("val", GetType(Double))
+                yeh.Rows.Add(3, 1.5)
+                SetField(f, "dt_Mihiron_yeheda", yeh)
+                Dim sid As DataTable = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(Newtonsoft.Json.JsonConvert.SerializeObject(sapak.SIDItems))
+                SetField(f, "dt_Mihiron_SID", sid)
+
+                Assert.Equal(2800.0, f.getmihirformishkal(12, 1, 2))
+                Assert.Equal(3000.0, f.getmihirformishkal(16, 1, 2))   ' no price for 16 mm: the default
+                Assert.Equal(4000.0, f.getmihirformishkal(12, 7, 2))
+                Assert.Equal(500.0, f.getmihirforkifuf(12, 1))
+                Assert.Equal(400.0, f.getmihirforkifuf(12, 7))
+                Assert.Equal(200.0, f.getmihirforhituch(12, 1))
+                Assert.Equal(1.5, f.getmihirforyeheda(1))
+                Assert.Equal(3.0, f.getphat())
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub SaveWithoutCustomerIsRefusedWithTheProgramsMessage()
+            Using f = NewEditor()
+                f.Show()
+                Application.DoEvents()
+                Dim said As String = ""
+                WhenShown("MetroSetMessageBox", Sub(box)
+                                                    said = box.Controls("MessageText").Text
+                                                    box.DialogResult = DialogResult.OK
+                                                End Sub)
+                f.dosaveAsync()
+                Assert.Contains(Global.EvleLin.Funcs.TrnsLN("לא נבחר כרטסת לקוח פרויקט", "he"), said)
+                Assert.Contains(Global.EvleLin.Funcs.TrnsLN("לא הוספת שורות להזמנה / לרשימת הברזל", "he"), said)
+                Assert.False(f.IsDisposed)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub MergeDuplicatesLeavesOneGridLinePerRow()
+            Using f = NewEditor()
+                f.Show()
+                Application.DoEvents()
+                For Each r In {Row(1, 2, 8, 1, 4, 200), Row(2, 1, 12, 6, 10, 1000), Row(3, 1, 12, 6, 10, 1000), Row(4, 1, 12, 6, 10, 1000)}
+                    ReDim Preserve f.Rows(f.Rows.Length)
+                    f.Rows(f.Rows.Length - 1) = r
+                    f.DG_ADD(r, 3, True)
+                Next
+                Assert.Equal(4, f.DataGridView1.Rows.Count)
+
+                WhenShown("FrmMergePreview", Sub(p) CType(p, Global.EvleLin.FrmMergePreview).MetroSetButton1.PerformClick())
+                f.Ctl_buttonBorder2.PerformClick()
+
+                Assert.Equal(2, f.Rows.Length)
+                Assert.Equal(30.0, f.Rows.Single(Function(r) r.SID = 1).qtw)
+                Assert.Equal(2, f.DataGridView1.Rows.Count)
+                Assert.Equal("2", f.LNc.Text)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub RowMenuDeletesTheRowAndRenumbers()
+            Using f = NewEditor()
+                f.Show()
+                Application.DoEvents()
+                For Each r In {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200)}
+                    ReDim Preserve f.Rows(f.Rows.Length)
+                    f.Rows(f.Rows.Length - 1) = r
+                    f.DG_ADD(r, 3, True)
+                Next
+                WhenShown("MetroSetMessageBox", Sub(box) box.DialogResult = DialogResult.Yes)
+                ' The row menu's "delete row", on the first row.
+                f.ToolStripMenuItem10.PerformClick()
+
+                Assert.Equal(1, f.Rows.Length)
+                Assert.Equal(2L, f.Rows(0).SID)
+                Assert.Equal(1L, f.Rows(0).RowID)
+                Assert.Equal(1, f.DataGridView1.Rows.Count)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub RowsKeptInMemoryAreInsertedIntoTheOrder()
+            Dim saved = Global.EvleLin.Declares.Temp_Rows
+            Try
+                Using f = NewEditor()
+                    f.Show()
+                    Application.DoEvents()
+                    Global.EvleLin.Declares.Temp_Rows = {Row(5, 1, 12, 6, 10, 1000), Row(9, 2, 8, 1, 4, 200)}
+                    WhenShown("Add_newOrder_List_Rows_Temp", Sub(p) CType(p, Global.EvleLin.Add_newOrder_List_Rows_Temp).MetroSetButton1.PerformClick())
+                    f.Ctl_buttonBorder6.PerformClick()
+
+                    Assert.Equal({1L, 2L}, f.Rows.Select(Function(r) r.RowID).ToArray)
+                    Assert.Equal(2, f.DataGridView1.Rows.Count)
+                    ' Priced as rows added by hand are.
+                    Assert.Equal(400.0, f.Rows(0).Sumkefuf)
+                    Assert.Equal(8.0, f.Rows(1).SumYehedot)
+                End Using
+            Finally
+                Global.EvleLin.Declares.Temp_Rows = saved
+            End Try
+        End Sub
+
+        Private Shared Sub SetField(o As Object, name As String, value As Object)
+            o.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(o, value)
+        End Sub
+
+    End Class
+
+End Namespace
