@@ -210,6 +210,83 @@ Namespace EvleLin.Tests
             End Try
         End Sub
 
+        <Fact>
+        Public Sub StandardMeshRowFromTheAddRowMenu()
+            Using f = NewEditor()
+                Dim png = Row(1, 1, 1, 1, 1, 1).IMG
+                Dim shapes As New DataTable
+                shapes.Columns.Add("NID", GetType(String)) : shapes.Columns.Add("IMG", GetType(String)) : shapes.Columns.Add("tblGroup", GetType(Integer))
+                shapes.Rows.Add("116", png, 1)
+                Global.EvleLin.Declares.TBL_Shapes = shapes
+                Dim prm As New DataTable
+                prm.Columns.Add("SID", GetType(Integer)) : prm.Columns.Add("ParamName", GetType(String))
+                prm.Columns.Add("L", GetType(Integer)) : prm.Columns.Add("T", GetType(Integer)) : prm.Columns.Add("xColor", GetType(String))
+                For Each p In {"A01", "A02", "B01", "B02"} : prm.Rows.Add(116, p, 5, 5, "BLUE") : Next
+                Global.EvleLin.Declares.TBL_Shape_Parameters = prm
+                Dim kot As New DataTable
+                kot.Columns.Add("Barzeltyp", GetType(String)) : kot.Columns.Add("Koter", GetType(String)) : kot.Columns.Add("Meshkal", GetType(Double))
+                kot.Rows.Add("2", "8", 0.395)
+                Global.EvleLin.Declares.TBL_TYP_Kotarim = kot
+                f.Show()
+                Application.DoEvents()
+
+                WhenShown("Add_newOrder_mesh_add", Sub(d)
+                                                       Dim m = CType(d, Global.EvleLin.Add_newOrder_mesh_add)
+                                                       m.koter.Text = "8"
+                                                       m.cnt_places.Value = 3
+                                                       m.Button2.PerformClick()
+                                                   End Sub)
+                f.ToolStripMenuItem13.PerformClick()
+
+                ' A 600 x 250 panel of 20 cm squares: 30 bars of 250 and 13 of 600 = 153 m, 0.395 kg/m.
+                Dim mesh = f.Rows.Single()
+                Assert.Equal(116L, mesh.SID)
+                Assert.Equal(153.0, mesh.lnth, 6)
+                Assert.Equal(153 * 0.395 * 3, mesh.meshkalall, 6)
+                Assert.Equal(3 * mesh.meshkalall, mesh.summishkal, 6)
+                Assert.Equal(1, f.DataGridView1.Rows.Count)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub AnalysisByDiameterSumsLengthWeightAndQuantity()
+            Using f = NewEditor()
+                f.Show()
+                Application.DoEvents()
+                f.Rows = {Row(1, 1, 12, 6, 10, 1000), Row(2, 1, 12, 12, 5, 500), Row(3, 2, 8, 1, 4, 200)}
+                Dim seen As DataTable = Nothing
+                WhenShown("Add_NewOrder_ByKoter", Sub(d)
+                                                      seen = CType(d, Global.EvleLin.Add_NewOrder_ByKoter).dt_koter
+                                                      d.Close()
+                                                  End Sub)
+                f.Ctl_buttonBorder8.PerformClick()
+
+                Dim d12 = seen.Select("Koter=12")(0)
+                Assert.Equal(2, seen.Rows.Count)
+                Assert.Equal(120.0, CDbl(d12("L")))
+                Assert.Equal(1500.0, CDbl(d12("M")))
+                Assert.Equal(15.0, CDbl(d12("Q")))
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub OrderFileOpensAsANewOrderWithItsRowsPriced()
+            Using f = NewEditor()
+                ' As Orders > Open hands over a .Brz order (StartUP.ToolStripMenuItem47_Click).
+                f.ord = New Order With {.OrderID = 77, .Atar = "אתר", .Phat = 5, .MihirFor1TON = 3000, .mihirFor1TONKifuf = 400,
+                    .mihirFor1TONHituch = 200, .mihirForyeheda = 2, .PitkitColor = "", .OrderDate = Date.Today.ToShortDateString,
+                    .Rows = {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200)}}
+                f.LoadOnlyRows = 1
+                f.Show()
+                Application.DoEvents()
+
+                Assert.Equal(2, f.DataGridView1.Rows.Count)
+                Assert.Equal("77", f.TSapakOrderNum.Text)
+                Assert.Equal("אתר", f.Tatar.Text)
+                Assert.Equal(Global.EvleLin.Funcs.formatCurr(3600 * 1.05 + 608, 2, True, 2, Global.EvleLin.Funcs.TrnsLN("₪", "he")), f.lsumXXmeshkalallAndAvoda.Text)
+            End Using
+        End Sub
+
         Private Shared Sub SetField(o As Object, name As String, value As Object)
             o.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(o, value)
         End Sub
