@@ -12,6 +12,10 @@ Partial Public Class Add_newOrder_DGV
         DG.Columns.Add("RowData", GetType(Byte()))
         DataGridView1.AutoGenerateColumns = False
         IMG.DataPropertyName = "RowData"
+        ' DrawImg draws every row 970 wide; the column keeps that width, as Mono's AllCells sizing
+        ' does not measure pictures.
+        IMG.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        IMG.Width = 970
         DataGridView1.DataSource = DG
         Try
             ' The form is kept 100 pixels shorter than the MDI parent's client area.

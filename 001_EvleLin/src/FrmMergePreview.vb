@@ -17,21 +17,15 @@ Public Class FrmMergePreview
         MetroSetButton1.Text = TrnsLN("מזג שורות", LN)
         MetroDefaultSetButton1.Text = TrnsLN("ביטול", LN)
 
-        DataGridView1.DataSource = dtPreview
-        ' Only these columns are shown, in this order; the rest of the preview stays hidden.
+        ' Only these columns of the preview are shown, in this order.
         Dim shown As String(,) = {{"KeepRowID", "שורה נשמרת"}, {"MergedRowIDs", "שורות ממוזגות"}, {"RowsRemoved", "שורות שיימחקו"},
                                   {"koter", "קוטר"}, {"qtw_Old", "כמות לפני"}, {"qtw_New", "כמות אחרי"},
                                   {"meshkalall_Old", "משקל לפני"}, {"meshkalall_New", "משקל אחרי"}}
-        For Each col As DataGridViewColumn In DataGridView1.Columns
-            col.Visible = False
-        Next
+        DataGridView1.AutoGenerateColumns = False
         For i As Integer = 0 To shown.GetLength(0) - 1
-            Dim col As DataGridViewColumn = DataGridView1.Columns(shown(i, 0))
-            If col Is Nothing Then Continue For
-            col.HeaderText = TrnsLN(shown(i, 1), LN)
-            col.DisplayIndex = i
-            col.Visible = True
+            DataGridView1.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = shown(i, 0), .Name = shown(i, 0), .HeaderText = TrnsLN(shown(i, 1), LN)})
         Next
+        DataGridView1.DataSource = dtPreview
 
         If dtPreview Is Nothing OrElse dtPreview.Rows.Count = 0 Then
             L1.Text = TrnsLN("לא נמצאו שורות כפולות", LN)
