@@ -211,6 +211,66 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub NewRowFromTheRowDialogIsWeighedAndPriced()
+            Using f = NewEditor()
+                ' Shape 1 (length = the sum of its A sides times their counts) with A01 once and
+                ' A02 twice; 12 mm bar of type 2 weighs 0.888 kg/m.
+                Dim shapes As New DataTable
+                shapes.Columns.Add("NID", GetType(String)) : shapes.Columns.Add("IMG", GetType(String))
+                shapes.Columns.Add("tblGroup", GetType(Integer)) : shapes.Columns.Add("MathMaticFunction1", GetType(Integer))
+                shapes.Rows.Add("1", Row(1, 1, 1, 1, 1, 1).IMG, 1, 0)
+                Global.EvleLin.Declares.TBL_Shapes = shapes
+                Dim prm As New DataTable
+                For Each c In {"SID", "L", "T", "bold", "ORDR", "IsToShow"} : prm.Columns.Add(c, GetType(Integer)) : Next
+                prm.Columns.Add("ParamName", GetType(String)) : prm.Columns.Add("xColor", GetType(String)) : prm.Columns.Add("ParamCount", GetType(Double))
+                prm.Rows.Add(1, 5, 5, 0, 1, 1, "A01", "BLUE", 1)
+                prm.Rows.Add(1, 5, 30, 0, 2, 1, "A02", "BLUE", 2)
+                Global.EvleLin.Declares.TBL_Shape_Parameters = prm
+                Dim kot As New DataTable
+                kot.Columns.Add("Barzeltyp", GetType(String)) : kot.Columns.Add("Koter", GetType(String)) : kot.Columns.Add("Meshkal", GetType(Double))
+                kot.Rows.Add("2", "12", 0.888)
+                Global.EvleLin.Declares.TBL_TYP_Kotarim = kot
+                f.Show()
+                Application.DoEvents()
+
+                WhenShown("Add_newOrder_Row", Sub(d)
+                                                  Dim r = CType(d, Global.EvleLin.Add_newOrder_Row)
+                                                  r.koter.Text = "12" : r.SubKoter()
+                                                  r.qtw.Text = "10"
+                                                  r.Tzora.Text = "1" : r.SubTzora()
+                                                  CType(r.FL.Controls(0), Global.EvleLin.Ctl_ListView_List_Customers_Item_PARM).PRM.Text = "300"
+                                                  r.UpdateDrawing(1)
+                                                  CType(r.FL.Controls(1), Global.EvleLin.Ctl_ListView_List_Customers_Item_PARM).PRM.Text = "150"
+                                                  r.UpdateDrawing(2)
+                                                  r.Dosave()
+                                              End Sub)
+                f.Ctl_buttonBorder7.PerformClick()
+
+                ' 3 + 2 x 1.5 = 6 m a piece, 60 m, 53.28 kg; bar 3000, bending 400, cutting 200 a ton.
+                Dim added = f.Rows.Single()
+                Assert.Equal(6.0, added.lnth, 6)
+                Assert.Equal(53.28, added.meshkalall, 6)
+                Assert.Equal(159.84, added.summishkal, 6)
+                Assert.Equal(21.312, added.Sumkefuf, 6)
+                Assert.Equal(10.656, added.SumHetoch, 6)
+                Assert.Equal(1, f.DataGridView1.Rows.Count)
+
+                ' The row menu's "duplicate row": the copy, with 5 pieces, becomes row 2.
+                WhenShown("Add_newOrder_Row", Sub(d)
+                                                  Dim r = CType(d, Global.EvleLin.Add_newOrder_Row)
+                                                  r.qtw.Text = "5"
+                                                  r.Dosave()
+                                              End Sub)
+                f.ToolStripMenuItem4.PerformClick()
+                Assert.Equal(2, f.Rows.Length)
+                Assert.Equal(2L, f.Rows(1).RowID)
+                Assert.Equal(26.64, f.Rows(1).meshkalall, 6)
+                Assert.Equal(10.656, f.Rows(1).Sumkefuf, 6)
+                Assert.Equal(2, f.DataGridView1.Rows.Count)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub StandardMeshRowFromTheAddRowMenu()
             Using f = NewEditor()
                 Dim png = Row(1, 1, 1, 1, 1, 1).IMG
