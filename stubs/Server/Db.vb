@@ -64,12 +64,11 @@ Public Module Db
     Public Function CaseOf(name As String) As String
         If _caseMap Is Nothing Then
             Dim map As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-            Dim schema = Path.Combine(Environment.GetEnvironmentVariable("EVLELIN_SERVER_DATA"), "schema.sql")
-            If File.Exists(schema) Then
+            For Each schema In Directory.GetFiles(Environment.GetEnvironmentVariable("EVLELIN_SERVER_DATA"), "schema*.sql")
                 For Each m As Match In Regex.Matches(File.ReadAllText(schema), "\b[A-Za-z_][A-Za-z0-9_]*\b")
                     If Not map.ContainsKey(m.Value) AndAlso Not SqlWords.Contains(m.Value) Then map(m.Value) = m.Value
                 Next
-            End If
+            Next
             _caseMap = map
         End If
         Dim v As String = Nothing

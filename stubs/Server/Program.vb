@@ -22,7 +22,9 @@ Public Module Program
         Environment.SetEnvironmentVariable("EVLELIN_SERVER_DATA", DataFolder)
         UpdatesFolder = If(Environment.GetEnvironmentVariable("EVLELIN_SERVER_UPDATES"), Path.Combine(DataFolder, "updates"))
 
-        Gateway.LoadCommands(Path.Combine(DataFolder, "commands.json"))
+        For Each f In Directory.GetFiles(DataFolder, "commands*.json").OrderBy(Function(n) n)
+            Gateway.LoadCommands(f)
+        Next
         ' The ASP.NET domain loads the web service (and this host class) from the .dll files in bin/ of its root.
         Dim bin = Directory.CreateDirectory(Path.Combine(exeDir, "bin")).FullName
         For Each f In Directory.GetFiles(exeDir).Where(Function(n) n.EndsWith(".dll") OrElse n.EndsWith(".exe"))

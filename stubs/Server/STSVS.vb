@@ -7,7 +7,7 @@ Imports Newtonsoft.Json.Linq
 
 <WebService(Namespace:="http://miledex.galvolin.co.il/")>
 <WebServiceBinding(Name:="STSVSSoap", [Namespace]:="http://stsvs.example/")>
-Public Class STSVS
+Partial Public Class STSVS
     Inherits WebService
 
     Private Const NsIL As String = "http://miledex.galvolin.co.il/"

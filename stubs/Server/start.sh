@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Starts the stand-in server (see README): a private PostgreSQL 15 cluster in a run folder, loaded with
-# schema.sql and seed.sql, then Server.exe under mono in the background. stop.sh stops both.
+# schema*.sql and seed*.sql, then Server.exe under mono in the background. stop.sh stops both.
 # Env: EVLELIN_SERVER_RUN (run folder), SERVER_PORT (18080), PGPORT (55432).
 set -euo pipefail
 here="$(cd "$(dirname "$0")" && pwd)"
@@ -25,8 +25,10 @@ fi
   -o "-p $pgport -k $run/pg -c listen_addresses=127.0.0.1" start >/dev/null
 psql=("$pgbin/psql" -q -h 127.0.0.1 -p "$pgport" -U postgres -v ON_ERROR_STOP=1)
 "${psql[@]}" -d postgres -c "create database evlelin"
-"${psql[@]}" -d evlelin -f "$here/schema.sql" >/dev/null
-"${psql[@]}" -d evlelin -f "$here/seed.sql" >/dev/null
+# schema.sql and seed.sql first, then each job's own schema.*.sql and seed.*.sql.
+for f in "$here"/schema.sql "$here"/schema.*.sql "$here"/seed.sql "$here"/seed.*.sql; do
+  [ -f "$f" ] && "${psql[@]}" -d evlelin -f "$f" >/dev/null
+done
 
 exe="$here/bin/Debug/net48/Server.exe"
 [ -f "$exe" ] || dotnet build "$here/Server.vbproj" -v q -nologo >/dev/null
