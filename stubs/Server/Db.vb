@@ -64,8 +64,8 @@ Public Module Db
     Public Function CaseOf(name As String) As String
         If _caseMap Is Nothing Then
             Dim map As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-            For Each schema In Directory.GetFiles(Environment.GetEnvironmentVariable("EVLELIN_SERVER_DATA"), "schema*.sql")
-                For Each m As Match In Regex.Matches(File.ReadAllText(schema), "\b[A-Za-z_][A-Za-z0-9_]*\b")
+            For Each schemaFile In Directory.GetFiles(Environment.GetEnvironmentVariable("EVLELIN_SERVER_DATA"), "schema*.sql")
+                For Each m As Match In Regex.Matches(File.ReadAllText(schemaFile), "\b[A-Za-z_][A-Za-z0-9_]*\b")
                     If Not map.ContainsKey(m.Value) AndAlso Not SqlWords.Contains(m.Value) Then map(m.Value) = m.Value
                 Next
             Next
