@@ -347,6 +347,57 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        ''' <summary>Needs the stand-in server (stubs/Server/start.sh; CI starts it), as ServerTests do.</summary>
+        <Fact>
+        Public Sub OrderForASeededCustomerIsSavedAndReopened()
+            Dim saved As Order = Nothing, savedTotal As String
+            Using f = NewEditor()
+                Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+                f.Show()
+                Application.DoEvents()
+                f.MetroSetSwitch1.Switched = False
+                f.MetroSetSwitch2.Switched = False
+                ' Customer 100 of the demo account brings its prices: 3% waste, 3500 a ton, bending 400.
+                f.Tcust.Text = "100"
+                f.checkCustID()
+                Assert.Equal("לקוח הדגמה", f.TCustName.Text)
+                For Each r In {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200)}
+                    ReDim Preserve f.Rows(f.Rows.Length)
+                    f.Rows(f.Rows.Length - 1) = r
+                    f.DG_ADD(r, 3.5, True)
+                Next
+                f.RecalculateSums(False)
+                savedTotal = f.lsumXXmeshkalallAndAvodaAndvat.Text
+                f.dosaveAsync()
+                Assert.True(f.IsDisposed)
+            End Using
+
+            ' The last order stored for the account.
+            Dim w = Global.EvleLin.Declares.wsxi, n = 1
+            Do
+                Dim o = w.W_TBL_users_Order_get(CStr(n), "")
+                If o Is Nothing Then Exit Do
+                saved = o
+                n += 1
+            Loop
+            Assert.Equal("לקוח הדגמה", saved.CustName)
+            Assert.Equal(2, saved.Rows.Length)
+            Assert.Equal(1000 * 0.4, saved.Rows(0).Sumkefuf)
+            Assert.NotEqual("", saved.Rows(0).IMG)
+
+            Using f = NewEditor()
+                Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+                f.UID = CInt(saved.RowID)
+                f.OrderID = CLng(saved.OrderID)
+                f.ord = saved
+                f.Show()
+                Application.DoEvents()
+                Assert.Equal("100", f.Tcust.Text)
+                Assert.Equal(2, f.DataGridView1.Rows.Count)
+                Assert.Equal(savedTotal, f.lsumXXmeshkalallAndAvodaAndvat.Text)
+            End Using
+        End Sub
+
         Private Shared Sub SetField(o As Object, name As String, value As Object)
             o.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(o, value)
         End Sub
