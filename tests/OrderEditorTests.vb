@@ -398,6 +398,29 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        ''' <summary>Needs the stand-in server, as ServerTests do.</summary>
+        <Fact>
+        Public Sub PricingDialogAppliesTheSeededSuppliersPriceList()
+            Using f = NewEditor()
+                Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+                f.Show()
+                Application.DoEvents()
+                f.Rows = {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200)}
+                WhenShown("Add_newOrder_miheron", Sub(d)
+                                                      Dim m = CType(d, Global.EvleLin.Add_newOrder_miheron)
+                                                      m.MetroSetComboBox2.SelectedIndex = 0
+                                                      m.MetroSetButton1.PerformClick()
+                                                  End Sub)
+                f.Ctl_buttonBorder3.PerformClick()
+
+                ' "ספק הדגמה": 12 mm at 3200 a ton and bending 450, 8 mm at 3300, 4% waste.
+                Assert.Equal(3200.0, f.Rows(0).summishkal, 6)
+                Assert.Equal(450.0, f.Rows(0).Sumkefuf, 6)
+                Assert.Equal(660.0, f.Rows(1).summishkal, 6)
+                Assert.Equal(4.0, f.getphat())
+            End Using
+        End Sub
+
         Private Shared Sub SetField(o As Object, name As String, value As Object)
             o.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(o, value)
         End Sub
