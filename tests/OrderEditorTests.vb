@@ -421,6 +421,29 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        ''' <summary>Needs the stand-in server, as ServerTests do.</summary>
+        <Fact>
+        Public Sub NewCustomerGroupIsAddedFromTheGroupList()
+            Using f = NewEditor()
+                Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+                f.Show()
+                Application.DoEvents()
+                f.Tcust.Text = "100"
+                f.LoadGrpx(0)
+                Dim name = "קומה " & Guid.NewGuid().ToString("N").Substring(0, 6)
+                WhenShown("Tool_writeLine", Sub(d)
+                                                Dim t = CType(d, Global.EvleLin.Tool_writeLine)
+                                                t.T1.Text = name
+                                                t.MetroSetButton1.PerformClick()
+                                            End Sub)
+                ' The last entry of the list is "new group".
+                f.MetroSetComboBox1.SelectedIndex = f.MetroSetComboBox1.Items.Count - 1
+
+                Assert.Equal(name, CType(f.MetroSetComboBox1.SelectedItem, DataRowView)("Uname"))
+                Assert.True(CLng(f.MetroSetComboBox1.SelectedValue) > 0)
+            End Using
+        End Sub
+
         Private Shared Sub SetField(o As Object, name As String, value As Object)
             o.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(o, value)
         End Sub
