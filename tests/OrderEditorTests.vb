@@ -236,7 +236,13 @@ Namespace EvleLin.Tests
                 WhenShown("Add_newOrder_Row", Sub(d)
                                                   Dim r = CType(d, Global.EvleLin.Add_newOrder_Row)
                                                   r.koter.Text = "12" : r.SubKoter()
-                                                  r.qtw.Text = "10"
+                                                  ' The quantity from a measurement: 9 m at 1 m spacing is 10 bars.
+                                                  WhenShown("Add_newOrder_MesurmentForQtw", Sub(m)
+                                                                                                Dim q = CType(m, Global.EvleLin.Add_newOrder_MesurmentForQtw)
+                                                                                                q.L.Text = "900" : q.P.Text = "100" : q.clc()
+                                                                                                q.MetroSetButton1.PerformClick()
+                                                                                            End Sub)
+                                                  r.OpenMEsurment()
                                                   r.Tzora.Text = "1" : r.SubTzora()
                                                   CType(r.FL.Controls(0), Global.EvleLin.Ctl_ListView_List_Customers_Item_PARM).PRM.Text = "300"
                                                   r.UpdateDrawing(1)
