@@ -20,14 +20,13 @@ Public Class List_Customers_DG
     End Sub
 
     ''' <summary>
-    ''' Srch stays empty: the service reads it as an exact customer number, as the order forms
-    ''' send it. The typed text goes in filter, matched against number, name, phone and e-mail.
+    ''' The typed text finds a customer by its number or by a part of its name.
     ''' </summary>
     Public Sub loaddata()
-        Custs = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, "", Tsrch.Text.Trim, "", 0, "CustName", "", 0)
+        Custs = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, Tsrch.Text.Trim, "", "", 0, "", "", 0)
         FL.Clear()
         For Each c As ws.Customer In Custs
-            ' The service answers an empty search with one Nothing element.
+            ' An empty answer may also come as one Nothing element.
             If c IsNot Nothing Then FL.Add(c, Not isToSelectCustomer)
         Next
         L1.Text = FL.Count

@@ -1,6 +1,6 @@
 ' Part of the stand-in server (see Program.vb): the SOAP operations of the customer list and the order lists
 ' (List_Customers_DG, Add_customer, List_orders_DG, List_orders_Inbox, List_orders_Sapaka, Menu_select_cust,
-' Edit_Eshor). Orders are kept in TBL_users_Orders (STSVS.Orders.vb stores and reads them).
+' Edit_Eshor). Customers and orders are the tables of STSVS.orders.vb; schema.lists.sql adds what the lists keep.
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports Newtonsoft.Json
@@ -9,29 +9,6 @@ Partial Public Class STSVS
 
     ' ---- customers / projects ----
 
-    ''' <summary>
-    ''' Srch = an exact customer number (the order forms), filter = text in number, name, phone or e-mail
-    ''' (the list's search). No row answers one Nothing, as the callers expect.
-    ''' </summary>
-    <WebMethod, SoapDocumentMethod(NsOrders & "W_TBL_users_customers_get", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
-    Public Function W_TBL_users_customers_get(UserID As String, Guser As String, Srch As String, filter As String, RowID As String, top As Integer,
-                                              orderby As String, EmployeeIDSQLString As String, includeNonSelectedRows As Integer) As ws.Customer()
-        Dim sql = "select c.*, coalesce(o.cnt, 0) as CountOrders, o.last as LastOrder, coalesce(o.sm, 0) as SumShekels, coalesce(o.kg, 0) / 1000 as SumTons" &
-                  " from TBL_users_customers c left join (select UserID, CustID, count(*) as cnt, max(dateadd) as last, sum(SumAll) as sm, sum(meskkal) as kg" &
-                  " from TBL_users_Orders group by UserID, CustID) o on o.UserID = c.UserID and o.CustID = c.CustID where c.UserID=@u"
-        Dim prms As New List(Of Object) From {"@u", ToLong(Dec(UserID, Guser))}
-        If Not String.IsNullOrEmpty(Srch) Then
-            sql &= " and c.CustID=@s" : prms.AddRange({"@s", ToLong(Srch)})
-        End If
-        If Not String.IsNullOrEmpty(filter) Then
-            sql &= " and (c.CustID::text like @f or c.CustName ilike @f or c.mo1 ilike @f or c.Email ilike @f)" : prms.AddRange({"@f", "%" & filter & "%"})
-        End If
-        sql &= If(String.Equals(orderby, "CustName", StringComparison.OrdinalIgnoreCase), " order by c.CustName, c.CustID", " order by c.CustID")
-        If top > 0 Then sql &= " limit " & top
-        Dim found = Db.Rows(Of ws.Customer)(Db.Query(sql, prms.ToArray()))
-        Return If(found.Length = 0, New ws.Customer() {Nothing}, found)
-    End Function
-
     ''' <summary>CustID 0 adds (under the preferred number when it is free, else the next one); otherwise updates. Answers the number.</summary>
     <WebMethod, SoapDocumentMethod(NsOrders & "W_AddUpdate_newCustomer", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
     Public Function W_AddUpdate_newCustomer(UserID As String, Guser As String, CustID As Long, CustName As String, CustType As String, mo1 As String, Email As String,
@@ -39,7 +16,7 @@ Partial Public Class STSVS
                                             employeeID As Integer, prefferedCustomerNumber As Long, mihiron As Long, GRPID As Long) As Long
         Dim uid = ToLong(Dec(UserID, Guser))
         Dim vals As Object() = {"@u", uid, "@n", If(CustName, ""), "@t", If(CustType, ""), "@m", If(mo1, ""), "@e", If(Email, ""), "@p", Phat,
-                                "@t1", MihirFor1TON, "@k", mihirFor1TONKifuf, "@h", mihirFor1TONHituch, "@y", mihirForyeheda, "@mi", mihiron, "@g", GRPID, "@emp", employeeID}
+                                "@t1", MihirFor1TON, "@k", mihirFor1TONKifuf, "@h", mihirFor1TONHituch, "@y", mihirForyeheda, "@mi", mihiron, "@g", GRPID}
         If CustID <> 0 Then
             Dim n = Db.Exec("update TBL_users_customers set CustName=@n, CustType=@t, mo1=@m, Email=@e, Phat=@p, MihirFor1TON=@t1, mihirFor1TONKifuf=@k," &
                             " mihirFor1TONHituch=@h, mihirForyeheda=@y, mihiron=@mi, GRPID=@g where UserID=@u and CustID=@c", vals.Concat({"@c", CustID}).ToArray())
@@ -50,26 +27,18 @@ Partial Public Class STSVS
             num = CLng(Db.Scalar("select coalesce(max(CustID), 0) + 1 from TBL_users_customers where UserID=@u", "@u", uid))
         End If
         Db.Exec("insert into TBL_users_customers (UserID, CustID, CustName, CustType, mo1, Email, Phat, MihirFor1TON, mihirFor1TONKifuf, mihirFor1TONHituch," &
-                " mihirForyeheda, mihiron, GRPID, EmployeeID) values (@u, @c, @n, @t, @m, @e, @p, @t1, @k, @h, @y, @mi, @g, @emp)", vals.Concat({"@c", num}).ToArray())
+                " mihirForyeheda, mihiron, GRPID) values (@u, @c, @n, @t, @m, @e, @p, @t1, @k, @h, @y, @mi, @g)", vals.Concat({"@c", num}).ToArray())
         Return num
-    End Function
-
-    ''' <summary>The account's suppliers (price lists) as JSON rows, "" when it has none.</summary>
-    <WebMethod, SoapDocumentMethod(NsRebar & "W_getsapakim", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
-    Public Function W_getsapakim(UserID As String, Gser As String) As String
-        Dim dt = Db.Query("select ID, SapakNum, Uname, Mo1, Email, phat, LintCMToCalcAsUnitCM, sog from TBL_users_Sapakim where UserID=@u order by SapakNum",
-                          "@u", ToLong(Dec(UserID, Gser)))
-        Return If(dt.Rows.Count = 0, "", JsonConvert.SerializeObject(dt))
     End Function
 
     ' ---- order lists ----
 
     Private Shared Function OrderListOf(userId As Long, srch As String, custId As Long) As ws.OrderList()
-        Dim sql = "select ID, Atar, Kesher from TBL_users_Orders where UserID=@u"
+        Dim sql = "select ID, Atar, OrderJson::json->>'Kesher' as Kesher from TBL_users_Orders where UserID=@u"
         Dim prms As New List(Of Object) From {"@u", userId}
         If custId <> 0 Then sql &= " and CustID=@c" : prms.AddRange({"@c", custId})
         If Not String.IsNullOrEmpty(srch) Then
-            sql &= " and (OrderID::text like @s or CustID::text like @s or CustName ilike @s or Atar ilike @s or Kesher ilike @s)" : prms.AddRange({"@s", "%" & srch & "%"})
+            sql &= " and (OrderID::text like @s or CustID::text like @s or CustName ilike @s or Atar ilike @s or OrderJson::json->>'Kesher' ilike @s)" : prms.AddRange({"@s", "%" & srch & "%"})
         End If
         Return Db.Rows(Of ws.OrderList)(Db.Query(sql & " order by ID desc", prms.ToArray()))
     End Function
@@ -91,6 +60,7 @@ Partial Public Class STSVS
         Dim n = Db.Exec("delete from TBL_users_Orders where ID=@id and UserID=@u", "@id", ToLong(oSer), "@u", UserID)
         If n = 0 Then Return "ההזמנה לא נמצאה"
         Db.Exec("delete from TBL_users_Orders_Sent where UorderID=@id", "@id", ToLong(oSer))
+        Db.Exec("delete from TBL_users_Orders_Aspaka where OrderUID=@id", "@id", ToLong(oSer))
         LogAction(UserID, EmployeeID, 3, "delete order " & oSer, "")
         Return ""
     End Function
@@ -98,18 +68,21 @@ Partial Public Class STSVS
     ''' <summary>Orders not yet supplied, by delivery date, as JSON rows; "" when none waits.</summary>
     <WebMethod, SoapDocumentMethod(NsRebar & "W_TBL_users_Orders_get_aspaka", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
     Public Function W_TBL_users_Orders_get_aspaka(UserID As String, Srch As String, RowID As String, onlyoneOrder As String, top As Integer, orderBy As String, EmployeeIDSQLString As String) As String
-        Dim sql = "select ID, OrderID, CustName, Atar, OrderMEshloah, meskkal from TBL_users_Orders where UserID=@u and AspakaStat=0"
+        Dim sql = "select o.ID, o.OrderID, o.CustName, o.Atar, o.OrderMEshloah, o.meskkal from TBL_users_Orders o" &
+                  " left join TBL_users_Orders_Aspaka a on a.OrderUID = o.ID where o.UserID=@u and coalesce(a.AspakaStat, 0)=0"
         Dim prms As New List(Of Object) From {"@u", ToLong(UserID)}
         If Not String.IsNullOrEmpty(Srch) Then
-            sql &= " and (OrderID::text like @s or CustName ilike @s or Atar ilike @s)" : prms.AddRange({"@s", "%" & Srch & "%"})
+            sql &= " and (o.OrderID::text like @s or o.CustName ilike @s or o.Atar ilike @s)" : prms.AddRange({"@s", "%" & Srch & "%"})
         End If
-        Dim dt = Db.Query(sql & " order by DeliveryDay, ID", prms.ToArray())
+        ' OrderMEshloah is "MM/d/yyyy" text.
+        Dim dt = Db.Query(sql & " order by case when o.OrderMEshloah ~ '^[0-9]{1,2}/[0-9]{1,2}/[0-9]{4}$' then to_date(o.OrderMEshloah, 'MM/DD/YYYY') end nulls last, o.ID", prms.ToArray())
         Return If(dt.Rows.Count = 0, "", JsonConvert.SerializeObject(dt))
     End Function
 
     <WebMethod, SoapDocumentMethod(NsRebar & "W_TBL_Update_OrderAspaka", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
     Public Function W_TBL_Update_OrderAspaka(UserID As String, Gser As String, UorderID As Long, stat As Integer, dateaspaka As String) As Integer
-        Return Db.Exec("update TBL_users_Orders set AspakaStat=@s, AspakaDate=@d where ID=@id and UserID=@u",
+        Return Db.Exec("insert into TBL_users_Orders_Aspaka (OrderUID, AspakaStat, AspakaDate) select ID, @s, @d from TBL_users_Orders where ID=@id and UserID=@u" &
+                       " on conflict (OrderUID) do update set AspakaStat=excluded.AspakaStat, AspakaDate=excluded.AspakaDate",
                        "@s", stat, "@d", If(dateaspaka, ""), "@id", UorderID, "@u", ToLong(Dec(UserID, Gser)))
     End Function
 
