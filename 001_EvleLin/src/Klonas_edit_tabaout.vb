@@ -1439,7 +1439,7 @@ Public Class Klonas_edit_tabaout
     ''' Boxed numeric types convert directly. Anything else is parsed as text, invariant culture
     ''' first. Failure gives 0.
     ''' </summary>
-    Private Shared Function CoerceToDouble(ByVal v As Object) As Double
+    Friend Shared Function CoerceToDouble(ByVal v As Object) As Double
         If v Is Nothing Then Return 0.0
 
         Try
@@ -1602,7 +1602,7 @@ Public Class Klonas_edit_tabaout
     ''' inside the Try and also gives def. With NumberStyles.Any, "2.0" gives 2, but "2.5" gives
     ''' def.
     ''' </summary>
-    Private Shared Function CoerceToInt(ByVal v As Object, Optional ByVal def As Integer = 0) As Integer
+    Friend Shared Function CoerceToInt(ByVal v As Object, Optional ByVal def As Integer = 0) As Integer
         If v Is Nothing Then Return def
 
         Try
