@@ -1,0 +1,152 @@
+Imports System.Data
+Imports System.Windows.Forms
+
+Namespace EvleLin.Tests
+
+    ''' <summary>
+    ''' The cage and element designers. They sit behind the module licence: each test that designs
+    ''' sets the licence itself (a paid, licensed account), the last one checks that the stand-in's
+    ''' unlicensed account gets the buy alert. The saving tests need the stand-in server
+    ''' (stubs/Server/start.sh) on 127.0.0.1:18080.
+    ''' </summary>
+    <Collection("WinForms")>
+    Public Class KlonasTests
+
+        ' Weight of one metre of ribbed bar (type 2) by diameter: d²/162 kg.
+        Private Shared Sub LoadBarWeights()
+            Dim t As New DataTable
+            t.Columns.Add("Barzeltyp", GetType(Integer))
+            t.Columns.Add("Koter", GetType(Double))
+            t.Columns.Add("Meshkal", GetType(Double))
+            For Each r In {New Object() {2, 8.0, 0.395}, New Object() {2, 10.0, 0.617}, New Object() {2, 14.0, 1.208}, New Object() {2, 18.0, 2.0}}
+                t.Rows.Add(r)
+            Next
+            Global.EvleLin.Declares.TBL_TYP_Kotarim = t
+        End Sub
+
+        ' The test's own call: a paid account licensed for the module, as the stand-in's account 1001.
+        Private Shared Sub LicensedAccount()
+            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+            Global.EvleLin.Declares.UsrInfo.EmployeeID = 1
+            Global.EvleLin.Declares.UsrInfo.IsDemo = 0
+            Global.EvleLin.adminFuncs.IsCheckKlonassPermission = True
+            Assert.True(Global.EvleLin.adminFuncs.CheckKlonassPermission(Nothing))
+            LoadBarWeights()
+        End Sub
+
+        Private Shared Function OpenCage() As Global.EvleLin.Klonas_edit
+            Dim f As New Global.EvleLin.Klonas_edit With {.RowId = 3}
+            f.Show()
+            Application.DoEvents()
+            Return f
+        End Function
+
+        <Fact>
+        Public Sub ANewCageWeighsWhatItsSectionsWeighAndIsDrawn()
+            LicensedAccount()
+            Using f = OpenCage()
+                ' The default cage: spiral 125.35 m of ф8, ten 12 m bars ф10, seven rings ф10 of Ø60,
+                ' plus the stored extension 23.2, lifting lugs 0.519 and two omega pipes' supports 0.918 each.
+                Dim expected As Double = 125.34984 * 0.395 + 10 * 12 * 0.617 + 7 * 1.88496 * 0.617 + 23.2 + 0.5190932 + 2 * 0.917834008
+                Assert.Equal(expected, f.MeshkalYeh, 3)
+                Assert.Equal(1200.0, f.lnthYeh, 3)
+                Assert.Equal(expected, f.klonas_Json.c_meshkal_y, 3)
+                f.cnt_places.Value = 3
+                Assert.Equal(3 * expected, f.klonas_Json.c_meshkal_all, 3)
+                Assert.NotNull(f.P_frt.Image)
+                Assert.NotNull(f.P_top.Image)
+                ' The top view wrote the bars' angles back: ten bars, 36° apart.
+                Assert.Equal("0, 36, 72, 108, 144, 180, 216, 252, 288, 324", f.klonas_Json.motot(0).deg)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub ASavedCageIsStoredUnderItsKeyForTheOrderRow()
+            LicensedAccount()
+            Using f = OpenCage()
+                f.TextBox1.Text = "קלונס בדיקה"
+                f.Button2.PerformClick()
+                Assert.Equal(DialogResult.OK, f.DialogResult)
+                Assert.Equal(8, f.UID.Length)
+                Assert.False(f.IsEdit)
+
+                Dim dt = Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Klonas_By_ser("N'" & f.UID & "'")
+                Dim k = Global.EvleLin.Klonas_edit.DeserializeKlonas(CStr(dt.Rows(0)("JsonData")))
+                Assert.Equal("קלונס בדיקה", k.ZehuiBarzel)
+                Assert.Equal(f.MeshkalYeh, k.c_meshkal_y, 3)
+                Assert.NotNull(k.Img_frt)
+
+                ' Opened again from its order row, the stored cage comes back for editing.
+                Using g As New Global.EvleLin.Klonas_edit With {.UID = f.UID}
+                    g.Show()
+                    Application.DoEvents()
+                    Assert.True(g.IsEdit)
+                    Assert.Equal(f.MeshkalYeh, g.MeshkalYeh, 3)
+                End Using
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub TheLibraryListsASavedDesignAndTheCagesListFiltersByDate()
+            LicensedAccount()
+            Dim key As String
+            Using f = OpenCage()
+                f.TextBox1.Text = "ספרייה " & Guid.NewGuid().ToString("N").Substring(0, 6)
+                Assert.True(f.SaveToLibrary())
+                Dim saved = Global.EvleLin.SQcommands.get_DS_TBL_users_Employees_saved_Klonas67("1001", 1)
+                Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("Tit")) = f.TextBox1.Text)
+                Assert.True(f.SaveCage())
+                key = f.UID
+            End Using
+
+            Using lst As New Global.EvleLin.Klonas_edit_Klonases_List
+                lst.Show()
+                Application.DoEvents()
+                Dim keys = Function() CType(lst.DG.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("ser"))).ToList()
+                Assert.Contains(key, keys())
+                lst.DateTimePicker1.Value = Date.Today.AddYears(-2)
+                lst.DateTimePicker2.Value = Date.Today.AddYears(-1)
+                Application.DoEvents()
+                Assert.DoesNotContain(key, keys())
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub AnElementsBarsAndWeightComeFromItsColumn()
+            LicensedAccount()
+            Using f As New Global.EvleLin.Elements_main
+                f._jsonText = "{""objects"":[{""type"":""concolumn"",""id"":""cc1"",""bars"":{""length"":4200,""barzeltype"":2,""koter"":14,""qtw"":8}," &
+                              """shape"":{""shapetype"":""rectangle"",""barzeltype"":""2"",""koter"":10,""parms"":[800,300],""startat"":500,""psia"":200}}]}"
+                f.Show()
+                Application.DoEvents()
+                Assert.Equal(4200.0, f.ElementBarsLength)
+                ' 8 bars of 4.2 m ф14, and a stirrup ф10 of 2 × (0.8 + 0.3) m at 500 mm and then every 200 mm: 19.
+                Assert.Equal(8 * 4.2 * 1.208 + 19 * 2.2 * 0.617, f.ElementTotalWeight, 3)
+                f.n_barsQtw.Value = 4
+                Assert.Equal(4 * 4.2 * 1.208 + 19 * 2.2 * 0.617, f.ElementTotalWeight, 3)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub TheUnlicensedAccountGetsTheBuyAlert()
+            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+            Global.EvleLin.Declares.UsrInfo.IsDemo = 0
+            Global.EvleLin.adminFuncs.IsCheckKlonassPermission = False
+            Dim shown As Boolean = False
+            Using t As New Timer With {.Interval = 200}
+                AddHandler t.Tick, Sub()
+                                       For Each a In Application.OpenForms.OfType(Of Global.EvleLin.Klonas_BuyAlert)().ToList()
+                                           shown = True
+                                           a.Close()
+                                       Next
+                                   End Sub
+                t.Start()
+                Assert.False(Global.EvleLin.adminFuncs.CheckKlonassPermission(Nothing))
+            End Using
+            Assert.True(shown)
+            Assert.False(Global.EvleLin.adminFuncs.IsCheckKlonassPermission)
+        End Sub
+
+    End Class
+
+End Namespace
