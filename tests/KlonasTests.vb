@@ -65,6 +65,8 @@ Namespace EvleLin.Tests
             LicensedAccount()
             Using f = OpenCage()
                 f.TextBox1.Text = "קלונס בדיקה"
+                ' The order grid opens the designer with its save button enabled.
+                f.Button2.Enabled = True
                 f.Button2.PerformClick()
                 Assert.Equal(DialogResult.OK, f.DialogResult)
                 Assert.Equal(8, f.UID.Length)

@@ -650,13 +650,6 @@ Partial Public Class Klonas_edit
     End Sub
 
     ''' <summary>
-    ''' The omega pipes have no editor of their own in the program; they are shown in the 3-D view.
-    ''' </summary>
-    Private Sub B_omega_Click(sender As Object, e As EventArgs) Handles B_omega.Click
-        Button11_Click(sender, e)
-    End Sub
-
-    ''' <summary>
     ''' A click on the top view opens the manual placing of the bars around the circle.
     ''' </summary>
     Private Sub P_top_Click(sender As Object, e As EventArgs) Handles P_top.Click
