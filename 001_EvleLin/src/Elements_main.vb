@@ -210,7 +210,7 @@ Public Class Elements_main
         If String.IsNullOrWhiteSpace(res) Then Return False
         If ElementID = 0 Then
             Try
-                Dim dt = SQcommands.get_TBL_users_Orders_Elements_selectID("N'" & Str_hndlr(UID) & "'")
+                Dim dt = SQcommands.get_TBL_users_Orders_Elements_selectID(UID)
                 If dt.Rows.Count <> 0 Then ElementID = CLng(GetInum(dt.Rows(0)("ID"), False))
             Catch
             End Try
