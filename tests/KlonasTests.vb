@@ -114,7 +114,7 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
-        Public Sub AnElementsBarsAndWeightComeFromItsColumn()
+        Public Sub AnElementsBarsAndWeightComeFromItsColumnAndItIsStored()
             LicensedAccount()
             Using f As New Global.EvleLin.Elements_main
                 f._jsonText = "{""objects"":[{""type"":""concolumn"",""id"":""cc1"",""bars"":{""length"":4200,""barzeltype"":2,""koter"":14,""qtw"":8}," &
@@ -126,6 +126,17 @@ Namespace EvleLin.Tests
                 Assert.Equal(8 * 4.2 * 1.208 + 19 * 2.2 * 0.617, f.ElementTotalWeight, 3)
                 f.n_barsQtw.Value = 4
                 Assert.Equal(4 * 4.2 * 1.208 + 19 * 2.2 * 0.617, f.ElementTotalWeight, 3)
+
+                ' Saved for its order row, and opened again from it by its key.
+                Assert.True(f.SaveElement())
+                Assert.NotNull(f.IMGs)
+                Using g As New Global.EvleLin.Elements_main With {.UID = f.UID}
+                    g.Show()
+                    Application.DoEvents()
+                    Assert.True(g.IsEdit)
+                    Assert.Equal(f.ElementID, g.ElementID)
+                    Assert.Equal(f.ElementTotalWeight, g.ElementTotalWeight, 3)
+                End Using
             End Using
         End Sub
 
