@@ -102,6 +102,7 @@ Partial Class Elements_main
         Me.cnt_places.Maximum = New Decimal(New Integer() {9000000, 0, 0, 0})
         Me.cnt_places.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.cnt_places.Name = "cnt_places"
+        Me.cnt_places.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cnt_places.Size = New System.Drawing.Size(80, 28)
         Me.cnt_places.TabIndex = 2
         Me.cnt_places.Value = New Decimal(New Integer() {1, 0, 0, 0})
@@ -214,6 +215,7 @@ Partial Class Elements_main
         For Each n As NumericUpDown In New NumericUpDown() {Me.n_length, Me.n_barsKoter, Me.n_barsQtw, Me.n_A1, Me.n_A2, Me.n_shapeKoter, Me.n_startat, Me.n_psia}
             n.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
             n.Width = 110
+            n.RightToLeft = System.Windows.Forms.RightToLeft.No
         Next
         Me.n_length.Name = "n_length"
         Me.n_barsKoter.Name = "n_barsKoter"

@@ -542,6 +542,8 @@ Partial Public Class Klonas_edit
     Private Sub Klonas_edit_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.KeyPreview = True
         ForcePfrtToFillPanel()
+        ' Both views are drawn at RenderScale times their box; the side view is shown whole, as the top view is.
+        P_frt.SizeMode = PictureBoxSizeMode.Zoom
         Label7.Text = If(orderIDx <> 0, orderIDx.ToString(), TrnsLN("חדש", LN))
         Label9.Text = RowId.ToString()
 
