@@ -771,13 +771,22 @@ Partial Public Class Klonas_edit
     ''' </summary>
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         Try
-            Using f As New Klonas_edit_3d
-                f.klonas_Json = CloneKlonas(klonas_Json)
-                f.ShowDialog(Me)
-            End Using
+            Show3dView()
         Catch ex As Exception
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, ex.Message, "3D", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Kept apart from the click so that a missing WPF host fails when this is compiled, inside the
+    ''' click's Try.
+    ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+    Private Sub Show3dView()
+        Using f As New Klonas_edit_3d
+            f.klonas_Json = CloneKlonas(klonas_Json)
+            f.ShowDialog(Me)
+        End Using
     End Sub
 
     ''' <summary>
