@@ -207,7 +207,7 @@ Public Class Elements_main
         Else
             res = SQcommands.set_EX_TBL_users_Orders_Elements_insert(CStr(RowId), _jsonText, UID, "990", CStr(UsrInfo.UserID))
         End If
-        If String.IsNullOrWhiteSpace(res) Then Return False
+        If Not GatewayOk(res) Then Return False
         If ElementID = 0 Then
             Try
                 Dim dt = SQcommands.get_TBL_users_Orders_Elements_selectID(UID)
@@ -221,6 +221,19 @@ Public Class Elements_main
         Catch
         End Try
         Return True
+    End Function
+
+    ''' <summary>
+    ''' The gateway answers an EX action with {"ok":true,...}; an empty answer or "ok" false is a failure.
+    ''' </summary>
+    Private Shared Function GatewayOk(res As String) As Boolean
+        If String.IsNullOrWhiteSpace(res) Then Return False
+        Try
+            Dim ok = Newtonsoft.Json.Linq.JObject.Parse(res)("ok")
+            Return ok IsNot Nothing AndAlso ok.Type = Newtonsoft.Json.Linq.JTokenType.Boolean AndAlso ok.ToObject(Of Boolean)()
+        Catch
+            Return False
+        End Try
     End Function
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click

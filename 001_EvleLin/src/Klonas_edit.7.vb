@@ -898,7 +898,7 @@ Partial Public Class Klonas_edit
         Else
             res = SQcommands.set_EX_TBL_users_Orders_Klonas94(CStr(RowId), "2", CStr(UsrInfo.UserID), CStr(UsrInfo.EmployeeID), "N'" & Str_hndlr(json) & "'", "N'" & Str_hndlr(UID) & "'")
         End If
-        If String.IsNullOrWhiteSpace(res) Then
+        If Not GatewayOk(res) Then
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("בדוק חיבור לאינטרנט", LN), TrnsLN("שמירת קלונס", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End If
@@ -919,7 +919,20 @@ Partial Public Class Klonas_edit
         Dim res As String = SQcommands.set_EX_TBL_users_Employees_saved_Klonas93(CStr(UsrInfo.UserID), CStr(UsrInfo.EmployeeID),
             "N'" & Str_hndlr(tit) & "'", "N'" & Str_hndlr(notes_txt.Text) & "'", "N'" & Str_hndlr(SerializeKlonas(k)) & "'",
             "N'" & Guid.NewGuid().ToString() & "'")
-        Return Not String.IsNullOrWhiteSpace(res)
+        Return GatewayOk(res)
+    End Function
+
+    ''' <summary>
+    ''' The gateway answers an EX action with {"ok":true,...}; an empty answer or "ok" false is a failure.
+    ''' </summary>
+    Private Shared Function GatewayOk(res As String) As Boolean
+        If String.IsNullOrWhiteSpace(res) Then Return False
+        Try
+            Dim ok = Newtonsoft.Json.Linq.JObject.Parse(res)("ok")
+            Return ok IsNot Nothing AndAlso ok.Type = Newtonsoft.Json.Linq.JTokenType.Boolean AndAlso ok.ToObject(Of Boolean)()
+        Catch
+            Return False
+        End Try
     End Function
 
 #End Region

@@ -50,12 +50,15 @@ Public Module Gateway
     End Sub
 
     Public Sub DS(ctx As HttpListenerContext)
+        ' The body is read before any answer: a client still sending a long body to an early 401 loses
+        ' the connection instead of getting the answer that makes it renew its key.
+        Dim body = ReadBody(ctx)
         Dim key = ctx.Request.Headers("X-Auth-Key")
         If String.IsNullOrEmpty(key) OrElse CLng(Db.Scalar("select count(*) from gateway_keys where authkey=@k and expires > now()", "@k", key)) = 0 Then
             ReplyJson(ctx, 401, Fail("2001-0000", "Auth key missing or expired"))
             Return
         End If
-        Dim root = JObject.Parse(Encoding.UTF8.GetString(ReadBody(ctx)))
+        Dim root = JObject.Parse(Encoding.UTF8.GetString(body))
         Dim result As New JObject From {{"ok", True}}
         Dim affected As New JArray()
         Using cn = Db.Open(), tx = cn.BeginTransaction()
