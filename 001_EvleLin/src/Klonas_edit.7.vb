@@ -568,7 +568,6 @@ Partial Public Class Klonas_edit
         ApplyDrawSettings(ReadDrawSettings())
         If TextBox1.Text = "" Then TextBox1.Text = klonas_Json.ZehuiBarzel
         notes_txt.Text = klonas_Json.Notes
-        Label6.Text = If(UID <> "", UID, TrnsLN("אובייקט שמור", LN))
         ' The pictures are drawn once the form has its final size.
         Me.BeginInvoke(New Action(AddressOf RedrawAll))
     End Sub
