@@ -313,7 +313,7 @@ Partial Public Class Add_newOrder_Row
         If UCase(LN) = "AR" Then lang = "AR"
         ' Arabic help pages are used only when LN is "AR", and all other languages fall back to
         ' Hebrew. For example, shape 12 in Hebrew opens HE_12.htm.
-        View_HtmlFile_Obj.URL = "http://help.example/data/Helpfiles/" & lang & "_" & Tzora.Text & ".htm"
+        View_HtmlFile_Obj.URL = SitePath & "/data/Helpfiles/" & lang & "_" & Tzora.Text & ".htm"
 
         View_HtmlFile_Obj.ShowDialog()
 

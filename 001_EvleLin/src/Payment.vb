@@ -313,7 +313,7 @@ Public Class Payment
     Private Sub MetroSetLink2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles MetroSetLink2.LinkClicked
         Dim x As New View_HtmlFile
 
-        x.URL = "http://files.vendor.example/data/files/Hskemwin.htm"
+        x.URL = SitePath & "/data/files/Hskemwin.htm"
 
         x.ShowDialog()
     End Sub
@@ -321,7 +321,7 @@ Public Class Payment
     Private Sub MetroSetLink1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles MetroSetLink1.LinkClicked
         Dim x As New View_HtmlFile
 
-        x.URL = "http://files.vendor.example/data/files/paybybank.htm"
+        x.URL = SitePath & "/data/files/paybybank.htm"
 
         x.ShowDialog()
     End Sub

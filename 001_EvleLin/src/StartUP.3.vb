@@ -552,7 +552,7 @@ Partial Public Class StartUP
         html.MetroSetTile1.Text = ToolStripMenuItem33.Text
         html.MetroSetTile1.Refresh()
 
-        html.URL = "http://miledex.vendor.example/data/files/Hskemwin.htm"
+        html.URL = SitePath & "/data/files/Hskemwin.htm"
         html.ShowDialog()
     End Sub
 
@@ -565,7 +565,7 @@ Partial Public Class StartUP
             HTMLPage = "AR_paybybank.htm"
 
         End If
-        html.URL = "http://miledex.vendor.example/data/files/" & HTMLPage
+        html.URL = SitePath & "/data/files/" & HTMLPage
         html.ShowDialog()
 
 

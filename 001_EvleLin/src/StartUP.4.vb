@@ -23,7 +23,7 @@ Partial Public Class StartUP
         If UCase(LN) = "AR" Then
             flz = "AR_paymentPlans.htm"
         End If
-        vh.URL = "http://files.example/data/files/" & flz
+        vh.URL = SitePath & "/data/files/" & flz
         vh.ShowDialog()
     End Sub
     Private Sub ToolStripMenuItem37_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem37.Click
@@ -122,7 +122,7 @@ Partial Public Class StartUP
         vh.MetroSetTile1.Text = ToolStripMenuItem28.Text
         vh.MetroSetTile1.Refresh()
         vh.Width = 700
-        vh.URL = "http://files.example/data/files/StandardReshet.htm"
+        vh.URL = SitePath & "/data/files/StandardReshet.htm"
         vh.ShowDialog()
     End Sub
 
