@@ -5,9 +5,11 @@ Public Class aboutapp
     Private Sub aboutapp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = TrnsLN("אודות", LN)
         MetroSetTile1.Text = Me.Text
-        LblName.Text = Application.ProductName
-        LblVersion.Text = TrnsLN("גרסה", LN) & ": " & Application.ProductVersion
-        LblCopyright.Text = My.Application.Info.Copyright
+        ' The program's own assembly, also where another program hosts this form.
+        Dim info As New ApplicationServices.AssemblyInfo(GetType(aboutapp).Assembly)
+        LblName.Text = If(info.Title <> "", info.Title, info.AssemblyName)
+        LblVersion.Text = TrnsLN("גרסה", LN) & ": " & info.Version.ToString
+        LblCopyright.Text = info.Copyright
         LblUser.Text = TrnsLN("משתמש", LN) & ": " & UsrInfo.EmployeeName
         MetroDefaultSetButton1.Text = TrnsLN("סגור", LN)
     End Sub
