@@ -43,6 +43,9 @@ Public Class View_HtmlFile
         s = WebUtility.HtmlDecode(Regex.Replace(s, "<[^>]+>", ""))
         s = Regex.Replace(s, "[ \t]*\n[ \t\n]*", vbLf).Trim()
         TextView.Text = s.Replace(vbLf, vbNewLine)
+        TextView.SelectAll()
+        TextView.SelectionAlignment = HorizontalAlignment.Right
+        TextView.Select(0, 0)
         WebBrowser1.Visible = False
         TextView.Visible = True
     End Sub

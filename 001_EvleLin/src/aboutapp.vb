@@ -5,7 +5,7 @@ Public Class aboutapp
     Private Sub aboutapp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = TrnsLN("אודות", LN)
         MetroSetTile1.Text = Me.Text
-        ' The program's own assembly, also where another program hosts this form.
+        ' The program's own assembly (My.Application.Info reads the entry assembly, another one under a host).
         Dim info As New ApplicationServices.AssemblyInfo(GetType(aboutapp).Assembly)
         LblName.Text = If(info.Title <> "", info.Title, info.AssemblyName)
         LblVersion.Text = TrnsLN("גרסה", LN) & ": " & info.Version.ToString
