@@ -56,7 +56,7 @@ Public Class AddNewShape
 
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
         Dim sid As Integer
-        If Not Integer.TryParse(Tzora.Text, sid) OrElse TBL_Shapes.Select("NID='" & sid & "'").Length <> 0 Then
+        If Not Integer.TryParse(Tzora.Text, sid) OrElse (TBL_Shapes.Columns.Contains("NID") AndAlso TBL_Shapes.Select("NID='" & sid & "'").Length <> 0) Then
             ' A shape number must be new.
             Tzora.BorderColor = Color.Red
             Tzora.Focus()
