@@ -2,7 +2,6 @@
 ' List_Shkila), a new shape (AddNewShape) and the PDFs of orders and reports (PrintHealper), drawn by PdfReport.
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
-Imports Newtonsoft.Json
 Imports Npgsql
 
 Partial Public Class STSVS
@@ -81,12 +80,11 @@ Partial Public Class STSVS
         Return If(r.Table.Columns.Contains(name) AndAlso Not r.IsNull(name), Convert.ChangeType(r(name), empty.GetType()), empty)
     End Function
 
-    ''' <summary>The order (its row id as UOrderID) of the account as a PDF in site/DATA/TMP; answers the file name, "" when unknown.</summary>
+    ''' <summary>The account's order (its row id as UOrderID, read as W_TBL_users_Order_get reads it) as a PDF in site/DATA/TMP; answers the file name, "" when unknown.</summary>
     <WebMethod, SoapDocumentMethod(NsOrders & "PreparePDFtoPrint", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
     Public Function PreparePDFtoPrint(UserID As String, UOrderID As String, ReportFormat As String, EmployeeID As Integer, iaction As Integer, ordr As String) As String
-        Dim j = Db.Scalar("select Json from TBL_users_Orders where ID=@id and UserID=@u", "@id", ToLong(UOrderID), "@u", ToLong(UserID))
-        If j Is Nothing OrElse IsDBNull(j) Then Return ""
-        Dim o = JsonConvert.DeserializeObject(Of ws.Order)(CStr(j))
+        If CLng(Db.Scalar("select count(*) from TBL_users_Orders where ID=@id and UserID=@u", "@id", ToLong(UOrderID), "@u", ToLong(UserID))) = 0 Then Return ""
+        Dim o = W_TBL_users_Order_get(UOrderID, ordr)
         Dim title = Db.Scalar("select Uname from ReportOutPut where FileName=@f", "@f", If(ReportFormat, ""))
         Dim lines As New List(Of String) From {
             "לקוח: " & o.CustID & " " & o.CustName, "אתר: " & o.Atar, "איש קשר: " & o.Kesher, "תאריך אספקה: " & o.OrderMEshloah, "",
