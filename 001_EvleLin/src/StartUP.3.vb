@@ -10,7 +10,7 @@ Imports EvleLin.Declares
 Partial Public Class StartUP
     Inherits System.Windows.Forms.Form
 
-    Dim WithEvents bg As System.ComponentModel.BackgroundWorker
+    Dim WithEvents bg As New System.ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True, .WorkerSupportsCancellation = True}
 
     Private Sub bg_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bg.DoWork
         Dim dta = SQcommands.get_DS_TBL_users_Admin_Contact_By_UserID(UsrInfo.UserID)

@@ -53,11 +53,11 @@ Partial Public Class StartUP
 
     ''' <summary>
     ''' Dim at class level means Private, so these fields are visible only inside StartUP and its
-    ''' other partial files. Reference fields, strings included, hold Nothing until assigned, and
-    ''' calling a member on them before then throws NullReferenceException.
+    ''' other partial files. p is the owner of the message boxes; ser is the key sent beside the
+    ''' values Enc'd with it.
     ''' </summary>
-    Dim p As Form
-    Dim ser As String
+    Dim p As New Form
+    Dim ser As String = System.Guid.NewGuid.ToString
 
     Dim pf As ProgressBarFormvb
 

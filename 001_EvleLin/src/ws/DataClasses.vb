@@ -422,6 +422,11 @@ Namespace ws
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.co.il/")>  _
     Partial Public Class SysMsg
 
+        Public Property ID As Long
+        Public Property Title As String
+        Public Property Msg As String
+        Public Property dateadd As Date
+
     End Class
 
     '''<remarks>W_TBL_users_Company_Get, W_TBL_users_Company_Update</remarks>
@@ -583,6 +588,18 @@ Namespace ws
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.co.il/")>  _
     Partial Public Class W_NewUSer
+
+        ' The account (0 for a new one), its contact, company and plan, and its first (admin) user.
+        Public Property UserID As Long
+        Public Property username As String
+        Public Property CompanyName As String
+        Public Property Email As String
+        Public Property mo1 As String
+        Public Property MamoiType As String
+        Public Property EmpName As String
+        Public Property EmployeeUser As String
+        Public Property Pass As String
+        Public Property WrkSta As String
 
     End Class
 
