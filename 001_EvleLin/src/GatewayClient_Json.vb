@@ -343,7 +343,9 @@ Public Module GatewayClient_Json
                         End If
                         Dim headers_string = Newtonsoft.Json.JsonConvert.SerializeObject(logHeaders)
                         Dim logBody As String = If(jsonBody, "").Replace(PassKey, "***")
-                        SQcommands.set_EX_Gateway_err_log(url, logBody, headers_string, body)
+                        ' A failed sign-in is not logged through the gateway: that call would need the
+                        ' key that just failed, and would ask for it again.
+                        If Not isAuthKeyCall Then SQcommands.set_EX_Gateway_err_log(url, logBody, headers_string, body)
 
                         ' A gateway error returns the server's own body, which the caller then
                         ' parses like a normal response.

@@ -142,6 +142,9 @@ Partial Public Class StartUP
         Usrs_Reg.Show()
     End Sub
     Private Sub StartUP_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' When Application.Exit is what closes this window, the exit is already under way (Mono
+        ' raises FormClosing again from inside it).
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Return
         Try
             Application.Exit()
         Catch ex As Exception
