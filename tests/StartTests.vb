@@ -87,11 +87,11 @@ Namespace EvleLin.Tests
             Return CStr(lg.Tag) = "OK"
         End Function
 
-        Private Shared Sub SignIn()
+        Private Shared Sub SignIn(Optional usr As String = User, Optional pwd As String = Pass)
             ThisWorkstation()
             Using ans As New Answerer(Function(f, t) DoClose(f)), lg As New Login
                 lg.Show()
-                Assert.True(LoginWith(lg, Account, User, Pass))
+                Assert.True(LoginWith(lg, Account, usr, pwd))
             End Using
         End Sub
 
@@ -192,8 +192,9 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
-        Public Sub MainWindowStartUpWarnsDownloadsTheShapesAndShowsTheAdminContact()
-            SignIn()
+        Public Sub MainWindowStartUpWarnsDownloadsTheShapesShowsTheMessagesAndTheAdminContact()
+            ' The seeded employee with a system message of its own (seed.start.sql).
+            SignIn("starter", "start1234")
             ' A subscription ending tomorrow, as the login answer would carry it.
             UsrInfo.Tokef = Date.Today.AddDays(1)
             MDL_registery.SaveregHKCU("ShowAdminContact", "1")
@@ -219,6 +220,7 @@ Namespace EvleLin.Tests
                 Assert.Contains(ans.Seen, Function(s) s.StartsWith("בסיס נתונים|אין בסיס נתונים בעמדה זו"))
                 Assert.True(File.Exists(LocalDataPath & "\ShapeVersion.sfx"))
                 Assert.NotEqual(0, TBL_Shapes.Rows.Count)
+                Assert.Contains("System_msg", ans.Seen)
                 Assert.Contains(ans.Seen, Function(s) s.StartsWith("?מנוי דמו - מעוניין לרכוש|"))
                 Assert.Equal("רכישת התוכנה", main.ToolStripMenuItem43.Text)
                 Assert.StartsWith(Account & " - ", main.Cu.Text)

@@ -49,6 +49,19 @@ Public Class AppContext
         _login = Nothing
     End Sub
 
+    ''' <summary>
+    ''' A window the main form opened for itself before it went away (the purchase form of a demo
+    ''' account, StartUP.OpenBuyForm) keeps the program running; the program ends with it.
+    ''' </summary>
+    Protected Overrides Sub OnMainFormClosed(sender As Object, e As EventArgs)
+        Dim other As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot sender AndAlso Not f.IsDisposed AndAlso f.Visible)
+        If other IsNot Nothing Then
+            MainForm = other
+        Else
+            MyBase.OnMainFormClosed(sender, e)
+        End If
+    End Sub
+
     Private Sub ShowMain()
         _main = New StartUP()
         ' Closing the main form ends the message loop.

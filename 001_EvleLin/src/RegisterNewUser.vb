@@ -59,11 +59,6 @@ Public Class RegisterNewUser
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("כתובת דוא""ל אינה תקינה", LN), TrnsLN("נתונים חסרים", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
-        If Not ValidateNumbersCharsOnly(Ctl_TextBoxBorder1.Text) Then
-            Ctl_TextBoxBorder1.BorderColor = Color.Red
-            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("מספר טלפון אינו תקין", LN), TrnsLN("נתונים חסרים", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
         If MetroSetTextBox2.Text <> MetroSetTextBox6.Text Then
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("סיסמה סיסמה חדשה ואימות סיסמה אינם זהים", LN), TrnsLN("שגיאת אבטחה", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             MetroSetTextBox6.Focus()

@@ -1,6 +1,7 @@
-' Part of the stand-in server (see Program.vb): the registration operations of the web service behind
-' ws.STSVS, used by EvleLin's RegisterNewUser and Login windows. Like every account here, a new one is
-' an unpaid trial; the stand-in sells nothing and accepts no software key.
+' Part of the stand-in server (see Program.vb): the operations of the web service behind ws.STSVS that
+' EvleLin's start windows use (Login, RegisterNewUser): registration, a demo account's purchase and its
+' price list. Like every account here, a new one is an unpaid trial; the stand-in accepts no software key
+' and its card payments are declined, so no purchase completes.
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 
@@ -46,6 +47,15 @@ Partial Public Class STSVS
         End If
         LogAction(u.UserID, 0, 1, "W_UpdateFromDemo: " & If(u.MamoiType, ""), If(u.WrkSta, ""))
         Return u.UserID
+    End Function
+
+    ''' <summary>
+    ''' The payments offered to an account of the given plan (schema.start.sql, TBL_PaymentList).
+    ''' </summary>
+    <WebMethod, SoapDocumentMethod(NsIL & "W_GetPaymentListByUserID", RequestNamespace:=NsIL, ResponseNamespace:=NsIL)>
+    Public Function W_GetPaymentListByUserID(xUserID As String, manuiTypem As String, gser As String) As ws.Payment_list()
+        If CLng(Db.Scalar("select count(*) from TBL_users where ID=@id", "@id", ToLong(Dec(xUserID, gser)))) = 0 Then Return {}
+        Return Db.Rows(Of ws.Payment_list)(Db.Query("select PayName, SumToPay, typ from TBL_PaymentList where MamoiType=@p order by ID", "@p", If(manuiTypem, "")))
     End Function
 
     ''' <summary>The software-key check of an existing customer: the stand-in accepts no key.</summary>
