@@ -109,7 +109,7 @@ Partial Public Class Add_newOrder_DGV
     End Sub
 
     Public Sub openCustList()
-        Dim cListresult As New List_Customers
+        Dim cListresult As New List_Customers_DG
         cListresult.isToSelectCustomer = True
         cListresult.ShowDialog()
         If cListresult.DialogResult = DialogResult.OK Then
