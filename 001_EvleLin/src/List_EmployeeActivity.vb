@@ -45,7 +45,6 @@ Public Class List_EmployeeActivity
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.RowHeadersVisible = False
         DataGridView1.DataMember = "TBL"
-        DataGridView1.DataSource = dt
 
         ' Grid columns are matched by index in designer order, and the table must hold all six
         ' named columns.
@@ -55,6 +54,8 @@ Public Class List_EmployeeActivity
         DataGridView1.Columns.Item(3).DataPropertyName = dt.Columns("EmpName").ColumnName
         DataGridView1.Columns.Item(4).DataPropertyName = dt.Columns("Uname").ColumnName
         DataGridView1.Columns.Item(5).DataPropertyName = dt.Columns("msg").ColumnName
+        ' Bound after the columns are named, so every runtime fills them on the first load.
+        DataGridView1.DataSource = dt
 
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
 

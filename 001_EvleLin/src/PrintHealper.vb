@@ -353,6 +353,7 @@ Public Module PrintHealper
                     attlist.Add(downloadedFile)
                     Dim attachlist As List(Of String) = attlist
                     Dim rr = EmailSender.SendEmailSmart("", "מצב הזמנה מברזלית", "מצב הזמנה מברזלית", attachlist)
+                    If Not rr.Success Then MetroSet_UI.Forms.MetroSetMessageBox.Show(frm, rr.Message, TrnsLN("שליחה בדואר אלקטרוני", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             End Select
         End If

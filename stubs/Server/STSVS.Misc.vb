@@ -84,9 +84,10 @@ Partial Public Class STSVS
     ''' <summary>The order (its row id as UOrderID) of the account as a PDF in site/DATA/TMP; answers the file name, "" when unknown.</summary>
     <WebMethod, SoapDocumentMethod(NsOrders & "PreparePDFtoPrint", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
     Public Function PreparePDFtoPrint(UserID As String, UOrderID As String, ReportFormat As String, EmployeeID As Integer, iaction As Integer, ordr As String) As String
-        Dim j = Db.Scalar("select Json from TBL_users_Orders where ID=@id and UserID=@u", "@id", ToLong(UOrderID), "@u", ToLong(UserID))
-        If j Is Nothing OrElse IsDBNull(j) Then Return ""
-        Dim o = JsonConvert.DeserializeObject(Of ws.Order)(CStr(j))
+        Dim dt = Db.Query("select OrderID, OrderJson from TBL_users_Orders where ID=@id and UserID=@u", "@id", ToLong(UOrderID), "@u", ToLong(UserID))
+        If dt.Rows.Count = 0 Then Return ""
+        Dim o = JsonConvert.DeserializeObject(Of ws.Order)(CStr(dt.Rows(0)("OrderJson")))
+        o.OrderID = CStr(dt.Rows(0)("OrderID"))
         Dim title = Db.Scalar("select Uname from ReportOutPut where FileName=@f", "@f", If(ReportFormat, ""))
         Dim lines As New List(Of String) From {
             "לקוח: " & o.CustID & " " & o.CustName, "אתר: " & o.Atar, "איש קשר: " & o.Kesher, "תאריך אספקה: " & o.OrderMEshloah, "",
