@@ -11,15 +11,16 @@ Public Class List_Shkila
     Sub LoadDt()
         cust = wsxi.W_WeightReportGet(UsrInfo.UserID, MetroSetTextBox3.Text, "", 0, "ASMID", "")
         Dim totalvat As String = Newtonsoft.Json.JsonConvert.SerializeObject(cust)
+        ' The table is a JSON round-trip of the array bound to the grid, so its rows carry the ID
+        ' that printing needs, looked up by ASMID. It is filled before the grid is bound, since
+        ' binding makes the first row current and CurrentCellChanged looks its ID up here.
+        dt = Newtonsoft.Json.JsonConvert.DeserializeObject(Of System.Data.DataTable)(totalvat)
         Me.DataGridView1.AutoGenerateColumns = False
         DataGridView1.RowHeadersVisible = False
         DataGridView1.DataMember = "TBL"
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DataGridView1.DataSource = cust
         CNT.Text = cust.Length
-        ' The table is a JSON round-trip of the array bound to the grid, so its rows carry the ID
-        ' that printing needs, looked up by ASMID.
-        dt = Newtonsoft.Json.JsonConvert.DeserializeObject(Of System.Data.DataTable)(totalvat)
     End Sub
 
   
