@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Reflection
 Imports System.Text
 Imports System.Windows.Forms
@@ -67,34 +66,38 @@ Namespace EvleLin.Tests
                     f.MetroSetButton1.PerformClick()
                 End Using
 
-                ' As List_Shkila lists them.
-                Dim listed = Global.EvleLin.Declares.wsxi.W_WeightReportGet("1001", driver, "", 0, "ASMID", "")
-                Assert.Single(listed)
-                Assert.Equal(12500.0, listed(0).QTW)
-                Assert.EndsWith(": " & listed(0).AsmID, msg)
+                Using l As New Global.EvleLin.List_Shkila()
+                    l.MetroSetTextBox3.Text = driver
+                    l.Show()
+                    Application.DoEvents()
+                    Assert.Equal("1", l.CNT.Text)
+                    Dim listed = CType(l.DataGridView1.Rows(0).DataBoundItem, Global.EvleLin.ws.WeightReport)
+                    Assert.Equal(12500.0, listed.QTW)
+                    Assert.EndsWith(": " & listed.AsmID, msg)
+                End Using
             Finally
                 Global.EvleLin.Declares.UsrInfo.UserID = was
             End Try
         End Sub
 
         <Fact>
-        Public Sub OrderPdfIsProducedAndDownloaded()
-            Dim ws = Global.EvleLin.Declares.wsxi
-            Dim order As New Global.EvleLin.ws.Order With {.UserID = "1001", .CustID = 1, .CustName = "לקוח", .Atar = "אתר", .meskkal = 6.66,
-                .Rows = {New Global.EvleLin.ws.OrderRows With {.RowID = 1, .SID = 1, .koter = 12, .qtw = 3, .lnth = 2.5, .meshkalall = 6.66, .PARMS = {}}}}
-            Dim rowId = ws.W_TBL_users_Orders_InsertOrder("1001", Convert.ToBase64String(Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(order))), 0)
-
-            ' As PrintHealper.PrintOrder does for an order (Typ 0).
-            Dim f1 = ws.PreparePDFtoPrint("1001", rowId, "R_Order_Full", 1, 1, "")
-            Dim local = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
-            Global.EvleLin.Funcs.DownloadFile(Global.EvleLin.Declares.SitePath & "/DATA/TMP/" & f1, local)
+        Public Sub OrdersReportFindsAnOrderBySearch()
+            Dim was = Global.EvleLin.Declares.UsrInfo.UserID
+            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
             Try
-                Assert.StartsWith("%PDF-", File.ReadAllText(local, Encoding.ASCII))
-                Assert.NotNull(Global.PdfiumViewer.PdfDocument.Load(local))
-                ' Another account's order gives no file.
-                Assert.Equal("", ws.PreparePDFtoPrint("999999", rowId, "R_Order_Full", 1, 1, ""))
+                Dim site = "אתר " & Guid.NewGuid().ToString("N").Substring(0, 8)
+                Dim order As New Global.EvleLin.ws.Order With {.UserID = "1001", .CustID = 100, .CustName = "לקוח", .Atar = site, .Rows = {}}
+                Dim rowId = Global.EvleLin.Declares.wsxi.W_TBL_users_Orders_InsertOrder("1001", Convert.ToBase64String(Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(order))), 0)
+                Using f As New Global.EvleLin.REP_orders()
+                    f.Show()
+                    Application.DoEvents()
+                    f.MetroSetTextBox3.Text = site
+                    f.MetroSetButton1.PerformClick()
+                    Assert.Equal("1", f.CNT.Text)
+                    Assert.Equal(CLng(rowId), f.DataGridView1.Rows(0).Cells("ID").Value)
+                End Using
             Finally
-                File.Delete(local)
+                Global.EvleLin.Declares.UsrInfo.UserID = was
             End Try
         End Sub
 

@@ -32,6 +32,7 @@ Partial Class REP_orders
         Me.MetroSetButton2 = New MetroSet_UI.Controls.MetroSetButton()
         Me.MetroSetLabel2 = New MetroSet_UI.Controls.MetroSetLabel()
         Me.CNT = New MetroSet_UI.Controls.MetroSetLabel()
+        Me.MetroSetButton3 = New MetroSet_UI.Controls.MetroSetButton()
         Me.MetroDefaultSetButton1 = New MetroSet_UI.Controls.MetroDefaultSetButton()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
@@ -68,6 +69,7 @@ Partial Class REP_orders
         Me.Panel2.Size = New System.Drawing.Size(100, 48)
         Me.Panel2.Controls.Add(Me.MetroSetLabel2)
         Me.Panel2.Controls.Add(Me.CNT)
+        Me.Panel2.Controls.Add(Me.MetroSetButton3)
         Me.Panel2.Controls.Add(Me.MetroDefaultSetButton1)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.TabIndex = 2
@@ -169,6 +171,19 @@ Partial Class REP_orders
         Me.CNT.ThemeAuthor = "Narwin"
         Me.CNT.ThemeName = "MetroLite"
         '
+        'MetroSetButton3
+        '
+        Me.MetroSetButton3.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+        Me.MetroSetButton3.Location = New System.Drawing.Point(150, 6)
+        Me.MetroSetButton3.Size = New System.Drawing.Size(150, 36)
+        Me.MetroSetButton3.Text = "הפק דוח להזמנה"
+        Me.MetroSetButton3.Name = "MetroSetButton3"
+        Me.MetroSetButton3.TabIndex = 10
+        Me.MetroSetButton3.Style = MetroSet_UI.Design.Style.Light
+        Me.MetroSetButton3.StyleManager = Nothing
+        Me.MetroSetButton3.ThemeAuthor = "Narwin"
+        Me.MetroSetButton3.ThemeName = "MetroLite"
+        '
         'MetroDefaultSetButton1
         '
         Me.MetroDefaultSetButton1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
@@ -176,7 +191,7 @@ Partial Class REP_orders
         Me.MetroDefaultSetButton1.Size = New System.Drawing.Size(130, 36)
         Me.MetroDefaultSetButton1.Text = "סגור"
         Me.MetroDefaultSetButton1.Name = "MetroDefaultSetButton1"
-        Me.MetroDefaultSetButton1.TabIndex = 10
+        Me.MetroDefaultSetButton1.TabIndex = 11
         Me.MetroDefaultSetButton1.Style = MetroSet_UI.Design.Style.Light
         Me.MetroDefaultSetButton1.StyleManager = Nothing
         Me.MetroDefaultSetButton1.ThemeAuthor = "Narwin"
@@ -215,5 +230,6 @@ Partial Class REP_orders
     Friend WithEvents MetroSetButton2 As MetroSet_UI.Controls.MetroSetButton
     Friend WithEvents MetroSetLabel2 As MetroSet_UI.Controls.MetroSetLabel
     Friend WithEvents CNT As MetroSet_UI.Controls.MetroSetLabel
+    Friend WithEvents MetroSetButton3 As MetroSet_UI.Controls.MetroSetButton
     Friend WithEvents MetroDefaultSetButton1 As MetroSet_UI.Controls.MetroDefaultSetButton
 End Class

@@ -1,5 +1,7 @@
 ''' <summary>
-''' Orders report: the user's orders, narrowed by a search text, with their count.
+''' Orders report: the user's orders, narrowed by a search text, with their count; for the chosen
+''' order a report template is picked and the server prepares its PDF (PrintHealper), to print,
+''' view, save or e-mail.
 ''' </summary>
 Public Class REP_orders
     Dim orders() As ws.OrderList = New ws.OrderList() {}
@@ -11,6 +13,7 @@ Public Class REP_orders
         MetroSetLabel2.Text = TrnsLN("מס' הזמנות", LN)
         MetroSetButton1.Text = TrnsLN("הצג", LN)
         MetroSetButton2.Text = TrnsLN("נקה", LN)
+        MetroSetButton3.Text = TrnsLN("הפק דוח להזמנה", LN)
         MetroDefaultSetButton1.Text = TrnsLN("סגור", LN)
     End Sub
 
@@ -39,6 +42,17 @@ Public Class REP_orders
     Private Sub MetroSetButton2_Click(sender As Object, e As EventArgs) Handles MetroSetButton2.Click
         MetroSetTextBox3.Text = ""
         LoadDt()
+    End Sub
+
+    Private Async Sub MetroSetButton3_Click(sender As Object, e As EventArgs) Handles MetroSetButton3.Click
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        Dim oid As String = CStr(orders(DataGridView1.CurrentRow.Index).ID)
+        Dim oo As New Order_ReportSelector
+        oo.ShowDialog()
+        If oo.DialogResult = DialogResult.OK Then
+            Await PrintHealper.PrintOrder(Me, oid, oo.FileName, CLng(oid), 1, 0, "", oid)
+        End If
+        oo.Dispose()
     End Sub
 
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
