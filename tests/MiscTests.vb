@@ -20,16 +20,6 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
-        <Fact>
-        Public Sub InfoPageShowsTheTextOfItsHtml()
-            Using f As New Global.EvleLin.View_HtmlFile()
-                f.txt = "<html><head><style>p {color:red}</style></head><body><h1>תנאי שימוש</h1><p>סעיף 1 &amp; 2</p></body></html>"
-                f.Show()
-                Application.DoEvents()
-                Assert.Equal("תנאי שימוש" & vbNewLine & "סעיף 1 & 2", f.TextView.Text)
-            End Using
-        End Sub
-
         ''' <summary>Answers the first dialog of that name to open, from inside its modal loop.</summary>
         Private Shared Sub WhenShown(formName As String, act As Action(Of Form))
             Dim t As New Timer With {.Interval = 50}
@@ -45,7 +35,45 @@ Namespace EvleLin.Tests
             t.Start()
         End Sub
 
-        ' The next two need the stand-in server (stubs/Server/start.sh) and its seeded account 1001.
+        ' The tests below need the stand-in server (stubs/Server/start.sh) and its seeded account 1001.
+
+        <Fact>
+        Public Sub InfoPageShowsTheTextOfTheSitesPage()
+            Using f As New Global.EvleLin.View_HtmlFile()
+                ' The terms page of the main menu (StartUP ToolStripMenuItem33).
+                f.URL = Global.EvleLin.Declares.SitePath & "/data/files/Hskemwin.htm"
+                f.Show()
+                Application.DoEvents()
+                Assert.StartsWith("תנאי שימוש" & vbNewLine, f.TextView.Text)
+                Assert.DoesNotContain("<", f.TextView.Text)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub CompanySettingsAreSavedAndKept()
+            Dim was = Global.EvleLin.Declares.UsrInfo.UserID
+            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+            Dim before = Global.EvleLin.Declares.wsxi.W_TBL_users_Company_Get("1001"), ci = Global.EvleLin.Declares.CompanyInfo
+            Try
+                Dim title = "חברה " & Guid.NewGuid().ToString("N").Substring(0, 8)
+                Using f As New Global.EvleLin.Config_main()
+                    f.Show()
+                    f.Title_company.Text = title
+                    f.SplitStrightBarzelCut.Switched = True
+                    WhenShown("MetroSetMessageBox", Sub(box) box.DialogResult = DialogResult.OK)
+                    f.MetroSetButton1.PerformClick()
+                End Using
+                Dim saved = Global.EvleLin.Declares.wsxi.W_TBL_users_Company_Get("1001")
+                Assert.Equal(title, saved.Title_company)
+                Assert.Equal(1, saved.SplitStrightBarzelCut)
+                Assert.Equal(before.InvoCompany, saved.InvoCompany)
+                Assert.Equal(title, Global.EvleLin.Declares.CompanyInfo.Title_company)
+            Finally
+                Global.EvleLin.Declares.wsxi.W_TBL_users_Company_Update("1001", before)
+                Global.EvleLin.Declares.CompanyInfo = ci
+                Global.EvleLin.Declares.UsrInfo.UserID = was
+            End Try
+        End Sub
 
         <Fact>
         Public Sub WeighingRecordSavedIsListed()
