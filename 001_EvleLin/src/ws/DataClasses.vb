@@ -388,6 +388,7 @@ Namespace ws
         Public Property tblGroup As Integer
         Public Property IMG As String
         Public Property IMG_Viw As String
+        Public Property MathMaticFunction1 As Integer
 
     End Class
 
