@@ -9,20 +9,16 @@ Public Class List_Customers_DG
     Dim Custs() As ws.Customer = {}
     Dim ser As String = Guid.NewGuid.ToString
 
-    Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
-        Me.Close()
-    End Sub
-
-    Private Sub List_Customers_DG_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    ''' <summary>The picker's title is set before the list loads as the form shows.</summary>
+    Protected Overrides Sub OnShown(e As EventArgs)
         If isToSelectCustomer Then MetroSetTile1.Text = TrnsLN("בחר לקוח / פרויקט", LN)
-        loaddata()
-        Tsrch.Focus()
+        MyBase.OnShown(e)
     End Sub
 
     ''' <summary>
     ''' The typed text finds a customer by its number or by a part of its name.
     ''' </summary>
-    Public Sub loaddata()
+    Public Overrides Sub loaddata()
         Custs = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, Tsrch.Text.Trim, "", "", 0, "", "", 0)
         FL.Clear()
         For Each c As ws.Customer In Custs
@@ -30,17 +26,6 @@ Public Class List_Customers_DG
             If c IsNot Nothing Then FL.Add(c, Not isToSelectCustomer)
         Next
         L1.Text = FL.Count
-    End Sub
-
-    Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
-        loaddata()
-    End Sub
-
-    Private Sub Tsrch_KeyDown(sender As Object, e As KeyEventArgs) Handles Tsrch.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            e.SuppressKeyPress = True
-            loaddata()
-        End If
     End Sub
 
     Private Sub FL_ItemClick(ByVal sender As Object, ByVal Index As Integer) Handles FL.ItemClick

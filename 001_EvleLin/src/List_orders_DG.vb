@@ -14,16 +14,7 @@ Public Class List_orders_DG
     Dim Orders() As ws.OrderList = {}
     Dim ser As String = Guid.NewGuid.ToString
 
-    Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
-        Me.Close()
-    End Sub
-
-    Private Sub List_orders_DG_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        loaddata()
-        Tsrch.Focus()
-    End Sub
-
-    Public Sub loaddata()
+    Public Overrides Sub loaddata()
         If Tcust = 0 Then
             Orders = wsxi.W_TBL_users_Orders_getn(CStr(UsrInfo.UserID), Tsrch.Text.Trim, "", "", 0, "", "")
         Else
@@ -34,17 +25,6 @@ Public Class List_orders_DG
             If o IsNot Nothing Then FL.Add(o, True)
         Next
         L1.Text = FL.Count
-    End Sub
-
-    Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
-        loaddata()
-    End Sub
-
-    Private Sub Tsrch_KeyDown(sender As Object, e As KeyEventArgs) Handles Tsrch.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            e.SuppressKeyPress = True
-            loaddata()
-        End If
     End Sub
 
     Private Sub FL_onMenuOptionSelected(sender As Object, e As EventArgs, item As String, rowToDelete As ws.OrderList, Opt As Integer, parm1 As String, parm2 As String, parm3 As String, order As ws.Order) Handles FL.onMenuOptionSelected

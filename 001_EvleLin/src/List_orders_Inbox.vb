@@ -8,33 +8,13 @@ Public Class List_orders_Inbox
     Dim Orders() As ws.OrderListInbox = {}
     Dim ser As String = Guid.NewGuid.ToString
 
-    Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
-        Me.Close()
-    End Sub
-
-    Private Sub List_orders_Inbox_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        loaddata()
-        Tsrch.Focus()
-    End Sub
-
-    Public Sub loaddata()
+    Public Overrides Sub loaddata()
         Orders = wsxi.W_TBL_users_Orders_get_inbox(CStr(UsrInfo.UserID), Tsrch.Text.Trim, "", "", 0, "", "")
         FL.Clear()
         For Each o As ws.OrderListInbox In Orders
             If o IsNot Nothing Then FL.Add(o, True)
         Next
         L1.Text = FL.Count
-    End Sub
-
-    Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
-        loaddata()
-    End Sub
-
-    Private Sub Tsrch_KeyDown(sender As Object, e As KeyEventArgs) Handles Tsrch.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            e.SuppressKeyPress = True
-            loaddata()
-        End If
     End Sub
 
     Private Sub FL_onMenuOptionSelected(sender As Object, e As EventArgs, item As String, rowToDelete As ws.OrderListInbox, Opt As Integer, parm1 As String, parm2 As String, parm3 As String, order As ws.Order) Handles FL.onMenuOptionSelected

@@ -8,10 +8,6 @@ Public Class List_orders_Sapaka
     Dim dt As New DataTable
     Dim ser As String = Guid.NewGuid.ToString
 
-    Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
-        Me.Close()
-    End Sub
-
     Private Sub List_orders_Sapaka_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only the designer columns show, bound by DataPropertyName; ID is read from dt.
         DataGridView1.AutoGenerateColumns = False
@@ -21,16 +17,11 @@ Public Class List_orders_Sapaka
         DataGridView1.Columns("meskkal").DefaultCellStyle.Format = "n2"
     End Sub
 
-    Private Sub List_orders_Sapaka_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        loaddata()
-        Tsrch.Focus()
-    End Sub
-
     ''' <summary>
     ''' The service answers JSON rows (ID, OrderID, CustName, Atar, OrderMEshloah, meskkal), or an
     ''' empty string when none waits.
     ''' </summary>
-    Public Sub loaddata()
+    Public Overrides Sub loaddata()
         Dim s As String = wsxi.W_TBL_users_Orders_get_aspaka(CStr(UsrInfo.UserID), Tsrch.Text.Trim, "", "", 0, "", "")
         If s <> "" Then
             dt = JsonConvert.DeserializeObject(Of DataTable)(s)
@@ -40,17 +31,6 @@ Public Class List_orders_Sapaka
         dt.TableName = "TBL"
         DataGridView1.DataSource = dt
         L1.Text = dt.Rows.Count
-    End Sub
-
-    Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
-        loaddata()
-    End Sub
-
-    Private Sub Tsrch_KeyDown(sender As Object, e As KeyEventArgs) Handles Tsrch.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            e.SuppressKeyPress = True
-            loaddata()
-        End If
     End Sub
 
     ''' <summary>
