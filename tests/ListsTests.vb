@@ -22,19 +22,6 @@ Namespace EvleLin.Tests
             Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 8)
         End Function
 
-        ''' <summary>Runs act on the form called name once it shows (inside the modal loop that shows it).</summary>
-        Private Shared Sub OnDialog(name As String, act As Action(Of Form))
-            Dim t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Name = name AndAlso x.Visible)
-                                   If f Is Nothing Then Return
-                                   t.Stop()
-                                   t.Dispose()
-                                   act(f)
-                               End Sub
-            t.Start()
-        End Sub
-
         Private Shared Function SaveCustomer(f As Add_customer, name As String) As Add_customer
             f.Show()
             f.MetroSetTextBox3.Text = name
@@ -78,10 +65,10 @@ Namespace EvleLin.Tests
 
             ' The card's edit button opens Add_customer in edit mode.
             Dim renamed = Unique("פרויקט")
-            OnDialog("Add_customer", Sub(d)
-                                         CType(d, Add_customer).MetroSetTextBox3.Text = renamed
-                                         CType(d, Add_customer).MetroSetButton1.PerformClick()
-                                     End Sub)
+            WhenShown("Add_customer", Sub(d)
+                                          CType(d, Add_customer).MetroSetTextBox3.Text = renamed
+                                          CType(d, Add_customer).MetroSetButton1.PerformClick()
+                                      End Sub)
             l.Show()
             card.Panel3.Visible = True
             card.Button1.PerformClick()
@@ -94,10 +81,10 @@ Namespace EvleLin.Tests
         <Fact>
         Public Sub CustomerWithoutANameIsRefused()
             Dim msg As String = Nothing
-            OnDialog("MetroSetMessageBox", Sub(b)
-                                               msg = b.Controls("MessageText").Text
-                                               b.Close()
-                                           End Sub)
+            WhenShown("MetroSetMessageBox", Sub(b)
+                                                msg = b.Controls("MessageText").Text
+                                                b.Close()
+                                            End Sub)
             Dim f = SaveCustomer(New Add_customer, "")
             Assert.Contains("לא הקלדת כל הפרטים הדרושים", msg)
             Assert.NotEqual(DialogResult.OK, f.DialogResult)
@@ -129,7 +116,7 @@ Namespace EvleLin.Tests
             Assert.Equal(2, l.FL.Count)
 
             For i = 1 To 2
-                OnDialog("MetroSetMessageBox", Sub(b) b.DialogResult = DialogResult.Yes)
+                WhenShown("MetroSetMessageBox", Sub(b) b.DialogResult = DialogResult.Yes)
                 Dim it = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0)
                 l.DeleteOrder(it.row, it.Name)
             Next
@@ -145,18 +132,18 @@ Namespace EvleLin.Tests
             Dim l = SavedOrderList(atar)
             Dim it = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0)
             Dim refusal As String = Nothing
-            OnDialog("Menu_select_cust", Sub(d)
-                                             Dim m = CType(d, Menu_select_cust)
-                                             OnDialog("MetroSetMessageBox", Sub(b)
-                                                                                refusal = b.Controls("MessageText").Text
-                                                                                b.Close()
-                                                                            End Sub)
-                                             m.KEY.Text = "999999"
-                                             m.MetroSetButton1.PerformClick()
-                                             OnDialog("MetroSetMessageBox", Sub(b) b.Close())
-                                             m.KEY.Text = "1002"
-                                             m.MetroSetButton1.PerformClick()
-                                         End Sub)
+            WhenShown("Menu_select_cust", Sub(d)
+                                              Dim m = CType(d, Menu_select_cust)
+                                              WhenShown("MetroSetMessageBox", Sub(b)
+                                                                                  refusal = b.Controls("MessageText").Text
+                                                                                  b.Close()
+                                                                              End Sub)
+                                              m.KEY.Text = "999999"
+                                              m.MetroSetButton1.PerformClick()
+                                              WhenShown("MetroSetMessageBox", Sub(b) b.Close())
+                                              m.KEY.Text = "1002"
+                                              m.MetroSetButton1.PerformClick()
+                                          End Sub)
             l.DoAction(it.row, 8, it.Name)
             Assert.Contains("מס' לקוח שבחרת אינו קיים", refusal)
 

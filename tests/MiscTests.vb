@@ -20,21 +20,6 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
-        ''' <summary>Answers the first dialog of that name to open, from inside its modal loop.</summary>
-        Private Shared Sub WhenShown(formName As String, act As Action(Of Form))
-            Dim t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.Name = formName AndAlso f.Visible Then
-                                           t.Stop()
-                                           act(f)
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-        End Sub
-
         ' The tests below need the stand-in server (stubs/Server/start.sh) and its seeded account 1001.
 
         <Fact>

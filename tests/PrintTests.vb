@@ -30,21 +30,6 @@ Namespace EvleLin.Tests
             Return CType(o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o), T)
         End Function
 
-        ''' <summary>Answers the first dialog of that name to open, from inside its modal loop.</summary>
-        Private Shared Sub WhenShown(formName As String, act As Action(Of Form))
-            Dim t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.Name = formName AndAlso f.Visible Then
-                                           t.Stop()
-                                           act(f)
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-        End Sub
-
         <Fact>
         Public Sub TagCardsOfASavedOrderArePairedTwoToARow()
             Global.EvleLin.Declares.CompanyInfo = New TBL_users_Company_info With {.DefaultIsToPrintKlonasCountCards = "1"}
