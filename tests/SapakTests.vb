@@ -1,0 +1,103 @@
+Imports System.Data
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Newtonsoft.Json
+Imports EvleLin
+
+Namespace EvleLin.Tests
+
+    ''' <summary>Suppliers with their price lists and the export-product catalogue; needs the stand-in server (stubs/Server/start.sh).</summary>
+    <Collection("WinForms")>
+    Public Class SapakTests
+
+        ''' <summary>What a login and the start-up shape load leave behind for these screens.</summary>
+        Public Sub New()
+            Declares.UsrInfo.UserID = "1001"
+            Declares.UsrInfo.IsAdmin = 1
+            Declares.TBL_TYP_Kotarim = JsonConvert.DeserializeObject(Of DataTable)(JsonConvert.SerializeObject(Declares.wsxi.TBL_TYP_Kotarim_get("TEST")))
+            Declares.TBL_Shapes_Groups = JsonConvert.DeserializeObject(Of DataTable)(JsonConvert.SerializeObject(Declares.wsxi.TBL_Shapes_Groups("1001", "")))
+        End Sub
+
+        Private Shared Function Field(Of T)(o As Object, name As String) As T
+            Return CType(o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o), T)
+        End Function
+
+        ''' <summary>Runs click while answering each message box that opens with answer; returns their captions.</summary>
+        Private Shared Function Answering(answer As DialogResult, click As Action) As List(Of String)
+            Dim seen As New List(Of String)
+            Using tm As New Timer With {.Interval = 100}
+                AddHandler tm.Tick, Sub()
+                                        For Each b In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name = "MetroSetMessageBox" OrElse x.GetType().Name = "MessageBoxForm").ToList()
+                                            seen.Add(b.Text)
+                                            b.DialogResult = answer
+                                        Next
+                                    End Sub
+                tm.Start()
+                click()
+            End Using
+            Return seen
+        End Function
+
+        <Fact>
+        Public Sub SupplierSavedWithPriceRowsComesBackListedAndOffered()
+            Dim name = "ספק " & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Using f As New Add_sapak
+                f.Show()
+                f.MetroSetTextBox3.Text = name
+                Field(Of DataTable)(f, "Kot1t").Rows(0)("V") = 3100
+                Field(Of DataTable)(f, "dtxb").Rows.Add("ישר", 1, 2900, 0, 0, 0, 0, 0)
+                f.MetroSetButton1.PerformClick()
+                Assert.True(f.IsDisposed)
+            End Using
+
+            Dim id As Long
+            Using l As New List_Sapak
+                l.Show()
+                Dim row = l.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(2).Value) = name)
+                id = CLng(Field(Of DataTable)(l, "dt").Select("sapaknum=" & row.Cells(0).Value)(0)("ID"))
+            End Using
+
+            Dim ser = Guid.NewGuid().ToString()
+            Dim card = Declares.wsxi.W_GetSapakCard(Func_Security.Enc(Declares.UsrInfo.UserID, ser), ser, id, 0)
+            Assert.Contains(card.KoterRows, Function(k) k.typ = 1 AndAlso k.val = 3100)
+            Using g As New Add_sapak With {.UID = id}
+                g.Show()
+                Assert.Equal(name, g.MetroSetTextBox3.Text)
+                Assert.Equal(3100.0, CDbl(Field(Of DataTable)(g, "Kot1t").Rows(0)("V")))
+                Assert.Equal(2900.0, CDbl(g.DataGridView1.Rows(0).Cells(2).Value))
+            End Using
+
+            Using m As New Add_newOrder_miheron
+                m.Show()
+                Assert.Contains(DirectCast(m.MetroSetComboBox2.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) CStr(r("Uname")) = name)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub SupplierWithoutANameIsRefused()
+            Dim before = Declares.wsxi.W_getsapakim(Func_Security.Enc(Declares.UsrInfo.UserID, "k"), "k")
+            Using f As New Add_sapak
+                f.Show()
+                Dim captions = Answering(DialogResult.OK, Sub() f.MetroSetButton1.PerformClick())
+                Assert.Equal({"השלם נתונים חסרים"}, captions)
+                Assert.False(f.IsDisposed)
+            End Using
+            Assert.Equal(before, Declares.wsxi.W_getsapakim(Func_Security.Enc(Declares.UsrInfo.UserID, "k"), "k"))
+        End Sub
+
+        <Fact>
+        Public Sub ProductCodeSavedIsListed()
+            Dim code = "P" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Using f As New Products_list
+                f.Show()
+                DirectCast(f.DG.DataSource, DataTable).Rows.Add(DBNull.Value, code, "רשת", 1, "27,29")
+                Answering(DialogResult.Yes, Sub() f.Button2.PerformClick())
+                Assert.Contains(DirectCast(f.DG.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) CStr(r("UserProID")) = code AndAlso CInt(r("ID")) > 0)
+            End Using
+            Dim saved = SQcommands.get_DS_TBL_users_ProDuct_exportTable_By_UserID("1001").Select("UserProID='" & code & "'")
+            Assert.Equal("27,29", CStr(saved.Single()("ProIds")))
+        End Sub
+
+    End Class
+
+End Namespace
