@@ -64,6 +64,7 @@ Namespace EvleLin.Tests
                 g.Show()
                 Assert.Equal(name, g.MetroSetTextBox3.Text)
                 Assert.Equal(3100.0, CDbl(Field(Of DataTable)(g, "Kot1t").Rows(0)("V")))
+                Assert.Equal("ישר", CStr(g.DataGridView1.Rows(0).Cells(1).Value))
                 Assert.Equal(2900.0, CDbl(g.DataGridView1.Rows(0).Cells(2).Value))
             End Using
 

@@ -12,7 +12,7 @@ Public Class UpdateProducts_for_order
         dt = OrderFuncs.OrderSikumbyClientProID(ord)
 
         Dim strex As String = ""
-        strex += "delete from TBL_users_Orders where ID=" & ord.RowID
+        strex += "delete from TBL_users_Orders_Rows_proItems where UOrderID=" & ord.RowID & ";"
 
         For Each r As DataRow In dt.Rows
             Dim orderdate = Format(Convert.ToDateTime(ord.OrderDate), "MM/d/yyyy")
@@ -22,7 +22,7 @@ Public Class UpdateProducts_for_order
                 sm = ord.Phat
                 val1 = (val / 100 * sm) + val
             End If
-            strex += "insert into TBL_users_Orders_Rows_proItems (UserID,EmpID,OrderID,UOrderID,Order_date,ProID,Val,Val_phat,phatper,meheronID,sm) Values ('" & ord.UserID & "','" & ord.EmployeeID & "','" & ord.OrderID & "','" & ord.RowID & "','" & orderdate & "','" & r.Item("ID") & "','" & val & "','" & val1 & "','" & sm & "','" & ord.mihironID & "','" & "0" & "')"
+            strex += "insert into TBL_users_Orders_Rows_proItems (UserID,EmpID,OrderID,UOrderID,Order_date,ProID,Val,Val_phat,phatper,meheronID,sm) Values ('" & ord.UserID & "','" & ord.EmployeeID & "','" & ord.OrderID & "','" & ord.RowID & "','" & orderdate & "','" & r.Item("ID") & "','" & val & "','" & val1 & "','" & sm & "','" & ord.mihironID & "','" & "0" & "');"
         Next
 
         strex += "update TBL_users_Orders set tmpprodb=1 where ID=" & ord.RowID
