@@ -47,7 +47,7 @@ CREATE TABLE TBL_users_Admin_Contact (
   ID bigserial PRIMARY KEY, UserID bigint NOT NULL, AdminName text, Admin_Email text, Admin_Tel text,
   dateUpdate timestamp NOT NULL DEFAULT now());
 
-CREATE TABLE TBL_users_Employees_Shapes_Favorite (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, EmpID bigint NOT NULL, TzoraID text NOT NULL);
+CREATE TABLE TBL_users_Employees_Shapes_Favorite (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, EmpID bigint NOT NULL, TzoraID bigint NOT NULL);
 CREATE TABLE TBL_users_seefTakziv (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, Uid text, Uname text);
 CREATE TABLE TBL_users_customers_GRP (GRPID bigserial PRIMARY KEY, UserID bigint NOT NULL, Uname text NOT NULL);
 CREATE TABLE TBL_users_DRW_CFG (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, DRWID int, KF int, KT int, AD int, LMT text);

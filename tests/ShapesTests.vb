@@ -1,0 +1,110 @@
+Imports System.Data
+Imports System.Windows.Forms
+Imports EvleLin
+
+Namespace EvleLin.Tests
+
+    ''' <summary>Shape jobs through the program's own forms; needs the stand-in server (stubs/Server/start.sh) as signed in to account 1001.</summary>
+    <Collection("WinForms")>
+    Public Class ShapesTests
+        Implements IDisposable
+
+        Private ReadOnly dataDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "shapes-" & Guid.NewGuid().ToString("N"))
+
+        ' The globals a login sets.
+        Public Sub New()
+            IO.Directory.CreateDirectory(dataDir)
+            Declares.LocalDataPath = dataDir
+            Declares.System_Serial = "TEST-WORKSTATION"
+            Declares.UsrInfo = New ws.W_LoginIfno With {.UserID = 1001, .EmployeeID = "1", .IsAdmin = 1}
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            IO.Directory.Delete(dataDir, True)
+        End Sub
+
+        ''' <summary>Runs the action, answering every dialog it opens with the given step.</summary>
+        Private Shared Sub Answering(dialogStep As Action(Of Form), action As Action)
+            Using t As New Timer With {.Interval = 200}
+                AddHandler t.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If f.Modal Then dialogStep(f)
+                                       Next
+                                   End Sub
+                t.Start()
+                action()
+            End Using
+        End Sub
+
+        Private Shared Sub Download()
+            Using frm As New UpdateShapesManually()
+                frm.Show()
+                Answering(Sub(f) f.DialogResult = DialogResult.OK, AddressOf frm.UpD)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub DownloadFillsTheLocalTablesAndSurvivesARestart()
+            Download()
+            Dim served = New ws.STSVS().TBL_Shapes_get("TEST-WORKSTATION").Length
+            Assert.Equal(served, Declares.TBL_Shapes.Rows.Count)
+
+            Declares.TBL_Shapes = New DataTable : Declares.TBL_LANG = New DataTable : Declares.TBL_Shape_Parameters = New DataTable
+            Call New UpdateShapesManually().UpdateTBLS()
+
+            Assert.Equal(served, Declares.TBL_Shapes.Rows.Count)
+            Assert.NotEmpty(Declares.TBL_Shape_Parameters.Select("SID=2 and IsToShow=1"))
+            Assert.Equal("Customer", Funcs.TrnsLN("לקוח", "en"))
+            Assert.Equal(New ws.STSVS().W_CheckForShapeVersion(),
+                         Func_Security.Dec(IO.File.ReadAllText(dataDir & "\ShapeVersion.sfx"), "TEST-WORKSTATION"))
+        End Sub
+
+        <Fact>
+        Public Sub AFavouriteAddedIsListed()
+            Download()
+            Try
+                Using fav As New List_shapesFavorite()
+                    fav.Show()
+                    ' The catalogue picker opens; shape 3 is chosen in it.
+                    Answering(Sub(f)
+                                  Dim pick = TryCast(f, List_shapesByGroups)
+                                  If pick Is Nothing Then Return
+                                  pick.SelectedDRW = 3
+                                  pick.DialogResult = DialogResult.OK
+                              End Sub, AddressOf fav.Button1.PerformClick)
+                End Using
+                Using fav As New List_shapesFavorite()
+                    fav.Show()
+                    Application.DoEvents()
+                    Assert.EndsWith(" - 1", fav.MetroSetTile2.Text)
+                End Using
+            Finally
+                SQcommands.set_EX_TBL_users_Employees_Shapes_Favorite81("3", "1001", "1")
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub ADiametersWeightChangeReachesTheRowCalculation()
+            Download()
+            Try
+                Using lst As New List_Kotarim()
+                    lst.Show()
+                    Application.DoEvents()
+                    Dim dt = CType(lst.DataGridView1.DataSource, DataTable)
+                    dt.Select("Koter=12")(0)("M") = 0.9
+                    lst.MetroSetButton1.PerformClick()
+                End Using
+                ' Read back from the files, as at the next start.
+                Call New UpdateShapesManually().UpdateTBLS()
+                Assert.Equal(0.9, Funcs.GetMeshkalfot1MLong(1, 12))
+                Assert.Equal(0.617, Funcs.GetMeshkalfot1MLong(1, 10))
+                Assert.Contains(New ws.STSVS().TBL_TYP_Kotarim_getUser("TEST-WORKSTATION", 1001), Function(k) k.Barzeltyp = 1 AndAlso k.Koter = 12 AndAlso k.Meshkal = 0.9)
+            Finally
+                Dim g = Guid.NewGuid().ToString()
+                Call New ws.STSVS().W_UpdateKoparimForCustomer(Func_Security.Enc("1001", g), g, "[]")
+            End Try
+        End Sub
+
+    End Class
+
+End Namespace
