@@ -105,6 +105,29 @@ Namespace EvleLin.Tests
             End Try
         End Sub
 
+        <Fact>
+        Public Sub AChargeFlagChangeIsSavedForTheAccount()
+            Download()
+            Try
+                Using lst As New List_kifufhetuch()
+                    lst.Show()
+                    Application.DoEvents()
+                    CType(lst.DataGridView1.DataSource, DataTable).Select("DRWID=2")(0)("K") = False
+                    lst.MetroSetButton1.PerformClick()
+                End Using
+                Assert.Equal(0, CInt(Declares.TBL_DRW_CFG.Select("DRWID=2")(0)("KF")))
+                Dim saved = SQcommands.get_DS_TBL_users_DRW_CFG69("1001")
+                Assert.Equal(1, saved.Rows.Count)
+                Assert.Equal(2, CInt(saved.Rows(0)("DRWID")))
+                ' Laid over the shared table at the next start.
+                Call New UpdateShapesManually().UpdateTBLS()
+                Assert.Equal(0, CInt(Declares.TBL_DRW_CFG.Select("DRWID=2")(0)("KF")))
+            Finally
+                SQcommands.ExecuteMultipleEXcommands(New List(Of GatewayClient.ExCommand) From {
+                    New GatewayClient.ExCommand("EX_TBL_users_DRW_CFG111", {GatewayClient.gtKV("UserID", "'1001'")})})
+            End Try
+        End Sub
+
     End Class
 
 End Namespace

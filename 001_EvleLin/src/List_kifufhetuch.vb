@@ -80,7 +80,7 @@ Public Class List_kifufhetuch
         dt.Columns.Remove("H")
         dt.Columns.Remove("Y")
         TBL_DRW_CFG = dt.Copy()
-        Dim dtx As DataTable = TBL_users_DRW_CFG.Clone
+        Dim dtx As DataTable = TBL_DRW_CFG.Clone
 
         For Each r As DataRow In TBL_DRW_CFG.Rows
             ' Every DRWID must also exist in TBL_DRW_CFG_Original, otherwise (0) throws.
@@ -90,8 +90,9 @@ Public Class List_kifufhetuch
             If Not GetInum(r("KF"), False) = GetInum(rr("KF"), False) Or
                     Not GetInum(r("KT"), False) = GetInum(rr("KT"), False) Or
                     Not GetInum(r("AD"), False) = GetInum(rr("AD"), False) Then
-                ' ItemArray copies values by position, so TBL_users_DRW_CFG must share
-                ' TBL_DRW_CFG's column order. K, H and Y were removed for this reason.
+                ' ItemArray copies values by position, so the user rows take TBL_DRW_CFG's
+                ' columns (dtx is its clone, also when no user rows were stored yet). K, H and Y
+                ' were removed for this reason.
                 dtx.Rows.Add(r.ItemArray)
             End If
         Next
