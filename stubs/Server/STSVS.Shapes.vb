@@ -12,7 +12,7 @@ Partial Public Class STSVS
     ''' </summary>
     <WebMethod, SoapDocumentMethod(NsGalv & "W_TBL_users_Shape_usage", RequestNamespace:=NsGalv, ResponseNamespace:=NsGalv)>
     Public Function W_TBL_users_Shape_usage(xUserID As String, gser As String, frDate As String, toDate As String) As ws.TBL_users_Shapes_byUsage()
-        If Db.Scalar("select to_regclass('tbl_users_orders_rows')") Is DBNull.Value Then Return New ws.TBL_users_Shapes_byUsage() {}
+        If Db.Scalar("select to_regclass('tbl_users_orders_rows')::text") Is DBNull.Value Then Return New ws.TBL_users_Shapes_byUsage() {}
         Dim fr As Date, tt As Date
         Return Db.Rows(Of ws.TBL_users_Shapes_byUsage)(Db.Query(
             "select r.SID, count(r.ID) as cntID, sum(r.qtw) as qtwSUM, sum(r.lnthall) as lnthallSUM, sum(r.meshkalall) as meshkalallSUM," &
