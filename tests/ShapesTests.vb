@@ -128,6 +128,28 @@ Namespace EvleLin.Tests
             End Try
         End Sub
 
+        ''' <summary>Order rows of the shape counted in the usage list (0 when the list has no such shape).</summary>
+        Private Shared Function UsageRows(sid As Integer) As Integer
+            Using lst As New List_shapes_Usage()
+                lst.Show()
+                Application.DoEvents()
+                Return lst.FL.flpListBox.Controls.Cast(Of Ctl_ListView_List_ShapeList_byUsage_Item)().
+                    Where(Function(i) i.row.SID = sid).Select(Function(i) i.row.cntID).FirstOrDefault()
+            End Using
+        End Function
+
+        <Fact>
+        Public Sub UsageCountsFollowSavedOrders()
+            Download()
+            Dim before = UsageRows(4)
+            ' Saved as the order editor saves (Add_newOrder_DGV): Base64 of the order's JSON.
+            Dim ord As New ws.Order With {.Rows = {New ws.OrderRows With {.RowID = 1, .SID = 4, .qtw = 2, .PARMS = {}},
+                                                   New ws.OrderRows With {.RowID = 2, .SID = 4, .qtw = 5, .PARMS = {}}}}
+            Declares.wsxi.W_TBL_users_Orders_InsertOrder("1001", Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(ord))), 0)
+
+            Assert.Equal(before + 2, UsageRows(4))
+        End Sub
+
     End Class
 
 End Namespace
