@@ -124,8 +124,9 @@ Public Class UpdateShapesManually
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
 
         UpD()
-        ' Dispose is reached only if UpD returns normally.
-        Me.Dispose()
+        ' Close is reached only if UpD returns normally. It ends the dialog so its owner is
+        ' enabled again (Mono leaves the owner disabled when a modal form is disposed here).
+        Me.Close()
 
     End Sub
     Sub UpdateTBLS()
