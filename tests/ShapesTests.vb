@@ -150,6 +150,27 @@ Namespace EvleLin.Tests
             Assert.Equal(before + 2, UsageRows(4))
         End Sub
 
+        <Fact>
+        Public Sub UpdatingFromTheMenuLeavesTheMainWindowUsable()
+            Using main As New Form()
+                main.Show()
+                Using frm As New UpdateShapesManually()
+                    ' "Update now" once, then the message that the update is done.
+                    Dim clicked = False
+                    Answering(Sub(f)
+                                  If f IsNot frm Then
+                                      f.DialogResult = DialogResult.OK
+                                  ElseIf Not clicked Then
+                                      clicked = True
+                                      frm.BeginInvoke(New Action(AddressOf frm.MetroSetButton1.PerformClick))
+                                  End If
+                              End Sub, Sub() frm.ShowDialog(main))
+                End Using
+                Assert.True(main.Enabled)
+                Assert.True(IO.File.Exists(dataDir & "\ShapeVersion.sfx"))
+            End Using
+        End Sub
+
     End Class
 
 End Namespace
