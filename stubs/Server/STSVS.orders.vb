@@ -8,15 +8,18 @@ Partial Public Class STSVS
 
     ''' <summary>
     ''' The account's customers: Srch matches the customer number exactly (listed first) or a part of the name;
-    ''' RowID picks one row; top &lt;= 0 means no limit.
+    ''' RowID picks one row; top &lt;= 0 means no limit. Each comes with its orders' count, last date, sum and tons (the list's cards).
     ''' </summary>
     <WebMethod, SoapDocumentMethod(NsOrders & "W_TBL_users_customers_get", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
     Public Function W_TBL_users_customers_get(UserID As String, Guser As String, Srch As String, filter As String, RowID As String, top As Integer,
                                               orderby As String, EmployeeIDSQLString As String, includeNonSelectedRows As Integer) As ws.Customer()
         Dim s = If(Srch, "").Trim()
         Return Db.Rows(Of ws.Customer)(Db.Query(
-            "select * from TBL_users_customers where UserID=@u and (@s='' or CustID::text=@s or CustName ilike '%' || @s || '%')" &
-            " and (@r='' or ID::text=@r) order by (CustID::text=@s) desc, CustID" & If(top > 0, " limit " & top, ""),
+            "select c.*, coalesce(o.cnt, 0) as CountOrders, o.last as LastOrder, coalesce(o.sm, 0) as SumShekels, coalesce(o.kg, 0) / 1000 as SumTons" &
+            " from TBL_users_customers c left join (select UserID, CustID, count(*) as cnt, max(dateadd) as last, sum(SumAll) as sm, sum(meskkal) as kg" &
+            " from TBL_users_Orders group by UserID, CustID) o on o.UserID = c.UserID and o.CustID = c.CustID" &
+            " where c.UserID=@u and (@s='' or c.CustID::text=@s or c.CustName ilike '%' || @s || '%')" &
+            " and (@r='' or c.ID::text=@r) order by (c.CustID::text=@s) desc, c.CustID" & If(top > 0, " limit " & top, ""),
             "@u", ToLong(Dec(UserID, Guser)), "@s", s, "@r", If(RowID, "").Trim()))
     End Function
 
