@@ -7,8 +7,9 @@ Imports Newtonsoft.Json.Linq
 Partial Public Class STSVS
 
     ''' <summary>
-    ''' Per shape: how many order rows use it and the sums of their quantities, lengths, weights and charges,
-    ''' from the account's stored order rows (none while no order-rows table exists). Empty dates mean no limit.
+    ''' Per catalogue shape: how many order rows use it and the sums of their quantities, lengths, weights and charges,
+    ''' from the account's stored order rows (none while no order-rows table exists); rows of cages and elements, which
+    ''' have no catalogue picture, are left out. Empty dates mean no limit.
     ''' </summary>
     <WebMethod, SoapDocumentMethod(NsGalv & "W_TBL_users_Shape_usage", RequestNamespace:=NsGalv, ResponseNamespace:=NsGalv)>
     Public Function W_TBL_users_Shape_usage(xUserID As String, gser As String, frDate As String, toDate As String) As ws.TBL_users_Shapes_byUsage()
@@ -17,7 +18,7 @@ Partial Public Class STSVS
         Return Db.Rows(Of ws.TBL_users_Shapes_byUsage)(Db.Query(
             "select r.SID, count(r.ID) as cntID, sum(r.qtw) as qtwSUM, sum(r.lnthall) as lnthallSUM, sum(r.meshkalall) as meshkalallSUM," &
             " sum(r.Sumkefuf) as SumkefufSUM, sum(r.SumHetoch) as SumHetochSUM, sum(r.SumYehedot) as SumYehedotSUM" &
-            " from TBL_users_Orders_Rows r join TBL_users_Orders o on o.ID = r.OrderUID" &
+            " from TBL_users_Orders_Rows r join TBL_users_Orders o on o.ID = r.OrderUID join Shapes s on s.NID = r.SID" &
             " where o.UserID=@u and (@fr::timestamp is null or o.dateadd >= @fr::timestamp) and (@to::timestamp is null or o.dateadd < @to::timestamp)" &
             " group by r.SID order by count(r.ID) desc, r.SID",
             "@u", ToLong(Dec(xUserID, gser)),
