@@ -248,28 +248,25 @@ Partial Public Class Add_newOrder_DGV
     ''' list's price for the diameter, else the order's default.
     ''' </summary>
     Public Function getmihirforkifuf(koter As Double, SID As Long) As Double
-        Dim drs As DataRow = MihironSID(SID)
-        If drs IsNot Nothing Then
-            If GetInum(drs("valkefuf"), False) <> 0 Then Return GetInum(drs("valkefuf"), False)
-            If GetInum(drs("percentKefuf"), False) <> 0 Then Return getmihirformishkal(koter, SID, 0) / 100 * GetInum(drs("percentKefuf"), False)
-        End If
-        Dim drk As DataRow = MihironKoter(koter, 2)
-        If drk IsNot Nothing Then Return GetInum(drk("val"), False)
-        Return DefaultmihirFor1TONKifuf
+        Return MihirForWork(koter, SID, "valkefuf", "percentKefuf", 2, DefaultmihirFor1TONKifuf)
     End Function
 
     ''' <summary>
     ''' Cutting price per ton, by the same rule as bending.
     ''' </summary>
     Public Function getmihirforhituch(koter As Double, SID As Long) As Double
+        Return MihirForWork(koter, SID, "valhetuch", "percentHituch", 3, DefaultmihirFor1TONHituch)
+    End Function
+
+    Private Function MihirForWork(koter As Double, SID As Long, valCol As String, percentCol As String, typ As Integer, deflt As Double) As Double
         Dim drs As DataRow = MihironSID(SID)
         If drs IsNot Nothing Then
-            If GetInum(drs("valhetuch"), False) <> 0 Then Return GetInum(drs("valhetuch"), False)
-            If GetInum(drs("percentHituch"), False) <> 0 Then Return getmihirformishkal(koter, SID, 0) / 100 * GetInum(drs("percentHituch"), False)
+            If GetInum(drs(valCol), False) <> 0 Then Return GetInum(drs(valCol), False)
+            If GetInum(drs(percentCol), False) <> 0 Then Return getmihirformishkal(koter, SID, 0) / 100 * GetInum(drs(percentCol), False)
         End If
-        Dim drk As DataRow = MihironKoter(koter, 3)
+        Dim drk As DataRow = MihironKoter(koter, typ)
         If drk IsNot Nothing Then Return GetInum(drk("val"), False)
-        Return DefaultmihirFor1TONHituch
+        Return deflt
     End Function
 
     ''' <summary>
