@@ -154,25 +154,11 @@ Namespace Global.MetroSet_UI.Controls
         End Sub
     End Class
 
-    ''' <summary>
-    ''' A number held between Minimum and Maximum, with − and + buttons; a click on them changes Value before
-    ''' MouseClick is raised.
-    ''' </summary>
-    Public Class MetroSetNumeric
+    ''' <summary>Base of the numeric box and the progress bar: a Value held between Minimum and Maximum.</summary>
+    Public MustInherit Class MetroSetRangeControl
         Inherits MetroSetDrawnControl
 
-        Private _value, _minimum As Integer, _maximum As Integer = 100
-
-        Public Property BackgroundColor As Color = Color.Empty
-        Public Property BorderColor As Color = Color.FromArgb(150, 150, 150)
-        Public Property SymbolsColor As Color = Color.FromArgb(128, 128, 128)
-        Public Property DisabledBackColor As Color = Color.FromArgb(204, 204, 204)
-        Public Property DisabledBorderColor As Color = Color.FromArgb(155, 155, 155)
-        Public Property DisabledForeColor As Color = Color.FromArgb(136, 136, 136)
-
-        Public Sub New()
-            Size = New Size(100, 26)
-        End Sub
+        Protected _value, _minimum As Integer, _maximum As Integer = 100
 
         Public Property Minimum As Integer
             Get
@@ -200,6 +186,25 @@ Namespace Global.MetroSet_UI.Controls
                 _value = Math.Max(_minimum, Math.Min(_maximum, value)) : Invalidate()
             End Set
         End Property
+    End Class
+
+    ''' <summary>
+    ''' A number held between Minimum and Maximum, with − and + buttons; a click on them changes Value before
+    ''' MouseClick is raised.
+    ''' </summary>
+    Public Class MetroSetNumeric
+        Inherits MetroSetRangeControl
+
+        Public Property BackgroundColor As Color = Color.Empty
+        Public Property BorderColor As Color = Color.FromArgb(150, 150, 150)
+        Public Property SymbolsColor As Color = Color.FromArgb(128, 128, 128)
+        Public Property DisabledBackColor As Color = Color.FromArgb(204, 204, 204)
+        Public Property DisabledBorderColor As Color = Color.FromArgb(155, 155, 155)
+        Public Property DisabledForeColor As Color = Color.FromArgb(136, 136, 136)
+
+        Public Sub New()
+            Size = New Size(100, 26)
+        End Sub
 
         Private ReadOnly Property ButtonWidth As Integer
             Get
@@ -421,9 +426,7 @@ Namespace Global.MetroSet_UI.Controls
 
     ''' <summary>A bar filled in ProgressColor to Value between Minimum and Maximum (values past either end are held at it).</summary>
     Public Class MetroSetProgressBar
-        Inherits MetroSetDrawnControl
-
-        Private _value, _minimum As Integer, _maximum As Integer = 100
+        Inherits MetroSetRangeControl
 
         Public Property Orientation As Enums.ProgressOrientation = Enums.ProgressOrientation.Horizontal
         Public Property ProgressColor As Color = Color.FromArgb(65, 177, 225)
@@ -436,34 +439,6 @@ Namespace Global.MetroSet_UI.Controls
         Public Sub New()
             Size = New Size(300, 20)
         End Sub
-
-        Public Property Minimum As Integer
-            Get
-                Return _minimum
-            End Get
-            Set(value As Integer)
-                _minimum = value : Me.Value = _value
-            End Set
-        End Property
-
-        Public Property Maximum As Integer
-            Get
-                Return _maximum
-            End Get
-            Set(value As Integer)
-                _maximum = value : Me.Value = _value
-            End Set
-        End Property
-
-        Public Property Value As Integer
-            Get
-                Return _value
-            End Get
-            Set(value As Integer)
-                _value = Math.Max(_minimum, Math.Min(_maximum, value))
-                Invalidate()
-            End Set
-        End Property
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             Dim span = Math.Max(1, _maximum - _minimum)
