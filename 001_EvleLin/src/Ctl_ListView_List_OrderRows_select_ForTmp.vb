@@ -3,6 +3,7 @@
 ''' raises ItemClick, so the form can count the checked rows.
 ''' </summary>
 Public Class Ctl_ListView_List_OrderRows_select_ForTmp
+    Inherits Ctl_ListView_ListBase
 
     Public Event ItemClick(ByVal sender As Object, ByVal Index As Integer)
 
@@ -34,27 +35,7 @@ Public Class Ctl_ListView_List_OrderRows_select_ForTmp
         Loop
     End Sub
 
-    Private Sub SetupAnchors()
-        If flpListBox.Controls.Count > 0 Then
-            For i As Integer = 0 To flpListBox.Controls.Count - 1
-                Dim c As Control = flpListBox.Controls(i)
-                If i = 0 Then
-                    c.Anchor = AnchorStyles.Top Or AnchorStyles.Left
-                    c.Width = flpListBox.Width - SystemInformation.VerticalScrollBarWidth
-                Else
-                    c.Anchor = AnchorStyles.Left Or AnchorStyles.Right
-                End If
-            Next
-        End If
-    End Sub
-
-    Private Sub flpListBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles flpListBox.Resize
-        If flpListBox.Controls.Count = 0 Then Exit Sub
-        flpListBox.Controls(0).Width = flpListBox.Width - SystemInformation.VerticalScrollBarWidth
-    End Sub
-
     Private Sub ItemClicked(ByVal sender As Object, ByVal e As System.EventArgs)
         RaiseEvent ItemClick(Me, flpListBox.Controls.IndexOfKey(sender.name))
     End Sub
-
 End Class

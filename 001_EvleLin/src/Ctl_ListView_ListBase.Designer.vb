@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Ctl_ListView_List_Invoice
+Partial Class Ctl_ListView_ListBase
     Inherits System.Windows.Forms.UserControl
 
     'UserControl overrides dispose to clean up the component list.
@@ -38,12 +38,12 @@ Partial Class Ctl_ListView_List_Invoice
         Me.flpListBox.TabIndex = 1
         Me.flpListBox.WrapContents = False
         '
-        'Ctl_ListView_List_Invoice
+        'Ctl_ListView_ListBase
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.flpListBox)
-        Me.Name = "Ctl_ListView_List_Invoice"
+        Me.Name = "Ctl_ListView_ListBase"
         Me.ResumeLayout(False)
 
     End Sub
