@@ -99,9 +99,9 @@ Partial Class Lang_Selector
         'MetroSetButton1
         '
         Me.MetroSetButton1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
-        Me.MetroSetButton1.Location = New System.Drawing.Point(148, 192)
+        Me.MetroSetButton1.Location = New System.Drawing.Point(110, 192)
         Me.MetroSetButton1.Name = "MetroSetButton1"
-        Me.MetroSetButton1.Size = New System.Drawing.Size(104, 40)
+        Me.MetroSetButton1.Size = New System.Drawing.Size(180, 40)
         Me.MetroSetButton1.Style = MetroSet_UI.Design.Style.Light
         Me.MetroSetButton1.StyleManager = Nothing
         Me.MetroSetButton1.Text = "אישור / موافق / OK"
