@@ -108,9 +108,15 @@ Public Class Login
 
         permissionChecker.checkwritepremission()
 
-        If File.Exists(LocalDataPath & "\TBL_LANG.sfx") Then
-            TBL_LANG = GetTableFromJsonFile("TBL_LANG")
-        End If
+        ' A file written under another machine id doesn't decrypt; the texts then stay Hebrew until
+        ' the shape database is downloaded again.
+        Try
+            If File.Exists(LocalDataPath & "\TBL_LANG.sfx") Then
+                TBL_LANG = GetTableFromJsonFile("TBL_LANG")
+            End If
+        Catch ex As Exception
+            LOG_Err("Login", "TBL_LANG", ex.Message, "")
+        End Try
     End Sub
 
     ''' <summary>
