@@ -62,11 +62,29 @@ Public Class AppContext
         End If
     End Sub
 
+    ''' <summary>
+    ''' Under Mono, Application.Exit asked for inside a modal window (the password change, the
+    ''' language change) closes the main form without FormClosed and ends only that window's loop.
+    ''' Once the loop is back here, the program ends unless a window is still open.
+    ''' </summary>
+    Private Sub OnMainDisposed(sender As Object, e As EventArgs)
+        Dim again As New Timer With {.Interval = 1}
+        AddHandler again.Tick, Sub()
+                                   again.Dispose()
+                                   If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible) Then Return
+                                   ' Mono sends the quit to the main form's window, which is gone.
+                                   MainForm = Nothing
+                                   Application.ExitThread()
+                               End Sub
+        again.Start()
+    End Sub
+
     Private Sub ShowMain()
         _main = New StartUP()
         ' Closing the main form ends the message loop.
         MainForm = _main
         AddHandler _main.FormClosed, Sub() ExitThread()
+        AddHandler _main.Disposed, AddressOf OnMainDisposed
         _main.Show()
     End Sub
 End Class
