@@ -37,6 +37,9 @@ Namespace ws
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.example/")>  _
     Partial Public Class BK
 
+        Public Property Customers As Customer()
+        Public Property Orders As Order()
+
     End Class
 
     '''<remarks>W_TBL_users_customers_get, W_TBL_users_ImportCustomers</remarks>
