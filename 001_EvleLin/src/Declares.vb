@@ -24,7 +24,10 @@ Public Module Declares
     Public System_Serial As String = ""
 
     Public ServerTypex As String = ""
-    Public IWebSite As String = ""
+    ''' <summary>
+    ''' The web site Help → website opens (the site of SitePath).
+    ''' </summary>
+    Public IWebSite As String = My.Settings.SitePath
 
     ''' <summary>
     ''' The last SQL error of SQLConnect, command and message.
