@@ -86,5 +86,21 @@ Namespace EvleLin.Tests
                 File.Delete(msi)
             End Try
         End Sub
+        <Fact>
+        Public Sub ManualUpdateOfACopyNotNetworkDeployedSaysToUpdateFromDisk()
+            Dim caption As String = Nothing
+            Dim t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible)
+                                   If box Is Nothing Then Return
+                                   t.Stop()
+                                   caption = box.Text
+                                   box.Close()
+                               End Sub
+            t.Start()
+            Dim main = Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(StartUP))
+            GetType(StartUP).GetMethod("ToolStripMenuItem37_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {Nothing, EventArgs.Empty})
+            Assert.Equal("שרת התקנה ועדכונים", caption)
+        End Sub
     End Class
 End Namespace

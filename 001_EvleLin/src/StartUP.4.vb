@@ -31,37 +31,7 @@ Partial Public Class StartUP
             ' When the app isn't ClickOnce-deployed, no deployment calls are made and only the
             ' message is shown.
             If My.Application.IsNetworkDeployed Then
-                If My.Application.Deployment.CheckForDetailedUpdate().UpdateAvailable Then
-
-                    Dim newVersion As String = String.Empty
-                    newVersion = My.Application.Deployment.CheckForDetailedUpdate().AvailableVersion.ToString
-                    Dim msg As String
-                    msg = TrnsLN("קיים עידכון חדש למערכת", LN) & vbCrLf
-                    msg = msg & TrnsLN("גרסה נוכחית", LN) & ": " & My.Application.Deployment.CurrentVersion.ToString & vbCrLf
-                    msg = msg & TrnsLN("גרסת עדכון", LN) & ": " & newVersion & vbCrLf
-                    msg = msg & TrnsLN("האם להוריד ולהתקין עדכון?", LN)
-                    Dim ask = MsgBox(msg, vbRtlReading + vbYesNo + vbCritical + vbQuestion + vbMsgBoxRight, TrnsLN("שרת התקנה ועדכונים", LN))
-                    Select Case ask
-                        Case vbYes
-                            ' UpdateSizeBytes / 1024 gives kilobytes, for example 5,242,880 bytes
-                            ' shows as 5120.
-                            msg = TrnsLN("שים לב!! המערכת תוריד עדכון חדש שגודלו", LN) & " (" & formatCurr((My.Application.Deployment.CheckForDetailedUpdate.UpdateSizeBytes / 1024), 2, True, 4) & ")" & " " & TrnsLN("ותתקין את העדכון ברקע, תוך כדי עבודה", LN) & vbCrLf
-                            msg = msg & TrnsLN("באפשרותך להמשיך עבודה בינתיים", LN)
-                            MsgBox(msg, vbRtlReading + vbCritical + vbQuestion + vbMsgBoxRight, TrnsLN("שרת התקנה ועדכונים", LN))
-                            ' Update returns True once the new version is installed. Restart then
-                            ' starts a fresh instance so that version is loaded.
-                            If My.Application.Deployment.Update() Then
-                                msg = TrnsLN("הותקנה עידכון חדש למערכת", LN) & vbCrLf
-                                msg = msg & TrnsLN("התוכנה תבצע אתחול כעת", LN)
-                                MsgBox(msg, vbRtlReading + vbCritical + vbQuestion + vbMsgBoxRight, TrnsLN("שרת התקנה ועדכונים", LN))
-                                Application.Restart()
-                            End If
-                    End Select
-
-                Else
-                    Dim msg = TrnsLN("המערכת שברשותך הנה העדכנית ביותר, אין לך צורך בעדכונים", LN)
-                    MsgBox(msg, vbRtlReading + vbCritical + vbQuestion + vbMsgBoxRight, TrnsLN("שרת התקנה ועדכונים", LN))
-                End If
+                UpdateFromDeploymentServer()
             Else
                 Dim msg = TrnsLN("גרסת התוכנה שברשותך הותקנה מדיסק", LN) & vbCrLf
                 msg = msg & TrnsLN("יש לעדכן תוכנה ע''י דיסק בלבד", LN) & vbCrLf
@@ -70,6 +40,44 @@ Partial Public Class StartUP
             End If
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The ClickOnce update of a network-deployed copy. It stands apart from the menu handler, so
+    ''' the handler runs (and shows its message) where the ClickOnce types are missing, as on Mono.
+    ''' </summary>
+    Private Sub UpdateFromDeploymentServer()
+        If My.Application.Deployment.CheckForDetailedUpdate().UpdateAvailable Then
+
+            Dim newVersion As String = String.Empty
+            newVersion = My.Application.Deployment.CheckForDetailedUpdate().AvailableVersion.ToString
+            Dim msg As String
+            msg = TrnsLN("קיים עידכון חדש למערכת", LN) & vbCrLf
+            msg = msg & TrnsLN("גרסה נוכחית", LN) & ": " & My.Application.Deployment.CurrentVersion.ToString & vbCrLf
+            msg = msg & TrnsLN("גרסת עדכון", LN) & ": " & newVersion & vbCrLf
+            msg = msg & TrnsLN("האם להוריד ולהתקין עדכון?", LN)
+            Dim ask = MsgBox(msg, vbRtlReading + vbYesNo + vbCritical + vbQuestion + vbMsgBoxRight, TrnsLN("שרת התקנה ועדכונים", LN))
+            Select Case ask
+                Case vbYes
+                    ' UpdateSizeBytes / 1024 gives kilobytes, for example 5,242,880 bytes
+                    ' shows as 5120.
+                    msg = TrnsLN("שים לב!! המערכת תוריד עדכון חדש שגודלו", LN) & " (" & formatCurr((My.Application.Deployment.CheckForDetailedUpdate.UpdateSizeBytes / 1024), 2, True, 4) & ")" & " " & TrnsLN("ותתקין את העדכון ברקע, תוך כדי עבודה", LN) & vbCrLf
+                    msg = msg & TrnsLN("באפשרותך להמשיך עבודה בינתיים", LN)
+                    MsgBox(msg, vbRtlReading + vbCritical + vbQuestion + vbMsgBoxRight, TrnsLN("שרת התקנה ועדכונים", LN))
+                    ' Update returns True once the new version is installed. Restart then
+                    ' starts a fresh instance so that version is loaded.
+                    If My.Application.Deployment.Update() Then
+                        msg = TrnsLN("הותקנה עידכון חדש למערכת", LN) & vbCrLf
+                        msg = msg & TrnsLN("התוכנה תבצע אתחול כעת", LN)
+                        MsgBox(msg, vbRtlReading + vbCritical + vbQuestion + vbMsgBoxRight, TrnsLN("שרת התקנה ועדכונים", LN))
+                        Application.Restart()
+                    End If
+            End Select
+
+        Else
+            Dim msg = TrnsLN("המערכת שברשותך הנה העדכנית ביותר, אין לך צורך בעדכונים", LN)
+            MsgBox(msg, vbRtlReading + vbCritical + vbQuestion + vbMsgBoxRight, TrnsLN("שרת התקנה ועדכונים", LN))
+        End If
     End Sub
     Private Sub ToolStripMenuItem14_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem14.Click
         tmp()
