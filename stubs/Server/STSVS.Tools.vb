@@ -1,5 +1,6 @@
 ' Part of the stand-in server (see Program.vb): the Tools menu's operations - the account's backup (DoBackUP) and
-' the import of customers and orders read from the old program's database (Import_From_old_Miledex).
+' the import of customers and orders read from the old program's database (Import_From_old_Miledex), and the list of
+' the account's mobile coupons and their devices (Android_Devices_List; table in schema.tools.sql).
 ' Customers and orders are the tables of STSVS.orders.vb.
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
@@ -54,5 +55,12 @@ Partial Public Class STSVS
             Console.WriteLine("W_TBL_users_Orders_ImportOrder: " & ex.Message)
             Return ""
         End Try
+    End Function
+
+    ''' <summary>The account's mobile coupons, newest first: stat 0 or 1 those of that status, -1 all.</summary>
+    <WebMethod, SoapDocumentMethod(NsRebar & "W_AndroidKopounList", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
+    Public Function W_AndroidKopounList(UserID As String, Guser As String, stat As Integer) As ws.AndroidKopuns()
+        Return Db.Rows(Of ws.AndroidKopuns)(Db.Query("select * from TBL_users_AndroidKopouns where UserID=@u and (@s=-1 or istatus=@s) order by dateadd desc",
+                                                      "@u", ToLong(Dec(UserID, Guser)), "@s", stat))
     End Function
 End Class
