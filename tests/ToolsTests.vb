@@ -72,5 +72,22 @@ Namespace EvleLin.Tests
             ' Importing the same order again replaces it.
             Assert.Equal(id, send())
         End Sub
+
+        <Fact>
+        Public Sub UnwritableDataFolderAsksForAnotherAndKeepsItForThisWorkstation()
+            Declares.System_Serial = "tools-test-" & Guid.NewGuid().ToString("N")
+            Dim chosen = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(chosen)
+            OnDialog(Function(x) TypeOf x Is ChangePath,
+                     Sub(d)
+                         Dim cp = CType(d, ChangePath)
+                         cp.MetroSetTextBox3.Text = chosen
+                         cp.MetroSetButton1.PerformClick()
+                     End Sub)
+            permissionChecker.checkwritepremission(Path.Combine(chosen, "missing", "folder"))
+
+            Assert.Equal(chosen, Declares.LocalDataPath)
+            Assert.Equal(chosen, permissionChecker.getpath(Declares.System_Serial))
+        End Sub
     End Class
 End Namespace
