@@ -13,6 +13,7 @@ Namespace EvleLin.Tests
 
         Public Sub New()
             Declares.System_Serial = "tools-test-station"
+            Declares.UsrInfo.UserID = "1001"
             Declares.UsrInfo.EmployeeID = "1"
             Declares.UsrInfo.IsAdmin = 1
             Declares.UsrInfo.IsDemo = 0
@@ -33,7 +34,6 @@ Namespace EvleLin.Tests
 
         <Fact>
         Public Sub BackupFileDecryptsToTheAccountsCustomersAndOrders()
-            Declares.UsrInfo.UserID = "1001"
             Declares.LocalDataPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
             Directory.CreateDirectory(Declares.LocalDataPath)
             Dim f As New DoBackUP
