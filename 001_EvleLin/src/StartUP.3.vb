@@ -10,7 +10,7 @@ Imports EvleLin.Declares
 Partial Public Class StartUP
     Inherits System.Windows.Forms.Form
 
-    Dim WithEvents bg As System.ComponentModel.BackgroundWorker
+    Dim WithEvents bg As New System.ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True, .WorkerSupportsCancellation = True}
 
     Private Sub bg_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bg.DoWork
         Dim dta = SQcommands.get_DS_TBL_users_Admin_Contact_By_UserID(UsrInfo.UserID)
@@ -142,6 +142,9 @@ Partial Public Class StartUP
         Usrs_Reg.Show()
     End Sub
     Private Sub StartUP_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' When Application.Exit is what closes this window, the exit is already under way (Mono
+        ' raises FormClosing again from inside it).
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Return
         Try
             Application.Exit()
         Catch ex As Exception
@@ -552,7 +555,7 @@ Partial Public Class StartUP
         html.MetroSetTile1.Text = ToolStripMenuItem33.Text
         html.MetroSetTile1.Refresh()
 
-        html.URL = "http://miledex.vendor.example/data/files/Hskemwin.htm"
+        html.URL = SitePath & "/data/files/Hskemwin.htm"
         html.ShowDialog()
     End Sub
 
@@ -565,7 +568,7 @@ Partial Public Class StartUP
             HTMLPage = "AR_paybybank.htm"
 
         End If
-        html.URL = "http://miledex.vendor.example/data/files/" & HTMLPage
+        html.URL = SitePath & "/data/files/" & HTMLPage
         html.ShowDialog()
 
 
