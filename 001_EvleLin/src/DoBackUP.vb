@@ -71,7 +71,7 @@ Public Class DoBackUP
             End If
         End If
 
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 
