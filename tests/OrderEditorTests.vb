@@ -341,7 +341,8 @@ Namespace EvleLin.Tests
         ''' <summary>Needs the stand-in server (stubs/Server/start.sh; CI starts it), as ServerTests do.</summary>
         <Fact>
         Public Sub OrderForASeededCustomerIsSavedAndReopened()
-            Dim saved As Order = Nothing, savedTotal As String
+            Dim saved As Order, savedTotal As String
+            Dim site = "אתר " & Guid.NewGuid().ToString("N").Substring(0, 8)
             Using f = NewEditor()
                 Global.EvleLin.Declares.UsrInfo.UserID = "1001"
                 f.Show()
@@ -352,6 +353,7 @@ Namespace EvleLin.Tests
                 f.Tcust.Text = "100"
                 f.checkCustID()
                 Assert.Equal("לקוח הדגמה", f.TCustName.Text)
+                f.Tatar.Text = site
                 For Each r In {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200)}
                     ReDim Preserve f.Rows(f.Rows.Length)
                     f.Rows(f.Rows.Length - 1) = r
@@ -363,14 +365,9 @@ Namespace EvleLin.Tests
                 Assert.True(f.IsDisposed)
             End Using
 
-            ' The last order stored for the account.
-            Dim w = Global.EvleLin.Declares.wsxi, n = 1
-            Do
-                Dim o = w.W_TBL_users_Order_get(CStr(n), "")
-                If o Is Nothing Then Exit Do
-                saved = o
-                n += 1
-            Loop
+            ' The account's order with this site, as the orders list finds it.
+            Dim w = Global.EvleLin.Declares.wsxi
+            saved = w.W_TBL_users_Order_get(CStr(w.W_TBL_users_Orders_getn("1001", site, "", "", 0, "", "").Single().ID), "")
             Assert.Equal("לקוח הדגמה", saved.CustName)
             Assert.Equal(2, saved.Rows.Length)
             Assert.Equal(1000 * 0.4, saved.Rows(0).Sumkefuf)

@@ -14,7 +14,7 @@ Namespace EvleLin.Tests
     Public Class StartTests
 
         Private Const Account As String = "1001", User As String = "admin", Pass As String = "demo1234"
-        Private Shared ReadOnly DataDir As String = Path.Combine(Path.GetTempPath(), "evlelin-start-tests")
+        Private Shared ReadOnly DataDir As String = Path.Combine(Path.GetTempPath(), "evlelin-start-tests-" & Guid.NewGuid().ToString("N"))
 
         ''' <summary>
         ''' Answers the modal windows a job opens: a WinForms timer ticks inside their modal loops.

@@ -91,7 +91,7 @@ Namespace EvleLin.Tests
             Dim caption As String = Nothing
             Dim t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
-                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible)
+                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal)
                                    If box Is Nothing Then Return
                                    t.Stop()
                                    caption = box.Text
