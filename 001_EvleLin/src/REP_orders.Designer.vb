@@ -55,7 +55,7 @@ Partial Class REP_orders
         'Panel1
         '
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel1.Size = New System.Drawing.Size(100, 44)
+        Me.Panel1.Size = New System.Drawing.Size(900, 44)
         Me.Panel1.Controls.Add(Me.MetroSetLabel1)
         Me.Panel1.Controls.Add(Me.MetroSetTextBox3)
         Me.Panel1.Controls.Add(Me.MetroSetButton1)
@@ -66,7 +66,7 @@ Partial Class REP_orders
         'Panel2
         '
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Panel2.Size = New System.Drawing.Size(100, 48)
+        Me.Panel2.Size = New System.Drawing.Size(900, 48)
         Me.Panel2.Controls.Add(Me.MetroSetLabel2)
         Me.Panel2.Controls.Add(Me.CNT)
         Me.Panel2.Controls.Add(Me.MetroSetButton3)
