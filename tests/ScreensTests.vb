@@ -17,7 +17,7 @@ Namespace EvleLin.Tests
     Public Class ScreensTests
 
         ''' <summary>
-        ''' The screens the menu handlers open. List_shapes_Usage, Manage_Users, List_Invoices and
+        ''' The screens the menu handlers open. Manage_Users, List_Invoices and
         ''' UpdateCreditCard's caller wait for operations the stand-in server doesn't answer yet.
         ''' </summary>
         Private Shared ReadOnly MenuScreens As Type() = {
@@ -25,7 +25,7 @@ Namespace EvleLin.Tests
             GetType(NewShkila), GetType(List_Shkila), GetType(Klonas_edit), GetType(Klonas_edit_Klonases_List),
             GetType(Klonas_edit_saved_klinas), GetType(Klonas_edit_LoadFromIDkey), GetType(Elements_main),
             GetType(Add_customer), GetType(List_Customers_DG), GetType(Add_sapak), GetType(List_Sapak), GetType(List_eshor_rpt),
-            GetType(Products_list), GetType(List_shapesByGroups), GetType(List_shapesFavorite), GetType(List_EmployeeActivity),
+            GetType(Products_list), GetType(List_shapesByGroups), GetType(List_shapesFavorite), GetType(List_shapes_Usage), GetType(List_EmployeeActivity),
             GetType(REP_orders), GetType(UpdateShapesManually), GetType(DoBackUP), GetType(Import_From_old_Miledex),
             GetType(List_Rows_Temp), GetType(Config_main), GetType(List_kifufhetuch), GetType(View_HtmlFile), GetType(List_Kotarim),
             GetType(changeLanguage), GetType(PaymentList), GetType(RegisterNewUser), GetType(UpdateCreditCard),
