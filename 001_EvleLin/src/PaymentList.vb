@@ -43,6 +43,8 @@ Public Class PaymentList
                     Dim payForm As New Payment
                     payForm.SumToPay = row.SumToPay * ((vat / 100) + 1)
                     payForm.plan = row.PayName
+                    payForm.UserID = UsrInfo.UserID
+                    payForm.Mo1 = UsrInfo.mo1
                     payForm.MetroDefaultSetButton1.Visible = False
                     payForm.ShowDialog()
                     If payForm.DialogResult = Windows.Forms.DialogResult.OK Then

@@ -140,15 +140,20 @@ Partial Public Class STSVS
     End Function
 
     ''' <summary>
-    ''' Billing stays unpaid here: no card is cleared. The attempt (amount only) is recorded and declined.
+    ''' Billing stays unpaid here: no card is cleared. The attempt (amount only) is recorded and declined, unless a
+    ''' test's own call has put an approval for this device in TBL_users_card_approvals (schema.account.sql) first.
     ''' CardInfo is Enc("name^id^cardNo^expiry^cvv^amount^installments", DeviceID).
     ''' </summary>
     <WebMethod, SoapDocumentMethod(NsOrders & "W_DoPaymentByCreditCard", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
     Public Function W_DoPaymentByCreditCard(DeviceID As String, UserID As Long, CardInfo As String, MobileNum As String, saveKevaa As Integer, CurrencyID As Integer) As ws.PaymentResponse
         Dim parts = If(Dec(CardInfo, DeviceID), "").Split("^"c)
-        Dim id = Db.Scalar("insert into TBL_users_card_charges(DeviceID, UserID, SumToPay, Statusx) values(@d, @u, @s, '0') returning ID",
-                           "@d", If(DeviceID, ""), "@u", UserID, "@s", If(parts.Length > 5, parts(5), ""))
-        Return New ws.PaymentResponse With {.Statusx = "0", .CreditStatusisText = "העסקה נדחתה - החיוב לא בוצע", .DebitApproveNumber = "", .iser = CStr(id)}
+        Dim approval = CStr(Db.Scalar("delete from TBL_users_card_approvals where ID=(select min(ID) from TBL_users_card_approvals where DeviceID=@d) returning ApproveNumber",
+                                      "@d", If(DeviceID, "")))
+        Dim status = If(approval Is Nothing, "0", "1")
+        Dim id = Db.Scalar("insert into TBL_users_card_charges(DeviceID, UserID, SumToPay, Statusx, ApproveNumber) values(@d, @u, @s, @st, @a) returning ID",
+                           "@d", If(DeviceID, ""), "@u", UserID, "@s", If(parts.Length > 5, parts(5), ""), "@st", status, "@a", If(approval, ""))
+        Return New ws.PaymentResponse With {.Statusx = status, .CreditStatusisText = If(approval Is Nothing, "העסקה נדחתה - החיוב לא בוצע", "העסקה אושרה"),
+                                            .DebitApproveNumber = If(approval, ""), .iser = CStr(id)}
     End Function
 
     ' ---- shape catalogue ----
