@@ -17,7 +17,6 @@ Namespace EvleLin.Tests
             Dim u = New Global.EvleLin.ws.STSVS().W_CheckUserLogin(c.EncryptData("1001"), c.EncryptData("admin"), c.EncryptData("demo1234"),
                 c.EncryptData("TEST-ACCOUNT"), k, "Linux", "ci", 0, "1.0", "/tmp")
             Assert.Equal("", u.Err)
-            u.UserID = "1001"
             u.IsDemo = 0
             Global.EvleLin.Declares.UsrInfo = u
             Global.EvleLin.Declares.System_Serial = "TEST-ACCOUNT"

@@ -64,6 +64,7 @@ Partial Public Class STSVS
         End If
         LogAction(uid, CLng(e("ID")), 1, ProductsVersion, ComputerName)
         Dim info = Db.Fill(Of ws.W_LoginIfno)(a)
+        info.UserID = CStr(uid)
         info.EmployeeID = CStr(e("ID"))
         info.EmployeeUser = CStr(e("EmpUserName"))
         info.EmployeeName = CStr(e("EmpName"))
