@@ -26,11 +26,20 @@ Namespace EvleLin.Tests
 
         ''' <summary>Answers the dialogs as they open, in order: each step waits for the next form of its name.</summary>
         Friend Shared Sub Answer(ParamArray steps As Tuple(Of String, Action(Of Form))())
-            Dim i = 0
+            Dim i = 0, waited = 0
             Dim t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
                                    Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Name = steps(i).Item1 AndAlso x.Visible)
+                                   waited += 1
+                                   If f Is Nothing AndAlso waited > 400 Then
+                                       ' 20 s without the awaited dialog: an unexpected message box is closed, so the test fails instead of hanging.
+                                       t.Dispose()
+                                       For Each b In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name = "MetroSetMessageBox").ToList()
+                                           b.DialogResult = DialogResult.OK
+                                       Next
+                                   End If
                                    If f Is Nothing Then Return
+                                   waited = 0
                                    t.Stop()
                                    steps(i).Item2.Invoke(f)
                                    i += 1

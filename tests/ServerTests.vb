@@ -2,6 +2,7 @@
 Namespace EvleLin.Tests
 
     ''' <summary>Needs the stand-in server (stubs/Server/start.sh; CI starts it) on 127.0.0.1:18080.</summary>
+    <Collection("WinForms")>
     Public Class ServerTests
 
         ' The gateway calls go through the program's SQcommands, Funcs.xDS_template and GatewayClient_Json
