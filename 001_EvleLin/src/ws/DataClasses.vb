@@ -37,6 +37,9 @@ Namespace ws
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.example/")>  _
     Partial Public Class BK
 
+        Public Property Customers As Customer()
+        Public Property Orders As Order()
+
     End Class
 
     '''<remarks>W_TBL_users_customers_get, W_TBL_users_ImportCustomers</remarks>
@@ -224,6 +227,7 @@ Namespace ws
     Partial Public Class OrderListInbox
 
         Public Property ID As Long
+        Public Property OrderUid As Long
 
     End Class
 
@@ -387,6 +391,7 @@ Namespace ws
         Public Property tblGroup As Integer
         Public Property IMG As String
         Public Property IMG_Viw As String
+        Public Property MathMaticFunction1 As Integer
 
     End Class
 
@@ -421,6 +426,11 @@ Namespace ws
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.co.il/")>  _
     Partial Public Class SysMsg
+
+        Public Property ID As Long
+        Public Property Title As String
+        Public Property Msg As String
+        Public Property dateadd As Date
 
     End Class
 
@@ -584,6 +594,18 @@ Namespace ws
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.co.il/")>  _
     Partial Public Class W_NewUSer
 
+        ' The account (0 for a new one), its contact, company and plan, and its first (admin) user.
+        Public Property UserID As Long
+        Public Property username As String
+        Public Property CompanyName As String
+        Public Property Email As String
+        Public Property mo1 As String
+        Public Property MamoiType As String
+        Public Property EmpName As String
+        Public Property EmployeeUser As String
+        Public Property Pass As String
+        Public Property WrkSta As String
+
     End Class
 
     '''<remarks>W_SendOrderToOtherCustomer</remarks>
@@ -591,6 +613,10 @@ Namespace ws
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miledex.galvolin.co.il/")>  _
     Partial Public Class W_SendOrder
+
+        Public Property UorderID As Long
+        Public Property ToUserID As Long
+        Public Property EmployeeID As Integer
 
     End Class
 

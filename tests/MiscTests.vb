@@ -1,0 +1,119 @@
+Imports System.Reflection
+Imports System.Text
+Imports System.Windows.Forms
+Imports Newtonsoft.Json
+
+Namespace EvleLin.Tests
+
+    <Collection("WinForms")>
+    Public Class MiscTests
+
+        <Fact>
+        Public Sub AboutShowsTheProgramsNameAndVersion()
+            Dim asm As Assembly = GetType(Global.EvleLin.aboutapp).Assembly
+            Using f As New Global.EvleLin.aboutapp()
+                f.Show()
+                ' The title, or the assembly's name where it carries no title.
+                Dim title As String = asm.GetCustomAttribute(Of AssemblyTitleAttribute)()?.Title
+                Assert.Equal(If(String.IsNullOrEmpty(title), asm.GetName().Name, title), f.LblName.Text)
+                Assert.Contains(asm.GetName().Version.ToString(), f.LblVersion.Text)
+            End Using
+        End Sub
+
+        ' The tests below need the stand-in server (stubs/Server/start.sh) and its seeded account 1001.
+
+        <Fact>
+        Public Sub InfoPageShowsTheTextOfTheSitesPage()
+            Using f As New Global.EvleLin.View_HtmlFile()
+                ' The terms page of the main menu (StartUP ToolStripMenuItem33).
+                f.URL = Global.EvleLin.Declares.SitePath & "/data/files/Hskemwin.htm"
+                f.Show()
+                Application.DoEvents()
+                Assert.StartsWith("תנאי שימוש" & vbNewLine, f.TextView.Text)
+                Assert.DoesNotContain("<", f.TextView.Text)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub CompanySettingsAreSavedAndKept()
+            Dim was = Global.EvleLin.Declares.UsrInfo.UserID
+            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+            Dim before = Global.EvleLin.Declares.wsxi.W_TBL_users_Company_Get("1001"), ci = Global.EvleLin.Declares.CompanyInfo
+            Try
+                Dim title = "חברה " & Guid.NewGuid().ToString("N").Substring(0, 8)
+                Using f As New Global.EvleLin.Config_main()
+                    f.Show()
+                    f.Title_company.Text = title
+                    f.SplitStrightBarzelCut.Switched = True
+                    WhenShown("MetroSetMessageBox", Sub(box) box.DialogResult = DialogResult.OK)
+                    f.MetroSetButton1.PerformClick()
+                End Using
+                Dim saved = Global.EvleLin.Declares.wsxi.W_TBL_users_Company_Get("1001")
+                Assert.Equal(title, saved.Title_company)
+                Assert.Equal(1, saved.SplitStrightBarzelCut)
+                Assert.Equal(before.InvoCompany, saved.InvoCompany)
+                Assert.Equal(title, Global.EvleLin.Declares.CompanyInfo.Title_company)
+            Finally
+                Global.EvleLin.Declares.wsxi.W_TBL_users_Company_Update("1001", before)
+                Global.EvleLin.Declares.CompanyInfo = ci
+                Global.EvleLin.Declares.UsrInfo.UserID = was
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub WeighingRecordSavedIsListed()
+            Dim was = Global.EvleLin.Declares.UsrInfo.UserID
+            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+            Try
+                Dim driver = "נהג " & Guid.NewGuid().ToString("N").Substring(0, 8)
+                Dim msg As String = ""
+                Using f As New Global.EvleLin.NewShkila()
+                    f.Show()
+                    f.CustName.Text = "לקוח שקילה"
+                    f.DriverName.Text = driver
+                    f.QTW.Value = 12500
+                    WhenShown("MetroSetMessageBox", Sub(box)
+                                                        msg = box.Controls.Find("MessageText", True)(0).Text
+                                                        box.DialogResult = DialogResult.OK
+                                                    End Sub)
+                    f.MetroSetButton1.PerformClick()
+                End Using
+
+                Using l As New Global.EvleLin.List_Shkila()
+                    l.MetroSetTextBox3.Text = driver
+                    l.Show()
+                    Application.DoEvents()
+                    Assert.Equal("1", l.CNT.Text)
+                    Dim listed = CType(l.DataGridView1.Rows(0).DataBoundItem, Global.EvleLin.ws.WeightReport)
+                    Assert.Equal(12500.0, listed.QTW)
+                    Assert.EndsWith(": " & listed.AsmID, msg)
+                End Using
+            Finally
+                Global.EvleLin.Declares.UsrInfo.UserID = was
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub OrdersReportFindsAnOrderBySearch()
+            Dim was = Global.EvleLin.Declares.UsrInfo.UserID
+            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+            Try
+                Dim site = "אתר " & Guid.NewGuid().ToString("N").Substring(0, 8)
+                Dim order As New Global.EvleLin.ws.Order With {.UserID = "1001", .CustID = 100, .CustName = "לקוח", .Atar = site, .Rows = {}}
+                Dim rowId = Global.EvleLin.Declares.wsxi.W_TBL_users_Orders_InsertOrder("1001", Convert.ToBase64String(Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(order))), 0)
+                Using f As New Global.EvleLin.REP_orders()
+                    f.Show()
+                    Application.DoEvents()
+                    f.MetroSetTextBox3.Text = site
+                    f.MetroSetButton1.PerformClick()
+                    Assert.Equal("1", f.CNT.Text)
+                    Assert.Equal(CLng(rowId), f.DataGridView1.Rows(0).Cells("ID").Value)
+                End Using
+            Finally
+                Global.EvleLin.Declares.UsrInfo.UserID = was
+            End Try
+        End Sub
+
+    End Class
+
+End Namespace
