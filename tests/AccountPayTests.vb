@@ -67,7 +67,9 @@ Namespace EvleLin.Tests
                 AccountTests.Click(item.Button1)
                 Dim pdf = Global.EvleLin.Declares.LocalDataPath & "\Download\" & item.row.vASM & ".pdf"
                 Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(pdf), 0, 4))
-                Assert.Equal(1200.0, item.row.vSumAll, 2)
+                Dim k = Guid.NewGuid().ToString()
+                Dim price = Global.EvleLin.Declares.wsxi.W_GetPaymentListByUserID(Global.EvleLin.Func_Security.Enc("1001", k), "מנוי רב משתמשים", k).First(Function(r) r.typ = 6).SumToPay
+                Assert.Equal(price, item.row.vSumAll, 2)
             End Using
             For Each v In Application.OpenForms.OfType(Of Global.EvleLin.PdfViewer)().ToList()
                 v.Close()

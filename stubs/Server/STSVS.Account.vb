@@ -1,6 +1,6 @@
 ' Part of the stand-in server (see Program.vb): the account's SOAP operations - users (Manage_Users and its
 ' dialogs), what can be bought and its invoices (PaymentList, Payment, List_Invoices), the stored card
-' (UpdateCreditCard), Android coupons (Android_Devices_List) and the company settings (Config_main).
+' (UpdateCreditCard) and Android coupons (the list itself is in STSVS.Tools.vb).
 ' Billing stays unpaid: an entitlement is given only against an approved card charge (see
 ' W_DoPaymentByCreditCard) or an unused coupon, and neither exists unless a test's own call puts it in.
 Imports System.Web.Services
@@ -61,30 +61,7 @@ Partial Public Class STSVS
         Return CStr(items.Length)
     End Function
 
-    <WebMethod, SoapDocumentMethod(NsGalv & "W_TBL_users_Company_Update", RequestNamespace:=NsGalv, ResponseNamespace:=NsGalv)>
-    Public Function W_TBL_users_Company_Update(UserID As String, cmp As ws.TBL_users_Company_info) As String
-        If cmp Is Nothing Then Return "אין נתונים לשמירה"
-        Dim n = Db.Exec("update TBL_users_Company set Title_company=@a, Title_Line1=@b, Title_Line2=@c, Title_Line3=@d, IMG=@img, InvoCompany=@ic, InvoHP=@hp," &
-            " TEL=@tel, FAX=@fax, Email=@mail, DefaultPhat=@ph, DefaultMihirFor1TON=@m1, DefaultmihirFor1TONKifuf=@m2, DefaultmihirFor1TONHituch=@m3," &
-            " DefaultmihirForyeheda=@m4, HzmnaOrder=@hz, Calc_unitsBy=@cu, Allow_calculation_of_LIFT=@lift, DefaultIsToPrintKlonasCountCards=@kc," &
-            " PreventSavingOrderWithoutSapak=@ps, PreventSavingOrderWithoutBudgetID=@pb, GrpStandardMeshToProID29=@gm, SplitStrightBarzelCut=@sc," &
-            " AllowUserToopenOrdersForDelivery=@ad, AllowUserToAddNewProject=@ap where UserID=@u",
-            "@a", cmp.Title_company, "@b", cmp.Title_Line1, "@c", cmp.Title_Line2, "@d", cmp.Title_Line3, "@img", cmp.IMG, "@ic", cmp.InvoCompany,
-            "@hp", cmp.InvoHP, "@tel", cmp.TEL, "@fax", cmp.FAX, "@mail", cmp.Email, "@ph", cmp.DefaultPhat, "@m1", cmp.DefaultMihirFor1TON,
-            "@m2", cmp.DefaultmihirFor1TONKifuf, "@m3", cmp.DefaultmihirFor1TONHituch, "@m4", cmp.DefaultmihirForyeheda, "@hz", cmp.HzmnaOrder,
-            "@cu", cmp.Calc_unitsBy, "@lift", cmp.Allow_calculation_of_LIFT, "@kc", cmp.DefaultIsToPrintKlonasCountCards,
-            "@ps", cmp.PreventSavingOrderWithoutSapak, "@pb", cmp.PreventSavingOrderWithoutBudgetID, "@gm", cmp.GrpStandardMeshToProID29,
-            "@sc", cmp.SplitStrightBarzelCut, "@ad", cmp.AllowUserToopenOrdersForDelivery, "@ap", cmp.AllowUserToAddNewProject, "@u", ToLong(UserID))
-        Return If(n = 1, "", "חשבון לא נמצא")
-    End Function
-
     ' ---- buying ----
-
-    <WebMethod, SoapDocumentMethod(NsIL & "W_GetPaymentListByUserID", RequestNamespace:=NsIL, ResponseNamespace:=NsIL)>
-    Public Function W_GetPaymentListByUserID(xUserID As String, manuiTypem As String, gser As String) As ws.Payment_list()
-        Return Db.Rows(Of ws.Payment_list)(Db.Query("select PayName, SumToPay, typ from TBL_PaymentList where MamoiType='' or MamoiType=@m order by typ, ID",
-                                                    "@m", If(manuiTypem, "")))
-    End Function
 
     ''' <summary>An unknown or redeemed coupon answers SumH 0.</summary>
     <WebMethod, SoapDocumentMethod(NsIL & "W_CheckKopunInput", RequestNamespace:=NsIL, ResponseNamespace:=NsIL)>
@@ -133,13 +110,6 @@ Partial Public Class STSVS
         Dim code = Guid.NewGuid().ToString("N").Substring(0, 10).ToUpperInvariant()
         Return Db.Exec("insert into TBL_users_AndroidKopouns(KopunID, UserID, PlanName, PaidSum, TokefDays) values(@k, @u, @p, @s, @d)",
                        "@k", code, "@u", uid, "@p", If(planpaidfor, ""), "@s", PaidSum, "@d", TokefDays) = 1
-    End Function
-
-    ''' <summary>stat 0 = not yet on a device, 1 = on a device, -1 = all.</summary>
-    <WebMethod, SoapDocumentMethod(NsRebar & "W_AndroidKopounList", RequestNamespace:=NsRebar, ResponseNamespace:=NsRebar)>
-    Public Function W_AndroidKopounList(UserID As String, Guser As String, stat As Integer) As ws.AndroidKopuns()
-        Return Db.Rows(Of ws.AndroidKopuns)(Db.Query("select * from TBL_users_AndroidKopouns where UserID=@u and (@s=-1 or istatus=@s) order by ID desc",
-                                                     "@u", ToLong(Dec(UserID, Guser)), "@s", stat))
     End Function
 
     ' ---- invoices ----

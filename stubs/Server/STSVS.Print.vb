@@ -7,13 +7,6 @@ Imports System.Web.Services.Protocols
 
 Partial Public Class STSVS
 
-    ''' <summary>The account's employees, by ID.</summary>
-    <WebMethod, SoapDocumentMethod(NsGalv & "W_TBL_users_Employees_Get", RequestNamespace:=NsGalv, ResponseNamespace:=NsGalv)>
-    Public Function W_TBL_users_Employees_Get(xUserID As String, gser As String) As ws.TBL_users_Employees_Get()
-        Return Db.Rows(Of ws.TBL_users_Employees_Get)(Db.Query("select * from TBL_users_Employees where UserID=@u order by ID",
-                                                               "@u", ToLong(Dec(xUserID, gser))))
-    End Function
-
     ''' <summary>The actions (ID, Uname) the log can hold, by ID.</summary>
     <WebMethod, SoapDocumentMethod(NsIL & "W_GetActions_List", RequestNamespace:=NsIL, ResponseNamespace:=NsIL)>
     Public Function W_GetActions_List() As DataTable

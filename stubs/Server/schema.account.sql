@@ -5,9 +5,6 @@
 -- employees' assigned customers/projects (W_AssocateProj)
 CREATE TABLE TBL_users_Employees_Custs (UserID bigint NOT NULL, EmployeeID bigint NOT NULL, CustID text NOT NULL, PRIMARY KEY (UserID, EmployeeID, CustID));
 
--- what each plan can buy; typ as PaymentList reads it (MamoiType '' = every plan)
-CREATE TABLE TBL_PaymentList (ID serial PRIMARY KEY, MamoiType text NOT NULL DEFAULT '', PayName text NOT NULL, SumToPay numeric(12,2) NOT NULL, typ int NOT NULL);
-
 -- coupons (kopountype 1 discount, 2 payment); UsedBy set once redeemed
 CREATE TABLE TBL_Kopouns (KopunID text PRIMARY KEY, SumH numeric(12,2) NOT NULL, kopountype int NOT NULL, UsedBy bigint, dateUsed timestamp);
 
@@ -26,11 +23,6 @@ CREATE TABLE TBL_users_ServicePayments (ID bigserial PRIMARY KEY, UserID bigint 
 CREATE TABLE TBL_users_PaymentInfo (
   ID bigserial PRIMARY KEY, UserID bigint NOT NULL UNIQUE, CriditCardName text, OwnerZehut text, cardMask text, CriditExpire text,
   LastUpdated timestamp NOT NULL DEFAULT now());
-
-CREATE TABLE TBL_users_AndroidKopouns (
-  ID bigserial PRIMARY KEY, KopunID text NOT NULL UNIQUE, UserID bigint NOT NULL, DeviceID text DEFAULT '', UserName text DEFAULT '',
-  PlanName text, PaidSum numeric(12,2), TokefDays int, DateRegistered text DEFAULT '', DateTokef text DEFAULT '',
-  istatus int NOT NULL DEFAULT 0, dateadd timestamp NOT NULL DEFAULT now());
 
 CREATE TABLE TBL_users_Recipt_Paypal (
   ID bigserial PRIMARY KEY, UserID bigint, Curr text, SM numeric(12,2), StatusID int, Statustext text, PaypalID text, OrderID text,
