@@ -1,6 +1,6 @@
 ' Part of the stand-in server (see Program.vb): the employee activity log (List_EmployeeActivity) read from
 ' TBL_users_activity, where the service writes each action (LogAction), the list of actions it can hold and
-' the account's employees it filters by.
+' the account's employees it filters by (W_TBL_users_Employees_Get, in STSVS.Account.vb).
 Imports System.Globalization
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
