@@ -17,8 +17,7 @@ Namespace EvleLin.Tests
     Public Class ScreensTests
 
         ''' <summary>
-        ''' The screens the menu handlers open. Manage_Users, List_Invoices and
-        ''' UpdateCreditCard's caller wait for operations the stand-in server doesn't answer yet.
+        ''' The screens the menu handlers open.
         ''' </summary>
         Private Shared ReadOnly MenuScreens As Type() = {
             GetType(Add_newOrder_DGV), GetType(List_orders_DG), GetType(List_orders_Inbox), GetType(List_orders_Sapaka),
@@ -29,7 +28,7 @@ Namespace EvleLin.Tests
             GetType(REP_orders), GetType(UpdateShapesManually), GetType(DoBackUP), GetType(Import_From_old_Miledex),
             GetType(List_Rows_Temp), GetType(Config_main), GetType(List_kifufhetuch), GetType(View_HtmlFile), GetType(List_Kotarim),
             GetType(changeLanguage), GetType(PaymentList), GetType(RegisterNewUser), GetType(UpdateCreditCard),
-            GetType(Android_Devices_List), GetType(ChangePassword), GetType(aboutapp), GetType(Admin_contact_show),
+            GetType(Android_Devices_List), GetType(Manage_Users), GetType(List_Invoices), GetType(ChangePassword), GetType(aboutapp), GetType(Admin_contact_show),
             GetType(EditShapeParameters), GetType(AddNewShape), GetType(UpdateShapePictures)}
 
         Private Shared Sub SignIn()
