@@ -132,6 +132,8 @@ Namespace EvleLin.Tests
             Assert.NotEqual("", CompanyInfo.InvoCompany)
             Assert.Equal(DataDir, LocalDataPath)
             Assert.NotEqual("", _cachedAuthKey)
+            ' The VAT rate the order sums add comes from the server's AppConfig.
+            Assert.Equal(18.0, vat)
         End Sub
 
         Private Shared Function DoClose(f As Form, Optional result As DialogResult = DialogResult.OK) As Boolean

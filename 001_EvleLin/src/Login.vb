@@ -86,7 +86,7 @@ Public Class Login
     End Function
 
     ''' <summary>
-    ''' What the rest of the program reads after the login: the gateway key, the company, the data
+    ''' What the rest of the program reads after the login: the gateway key, the company, the VAT rate, the data
     ''' folder of this workstation (permissionChecker asks for another one when it isn't writable)
     ''' and the translation table when it is already on the machine.
     ''' </summary>
@@ -105,6 +105,14 @@ Public Class Login
             LOG_Err("Login", "W_TBL_users_Company_Get", ex.Message, "")
         End Try
         If CompanyInfo.InvoCompany Is Nothing Then CompanyInfo.InvoCompany = ""
+
+        ' The VAT rate the order sums add (AppConfig, through the gateway).
+        Try
+            Dim dtVat As DataTable = getvat()
+            If dtVat IsNot Nothing AndAlso dtVat.Rows.Count > 0 Then vat = GetInum(dtVat.Rows(0)("vat"))
+        Catch ex As Exception
+            LOG_Err("Login", "getvat", ex.Message, "")
+        End Try
 
         permissionChecker.checkwritepremission()
 
