@@ -1,18 +1,11 @@
 ' Part of the stand-in server (see Program.vb): the employee activity log (List_EmployeeActivity) read from
 ' TBL_users_activity, where the service writes each action (LogAction), the list of actions it can hold and
-' the account's employees it filters by.
+' the account's employees it filters by (W_TBL_users_Employees_Get, in STSVS.Account.vb).
 Imports System.Globalization
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 
 Partial Public Class STSVS
-
-    ''' <summary>The account's employees, by ID.</summary>
-    <WebMethod, SoapDocumentMethod(NsGalv & "W_TBL_users_Employees_Get", RequestNamespace:=NsGalv, ResponseNamespace:=NsGalv)>
-    Public Function W_TBL_users_Employees_Get(xUserID As String, gser As String) As ws.TBL_users_Employees_Get()
-        Return Db.Rows(Of ws.TBL_users_Employees_Get)(Db.Query("select * from TBL_users_Employees where UserID=@u order by ID",
-                                                               "@u", ToLong(Dec(xUserID, gser))))
-    End Function
 
     ''' <summary>The actions (ID, Uname) the log can hold, by ID.</summary>
     <WebMethod, SoapDocumentMethod(NsIL & "W_GetActions_List", RequestNamespace:=NsIL, ResponseNamespace:=NsIL)>
