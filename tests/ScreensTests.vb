@@ -32,7 +32,7 @@ Namespace EvleLin.Tests
             GetType(EditShapeParameters), GetType(AddNewShape), GetType(UpdateShapePictures)}
 
         Private Shared Sub SignIn()
-            Dim dataDir As String = Path.Combine(Path.GetTempPath(), "evlelin-screens-tests")
+            Dim dataDir As String = Path.Combine(Path.GetTempPath(), "evlelin-screens-tests-" & Guid.NewGuid().ToString("N"))
             Directory.CreateDirectory(dataDir)
             System_Serial = "evlelin-tests-workstation"
             UsrInfo = New ws.W_LoginIfno With {.UserID = "1001"}
