@@ -376,6 +376,8 @@ Namespace EvleLin.Tests
                 savedTotal = f.lsumXXmeshkalallAndAvodaAndvat.Text
                 f.dosaveAsync()
                 Assert.True(f.IsDisposed)
+                ' The wait window shown while saving is closed again.
+                Assert.Empty(Application.OpenForms.OfType(Of Global.EvleLin.wrk)())
             End Using
 
             ' The last order stored for the account.
