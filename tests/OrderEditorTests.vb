@@ -359,10 +359,15 @@ Namespace EvleLin.Tests
                 Next
                 f.RecalculateSums(False)
                 savedTotal = f.lsumXXmeshkalallAndAvodaAndvat.Text
+                ' Another window open meanwhile, as the main window is in the program.
+                Dim other As New Form With {.ShowInTaskbar = False}
+                other.Show()
                 f.dosaveAsync()
                 Assert.True(f.IsDisposed)
-                ' The wait window shown while saving is closed again.
-                Assert.Empty(Application.OpenForms.OfType(Of Global.EvleLin.wrk)())
+                ' The wait window shown while saving has let the other windows be used again.
+                Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+                Assert.True(CBool(xplat.GetMethod("IsEnabled", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).Invoke(Nothing, {other.Handle})))
+                other.Dispose()
             End Using
 
             ' The last order stored for the account.

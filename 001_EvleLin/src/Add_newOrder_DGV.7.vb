@@ -404,8 +404,9 @@ Partial Public Class Add_newOrder_DGV
 
         Dim i3 = Declares.wsxi.Update_Last_Grp_Used_By_Employee(UsrInfo.UserID, UsrInfo.EmployeeID, Me.cust.CustID, MetroSetComboBox1.SelectedValue)
 
-        ' The wait dialog is closed on its own thread, the one running its modal loop.
-        mainform.Invoke(New MethodInvoker(Sub() mainform.Dispose()))
+        ' The wait dialog is closed on its own thread, the one running its modal loop, so that
+        ' ShowDialog returns there and enables the other windows again.
+        mainform.Invoke(New MethodInvoker(Sub() mainform.Close()))
 
         ' GetInum(st) decides between the print path and the failure message.
         If GetInum(st, False) Then
