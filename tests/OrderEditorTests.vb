@@ -342,6 +342,10 @@ Namespace EvleLin.Tests
         <Fact>
         Public Sub OrderForASeededCustomerIsSavedAndReopened()
             Dim saved As Order = Nothing, savedTotal As String
+            ' The program runs in its language's culture, where the day comes first.
+            Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("he-IL")
+            Try
             Using f = NewEditor()
                 Global.EvleLin.Declares.UsrInfo.UserID = "1001"
                 f.Show()
@@ -359,6 +363,7 @@ Namespace EvleLin.Tests
                 Next
                 f.RecalculateSums(False)
                 savedTotal = f.lsumXXmeshkalallAndAvodaAndvat.Text
+                f.Taspaka.Value = New Date(2026, 12, 20)
                 ' Another window open meanwhile, as the main window is in the program.
                 Dim other As New Form With {.ShowInTaskbar = False}
                 other.Show()
@@ -390,10 +395,14 @@ Namespace EvleLin.Tests
                 f.ord = saved
                 f.Show()
                 Application.DoEvents()
+                Assert.Equal(New Date(2026, 12, 20), f.Taspaka.Value.Date)
                 Assert.Equal("100", f.Tcust.Text)
                 Assert.Equal(2, f.DataGridView1.Rows.Count)
                 Assert.Equal(savedTotal, f.lsumXXmeshkalallAndAvodaAndvat.Text)
             End Using
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
         End Sub
 
         ''' <summary>Needs the stand-in server, as ServerTests do.</summary>
