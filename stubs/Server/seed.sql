@@ -33,11 +33,11 @@ INSERT INTO Shapes (NID, tblGroup, IMG, IMG_Viw) VALUES
  (4, 3, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC'),
  (116, 1, 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC', 'iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAIAAACQkWg2AAAAFUlEQVR42mNgiFpAGhrVMKph+GoAAEly+gFc35Q7AAAAAElFTkSuQmCC');
 INSERT INTO Shape_Parameters (SID, ParamName, L, T, bold, ORDR, xColor) VALUES
- (1, 'A', 60, 10, 1, 1, 'Black'),
- (2, 'A', 60, 10, 1, 1, 'Black'), (2, 'B', 10, 40, 1, 2, 'Black'),
- (3, 'A', 10, 40, 1, 1, 'Black'), (3, 'B', 60, 70, 1, 2, 'Black'), (3, 'C', 110, 40, 1, 3, 'Black'),
- (4, 'A', 60, 10, 1, 1, 'Black'), (4, 'B', 110, 40, 1, 2, 'Black'), (4, 'C', 60, 70, 1, 3, 'Black'), (4, 'D', 10, 40, 1, 4, 'Black'),
- (116, 'A', 60, 10, 1, 1, 'Black'), (116, 'B', 10, 40, 1, 2, 'Black');
+ (1, 'A01', 60, 10, 1, 1, 'Black'),
+ (2, 'A01', 60, 10, 1, 1, 'Black'), (2, 'A02', 10, 40, 1, 2, 'Black'),
+ (3, 'A01', 10, 40, 1, 1, 'Black'), (3, 'A02', 60, 70, 1, 2, 'Black'), (3, 'A03', 110, 40, 1, 3, 'Black'),
+ (4, 'A01', 60, 10, 1, 1, 'Black'), (4, 'A02', 110, 40, 1, 2, 'Black'), (4, 'A03', 60, 70, 1, 3, 'Black'), (4, 'A04', 10, 40, 1, 4, 'Black'),
+ (116, 'A01', 60, 10, 1, 1, 'Black'), (116, 'B01', 10, 40, 1, 2, 'Black');
 INSERT INTO TYP_Kotarim (Barzeltyp, Koter, Meshkal) VALUES
  (1, 6, 0.222), (1, 8, 0.395), (1, 10, 0.617), (1, 12, 0.888), (1, 14, 1.208), (1, 16, 1.578),
  (1, 18, 1.998), (1, 20, 2.466), (1, 22, 2.984), (1, 25, 3.853), (1, 28, 4.834), (1, 32, 6.313),
