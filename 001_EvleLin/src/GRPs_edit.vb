@@ -8,7 +8,8 @@ Public Class GRPs_edit
     Public custIDx As Long = 0
 
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
-        Dispose()
+        ' Close ends the dialog so its owner is enabled again (Mono leaves the owner disabled when a modal form is disposed here).
+        Close()
     End Sub
 
     Private dt As DataTable = New DataTable("TBL")
@@ -54,6 +55,6 @@ Public Class GRPs_edit
             End If
         Next
 
-        Dispose()
+        Close()
     End Sub
 End Class
