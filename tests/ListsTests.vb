@@ -22,11 +22,11 @@ Namespace EvleLin.Tests
             Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 8)
         End Function
 
-        ''' <summary>Runs act on the form called name once it shows (inside the modal loop that shows it).</summary>
+        ''' <summary>Runs act on the form called (or of the type called) name once it shows (inside the modal loop that shows it).</summary>
         Private Shared Sub OnDialog(name As String, act As Action(Of Form))
             Dim t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
-                                   Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Name = name AndAlso x.Visible)
+                                   Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) (x.Name = name OrElse x.GetType().Name = name) AndAlso x.Visible)
                                    If f Is Nothing Then Return
                                    t.Stop()
                                    t.Dispose()
@@ -88,6 +88,27 @@ Namespace EvleLin.Tests
             Assert.Equal(renamed, card.cust.CustName)
             Assert.Equal(1, SearchCustomers(renamed).FL.Count)
             Assert.Equal(0, SearchCustomers(name).FL.Count)
+            l.Dispose()
+        End Sub
+
+        <Fact>
+        Public Sub CustomerCardNewOrderWithoutTheShapeDataAsksToUpdateIt()
+            Dim l = SearchCustomers("")
+            l.Show()
+            Dim card = Item(Of Ctl_ListView_List_Customers_Item)(l.FL, 0)
+            Dim shapes = Declares.TBL_Shapes
+            Declares.TBL_Shapes = New DataTable
+            Declares.UsrInfo.IsDemo = 0
+            Dim owner As IWin32Window = Nothing
+            OnDialog("ModernMsgBoxForm", Sub(m)
+                                             owner = m.Owner
+                                             m.Close()
+                                         End Sub)
+            card.Panel3.Visible = True
+            card.Button3.PerformClick()
+            Declares.TBL_Shapes = shapes
+            Declares.UsrInfo.IsDemo = 1
+            Assert.Same(l, owner)
             l.Dispose()
         End Sub
 

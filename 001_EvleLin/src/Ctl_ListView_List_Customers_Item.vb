@@ -315,7 +315,7 @@ Public Class Ctl_ListView_List_Customers_Item
         ' Past the trial limit, a message is shown. If CheckTzorot fails, the method exits without
         ' opening a form.
         If checkOrdersDemo() Then
-            If Not CheckTzorot(sender) Then Exit Sub
+            If Not CheckTzorot(FindForm()) Then Exit Sub
 
             Dim frm = New Add_newOrder_DGV
             frm.MdiParent = Application.OpenForms("StartUP")

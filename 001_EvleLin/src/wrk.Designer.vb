@@ -5,6 +5,12 @@ Partial Class wrk
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' Shown with ShowDialog on its own thread and disposed from the caller's: the close is handed
+        ' to the window's thread, which ends its ShowDialog (Mono leaves it on screen otherwise).
+        If disposing AndAlso IsHandleCreated AndAlso InvokeRequired Then
+            BeginInvoke(New MethodInvoker(AddressOf Close))
+            Return
+        End If
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()

@@ -28,7 +28,9 @@ Public Module Program
         ' The ASP.NET domain loads the web service (and this host class) from the .dll files in bin/ of its root.
         Dim bin = Directory.CreateDirectory(Path.Combine(exeDir, "bin")).FullName
         For Each f In Directory.GetFiles(exeDir).Where(Function(n) n.EndsWith(".dll") OrElse n.EndsWith(".exe"))
-            File.Copy(f, Path.Combine(bin, Path.ChangeExtension(Path.GetFileName(f), ".dll")), True)
+            ' Only a changed file is copied: a rewrite would restart the ASP.NET domain of another server run from this folder.
+            Dim target = Path.Combine(bin, Path.ChangeExtension(Path.GetFileName(f), ".dll"))
+            If Not File.Exists(target) OrElse Not File.ReadAllBytes(target).SequenceEqual(File.ReadAllBytes(f)) Then File.Copy(f, target, True)
         Next
         _asp = CType(ApplicationHost.CreateApplicationHost(GetType(AspHost), "/", exeDir), AspHost)
 
