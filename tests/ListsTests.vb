@@ -196,6 +196,16 @@ Namespace EvleLin.Tests
             Dim dt = CType(rpt.DataGridView1.DataSource, DataTable)
             Assert.Single(dt.Select("DeliveryASM='" & asm & "'"))
             rpt.Dispose()
+
+            ' Its summary (List_eshor_tm → show summary) prices the approved rows against the product catalogue;
+            ' the shape's bend counts come from the local shape table.
+            Dim shapes = Declares.TBL_Shapes
+            Declares.TBL_Shapes = New DataTable
+            Declares.TBL_Shapes.Columns.Add("NID", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim60", GetType(Integer))
+            Declares.TBL_Shapes.Rows.Add(1, 0, 0)
+            Dim sikum = OrderFuncs.OrderSikumtm(l.GetOrder(row), CLng(dt.Select("DeliveryASM='" & asm & "'")(0)("ID")))
+            Declares.TBL_Shapes = shapes
+            Assert.NotEqual(0, sikum.Rows.Count)
         End Sub
 
     End Class
