@@ -483,7 +483,8 @@ Public Class Edit_Eshor
     End Sub
 
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
-        Dispose()
+        ' Close ends the dialog so its owner is enabled again (Mono leaves the owner disabled when a modal form is disposed here).
+        Close()
     End Sub
     Private Sub Ctl_buttonBorder1_Click(sender As Object, e As EventArgs)
         LoadDt()

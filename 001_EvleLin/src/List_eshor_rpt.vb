@@ -19,7 +19,8 @@ Public Class List_eshor_rpt
     End Sub
 
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
-        Me.Dispose()
+        ' Close ends the dialog so its owner is enabled again (Mono leaves the owner disabled when a modal form is disposed here).
+        Me.Close()
     End Sub
 
     Private Sub Ctl_buttonBorder1_Click(sender As Object, e As EventArgs)
