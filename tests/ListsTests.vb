@@ -79,6 +79,27 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub CustomerCardNewOrderWithoutTheShapeDataAsksToUpdateIt()
+            Dim l = SearchCustomers("")
+            l.Show()
+            Dim card = Item(Of Ctl_ListView_List_Customers_Item)(l.FL, 0)
+            Dim shapes = Declares.TBL_Shapes
+            Declares.TBL_Shapes = New DataTable
+            Declares.UsrInfo.IsDemo = 0
+            Dim owner As IWin32Window = Nothing
+            WhenShown("ModernMsgBoxForm", Sub(m)
+                                              owner = m.Owner
+                                              m.Close()
+                                          End Sub)
+            card.Panel3.Visible = True
+            card.Button3.PerformClick()
+            Declares.TBL_Shapes = shapes
+            Declares.UsrInfo.IsDemo = 1
+            Assert.Same(l, owner)
+            l.Dispose()
+        End Sub
+
+        <Fact>
         Public Sub CustomerWithoutANameIsRefused()
             Dim msg As String = Nothing
             WhenShown("MetroSetMessageBox", Sub(b)
@@ -101,6 +122,21 @@ Namespace EvleLin.Tests
 
             Dim back = SQcommands.get_DS_TBL_users_customers_groups_39("ID", "Uname", Declares.UsrInfo.UserID, f.cust.CustID)
             Assert.Equal("קבוצת עבודה", back.Rows(0)("Uname"))
+        End Sub
+
+        <Fact>
+        Public Sub SavedOrdersSupplyDateReadsBackInTheHebrewCulture()
+            ' The editor writes the supply date as "MM/d/yyyy" and, on editing, reads it with the interface culture.
+            Dim o As New ws.Order With {.CustID = 1, .CustName = "לקוח", .Atar = Unique("אתר"), .OrderMEshloah = "12/14/2026", .Rows = {}}
+            Dim id = Declares.wsxi.W_TBL_users_Orders_InsertOrder(Declares.UsrInfo.UserID, Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(o))), 0)
+            Dim back = Declares.wsxi.W_TBL_users_Order_get(id, "")
+            Dim was = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("he")
+            Try
+                Assert.Equal("14/12/2026", FormatDateTime(back.OrderMEshloah, DateFormat.ShortDate))
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = was
+            End Try
         End Sub
 
         <Fact>
@@ -175,6 +211,16 @@ Namespace EvleLin.Tests
             Dim dt = CType(rpt.DataGridView1.DataSource, DataTable)
             Assert.Single(dt.Select("DeliveryASM='" & asm & "'"))
             rpt.Dispose()
+
+            ' Its summary (List_eshor_tm → show summary) prices the approved rows against the product catalogue;
+            ' the shape's bend counts come from the local shape table.
+            Dim shapes = Declares.TBL_Shapes
+            Declares.TBL_Shapes = New DataTable
+            Declares.TBL_Shapes.Columns.Add("NID", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim60", GetType(Integer))
+            Declares.TBL_Shapes.Rows.Add(1, 0, 0)
+            Dim sikum = OrderFuncs.OrderSikumtm(l.GetOrder(row), CLng(dt.Select("DeliveryASM='" & asm & "'")(0)("ID")))
+            Declares.TBL_Shapes = shapes
+            Assert.NotEqual(0, sikum.Rows.Count)
         End Sub
 
     End Class

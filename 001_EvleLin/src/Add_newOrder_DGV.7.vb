@@ -404,7 +404,8 @@ Partial Public Class Add_newOrder_DGV
 
         Dim i3 = Declares.wsxi.Update_Last_Grp_Used_By_Employee(UsrInfo.UserID, UsrInfo.EmployeeID, Me.cust.CustID, MetroSetComboBox1.SelectedValue)
 
-        ' The wait dialog is closed on the thread that shows it, which ends its ShowDialog there.
+        ' The wait dialog is closed on its own thread, the one running its modal loop, so that
+        ' ShowDialog returns there and enables the other windows again.
         mainform.Invoke(New MethodInvoker(Sub() mainform.Close()))
 
         ' GetInum(st) decides between the print path and the failure message.
