@@ -101,10 +101,6 @@ Partial Public Class STSVS
             o.OrderMEshloah = dm.ToString("yyyy-MM-dd")
         End If
         o.Rows = If(o.Rows, {}).OrderBy(Function(r) r.RowID).ToArray()
-        ' The editor sends the supply date as "MM/d/yyyy" and reads it back with the culture of its interface
-        ' language, so it goes back as a date that reads the same in every culture.
-        Dim supply As Date
-        If Date.TryParseExact(o.OrderMEshloah, "MM/d/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, supply) Then o.OrderMEshloah = supply.ToString("yyyy-MM-dd")
         For Each r In o.Rows
             If String.IsNullOrEmpty(r.IMG) Then r.IMG = CStr(If(Db.Scalar("select IMG from Shapes where NID=@n", "@n", CInt(r.SID)), ""))
         Next
