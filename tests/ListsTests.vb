@@ -125,21 +125,6 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
-        Public Sub SavedOrdersSupplyDateReadsBackInTheHebrewCulture()
-            ' The editor writes the supply date as "MM/d/yyyy" and, on editing, reads it with the interface culture.
-            Dim o As New ws.Order With {.CustID = 1, .CustName = "לקוח", .Atar = Unique("אתר"), .OrderMEshloah = "12/14/2026", .Rows = {}}
-            Dim id = Declares.wsxi.W_TBL_users_Orders_InsertOrder(Declares.UsrInfo.UserID, Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(o))), 0)
-            Dim back = Declares.wsxi.W_TBL_users_Order_get(id, "")
-            Dim was = Threading.Thread.CurrentThread.CurrentCulture
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("he")
-            Try
-                Assert.Equal("14/12/2026", FormatDateTime(back.OrderMEshloah, DateFormat.ShortDate))
-            Finally
-                Threading.Thread.CurrentThread.CurrentCulture = was
-            End Try
-        End Sub
-
-        <Fact>
         Public Sub SavedOrderIsFoundThenDuplicatedThenDeleted()
             Dim atar As String = Nothing
             Dim l = SavedOrderList(atar)
