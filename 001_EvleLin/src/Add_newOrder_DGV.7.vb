@@ -404,7 +404,11 @@ Partial Public Class Add_newOrder_DGV
 
         Dim i3 = Declares.wsxi.Update_Last_Grp_Used_By_Employee(UsrInfo.UserID, UsrInfo.EmployeeID, Me.cust.CustID, MetroSetComboBox1.SelectedValue)
 
-        Me.Invoke(New MethodInvoker(Sub() mainform.Dispose()))
+        ' The wait dialog is closed on its own thread, which ends its ShowDialog.
+        mainform.Invoke(New MethodInvoker(Sub()
+                                              mainform.Close()
+                                              mainform.Dispose()
+                                          End Sub))
 
         ' GetInum(st) decides between the print path and the failure message.
         If GetInum(st, False) Then
