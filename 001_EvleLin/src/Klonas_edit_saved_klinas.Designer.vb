@@ -107,6 +107,7 @@ Partial Class Klonas_edit_saved_klinas
         Me.DG.Location = New System.Drawing.Point(0, 0)
         Me.DG.Margin = New System.Windows.Forms.Padding(4)
         Me.DG.Name = "DG"
+        Me.DG.RowTemplate.Height = 30
         Me.DG.Size = New System.Drawing.Size(895, 513)
         Me.DG.TabIndex = 2
         '
