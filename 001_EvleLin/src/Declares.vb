@@ -15,7 +15,7 @@ Public Module Declares
     ''' <summary>
     ''' Folder of the local data files (*.sfx). permissionChecker sets it per workstation.
     ''' </summary>
-    Public LocalDataPath As String = ""
+    Public LocalDataPath As String = Application.CommonAppDataPath.Replace(Application.ProductVersion, "")
 
     ''' <summary>
     ''' The machine id (HardwareIdentityEngine). It is sent as the workstation id and is the key of
