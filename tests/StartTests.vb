@@ -123,7 +123,11 @@ Namespace EvleLin.Tests
                 Assert.False(LoginWith(lg, Account, User, "wrong"))
                 Assert.Contains("כניסה למערכת|שם משתמש או סיסמה שגויים", ans.Seen)
 
-                Assert.True(LoginWith(lg, Account, User, Pass))
+                ' Enter in the password box logs in as the button does.
+                lg.MetroSetTextBox2.Text = Pass
+                GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).
+                    Invoke(lg.MetroSetTextBox2.Controls.OfType(Of TextBox)().Single(), {New KeyEventArgs(Keys.Enter)})
+                Assert.Equal("OK", CStr(lg.Tag))
             End Using
             Assert.Equal(Account, UsrInfo.UserID)
             Assert.Equal(User, UsrInfo.EmployeeUser)

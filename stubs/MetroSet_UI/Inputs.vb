@@ -376,6 +376,19 @@ Namespace Global.MetroSet_UI.Controls
             ShowWatermark()
         End Sub
 
+        ' The inner box's keys are this control's keys, with the same arguments (Handled and SuppressKeyPress reach the box).
+        Private Sub Box_KeyDown(sender As Object, e As KeyEventArgs) Handles Box.KeyDown
+            OnKeyDown(e)
+        End Sub
+
+        Private Sub Box_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Box.KeyPress
+            OnKeyPress(e)
+        End Sub
+
+        Private Sub Box_KeyUp(sender As Object, e As KeyEventArgs) Handles Box.KeyUp
+            OnKeyUp(e)
+        End Sub
+
         Private Sub Watermark_MouseDown(sender As Object, e As MouseEventArgs) Handles Watermark.MouseDown
             Box.Focus()
         End Sub
