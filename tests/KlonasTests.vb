@@ -57,6 +57,15 @@ Namespace EvleLin.Tests
                 Assert.NotNull(f.P_top.Image)
                 ' The top view wrote the bars' angles back: ten bars, 36° apart.
                 Assert.Equal("0, 36, 72, 108, 144, 180, 216, 252, 288, 324", f.klonas_Json.motot(0).deg)
+                ' The automatic notes follow the design until the user types his own.
+                Assert.Contains("(10) מוטות", f.notes_txt.Text)
+                f.klonas_Json.motot(0).qtw = 8
+                f.RedrawAll()
+                Assert.Contains("(8) מוטות", f.notes_txt.Text)
+                f.notes_txt.Text = "my notes"
+                f.klonas_Json.motot(0).qtw = 6
+                f.RedrawAll()
+                Assert.Equal("my notes", f.notes_txt.Text)
             End Using
         End Sub
 
@@ -92,13 +101,28 @@ Namespace EvleLin.Tests
         Public Sub TheLibraryListsASavedDesignAndTheCagesListFiltersByDate()
             LicensedAccount()
             Dim key As String
+            Dim name As String = "ספרייה " & Guid.NewGuid().ToString("N").Substring(0, 6)
             Using f = OpenCage()
-                f.TextBox1.Text = "ספרייה " & Guid.NewGuid().ToString("N").Substring(0, 6)
+                f.TextBox1.Text = name
                 Assert.True(f.SaveToLibrary())
                 Dim saved = Global.EvleLin.SQcommands.get_DS_TBL_users_Employees_saved_Klonas67("1001", 1)
                 Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("Tit")) = f.TextBox1.Text)
                 Assert.True(f.SaveCage())
                 key = f.UID
+            End Using
+
+            ' Picked from the library into a new cage, the design comes with its name, which saving keeps.
+            Using f = OpenCage()
+                Dialogs.WhenShown("Klonas_edit_saved_klinas", Sub(d)
+                                                                    Dim lb = DirectCast(d, Global.EvleLin.Klonas_edit_saved_klinas)
+                                                                    lb.DG.CurrentCell = lb.DG.Rows.Cast(Of DataGridViewRow)().Last(Function(r) CStr(r.Cells("colTit").Value) = name).Cells("colTit")
+                                                                    lb.Button2.PerformClick()
+                                                                End Sub)
+                f.Button4.PerformClick()
+                Assert.Equal(name, f.TextBox1.Text)
+                Assert.True(f.SaveCage())
+                Dim dt = Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Klonas_By_ser("N'" & f.UID & "'")
+                Assert.Equal(name, Global.EvleLin.Klonas_edit.DeserializeKlonas(CStr(dt.Rows(0)("JsonData"))).ZehuiBarzel)
             End Using
 
             Using lst As New Global.EvleLin.Klonas_edit_Klonases_List
@@ -110,6 +134,48 @@ Namespace EvleLin.Tests
                 lst.DateTimePicker2.Value = Date.Today.AddYears(-1)
                 Application.DoEvents()
                 Assert.DoesNotContain(key, keys())
+            End Using
+        End Sub
+
+        ' Types text into a grid cell as the user does: the cell's editor, then the end of the edit.
+        Private Shared Sub TypeCell(g As DataGridView, row As Integer, col As String, text As String)
+            g.CurrentCell = g.Rows(row).Cells(col)
+            g.BeginEdit(True)
+            g.EditingControl.Text = text
+            g.EndEdit()
+        End Sub
+
+        <Fact>
+        Public Sub TheOmegaPipesAreEditedWeighedAndStoredWithTheCage()
+            LicensedAccount()
+            Using f = OpenCage()
+                ' The default cage: two pipes of 1200 with seven support places of 0.33 m ф8 each.
+                Dim others As Double = f.MeshkalYeh - 2 * 0.917834008
+                Dialogs.WhenShown("Klonas_edit_omega", Sub(d)
+                                                            Dim o = DirectCast(d, Global.EvleLin.Klonas_edit_omega)
+                                                            TypeCell(o.DG, 0, "colQtw", "3")
+                                                            TypeCell(o.DG, 0, "colA01", "600")
+                                                            o.Button5.PerformClick()
+                                                            o.Button1.PerformClick()
+                                                        End Sub)
+                f.B_omega.PerformClick()
+                Dim om = f.klonas_Json.omega(0)
+                Assert.Equal(3, om.qtw)
+                Assert.Equal(600, om.A01)
+                Assert.Equal(8, om.Places.Length)
+                Assert.Equal(8 * 0.3319472 * 0.395, om.steelbars_meshall, 4)
+                Assert.Equal(others + 3 * om.steelbars_meshall, f.MeshkalYeh, 3)
+                Assert.Equal("x3ф3.2L600", f.B_omega_T.Text)
+
+                ' Stored with the cage, and read back when its order row opens it again.
+                Assert.True(f.SaveCage())
+                Using g As New Global.EvleLin.Klonas_edit With {.UID = f.UID}
+                    g.Show()
+                    Application.DoEvents()
+                    Assert.Equal(3, g.klonas_Json.omega(0).qtw)
+                    Assert.Equal(8, g.klonas_Json.omega(0).Places.Length)
+                    Assert.Equal(f.MeshkalYeh, g.MeshkalYeh, 3)
+                End Using
             End Using
         End Sub
 

@@ -120,8 +120,14 @@ Partial Public Class Klonas_edit
         AddIfButtonTextChanged(parts, "B_araka", "ארכה")
         AddIfButtonTextChanged(parts, "B_harama", "אוזני הרמה")
 
-        Dim s As String = String.Join(", ", parts)
+        SetNotesAuto(String.Join(", ", parts))
+    End Sub
 
+    ''' <summary>
+    ''' Notes written by the program (the automatic ones, or those of a loaded or picked cage): they
+    ''' don't count as the user's typing, so the automatic notes may replace them.
+    ''' </summary>
+    Private Sub SetNotesAuto(s As String)
         ' The flag is set only for the assignment, and Finally clears it even if setting Text
         ' throws. lastAutoNotesText keeps the exact text written so later edits can be detected.
         notesAutoUpdating = True

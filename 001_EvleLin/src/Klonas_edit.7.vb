@@ -567,7 +567,7 @@ Partial Public Class Klonas_edit
         If Not loaded Then klonas_Json = getDefaultKlonas()
         ApplyDrawSettings(ReadDrawSettings())
         If TextBox1.Text = "" Then TextBox1.Text = klonas_Json.ZehuiBarzel
-        notes_txt.Text = klonas_Json.Notes
+        SetNotesAuto(klonas_Json.Notes)
         ' The pictures are drawn once the form has its final size.
         Me.BeginInvoke(New Action(AddressOf RedrawAll))
     End Sub
@@ -650,6 +650,11 @@ Partial Public Class Klonas_edit
         EditSection(f, Function() f.klonas_Json, Sub(k) f.klonas_Json = k)
     End Sub
 
+    Private Sub B_omega_Click(sender As Object, e As EventArgs) Handles B_omega.Click
+        Dim f As New Klonas_edit_omega
+        EditSection(f, Function() f.klonas_Json, Sub(k) f.klonas_Json = k)
+    End Sub
+
     ''' <summary>
     ''' A click on the top view opens the manual placing of the bars around the circle.
     ''' </summary>
@@ -713,8 +718,9 @@ Partial Public Class Klonas_edit
                 If k IsNot Nothing Then
                     klonas_Json = k
                     IsFromFav = 1
+                    TextBox1.Text = k.ZehuiBarzel
                     notesUserTouched = False
-                    notes_txt.Text = k.Notes
+                    SetNotesAuto(k.Notes)
                     RedrawAll()
                 End If
             End If
@@ -755,7 +761,7 @@ Partial Public Class Klonas_edit
             End If
             klonas_Json = k
             notesUserTouched = False
-            notes_txt.Text = k.Notes
+            SetNotesAuto(k.Notes)
             RedrawAll()
         End Using
     End Sub
