@@ -718,7 +718,7 @@ Partial Public Class Klonas_edit
                 If k IsNot Nothing Then
                     klonas_Json = k
                     IsFromFav = 1
-                    TextBox1.Text = k.ZehuiBarzel
+                    TextBox1.Text = GetIStr(frm.Dt_user.Select("ID=" & frm.selectedRow)(0)("Tit"))
                     notesUserTouched = False
                     SetNotesAuto(k.Notes)
                     RedrawAll()

@@ -249,6 +249,7 @@ Partial Class Klonas_edit_omega
         'colLnth
         '
         Me.colLnth.DataPropertyName = "lnth"
+        Me.colLnth.DefaultCellStyle.Format = "0.###"
         Me.colLnth.HeaderText = "אורך (m)"
         Me.colLnth.Name = "colLnth"
         Me.colLnth.Width = 100
