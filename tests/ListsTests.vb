@@ -48,6 +48,10 @@ Namespace EvleLin.Tests
             Return l
         End Function
 
+        Private Shared Function Hidden(t As Type, name As String) As Reflection.MethodInfo
+            Return t.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance)
+        End Function
+
         Private Shared Function Item(Of T)(fl As Control, i As Integer) As T
             Return CType(CObj(fl.Controls(0).Controls(i)), T)
         End Function
@@ -115,13 +119,22 @@ Namespace EvleLin.Tests
         <Fact>
         Public Sub CustomerSubGroupSavedComesBack()
             Dim f = SaveCustomer(New Add_customer, Unique("לקוח"))
-            Dim g As New GRPs_edit With {.custIDx = CLng(f.cust.CustID)}
-            g.Show()
-            CType(g.DataGridView1.DataSource, DataTable).Rows.Add(0, "קבוצת עבודה")
-            g.MetroSetButton1.PerformClick()
+            ' Each group is typed into the grid's last line and ended with Enter: two in one visit, then a third beside them.
+            Dim enter = Hidden(GetType(DataGridView), "ProcessDialogKey")
+            For Each names In {({"קבוצת עבודה", "קומה ב"}), ({"קומה ג"})}
+                Dim g As New GRPs_edit With {.custIDx = CLng(f.cust.CustID)}
+                g.Show()
+                For Each name In names
+                    g.DataGridView1.CurrentCell = g.DataGridView1(0, g.DataGridView1.Rows.Count - 1)
+                    g.DataGridView1.BeginEdit(True)
+                    g.DataGridView1.EditingControl.Text = name
+                    enter.Invoke(g.DataGridView1, {Keys.Enter})
+                Next
+                g.MetroSetButton1.PerformClick()
+            Next
 
             Dim back = SQcommands.get_DS_TBL_users_customers_groups_39("ID", "Uname", Declares.UsrInfo.UserID, f.cust.CustID)
-            Assert.Equal("קבוצת עבודה", back.Rows(0)("Uname"))
+            Assert.Equal({"קבוצת עבודה", "קומה ב", "קומה ג"}, back.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Uname"))))
         End Sub
 
         <Fact>
@@ -182,20 +195,47 @@ Namespace EvleLin.Tests
             Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
             Dim asm = Guid.NewGuid().ToString("N").Substring(0, 8)
 
-            Dim e As New Edit_Eshor With {.ord = l.GetOrder(row), .OrderUid = row.ID}
-            e.Show()
-            e.MetroSetSwitch1.Switched = False
-            e.sapakname.Text = "ספק בדיקה"
-            e.Ctl_TextBoxBorder1.Text = asm
-            e.Ctl_TextBoxBorder3.Text = "0.02"
-            e.MetroSetButton1.PerformClick()
-            Assert.Equal(DialogResult.OK, e.DialogResult)
+            Dim ord = l.GetOrder(row)
+            Using bmp As New Drawing.Bitmap(20, 10), ms As New IO.MemoryStream
+                bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
+                ord.Rows(0).IMG = Convert.ToBase64String(ms.ToArray)
+            End Using
+            Dim e As New Edit_Eshor With {.ord = ord, .OrderUid = row.ID}
+            Dim menu = False
+            WhenShown("Edit_Eshor", Sub(d)
+                                        e.sapakname.Text = "ספק בדיקה"
+                                        e.Ctl_TextBoxBorder1.Text = asm
+                                        e.Ctl_TextBoxBorder3.Text = "0.02"
+                                        ' On the row's quantity box, 6 and then 60 of the 10 ordered: the box falls back to 10, and so must the row.
+                                        Hidden(GetType(DataGridView), "OnCellMouseEnter").Invoke(e.DataGridView1, {New DataGridViewCellEventArgs(0, 0)})
+                                        For Each typed In {"6", "60"}
+                                            e.QT.Text = typed
+                                            Hidden(GetType(Control), "OnKeyUp").Invoke(e.QT, {New KeyEventArgs(Keys.D0)})
+                                        Next
+                                        ' "Print the note after saving" brings up the output menu for the new note.
+                                        WhenShown("Menu_SelectOutput", Sub(m)
+                                                                           menu = True
+                                                                           m.Close()
+                                                                       End Sub)
+                                        e.MetroSetSwitch1.Switched = True
+                                        e.MetroSetButton1.PerformClick()
+                                    End Sub)
+            Using owner As New Form
+                owner.Show()
+                e.ShowDialog(owner)
+                Assert.True(menu)
+                Assert.Equal(DialogResult.OK, e.DialogResult)
+                ' Saving closes the dialog and leaves its owner usable.
+                Assert.True(CBool(Hidden(GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI"), "IsEnabled").Invoke(Nothing, {owner.Handle})))
+            End Using
 
             Dim rpt As New List_eshor_rpt
             rpt.LoadDt()
             Dim dt = CType(rpt.DataGridView1.DataSource, DataTable)
             Assert.Single(dt.Select("DeliveryASM='" & asm & "'"))
             rpt.Dispose()
+            Dim items = SQcommands.get_DS_TBL_users_delivery_Approvals_Items_ucst(CStr(dt.Select("DeliveryASM='" & asm & "'")(0)("ID")))
+            Assert.Equal(10.0, CDbl(items.Rows(0)("QtwApproved")))
 
             ' Its summary (List_eshor_tm → show summary) prices the approved rows against the product catalogue;
             ' the shape's bend counts come from the local shape table.

@@ -224,7 +224,7 @@ Namespace EvleLin.Tests
                                                   ' The quantity from a measurement: 9 m at 1 m spacing is 10 bars.
                                                   WhenShown("Add_newOrder_MesurmentForQtw", Sub(m)
                                                                                                 Dim q = CType(m, Global.EvleLin.Add_newOrder_MesurmentForQtw)
-                                                                                                q.L.Text = "900" : q.P.Text = "100" : q.clc()
+                                                                                                q.L.Text = "900" : q.P.Text = "100"
                                                                                                 q.MetroSetButton1.PerformClick()
                                                                                             End Sub)
                                                   r.OpenMEsurment()
@@ -308,9 +308,12 @@ Namespace EvleLin.Tests
                 Dim seen As DataTable = Nothing
                 WhenShown("Add_NewOrder_ByKoter", Sub(d)
                                                       seen = CType(d, Global.EvleLin.Add_NewOrder_ByKoter).dt_koter
-                                                      d.Close()
+                                                      CType(d, Global.EvleLin.Add_NewOrder_ByKoter).MetroDefaultSetButton1.PerformClick()
                                                   End Sub)
                 f.Ctl_buttonBorder8.PerformClick()
+                ' Its close button leaves the order editor usable.
+                Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+                Assert.True(CBool(xplat.GetMethod("IsEnabled", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).Invoke(Nothing, {f.Handle})))
 
                 Dim d12 = seen.Select("Koter=12")(0)
                 Assert.Equal(2, seen.Rows.Count)

@@ -1,7 +1,8 @@
 Public Class Add_NewOrder_ByKoter
     Public dt_koter As New DataTable
     Private Sub MetroDefaultSetButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MetroDefaultSetButton1.Click
-        MyBase.Dispose()
+        ' Close ends the dialog so its owner is enabled again (Mono leaves the owner disabled when a modal form is disposed here).
+        Close()
     End Sub
 
     Private Sub Add_NewOrder_ByKoter_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown

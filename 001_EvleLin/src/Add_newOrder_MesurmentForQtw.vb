@@ -29,8 +29,6 @@ Public Class Add_newOrder_MesurmentForQtw
     Private Sub L_KeyPress(sender As Object, e As KeyPressEventArgs) Handles L.KeyPress
         If Not Char.IsNumber(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
-        Else
-            clc()
         End If
 
     End Sub
@@ -40,13 +38,13 @@ Public Class Add_newOrder_MesurmentForQtw
 
         ' Strips non-digits that arrive without a keystroke, such as pasted text.
         L.Text = Ss.Replace(L.Text, "")
+        ' The result follows the text as typed.
+        clc()
     End Sub
 
     Private Sub p_KeyPress(sender As Object, e As KeyPressEventArgs) Handles P.KeyPress
         If Not Char.IsNumber(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
-        Else
-            clc()
         End If
     End Sub
 
@@ -54,6 +52,7 @@ Public Class Add_newOrder_MesurmentForQtw
         Dim Ss As New System.Text.RegularExpressions.Regex("[^\d]")
 
         P.Text = Ss.Replace(P.Text, "")
+        clc()
     End Sub
 
     Private Sub Add_newOrder_MesurmentForQtw_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -578,6 +578,7 @@ Public Class Edit_Eshor
             ' 60 resets the box to 50.
             If Funcs.GetInum(QT.Text, False) > mqt Then
                 QT.Text = mqt
+                DG_UPD(ord.Rows(rold), 0, rold, mqt)
                 QT.SelectAll()
                 QT.Focus()
             Else
@@ -612,7 +613,7 @@ Public Class Edit_Eshor
 
     End Sub
 
-    Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
+    Private Async Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
         If checkInput() Then
 
             Dim dlv As New delivery_Approvals
@@ -670,11 +671,12 @@ Public Class Edit_Eshor
             End If
             If MetroSetSwitch1.Switched Then
                 ' The returned text is used as the ID of the saved confirmation for printing.
-                PrintOrder(Me, txreturn, "TudatMeshloah_Eshor", CLng(txreturn), 1, 0, "", txreturn)
+                ' Awaited, so the output menu comes up over this dialog before it closes.
+                Await PrintOrder(Me, txreturn, "TudatMeshloah_Eshor", CLng(txreturn), 1, 0, "", txreturn)
             End If
 
             DialogResult = DialogResult.OK
-            Dispose()
+            Close()
         End If
     End Sub
 

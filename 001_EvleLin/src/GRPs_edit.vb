@@ -27,6 +27,14 @@ Public Class GRPs_edit
         DataGridView1.DataMember = "TBL"
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataSource = dt
+        ' Mono's grid ends the program when its own new-row line is committed on a bound table, so the
+        ' table keeps a blank last row to type in instead, and a new one is added once typing starts there.
+        DataGridView1.AllowUserToAddRows = False
+        dt.Rows.Add()
+    End Sub
+
+    Private Sub DataGridView1_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
+        If e.RowIndex = DataGridView1.Rows.Count - 1 Then dt.Rows.Add()
     End Sub
 
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
@@ -36,7 +44,7 @@ Public Class GRPs_edit
         Dim TBLROW As DataRow
         For Each TBLROW In dt.Rows
             If GetInum(TBLROW(ColID), False) = 0 Then
-                ' A row without a name is a blank new grid row (Mono's grid adds them when the current cell moves): nothing to add.
+                ' A row without a name is a blank row left for typing: nothing to add.
                 If GetIStr(TBLROW(ColUname), False) = "" Then Continue For
                 Dim exNewG As String = Guid.NewGuid.ToString
                 SQcommands.set_EX_TBL_users_customers_groups79(UsrInfo.UserID, custIDx, "N'" + Str_hndlr(TBLROW(ColUname)) + "'", "N'" + Str_hndlr(exNewG) + "'")

@@ -1,7 +1,8 @@
 Public Class changeLanguage
  
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
-        MyBase.Dispose()
+        ' Close ends the dialog so its owner is enabled again (Mono leaves the owner disabled when a modal form is disposed here).
+        Close()
     End Sub
 
     Private Sub changeLanguage_Load(sender As Object, e As EventArgs) Handles Me.Load
