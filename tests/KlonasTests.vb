@@ -86,6 +86,38 @@ Namespace EvleLin.Tests
                     Assert.Equal(f.MeshkalYeh, g.MeshkalYeh, 3)
                 End Using
             End Using
+
+            ' From the order grid: two cages added, the first is row 1; edited, it keeps its number and its name,
+            ' and its front view shows its picture.
+            Global.EvleLin.Declares.CompanyInfo = New Global.EvleLin.ws.TBL_users_Company_info With {.DefaultMihirFor1TON = 3000}
+            Global.EvleLin.Declares.TBL_DRW_CFG = New DataTable
+            Global.EvleLin.Declares.TBL_DRW_CFG.Columns.Add("DRWID")
+            Global.EvleLin.Declares.LocalDataPath = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(Global.EvleLin.Declares.LocalDataPath)
+            Using o As New Global.EvleLin.Add_newOrder_DGV
+                o.Show()
+                Application.DoEvents()
+                For Each n In {"Lib cage L4", "second"}
+                    WhenShown("Klonas_edit", Sub(d)
+                                                 CType(d, Global.EvleLin.Klonas_edit).TextBox1.Text = n
+                                                 CType(d, Global.EvleLin.Klonas_edit).Button2.PerformClick()
+                                             End Sub)
+                    o.ToolStripMenuItem2.PerformClick()
+                Next
+                Dim first = o.Rows(0).ZehuiBarzel
+                Assert.StartsWith("1. Lib cage L4 | ", first)
+                WhenShown("Klonas_edit", Sub(d) CType(d, Global.EvleLin.Klonas_edit).Button2.PerformClick())
+                o.ToolStripMenuItem7.PerformClick()
+                Assert.Equal(first, o.Rows(0).ZehuiBarzel)
+                Assert.Equal(1L, o.Rows(0).RowID)
+                Dim pic As Drawing.Image = Nothing
+                WhenShown("FrmImageViewer", Sub(v)
+                                                pic = CType(v, Global.EvleLin.FrmImageViewer).ImageCanvas1.ImageBitmap
+                                                v.Close()
+                                            End Sub)
+                o.ToolStripMenuItem6.PerformClick()
+                Assert.NotNull(pic)
+            End Using
         End Sub
 
         <Fact>

@@ -358,7 +358,10 @@ Namespace EvleLin.Tests
                 f.checkCustID()
                 Assert.Equal("לקוח הדגמה", f.TCustName.Text)
                 f.Tatar.Text = site
-                For Each r In {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200)}
+                ' An element row (SID 990) as well: its picture is drawn by the designer and not stored with the order.
+                Dim element = Row(3, 990, 10, 2, 1, 50)
+                element.ZehuiBarzel = "3. el | " & Guid.NewGuid().ToString("N").Substring(0, 8)
+                For Each r In {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200), element}
                     ReDim Preserve f.Rows(f.Rows.Length)
                     f.Rows(f.Rows.Length - 1) = r
                     f.DG_ADD(r, 3.5, True)
@@ -381,7 +384,7 @@ Namespace EvleLin.Tests
             Dim w = Global.EvleLin.Declares.wsxi
             saved = w.W_TBL_users_Order_get(CStr(w.W_TBL_users_Orders_getn("1001", site, "", "", 0, "", "").Single().ID), "")
             Assert.Equal("לקוח הדגמה", saved.CustName)
-            Assert.Equal(2, saved.Rows.Length)
+            Assert.Equal(3, saved.Rows.Length)
             Assert.Equal(1000 * 0.4, saved.Rows(0).Sumkefuf)
             Assert.NotEqual("", saved.Rows(0).IMG)
 
@@ -394,7 +397,9 @@ Namespace EvleLin.Tests
                 Application.DoEvents()
                 Assert.Equal(New Date(2026, 12, 20), f.Taspaka.Value.Date)
                 Assert.Equal("100", f.Tcust.Text)
-                Assert.Equal(2, f.DataGridView1.Rows.Count)
+                Assert.Equal(3, f.DataGridView1.Rows.Count)
+                ' The grid paints every row, the element row too.
+                Assert.IsAssignableFrom(Of Image)(f.DataGridView1.Rows(2).Cells(0).FormattedValue)
                 Assert.Equal(savedTotal, f.lsumXXmeshkalallAndAvodaAndvat.Text)
             End Using
             Finally

@@ -44,6 +44,8 @@ Namespace EvleLin.Tests
             Using b As New Add_newOrder_DGV
                 b.Show()
                 Application.DoEvents()
+                ' As that editor's saved order drops the file; the rows stay in memory.
+                b.DeleteTemp()
             End Using
             Assert.Equal({10.0, 12.0}, Declares.Temp_Rows.Select(Function(r) r.koter))
 
@@ -61,7 +63,19 @@ Namespace EvleLin.Tests
             Application.DoEvents()
             Dim ed = Application.OpenForms.OfType(Of Add_newOrder_DGV)().Single()
             Assert.Equal({10.0}, ed.Rows.Select(Function(r) r.koter))
-            ed.Dispose()
+
+            ' That order saved, the rows in memory are listed again with their pictures.
+            ed.MetroSetSwitch1.Switched = False
+            ed.MetroSetSwitch2.Switched = False
+            ed.Tcust.Text = "100"
+            ed.checkCustID()
+            ed.dosaveAsync()
+            Assert.True(ed.IsDisposed)
+            Using l2 As New List_Rows_Temp
+                l2.Show()
+                Application.DoEvents()
+                Assert.NotNull(l2.FL.Controls(0).Controls.Cast(Of Ctl_ListView_List_OrderRows_Item_select_ForTmp)().Single().IMG.Image)
+            End Using
         End Sub
 
         <Fact>

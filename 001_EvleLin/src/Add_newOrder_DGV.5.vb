@@ -211,10 +211,11 @@ Partial Public Class Add_newOrder_DGV
                 Dim Kefuf1 = ""
                 Try
                     Kefuf1 = ""
-                    ' Row.IMG must be Base64 text of an image that Image.FromStream can read.
+                    ' Row.IMG must be Base64 text of an image that Image.FromStream can read, or empty: a row
+                    ' whose picture is not stored with the order (an element row) gets an empty shape frame.
                     Dim Img2Arr As Byte() = Convert.FromBase64String(Row.IMG)
 
-                    Dim prmimg As Image = Image.FromStream(New IO.MemoryStream(Img2Arr))
+                    Dim prmimg As Image = If(Img2Arr.Length = 0, New Bitmap(1, 1), Image.FromStream(New IO.MemoryStream(Img2Arr)))
 
                     Dim outputImage As New Bitmap(970, 81)
                     Dim rect4 As New Rectangle(550, 5, 100, 21)
@@ -377,10 +378,10 @@ Partial Public Class Add_newOrder_DGV
             Case "en"
                 Dim d = ""
                 ' This path has no Try, so a malformed IMG or unreadable image throws to the
-                ' caller.
+                ' caller; an empty one gets an empty shape frame.
                 Dim Img2Arr As Byte() = Convert.FromBase64String(Row.IMG)
 
-                Dim prmimg As Image = Image.FromStream(New IO.MemoryStream(Img2Arr))
+                Dim prmimg As Image = If(Img2Arr.Length = 0, New Bitmap(1, 1), Image.FromStream(New IO.MemoryStream(Img2Arr)))
 
                 Dim outputImage As New Bitmap(970, 81)
                 Dim rect4 As New Rectangle(550, 5, 100, 21)

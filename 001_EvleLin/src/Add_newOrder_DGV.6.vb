@@ -193,7 +193,7 @@ Partial Public Class Add_newOrder_DGV
     Sub loadKlonas(Optional rx_json As String = "", Optional RowToMinipulate As Integer = 0, Optional inxd As String = "")
         Try
 
-            Dim MyRwID As Integer = 0
+            Dim MyRwID As Integer = 1
             If Rows.Length Then
                 MyRwID = Rows(Rows.Length - 1).RowID + 1
             End If
@@ -204,12 +204,14 @@ Partial Public Class Add_newOrder_DGV
             If rx_json <> "" Then
                 Dim R As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(rx_json)
                 Dim ID_UNIQ = Trim(R.ZehuiBarzel.Split("|")(1))
+                ' An edited row keeps its number; its name is shown without the "N. " the row adds.
+                _frmKlns.RowId = R.RowID
                 _frmKlns.UID = ID_UNIQ
                 If GetInum(ord.OrderID, False) <> 0 Then
                     _frmKlns.orderIDx = ord.OrderID
                 End If
                 _frmKlns.cnt_places.Value = R.qtw
-                _frmKlns.TextBox1.Text = Trim(R.ZehuiBarzel.Split("|")(0))
+                _frmKlns.TextBox1.Text = Trim(Mid(R.ZehuiBarzel.Split("|")(0), InStr(R.ZehuiBarzel, ". ") + 2))
             End If
             _frmKlns.ShowDialog()
 

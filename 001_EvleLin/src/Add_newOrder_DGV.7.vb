@@ -297,16 +297,17 @@ Partial Public Class Add_newOrder_DGV
         NormalizeRowIds(Rows)
         RecalculateSums(True)
 
-        ' This clears the images on the form's own Rows array, not on a copy, so the preview
-        ' images are dropped before the payload is built.
-        For Each x As ws.OrderRows In Rows
+        ' The preview images are dropped from copies of the rows before the payload is built; the
+        ' form's rows, which the rows in memory may hold too, keep theirs.
+        Dim SaveRows = JsonConvert.DeserializeObject(Of ws.OrderRows())(JsonConvert.SerializeObject(Rows))
+        For Each x As ws.OrderRows In SaveRows
             x.IMG = ""
 
         Next
         Dim ord As New ws.Order
 
 
-        ord.Rows = Rows
+        ord.Rows = SaveRows
         ord.UserID = UsrInfo.UserID
         ord.Atar = Tatar.Text
         ord.GrpID = MetroSetComboBox1.SelectedValue

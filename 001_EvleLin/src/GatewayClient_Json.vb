@@ -546,6 +546,8 @@ Public Module GatewayClient_Json
 
 
             Dim s As String = tok.ToString()
+            ' A Byte[] column (a picture) comes as Base64 text.
+            If targetType Is GetType(Byte()) Then Return System.Convert.FromBase64String(s)
 
             If targetType Is GetType(Guid) Then
                 Return New Guid(s)
