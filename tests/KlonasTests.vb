@@ -69,6 +69,19 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        ''' <summary>A new order editor, shown, with the company's price per ton and a data folder of its own.</summary>
+        Private Shared Function OrderEditor() As Global.EvleLin.Add_newOrder_DGV
+            Global.EvleLin.Declares.CompanyInfo = New Global.EvleLin.ws.TBL_users_Company_info With {.DefaultMihirFor1TON = 3000}
+            Global.EvleLin.Declares.TBL_DRW_CFG = New DataTable
+            Global.EvleLin.Declares.TBL_DRW_CFG.Columns.Add("DRWID")
+            Global.EvleLin.Declares.LocalDataPath = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(Global.EvleLin.Declares.LocalDataPath)
+            Dim o As New Global.EvleLin.Add_newOrder_DGV
+            o.Show()
+            Application.DoEvents()
+            Return o
+        End Function
+
         <Fact>
         Public Sub ASavedCageIsStoredUnderItsKeyForTheOrderRow()
             LicensedAccount()
@@ -98,14 +111,7 @@ Namespace EvleLin.Tests
 
             ' From the order grid: two cages added, the first is row 1; edited, it keeps its number and its name,
             ' and its front view shows its picture.
-            Global.EvleLin.Declares.CompanyInfo = New Global.EvleLin.ws.TBL_users_Company_info With {.DefaultMihirFor1TON = 3000}
-            Global.EvleLin.Declares.TBL_DRW_CFG = New DataTable
-            Global.EvleLin.Declares.TBL_DRW_CFG.Columns.Add("DRWID")
-            Global.EvleLin.Declares.LocalDataPath = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-            IO.Directory.CreateDirectory(Global.EvleLin.Declares.LocalDataPath)
-            Using o As New Global.EvleLin.Add_newOrder_DGV
-                o.Show()
-                Application.DoEvents()
+            Using o = OrderEditor()
                 For Each n In {"Lib cage L4", "second"}
                     WhenShown("Klonas_edit", Sub(d)
                                                  CType(d, Global.EvleLin.Klonas_edit).TextBox1.Text = n
@@ -235,6 +241,21 @@ Namespace EvleLin.Tests
                     Assert.Equal(f.ElementID, g.ElementID)
                     Assert.Equal(f.ElementTotalWeight, g.ElementTotalWeight, 3)
                 End Using
+            End Using
+
+            ' From the order grid: the first element is row 1; edited, it keeps its number and its name.
+            Using o = OrderEditor()
+                WhenShown("Elements_main", Sub(d)
+                                               CType(d, Global.EvleLin.Elements_main).TextBox1.Text = "beam"
+                                               CType(d, Global.EvleLin.Elements_main).Button2.PerformClick()
+                                           End Sub)
+                o.ToolStripMenuItem17.PerformClick()
+                Dim first = o.Rows(0).ZehuiBarzel
+                Assert.StartsWith("1. beam | ", first)
+                WhenShown("Elements_main", Sub(d) CType(d, Global.EvleLin.Elements_main).Button2.PerformClick())
+                o.ToolStripMenuItem7.PerformClick()
+                Assert.Equal(first, o.Rows(0).ZehuiBarzel)
+                Assert.Equal(1L, o.Rows(0).RowID)
             End Using
         End Sub
 

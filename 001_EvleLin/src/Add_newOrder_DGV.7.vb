@@ -28,8 +28,8 @@ Partial Public Class Add_newOrder_DGV
     ''' </summary>
     Public Sub loadelement990(Optional rx_json As String = "", Optional ByVal RowToMinipulate As Integer = 0, Optional ByVal inxd As String = "")
 
-        Dim i% = 0
-        ' The next id is the last row's RowID plus 1, or 0 for an empty array. Rows must not be
+        Dim i% = 1
+        ' The next id is the last row's RowID plus 1, or 1 for an empty array. Rows must not be
         ' Nothing.
         If Rows.Length <> 0 Then
             i = Rows(Rows.Length - 1).RowID + 1
@@ -54,7 +54,9 @@ Partial Public Class Add_newOrder_DGV
 
             ele990.cnt_places.Value = x.qtw
 
-            ele990.TextBox1.Text = Trim(x.ZehuiBarzel.Split("|")(0))
+            ' An edited row keeps its number; its name is shown without the "N. " the row adds.
+            i = x.RowID
+            ele990.TextBox1.Text = Trim(Mid(x.ZehuiBarzel.Split("|")(0), InStr(x.ZehuiBarzel, ". ") + 2))
 
 
             ' A stored element found by UID supplies its ID and JSON. If none is found, the
