@@ -29,13 +29,13 @@ Public Class Manage_Users_asocate_custs
 
                 DataGridView1.AutoGenerateColumns = False
                 DataGridView1.RowHeadersVisible = False
-                DataGridView1.DataMember = "TB"
-                DataGridView1.DataSource = dt
                 ' Grid columns are mapped by position, so their designer order must stay CustID,
                 ' name, sel.
                 DataGridView1.Columns(0).DataPropertyName = dt.Columns("CustID").ColumnName
                 DataGridView1.Columns(1).DataPropertyName = dt.Columns("CustName").ColumnName
                 DataGridView1.Columns(2).DataPropertyName = dt.Columns("sel").ColumnName
+                DataGridView1.DataMember = "TB"
+                DataGridView1.DataSource = dt
 
                 DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
             End If
@@ -89,7 +89,7 @@ Public Class Manage_Users_asocate_custs
             dt.AcceptChanges()
             wsXI.W_AssocateProj(d)
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("שוייך", LN) & " [" & n & "] " & TrnsLN("פרויקטים למשתמש", LN), TrnsLN("שמירת נתונים", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            MyBase.Dispose()
+            Me.Close()
         Else
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("לא בוצעו שינויים לשמירה", LN), TrnsLN("שמירת נתונים", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If

@@ -1,5 +1,6 @@
 ' Part of the stand-in server (see Program.vb): what the order editor (Add_newOrder_DGV, [13]) asks of the web
 ' service - customers, supplier price lists, storing an order with its rows and reading it back.
+Imports System.Text.RegularExpressions
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports Newtonsoft.Json
@@ -9,18 +10,24 @@ Partial Public Class STSVS
     ''' <summary>
     ''' The account's customers: Srch matches the customer number exactly (listed first) or a part of the name;
     ''' RowID picks one row; top &lt;= 0 means no limit. Each comes with its orders' count, last date, sum and tons (the list's cards).
+    ''' EmployeeIDSQLString "EmpID=n" gives each customer assigned to employee n (W_AssocateProj) empid n, and keeps only
+    ''' those unless includeNonSelectedRows is 1.
     ''' </summary>
     <WebMethod, SoapDocumentMethod(NsOrders & "W_TBL_users_customers_get", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
     Public Function W_TBL_users_customers_get(UserID As String, Guser As String, Srch As String, filter As String, RowID As String, top As Integer,
                                               orderby As String, EmployeeIDSQLString As String, includeNonSelectedRows As Integer) As ws.Customer()
         Dim s = If(Srch, "").Trim()
+        Dim emp = Regex.Match(If(EmployeeIDSQLString, ""), "^\s*EmpID\s*=\s*(\d+)\s*$", RegexOptions.IgnoreCase)
+        ' The first empid column is the one filled in (Db.ToTable names the table's own one empid1).
         Return Db.Rows(Of ws.Customer)(Db.Query(
-            "select c.*, coalesce(o.cnt, 0) as CountOrders, o.last as LastOrder, coalesce(o.sm, 0) as SumShekels, coalesce(o.kg, 0) / 1000 as SumTons" &
-            " from TBL_users_customers c left join (select UserID, CustID, count(*) as cnt, max(dateadd) as last, sum(SumAll) as sm, sum(meskkal) as kg" &
-            " from TBL_users_Orders group by UserID, CustID) o on o.UserID = c.UserID and o.CustID = c.CustID" &
+            "select coalesce(a.EmployeeID, c.empid) as empid, c.*, coalesce(o.cnt, 0) as CountOrders, o.last as LastOrder, coalesce(o.sm, 0) as SumShekels," &
+            " coalesce(o.kg, 0) as SumTons from TBL_users_customers c left join (select UserID, CustID, count(*) as cnt, max(dateadd) as last, sum(SumAll) as sm," &
+            " sum(meskkal) as kg from TBL_users_Orders group by UserID, CustID) o on o.UserID = c.UserID and o.CustID = c.CustID" &
+            " left join TBL_users_Employees_Custs a on a.UserID = c.UserID and a.CustID = c.CustID::text and a.EmployeeID = @e" &
             " where c.UserID=@u and (@s='' or c.CustID::text=@s or c.CustName ilike '%' || @s || '%')" &
-            " and (@r='' or c.ID::text=@r) order by (c.CustID::text=@s) desc, c.CustID" & If(top > 0, " limit " & top, ""),
-            "@u", ToLong(Dec(UserID, Guser)), "@s", s, "@r", If(RowID, "").Trim()))
+            " and (@r='' or c.ID::text=@r) and (@e < 0 or @i = 1 or a.EmployeeID is not null)" &
+            " order by (c.CustID::text=@s) desc, c.CustID" & If(top > 0, " limit " & top, ""),
+            "@u", ToLong(Dec(UserID, Guser)), "@s", s, "@r", If(RowID, "").Trim(), "@e", If(emp.Success, CLng(emp.Groups(1).Value), -1L), "@i", includeNonSelectedRows))
     End Function
 
     ''' <summary>The account's supplier price lists as a JSON table; "" when it has none.</summary>

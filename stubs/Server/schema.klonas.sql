@@ -11,3 +11,5 @@ CREATE TABLE TBL_users_Employees_Klonas_Config (
   ID bigserial PRIMARY KEY, UserID bigint NOT NULL, EmpID bigint NOT NULL, FormKey text NOT NULL, JsonData text,
   DateUpdate timestamp NOT NULL DEFAULT now());
 ALTER TABLE TBL_users_Employees_saved_Klonas ADD COLUMN ser text, ADD COLUMN DateUpdate timestamp NOT NULL DEFAULT now();
+-- T-SQL's GETDATE(), which the library's rename/share sends in its set list (EX_TBL_users_Employees_saved_Klonas96)
+CREATE FUNCTION GETDATE() RETURNS timestamp LANGUAGE sql AS 'select localtimestamp';

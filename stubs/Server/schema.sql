@@ -49,7 +49,7 @@ CREATE TABLE TBL_users_Admin_Contact (
 
 CREATE TABLE TBL_users_Employees_Shapes_Favorite (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, EmpID bigint NOT NULL, TzoraID bigint NOT NULL);
 CREATE TABLE TBL_users_seefTakziv (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, Uid text, Uname text);
-CREATE TABLE TBL_users_customers_GRP (GRPID bigserial PRIMARY KEY, UserID bigint NOT NULL, Uname text NOT NULL);
+CREATE TABLE TBL_users_customers_GRP (GRPID serial PRIMARY KEY, UserID bigint NOT NULL, Uname text NOT NULL);
 CREATE TABLE TBL_users_DRW_CFG (ID bigserial PRIMARY KEY, UserID bigint NOT NULL, DRWID int, KF int, KT int, AD int, LMT text);
 CREATE TABLE TBL_users_windows_Workstations_pth (ID bigserial PRIMARY KEY, Wrkstation text NOT NULL, Pth text);
 CREATE TABLE TBL_users_Updates_config (UserID bigint PRIMARY KEY, IsToDoUpdateOnLoad int DEFAULT 0, IfUpdateAvailableShowMsg int DEFAULT 1);

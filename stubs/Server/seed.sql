@@ -20,7 +20,7 @@ INSERT INTO TBL_users_Updates_config (UserID, IsToDoUpdateOnLoad, IfUpdateAvaila
 INSERT INTO TBL_Actions (ID, Uname) VALUES (1, 'כניסה למערכת'), (16, 'התראת תוקף מנוי');
 INSERT INTO TBL_Email_Templates (Name, Subject, Body) VALUES
  ('NewUserToCurrentAccount', 'פרטי גישה למערכת', '<p>שלום {UserName},</p><p>מספר חשבון: {AccountNum}</p><p>שם משתמש: {UserID}</p><p>סיסמה: {UserPassword}</p>'),
- ('UpdateAdminInfo', 'עדכון פרטי מנהל', '<p>חשבון {AccountName} ({AccountNum}), משתמש {UserName}</p><p>איש קשר: {ContactPerson_name} {ContactPerson_Mo} {ContactPerson_Email}</p>');
+ ('UpdateAdminInfo', 'עדכון פרטי מנהל', '<p>חשבון {AccountName}, משתמש {UserName}</p><p>איש קשר: {ContactPerson_name} {ContactPerson_Mo} {ContactPerson_Email}</p>');
 
 INSERT INTO gateway_apps (username, passkey, application) VALUES ('YOUR_GATEWAY_USER', 'YOUR_GATEWAY_PASSKEY', 'Miledex-Client-Software');
 
