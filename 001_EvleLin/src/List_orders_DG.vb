@@ -205,7 +205,13 @@ Public Class List_orders_DG
         tm.expellOtherEshorim(ord, 0)
         tm.Dispose()
         If ord.Rows.Length = 0 Then Exit Sub
-        ShowHtml(TrnsLN("ממתינות לאספקה בהזמנה מס'", LN) & " " & ord.OrderID, PerformHTMLFormatting_byProID(OrderSikumbyClientProID(ord), ord.OrderID, ord.Phat))
+        ' The user's products by UserProID, with the waste column (pht) as OrderSikumtm gives it.
+        Dim sikum = OrderSikumbyClientProID(ord)
+        sikum.Columns.Add("pht", GetType(Double))
+        For Each dr As DataRow In sikum.Rows
+            dr("pht") = If(dr("UnitID") = 1, dr("Amount") + dr("Amount") * ord.Phat / 100, dr("Amount"))
+        Next
+        ShowHtml(TrnsLN("ממתינות לאספקה בהזמנה מס'", LN) & " " & ord.OrderID, PerformHTMLFormatting_byProID1(sikum, ord.OrderID, ord.Phat))
     End Sub
 
     Private Sub ShowHtml(title As String, html As String)
