@@ -88,6 +88,16 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        Private Shared Function OpenLibrary() As Global.EvleLin.Klonas_edit_saved_klinas
+            Dim lb As New Global.EvleLin.Klonas_edit_saved_klinas With {.Dt_user = Global.EvleLin.SQcommands.get_DS_TBL_users_Employees_saved_Klonas67("1001", 1)}
+            lb.Show()
+            Return lb
+        End Function
+
+        Private Shared Function LibraryRow(lb As Global.EvleLin.Klonas_edit_saved_klinas, tit As String) As DataGridViewRow
+            Return lb.DG.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("colTit").Value) = tit)
+        End Function
+
         <Fact>
         Public Sub TheLibraryListsASavedDesignAndTheCagesListFiltersByDate()
             LicensedAccount()
@@ -97,6 +107,20 @@ Namespace EvleLin.Tests
                 Assert.True(f.SaveToLibrary())
                 Dim saved = Global.EvleLin.SQcommands.get_DS_TBL_users_Employees_saved_Klonas67("1001", 1)
                 Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("Tit")) = f.TextBox1.Text)
+
+                ' Renamed and shared in the library, both kept when it opens again.
+                Dim renamed = f.TextBox1.Text & " B"
+                Using lb = OpenLibrary()
+                    Dim row = LibraryRow(lb, f.TextBox1.Text)
+                    CType(row.DataBoundItem, DataRowView).Row("Tit") = renamed
+                    For Each ev In {Tuple.Create("OnCellEndEdit", "colTit"), Tuple.Create("OnCellContentClick", "colAllow")}
+                        GetType(DataGridView).GetMethod(ev.Item1, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                            Invoke(lb.DG, {New DataGridViewCellEventArgs(lb.DG.Columns(ev.Item2).Index, row.Index)})
+                    Next
+                End Using
+                Using lb = OpenLibrary()
+                    Assert.Equal(True, LibraryRow(lb, renamed).Cells("colAllow").FormattedValue)
+                End Using
                 Assert.True(f.SaveCage())
                 key = f.UID
             End Using

@@ -37,10 +37,11 @@ Namespace EvleLin.Tests
         End Function
 
         ''' <summary>An order saved as the order editor saves it (Base64 of its JSON), then listed by its site.</summary>
-        Private Shared Function SavedOrderList(ByRef atar As String) As List_orders_DG
+        Private Shared Function SavedOrderList(ByRef atar As String, Optional o As ws.Order = Nothing) As List_orders_DG
             atar = Unique("אתר")
-            Dim o As New ws.Order With {.CustID = 1, .CustName = "לקוח", .Atar = atar, .Kesher = "איש קשר", .OrderMEshloah = "03/5/2026", .meskkal = 20,
+            If o Is Nothing Then o = New ws.Order With {.CustID = 1, .CustName = "לקוח", .Kesher = "איש קשר", .OrderMEshloah = "03/5/2026", .meskkal = 20,
                 .Rows = {New ws.OrderRows With {.RowID = 1, .SID = 1, .koter = 10, .qtw = 10, .lnth = 1, .meshkal = 2, .meshkalall = 20, .PARMS = {}}}}
+            o.Atar = atar
             Declares.wsxi.W_TBL_users_Orders_InsertOrder(Declares.UsrInfo.UserID, Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(o))), 0)
             Dim l As New List_orders_DG
             l.Tsrch.Text = atar
@@ -55,23 +56,34 @@ Namespace EvleLin.Tests
         <Fact>
         Public Sub CustomerAddedShowsInTheListSearchAndItsCardEditsIt()
             Dim name = Unique("לקוח")
-            Dim f = SaveCustomer(New Add_customer, name)
+            Dim f As New Add_customer
+            f.Show()
+            f.MetroSetComboBox3.SelectedIndex = 0
+            Dim grp = f.MetroSetComboBox3.SelectedValue
+            SaveCustomer(f, name)
             Assert.Equal(DialogResult.OK, f.DialogResult)
+            ' An order of 5 t for it: the card sums its tons.
+            Declares.wsxi.W_TBL_users_Orders_InsertOrder(Declares.UsrInfo.UserID, Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(
+                Newtonsoft.Json.JsonConvert.SerializeObject(New ws.Order With {.CustID = CLng(f.cust.CustID), .CustName = name, .meskkal = 5, .Rows = {}}))), 0)
 
             Dim l = SearchCustomers(name)
             Assert.Equal(1, l.FL.Count)
             Dim card = Item(Of Ctl_ListView_List_Customers_Item)(l.FL, 0)
             Assert.Equal(name, card.cust.CustName)
+            Assert.Equal(5.0, card.cust.SumTons)
 
-            ' The card's edit button opens Add_customer in edit mode.
+            ' The card's edit button opens Add_customer in edit mode, with the customer's group chosen.
             Dim renamed = Unique("פרויקט")
+            Dim shownGrp As Object = Nothing
             WhenShown("Add_customer", Sub(d)
+                                          shownGrp = CType(d, Add_customer).MetroSetComboBox3.SelectedValue
                                           CType(d, Add_customer).MetroSetTextBox3.Text = renamed
                                           CType(d, Add_customer).MetroSetButton1.PerformClick()
                                       End Sub)
             l.Show()
             card.Panel3.Visible = True
             card.Button1.PerformClick()
+            Assert.Equal(grp, shownGrp)
             Assert.Equal(renamed, card.cust.CustName)
             Assert.Equal(1, SearchCustomers(renamed).FL.Count)
             Assert.Equal(0, SearchCustomers(name).FL.Count)
@@ -206,6 +218,39 @@ Namespace EvleLin.Tests
             Dim sikum = OrderFuncs.OrderSikumtm(l.GetOrder(row), CLng(dt.Select("DeliveryASM='" & asm & "'")(0)("ID")))
             Declares.TBL_Shapes = shapes
             Assert.NotEqual(0, sikum.Rows.Count)
+        End Sub
+
+        <Fact>
+        Public Sub PendingSummaryShowsTheAccountsProductsOfTheOrder()
+            ' Two of the account's products: straight 10 mm bars (item 18) and the 8 mm mesh of 20 cm squares (item 82), found
+            ' from the mesh row's stored parameters.
+            Dim bars = "B" & Guid.NewGuid().ToString("N").Substring(0, 6), mesh = "M" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            SQcommands.ExecuteMultipleEXcommands({bars, mesh}.Select(Function(c) New GatewayClient.ExCommand("EX_Insert_TBL_users_ProDuct_exportTable143",
+                GatewayClient.gtKV("UserProID", "N'" & c & "'"), GatewayClient.gtKV("ProDescription", "N''"), GatewayClient.gtKV("UnitID", 1),
+                GatewayClient.gtKV("ProIds", If(c = bars, "N'18'", "N'82'")), GatewayClient.gtKV("UserID", 1001))))
+            Dim a = Function(n As String) New ws.OrderRowsItems With {.ParamName = n, .PRM = 20}
+            Dim atar As String = Nothing
+            Dim l = SavedOrderList(atar, New ws.Order With {.UserID = "1001", .CustID = 1, .Phat = 5, .Rows = {
+                New ws.OrderRows With {.RowID = 1, .SID = 1, .Sogbarzel = 1, .koter = 10, .qtw = 10, .meshkal = 2, .meshkalall = 20, .PARMS = {}},
+                New ws.OrderRows With {.RowID = 2, .SID = 116, .Sogbarzel = 1, .koter = 8, .qtw = 1, .meshkal = 30, .meshkalall = 30, .PARMS = {a("A01"), a("A02")}}}})
+            Declares.CompanyInfo = Declares.wsxi.W_TBL_users_Company_Get("1001")
+            Dim shapes = Declares.TBL_Shapes
+            Declares.TBL_Shapes = New DataTable
+            Declares.TBL_Shapes.Columns.Add("NID", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim60", GetType(Integer))
+            Declares.TBL_Shapes.Rows.Add(1, 0, 0)
+            Dim html As String = Nothing
+            WhenShown("View_HtmlFile", Sub(v)
+                                           html = CType(v, View_HtmlFile).txt
+                                           v.Close()
+                                       End Sub)
+            Dim it = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0)
+            l.DoAction(it.row, 202, it.Name)
+            Declares.TBL_Shapes = shapes
+            ' Each with its weight plus 5% waste: 21 kg of bars, 31.5 kg of mesh.
+            Assert.Contains("<b>" & bars & "</b>", html)
+            Assert.Contains("<b>" & mesh & "</b>", html)
+            Assert.Contains("<b>21.00</b>", html)
+            Assert.Contains("<b>31.50</b>", html)
         End Sub
 
     End Class
