@@ -149,7 +149,7 @@ Namespace EvleLin.Tests
         Public Sub TheLibraryListsASavedDesignAndTheCagesListFiltersByDate()
             LicensedAccount()
             Dim key As String
-            Dim name As String = "ספרייה " & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Dim name As String = "ספרייה " & Guid.NewGuid().ToString("N").Substring(0, 6), renamed As String = name & " B"
             Using f = OpenCage()
                 f.TextBox1.Text = name
                 Assert.True(f.SaveToLibrary())
@@ -157,7 +157,6 @@ Namespace EvleLin.Tests
                 Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("Tit")) = f.TextBox1.Text)
 
                 ' Renamed and shared in the library, both kept when it opens again.
-                Dim renamed = f.TextBox1.Text & " B"
                 Using lb = OpenLibrary()
                     Dim row = LibraryRow(lb, f.TextBox1.Text)
                     CType(row.DataBoundItem, DataRowView).Row("Tit") = renamed
@@ -173,18 +172,18 @@ Namespace EvleLin.Tests
                 key = f.UID
             End Using
 
-            ' Picked from the library into a new cage, the design comes with its name, which saving keeps.
+            ' Picked from the library into a new cage, the design comes with its library name (as renamed there), which saving keeps.
             Using f = OpenCage()
                 Dialogs.WhenShown("Klonas_edit_saved_klinas", Sub(d)
                                                                     Dim lb = DirectCast(d, Global.EvleLin.Klonas_edit_saved_klinas)
-                                                                    lb.DG.CurrentCell = lb.DG.Rows.Cast(Of DataGridViewRow)().Last(Function(r) CStr(r.Cells("colTit").Value) = name).Cells("colTit")
+                                                                    lb.DG.CurrentCell = lb.DG.Rows.Cast(Of DataGridViewRow)().Last(Function(r) CStr(r.Cells("colTit").Value) = renamed).Cells("colTit")
                                                                     lb.Button2.PerformClick()
                                                                 End Sub)
                 f.Button4.PerformClick()
-                Assert.Equal(name, f.TextBox1.Text)
+                Assert.Equal(renamed, f.TextBox1.Text)
                 Assert.True(f.SaveCage())
                 Dim dt = Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Klonas_By_ser("N'" & f.UID & "'")
-                Assert.Equal(name, Global.EvleLin.Klonas_edit.DeserializeKlonas(CStr(dt.Rows(0)("JsonData"))).ZehuiBarzel)
+                Assert.Equal(renamed, Global.EvleLin.Klonas_edit.DeserializeKlonas(CStr(dt.Rows(0)("JsonData"))).ZehuiBarzel)
             End Using
 
             Using lst As New Global.EvleLin.Klonas_edit_Klonases_List
