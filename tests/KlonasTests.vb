@@ -100,29 +100,38 @@ Namespace EvleLin.Tests
                 Assert.Equal(f.MeshkalYeh, k.c_meshkal_y, 3)
                 Assert.NotNull(k.Img_frt)
 
-                ' Opened again from its order row, the stored cage comes back for editing.
+                ' Opened again from its order row, the stored cage comes back for editing; its stored notes,
+                ' the automatic text of its design, go on following the design.
                 Using g As New Global.EvleLin.Klonas_edit With {.UID = f.UID}
                     g.Show()
                     Application.DoEvents()
                     Assert.True(g.IsEdit)
                     Assert.Equal(f.MeshkalYeh, g.MeshkalYeh, 3)
+                    g.klonas_Json.motot(0).qtw = 8
+                    g.RedrawAll()
+                    Assert.Contains("(8) מוטות", g.notes_txt.Text)
                 End Using
             End Using
 
-            ' From the order grid: two cages added, the first is row 1; edited, it keeps its number and its name,
-            ' and its front view shows its picture.
+            ' From the order grid: two cages added, the first is row 1; edited, it keeps its number, its name
+            ' and the notes the user typed, and its front view shows its picture.
             Using o = OrderEditor()
                 For Each n In {"Lib cage L4", "second"}
                     WhenShown("Klonas_edit", Sub(d)
                                                  CType(d, Global.EvleLin.Klonas_edit).TextBox1.Text = n
+                                                 CType(d, Global.EvleLin.Klonas_edit).notes_txt.Text = "ORDER NOTE K1"
                                                  CType(d, Global.EvleLin.Klonas_edit).Button2.PerformClick()
                                              End Sub)
                     o.ToolStripMenuItem2.PerformClick()
                 Next
-                Dim first = o.Rows(0).ZehuiBarzel
+                Dim first = o.Rows(0).ZehuiBarzel, notes As String = ""
                 Assert.StartsWith("1. Lib cage L4 | ", first)
-                WhenShown("Klonas_edit", Sub(d) CType(d, Global.EvleLin.Klonas_edit).Button2.PerformClick())
+                WhenShown("Klonas_edit", Sub(d)
+                                             notes = CType(d, Global.EvleLin.Klonas_edit).notes_txt.Text
+                                             CType(d, Global.EvleLin.Klonas_edit).Button2.PerformClick()
+                                         End Sub)
                 o.ToolStripMenuItem7.PerformClick()
+                Assert.Equal("ORDER NOTE K1", notes)
                 Assert.Equal(first, o.Rows(0).ZehuiBarzel)
                 Assert.Equal(1L, o.Rows(0).RowID)
                 Dim pic As Drawing.Image = Nothing
@@ -152,6 +161,7 @@ Namespace EvleLin.Tests
             Dim name As String = "ספרייה " & Guid.NewGuid().ToString("N").Substring(0, 6), renamed As String = name & " B"
             Using f = OpenCage()
                 f.TextBox1.Text = name
+                f.notes_txt.Text = "LIB NOTE L1"
                 Assert.True(f.SaveToLibrary())
                 Dim saved = Global.EvleLin.SQcommands.get_DS_TBL_users_Employees_saved_Klonas67("1001", 1)
                 Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("Tit")) = f.TextBox1.Text)
@@ -172,7 +182,8 @@ Namespace EvleLin.Tests
                 key = f.UID
             End Using
 
-            ' Picked from the library into a new cage, the design comes with its library name (as renamed there), which saving keeps.
+            ' Picked from the library into a new cage, the design comes with its library name (as renamed there) and
+            ' the notes the user typed, which saving keeps.
             Using f = OpenCage()
                 Dialogs.WhenShown("Klonas_edit_saved_klinas", Sub(d)
                                                                     Dim lb = DirectCast(d, Global.EvleLin.Klonas_edit_saved_klinas)
@@ -183,7 +194,9 @@ Namespace EvleLin.Tests
                 Assert.Equal(renamed, f.TextBox1.Text)
                 Assert.True(f.SaveCage())
                 Dim dt = Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Klonas_By_ser("N'" & f.UID & "'")
-                Assert.Equal(renamed, Global.EvleLin.Klonas_edit.DeserializeKlonas(CStr(dt.Rows(0)("JsonData"))).ZehuiBarzel)
+                Dim k = Global.EvleLin.Klonas_edit.DeserializeKlonas(CStr(dt.Rows(0)("JsonData")))
+                Assert.Equal(renamed, k.ZehuiBarzel)
+                Assert.Equal("LIB NOTE L1", k.Notes)
             End Using
 
             Using lst As New Global.EvleLin.Klonas_edit_Klonases_List

@@ -124,8 +124,8 @@ Partial Public Class Klonas_edit
     End Sub
 
     ''' <summary>
-    ''' Notes written by the program (the automatic ones, or those of a loaded or picked cage): they
-    ''' don't count as the user's typing, so the automatic notes may replace them.
+    ''' Notes written by the program: they don't count as the user's typing, so the automatic notes
+    ''' may replace them.
     ''' </summary>
     Private Sub SetNotesAuto(s As String)
         ' The flag is set only for the assignment, and Finally clears it even if setting Text
@@ -138,6 +138,18 @@ Partial Public Class Klonas_edit
         Finally
             notesAutoUpdating = False
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The stored notes of a loaded or picked cage: empty, or the automatic text of its own design,
+    ''' they follow the design; any other text is the user's and stays.
+    ''' </summary>
+    Private Sub SetNotesStored(s As String)
+        notesUserTouched = False
+        SetNotesAuto(s)
+        UpdateSectionButtons()
+        ' Written outside SetNotesAuto, the text counts as the user's typing (notes_txt_TextChanged).
+        If Trim(s) <> "" AndAlso s <> notes_txt.Text Then notes_txt.Text = s
     End Sub
 
     Private Sub AddIfButtonTextChanged(parts As List(Of String), buttonName As String, defaultText As String)

@@ -567,7 +567,8 @@ Partial Public Class Klonas_edit
         If Not loaded Then klonas_Json = getDefaultKlonas()
         ApplyDrawSettings(ReadDrawSettings())
         If TextBox1.Text = "" Then TextBox1.Text = klonas_Json.ZehuiBarzel
-        SetNotesAuto(klonas_Json.Notes)
+        ' A new cage's notes are the program's (the default design's); a stored cage's may be the user's.
+        If loaded Then SetNotesStored(klonas_Json.Notes) Else SetNotesAuto(klonas_Json.Notes)
         ' The pictures are drawn once the form has its final size.
         Me.BeginInvoke(New Action(AddressOf RedrawAll))
     End Sub
@@ -719,8 +720,7 @@ Partial Public Class Klonas_edit
                     klonas_Json = k
                     IsFromFav = 1
                     TextBox1.Text = GetIStr(frm.Dt_user.Select("ID=" & frm.selectedRow)(0)("Tit"))
-                    notesUserTouched = False
-                    SetNotesAuto(k.Notes)
+                    SetNotesStored(k.Notes)
                     RedrawAll()
                 End If
             End If
@@ -760,8 +760,7 @@ Partial Public Class Klonas_edit
                 Exit Sub
             End If
             klonas_Json = k
-            notesUserTouched = False
-            SetNotesAuto(k.Notes)
+            SetNotesStored(k.Notes)
             RedrawAll()
         End Using
     End Sub
