@@ -262,17 +262,23 @@ Namespace EvleLin.Tests
 
         <Fact>
         Public Sub PendingSummaryShowsTheAccountsProductsOfTheOrder()
-            ' Two of the account's products: straight 10 mm bars (item 18) and the 8 mm mesh of 20 cm squares (item 82), found
-            ' from the mesh row's stored parameters.
-            Dim bars = "B" & Guid.NewGuid().ToString("N").Substring(0, 6), mesh = "M" & Guid.NewGuid().ToString("N").Substring(0, 6)
-            SQcommands.ExecuteMultipleEXcommands({bars, mesh}.Select(Function(c) New GatewayClient.ExCommand("EX_Insert_TBL_users_ProDuct_exportTable143",
+            ' Three of the account's products: straight 10 mm bars (item 18), the 8 mm mesh of 20 cm squares (item 82), found
+            ' from the mesh row's stored parameters, and the lifting lugs (item 172) of the cage row's stored default cage.
+            Dim bars = "B" & Guid.NewGuid().ToString("N").Substring(0, 6), mesh = "M" & Guid.NewGuid().ToString("N").Substring(0, 6), lugs = "L" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Dim ids As New Dictionary(Of String, String) From {{bars, "18"}, {mesh, "82"}, {lugs, "172"}}
+            SQcommands.ExecuteMultipleEXcommands(ids.Keys.Select(Function(c) New GatewayClient.ExCommand("EX_Insert_TBL_users_ProDuct_exportTable143",
                 GatewayClient.gtKV("UserProID", "N'" & c & "'"), GatewayClient.gtKV("ProDescription", "N''"), GatewayClient.gtKV("UnitID", 1),
-                GatewayClient.gtKV("ProIds", If(c = bars, "N'18'", "N'82'")), GatewayClient.gtKV("UserID", 1001))))
+                GatewayClient.gtKV("ProIds", "N'" & ids(c) & "'"), GatewayClient.gtKV("UserID", 1001))))
+            Dim ser = Guid.NewGuid().ToString("N").Substring(0, 8)
+            Using k As New Klonas_edit
+                SQcommands.set_EX_TBL_users_Orders_Klonas94("3", "2", "1001", "1", "N'" & Newtonsoft.Json.JsonConvert.SerializeObject(k.getDefaultKlonas()).Replace("'", "''") & "'", "N'" & ser & "'")
+            End Using
             Dim a = Function(n As String) New ws.OrderRowsItems With {.ParamName = n, .PRM = 20}
             Dim atar As String = Nothing
             Dim l = SavedOrderList(atar, New ws.Order With {.UserID = "1001", .CustID = 1, .Phat = 5, .Rows = {
                 New ws.OrderRows With {.RowID = 1, .SID = 1, .Sogbarzel = 1, .koter = 10, .qtw = 10, .meshkal = 2, .meshkalall = 20, .PARMS = {}},
-                New ws.OrderRows With {.RowID = 2, .SID = 116, .Sogbarzel = 1, .koter = 8, .qtw = 1, .meshkal = 30, .meshkalall = 30, .PARMS = {a("A01"), a("A02")}}}})
+                New ws.OrderRows With {.RowID = 2, .SID = 116, .Sogbarzel = 1, .koter = 8, .qtw = 1, .meshkal = 30, .meshkalall = 30, .PARMS = {a("A01"), a("A02")}},
+                New ws.OrderRows With {.RowID = 3, .SID = 998, .qtw = 1, .ZehuiBarzel = "3. cage | " & ser, .PARMS = {}}}})
             Declares.CompanyInfo = Declares.wsxi.W_TBL_users_Company_Get("1001")
             Dim shapes = Declares.TBL_Shapes
             Declares.TBL_Shapes = New DataTable
@@ -286,11 +292,13 @@ Namespace EvleLin.Tests
             Dim it = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0)
             l.DoAction(it.row, 202, it.Name)
             Declares.TBL_Shapes = shapes
-            ' Each with its weight plus 5% waste: 21 kg of bars, 31.5 kg of mesh.
-            Assert.Contains("<b>" & bars & "</b>", html)
-            Assert.Contains("<b>" & mesh & "</b>", html)
+            ' Each with its weight plus 5% waste: 21 kg of bars, 31.5 kg of mesh; the cage's two lugs likewise 2.1.
+            For Each c In ids.Keys
+                Assert.Contains("<b>" & c & "</b>", html)
+            Next
             Assert.Contains("<b>21.00</b>", html)
             Assert.Contains("<b>31.50</b>", html)
+            Assert.Contains("<b>2.10</b>", html)
         End Sub
 
     End Class
