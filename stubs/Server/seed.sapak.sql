@@ -1,6 +1,8 @@
--- Stand-in server: a few catalogue products (bars by diameter, mesh, spacers) the export codes are built from.
+-- Stand-in server: a few catalogue products (bars by diameter, mesh, spacers, and the default cage's products) the export codes are built from.
 INSERT INTO ProductIDs (ID, ProName, UnitID) VALUES
  (1, 'ברזל ישר קוטר 8', 1), (2, 'ברזל ישר קוטר 10', 1), (3, 'ברזל ישר קוטר 12', 1), (4, 'ברזל כפוף קוטר 8', 1),
  (5, 'ברזל כפוף קוטר 10', 1), (6, 'ברזל כפוף קוטר 12', 1), (27, 'רשת מרותכת', 1), (29, 'רשת סטנדרטית', 1),
- (31, 'חישוקים', 2), (32, 'ספירלה', 3), (33, 'כלונס', 2)
+ (31, 'חישוקים', 2), (32, 'ספירלה', 3), (33, 'כלונס', 2),
+ (22, 'ברזל עגול 18', 1), (35, 'ברזל - כלונסאות לפי תוכנית', 1), (44, 'ברזל מצולע 8', 1), (150, 'הובלה כלונסאות בטריילר עד 16 מטר', 2),
+ (156, 'עיבוד ספירלה', 1), (161, 'צינור אומגה', 3), (170, 'יחידות חיבור אומגה - ברזל בנייה', 2), (172, 'אוזני הרמה', 2)
 ON CONFLICT (ID) DO NOTHING;
