@@ -38,6 +38,16 @@ Namespace EvleLin.Tests
             Return seen
         End Function
 
+        ''' <summary>Types the values into the grid's last line from its first shown column on, ending each cell with Tab.</summary>
+        Private Shared Sub TypeInLastRow(g As DataGridView, ParamArray values() As String)
+            g.CurrentCell = g(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, g.Rows.Count - 1)
+            For Each v In values
+                g.BeginEdit(True)
+                g.EditingControl.Text = v
+                GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {Keys.Tab})
+            Next
+        End Sub
+
         <Fact>
         Public Sub SupplierSavedWithPriceRowsComesBackListedAndOffered()
             Dim name = "ספק " & Guid.NewGuid().ToString("N").Substring(0, 6)
@@ -45,7 +55,9 @@ Namespace EvleLin.Tests
                 f.Show()
                 f.MetroSetTextBox3.Text = name
                 Field(Of DataTable)(f, "Kot1t").Rows(0)("V") = 3100
-                Field(Of DataTable)(f, "dtxb").Rows.Add("ישר", 1, 2900, 0, 0, 0, 0, 0)
+                ' Prices by shape are typed into the grid's last line: two on the new card, a third beside them when it is opened again.
+                TypeInLastRow(f.DataGridView1, "1", "ישר", "2900")
+                TypeInLastRow(f.DataGridView1, "2", "כפוף", "3300")
                 f.MetroSetButton1.PerformClick()
                 Assert.True(f.IsDisposed)
             End Using
@@ -57,16 +69,21 @@ Namespace EvleLin.Tests
                 id = CLng(Field(Of DataTable)(l, "dt").Select("sapaknum=" & row.Cells(0).Value)(0)("ID"))
             End Using
 
-            Dim ser = Guid.NewGuid().ToString()
-            Dim card = Declares.wsxi.W_GetSapakCard(Func_Security.Enc(Declares.UsrInfo.UserID, ser), ser, id, 0)
-            Assert.Contains(card.KoterRows, Function(k) k.typ = 1 AndAlso k.val = 3100)
             Using g As New Add_sapak With {.UID = id}
                 g.Show()
                 Assert.Equal(name, g.MetroSetTextBox3.Text)
                 Assert.Equal(3100.0, CDbl(Field(Of DataTable)(g, "Kot1t").Rows(0)("V")))
                 Assert.Equal("ישר", CStr(g.DataGridView1.Rows(0).Cells(1).Value))
                 Assert.Equal(2900.0, CDbl(g.DataGridView1.Rows(0).Cells(2).Value))
+                TypeInLastRow(g.DataGridView1, "3", "חישוק", "3500")
+                g.MetroSetButton1.PerformClick()
+                Assert.Equal(DialogResult.OK, g.DialogResult)
             End Using
+            Dim ser = Guid.NewGuid().ToString()
+            Dim card = Declares.wsxi.W_GetSapakCard(Func_Security.Enc(Declares.UsrInfo.UserID, ser), ser, id, 0)
+            Assert.Contains(card.KoterRows, Function(k) k.typ = 1 AndAlso k.val = 3100)
+            Assert.Equal({"ישר", "כפוף", "חישוק"}, card.SIDItems.Select(Function(r) r.Uname))
+            Assert.Equal({2900.0, 3300.0, 3500.0}, card.SIDItems.Select(Function(r) CDbl(r.Valton)))
 
             Using m As New Add_newOrder_miheron
                 m.Show()
@@ -89,14 +106,21 @@ Namespace EvleLin.Tests
         <Fact>
         Public Sub ProductCodeSavedIsListed()
             Dim code = "P" & Guid.NewGuid().ToString("N").Substring(0, 6)
-            Using f As New Products_list
-                f.Show()
-                DirectCast(f.DG.DataSource, DataTable).Rows.Add(DBNull.Value, code, "רשת", 1, "27,29")
-                Answering(DialogResult.Yes, Sub() f.Button2.PerformClick())
-                Assert.Contains(DirectCast(f.DG.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) CStr(r("UserProID")) = code AndAlso CInt(r("ID")) > 0)
-            End Using
-            Dim saved = SQcommands.get_DS_TBL_users_ProDuct_exportTable_By_UserID("1001").Select("UserProID='" & code & "'")
-            Assert.Equal("27,29", CStr(saved.Single()("ProIds")))
+            ' Products are typed into the grid's last line, each cell ended with Tab: two in one visit, then a third and a fourth beside them.
+            For Each codes In {({code & "1", code & "2"}), ({code & "3", code & "4"})}
+                Using f As New Products_list
+                    f.Show()
+                    For Each c In codes
+                        TypeInLastRow(f.DG, c, "רשת")
+                    Next
+                    f.DG.CurrentRow.Cells("ProIds").Value = "27,29"
+                    Answering(DialogResult.Yes, Sub() f.Button2.PerformClick())
+                    Assert.Contains(DirectCast(f.DG.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) r("UserProID").ToString = codes.Last AndAlso CInt(r("ID")) > 0)
+                End Using
+            Next
+            Dim saved = SQcommands.get_DS_TBL_users_ProDuct_exportTable_By_UserID("1001").Select("UserProID like '" & code & "%'", "UserProID")
+            Assert.Equal({code & "1", code & "2", code & "3", code & "4"}, saved.Select(Function(r) CStr(r("UserProID"))))
+            Assert.Equal("27,29", CStr(saved(3)("ProIds")))
         End Sub
 
     End Class

@@ -127,6 +127,8 @@ Public Class Add_sapak
         Dim arrysid() As ws.SIDItem = {}
         Dim itysid As ws.SIDItem
         For Each Row As DataRow In dtxb.Rows
+            ' A row without a shape number is the blank row left for typing (checkInput lets no other through).
+            If GetIStr(Row("SID"), False) = "" Then Continue For
             itysid = New ws.SIDItem
             itysid.Uname = GetIStr(Row("Uname"), 0)
             itysid.SID = GetInum(Row("SID"), 0)
@@ -289,6 +291,8 @@ Public Class Add_sapak
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataMember = "TBL"
         DataGridView1.DataSource = dtxb
+        TypeInBlankLastRow(DataGridView1)
+        dtxb.Rows.Add()
     End Sub
 
     Private Sub MetroDefaultSetButton4_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton4.Click

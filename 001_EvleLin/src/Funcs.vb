@@ -247,4 +247,16 @@ Public Module Funcs
         End Try
     End Sub
 
+    ''' <summary>
+    ''' For a grid the user adds rows to, bound to a DataTable. Mono's grid ends the program when its own
+    ''' new-row line is committed on a bound table, so the grid shows no such line: the table keeps a blank
+    ''' last row to type in instead (the caller adds the first), and a new one is added once typing starts there.
+    ''' </summary>
+    Public Sub TypeInBlankLastRow(ByVal grid As DataGridView)
+        grid.AllowUserToAddRows = False
+        AddHandler grid.CellBeginEdit, Sub(sender As Object, e As DataGridViewCellCancelEventArgs)
+                                           If e.RowIndex = grid.Rows.Count - 1 Then CType(grid.DataSource, DataTable).Rows.Add()
+                                       End Sub
+    End Sub
+
 End Module

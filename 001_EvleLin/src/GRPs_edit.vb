@@ -27,14 +27,8 @@ Public Class GRPs_edit
         DataGridView1.DataMember = "TBL"
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataSource = dt
-        ' Mono's grid ends the program when its own new-row line is committed on a bound table, so the
-        ' table keeps a blank last row to type in instead, and a new one is added once typing starts there.
-        DataGridView1.AllowUserToAddRows = False
+        TypeInBlankLastRow(DataGridView1)
         dt.Rows.Add()
-    End Sub
-
-    Private Sub DataGridView1_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
-        If e.RowIndex = DataGridView1.Rows.Count - 1 Then dt.Rows.Add()
     End Sub
 
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click

@@ -39,7 +39,7 @@ Public Class Products_list
 
         ' Behavior
         DG.AutoGenerateColumns = False
-        DG.AllowUserToAddRows = True        ' you have New Row
+        TypeInBlankLastRow(DG)        ' a blank last row instead of the New Row
         DG.AllowUserToDeleteRows = True
         DG.MultiSelect = False
         DG.SelectionMode = DataGridViewSelectionMode.CellSelect
@@ -251,7 +251,8 @@ Public Class Products_list
             Next
         End If
 
-        ' Bind
+        ' Bind, with the blank last row to type in
+        gridDt.Rows.Add()
         DG.DataSource = gridDt
 
         _isLoading = False
@@ -322,9 +323,9 @@ Public Class Products_list
             If _isLoading Then Exit Sub
             If e.RowIndex < 0 Then Exit Sub
             If DG.IsCurrentCellInEditMode Then Exit Sub
-            ' The row buttons are shown only for existing rows, never for the new-row placeholder
-            ' or while a cell is editing.
-            If DG.CurrentRow Is Nothing OrElse DG.CurrentRow.IsNewRow Then Exit Sub
+            ' The row buttons are shown only for existing rows, never for the blank last row kept for
+            ' typing or while a cell is editing.
+            If DG.CurrentRow Is Nothing OrElse DG.CurrentRow.Index = DG.Rows.Count - 1 Then Exit Sub
 
             Button4.Visible = True
             Button5.Visible = True
