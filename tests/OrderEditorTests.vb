@@ -180,12 +180,15 @@ Namespace EvleLin.Tests
                 Using f = NewEditor()
                     f.Show()
                     Application.DoEvents()
-                    Global.EvleLin.Declares.Temp_Rows = {Row(5, 1, 12, 6, 10, 1000), Row(9, 2, 8, 1, 4, 200)}
+                    ' With them an element row of a saved order: no parameters and no picture.
+                    Dim el = Row(3, 990, 10, 2.5, 1, 50)
+                    el.PARMS = Nothing : el.IMG = "" : el.ZehuiBarzel = "3. el | abcd1234"
+                    Global.EvleLin.Declares.Temp_Rows = {Row(5, 1, 12, 6, 10, 1000), Row(9, 2, 8, 1, 4, 200), el}
                     WhenShown("Add_newOrder_List_Rows_Temp", Sub(p) CType(p, Global.EvleLin.Add_newOrder_List_Rows_Temp).MetroSetButton1.PerformClick())
                     f.Ctl_buttonBorder6.PerformClick()
 
-                    Assert.Equal({1L, 2L}, f.Rows.Select(Function(r) r.RowID).ToArray)
-                    Assert.Equal(2, f.DataGridView1.Rows.Count)
+                    Assert.Equal({1L, 2L, 3L}, f.Rows.Select(Function(r) r.RowID).ToArray)
+                    Assert.Equal(3, f.DataGridView1.Rows.Count)
                     ' Priced as rows added by hand are.
                     Assert.Equal(400.0, f.Rows(0).Sumkefuf)
                     Assert.Equal(8.0, f.Rows(1).SumYehedot)

@@ -353,7 +353,7 @@ Partial Public Class Add_newOrder_DGV
                         Application.DoEvents()
                     Next
                     ' Renumbers RowIDs in array order and copies them into each row's PARMS. Rows
-                    ' with SID 998 are skipped.
+                    ' with SID 998 or 990 have none.
                     populateRowIDs()
                     RecalculateSums(False)
                     Panel6.Visible = False
@@ -364,19 +364,16 @@ Partial Public Class Add_newOrder_DGV
     End Sub
 
     Public Sub populateRowIDs()
-        ' The round trip through a DataTable rebuilds every row object. References held to the old
-        ' rows no longer point into Rows.
+        ' The JSON round trip rebuilds every row object. References held to the old rows no longer
+        ' point into Rows. (Not through a DataTable: it can't take rows without PARMS, cage and
+        ' element rows, beside rows with them.)
         Dim s As String = Newtonsoft.Json.JsonConvert.SerializeObject(Rows)
-        Dim dr As DataTable = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(s)
-        Dim n As Integer = 1
-        For Each el As DataRow In dr.Rows
-            el("RowID") = n
-            n += 1
-        Next
-        s = Newtonsoft.Json.JsonConvert.SerializeObject(dr)
         Rows = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ws.OrderRows())(s)
+        Dim n As Integer = 1
         For Each r As ws.OrderRows In Rows
-            If r.SID <> 998 Then
+            r.RowID = n
+            n += 1
+            If r.SID <> 998 AndAlso r.SID <> 990 Then
                 For Each p As ws.OrderRowsItems In r.PARMS
                     p.RowID = r.RowID
                 Next
