@@ -424,7 +424,8 @@ Public Class Products_list
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Try
             If DG.CurrentRow Is Nothing Then Exit Sub
-            If DG.CurrentRow.IsNewRow Then Exit Sub
+            ' Never the blank last row kept for typing (the grid has no New Row).
+            If DG.CurrentRow.Index = DG.Rows.Count - 1 Then Exit Sub
 
             ' Removes the row from the grid only. The stored row is logged and deleted on the next
             ' save.
