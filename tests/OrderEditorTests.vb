@@ -152,25 +152,62 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        ''' <summary>Needs the stand-in server, as ServerTests do.</summary>
         <Fact>
         Public Sub RowMenuDeletesTheRowAndRenumbers()
+            Dim site = "אתר " & Guid.NewGuid().ToString("N").Substring(0, 8)
             Using f = NewEditor()
+                Global.EvleLin.Declares.UsrInfo.UserID = "1001"
                 f.Show()
                 Application.DoEvents()
-                For Each r In {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200)}
+                ' An element row among shape rows: no parameters.
+                Dim el = Row(2, 990, 10, 2, 1, 50)
+                el.PARMS = Nothing : el.ZehuiBarzel = "2. el | " & Guid.NewGuid().ToString("N").Substring(0, 8)
+                Dim last = Row(3, 2, 8, 1, 4, 200)
+                last.PARMS = {New OrderRowsItems With {.RowID = 3, .SID = 2, .ParamName = "A", .PRM = 100}}
+                For Each r In {Row(1, 1, 12, 6, 10, 1000), el, last}
                     ReDim Preserve f.Rows(f.Rows.Length)
                     f.Rows(f.Rows.Length - 1) = r
                     f.DG_ADD(r, 3, True)
                 Next
-                WhenShown("MetroSetMessageBox", Sub(box) box.DialogResult = DialogResult.Yes)
-                ' The row menu's "delete row", on the first row.
-                f.ToolStripMenuItem10.PerformClick()
+                ' Every message box is answered "yes" (a failure's too, so it can't hold the test).
+                Using tm As New Timer With {.Interval = 50}
+                    AddHandler tm.Tick, Sub()
+                                            For Each b In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name = "MetroSetMessageBox" OrElse x.GetType().Name = "MessageBoxForm").ToList()
+                                                b.DialogResult = DialogResult.Yes
+                                            Next
+                                        End Sub
+                    tm.Start()
+                    ' The row menu's "delete row", on the first row.
+                    f.ToolStripMenuItem10.PerformClick()
 
-                Assert.Equal(1, f.Rows.Length)
-                Assert.Equal(2L, f.Rows(0).SID)
-                Assert.Equal(1L, f.Rows(0).RowID)
+                    Assert.Equal({990L, 2L}, f.Rows.Select(Function(r) r.SID).ToArray)
+                    Assert.Equal({1L, 2L}, f.Rows.Select(Function(r) r.RowID).ToArray)
+                    Assert.Equal(2L, f.Rows(1).PARMS(0).RowID)
+                    Assert.Equal(el.ZehuiBarzel, f.Rows(0).ZehuiBarzel)
+                    ' Each line of the grid shows its row, under its new number.
+                    Assert.Equal(f.Rows.Select(Function(r) f.DrawImg(r, f.getmihirformishkal(r.koter, r.SID, r.Sogbarzel) / 1000)),
+                                 f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(g) CType(g.Cells(0).Value, Byte())))
+                    Assert.Equal("2", f.LNc.Text)
+
+                    ' The element row's menu "delete", on the element row, now the first.
+                    f.ToolStripMenuItem24.PerformClick()
+                End Using
+                Assert.Equal({1L}, f.Rows.Select(Function(r) r.RowID).ToArray)
                 Assert.Equal(1, f.DataGridView1.Rows.Count)
+
+                f.MetroSetSwitch1.Switched = False
+                f.MetroSetSwitch2.Switched = False
+                f.Tcust.Text = "100"
+                f.checkCustID()
+                f.Tatar.Text = site
+                f.dosaveAsync()
             End Using
+            Dim w = Global.EvleLin.Declares.wsxi
+            Dim saved = w.W_TBL_users_Order_get(CStr(w.W_TBL_users_Orders_getn("1001", site, "", "", 0, "", "").Single().ID), "")
+            Assert.Equal(2L, saved.Rows.Single().SID)
+            Assert.Equal(1L, saved.Rows(0).RowID)
+            Assert.Equal(1L, saved.Rows(0).PARMS(0).RowID)
         End Sub
 
         <Fact>

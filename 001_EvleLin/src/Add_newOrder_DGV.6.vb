@@ -123,7 +123,7 @@ Partial Public Class Add_newOrder_DGV
                     json = JsonFixers.NormalizeParmsToken(json)
                     Rows = JsonConvert.DeserializeObject(Of ws.OrderRows())(json)
                     For Each w In Rows
-                        If w.SID <> 998 Then
+                        If w.SID <> 998 AndAlso w.SID <> 990 Then
                             For Each p In w.PARMS
                                 p.RowID = w.RowID
                             Next
