@@ -107,20 +107,51 @@ Namespace EvleLin.Tests
         Public Sub ProductCodeSavedIsListed()
             Dim code = "P" & Guid.NewGuid().ToString("N").Substring(0, 6)
             ' Products are typed into the grid's last line, each cell ended with Tab: two in one visit, then a third and a fourth beside them.
-            For Each codes In {({code & "1", code & "2"}), ({code & "3", code & "4"})}
+            ' The first of each visit gets its unit chosen by name, and Tab goes on from it to the next row's code.
+            For Each typed In {({code & "1", "רשת", "יחידה", code & "2", "רשת"}), ({code & "3", "רשת", "אורך", code & "4", "רשת"})}
                 Using f As New Products_list
                     f.Show()
-                    For Each c In codes
-                        TypeInLastRow(f.DG, c, "רשת")
-                    Next
+                    TypeInLastRow(f.DG, typed)
                     f.DG.CurrentRow.Cells("ProIds").Value = "27,29"
                     Answering(DialogResult.Yes, Sub() f.Button2.PerformClick())
-                    Assert.Contains(DirectCast(f.DG.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) r("UserProID").ToString = codes.Last AndAlso CInt(r("ID")) > 0)
+                    Assert.Contains(DirectCast(f.DG.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) r("UserProID").ToString = typed(3) AndAlso CInt(r("ID")) > 0)
                 End Using
             Next
             Dim saved = SQcommands.get_DS_TBL_users_ProDuct_exportTable_By_UserID("1001").Select("UserProID like '" & code & "%'", "UserProID")
             Assert.Equal({code & "1", code & "2", code & "3", code & "4"}, saved.Select(Function(r) CStr(r("UserProID"))))
+            Assert.Equal({2, 1, 3, 1}, saved.Select(Function(r) CInt(r("UnitID"))))
             Assert.Equal("27,29", CStr(saved(3)("ProIds")))
+        End Sub
+
+        <Fact>
+        Public Sub ProductDeletedAndUnitChangedStayAfterReopening()
+            Dim code = "D" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            SQcommands.ExecuteMultipleEXcommands({1, 2}.Select(Function(i) New GatewayClient.ExCommand("EX_Insert_TBL_users_ProDuct_exportTable143",
+                GatewayClient.gtKV("UserProID", "N'" & code & i & "'"), GatewayClient.gtKV("ProDescription", "N''"), GatewayClient.gtKV("UnitID", i),
+                GatewayClient.gtKV("ProIds", "N''"), GatewayClient.gtKV("UserID", 1001))))
+            Dim rowOf = Function(f As Products_list, c As String) f.DG.Rows.Cast(Of DataGridViewRow).SingleOrDefault(Function(r) r.Cells("UserProID").Value.ToString = c)
+            Using f As New Products_list
+                f.Show()
+                ' The second product's unit, shown by name, is chosen anew in its drop-down, which starts on it; the first product
+                ' is picked and deleted with the row button.
+                Dim unit = rowOf(f, code & "2").Cells("UnitID")
+                Assert.Equal("יחידה", unit.FormattedValue)
+                f.DG.CurrentCell = unit
+                f.DG.BeginEdit(True)
+                Assert.Equal("יחידה", f.DG.EditingControl.Text)
+                f.DG.EditingControl.Text = "אורך"
+                f.DG.CurrentCell = rowOf(f, code & "1").Cells("UserProID")
+                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DG, {New DataGridViewCellEventArgs(f.DG.CurrentCell.ColumnIndex, f.DG.CurrentCell.RowIndex)})
+                f.Button4.PerformClick()
+                Assert.Null(rowOf(f, code & "1"))
+                Assert.Equal("", f.DG.Rows(f.DG.Rows.Count - 1).Cells("UserProID").Value.ToString)
+                Answering(DialogResult.Yes, Sub() f.Button2.PerformClick())
+            End Using
+            Using f As New Products_list
+                f.Show()
+                Assert.Null(rowOf(f, code & "1"))
+                Assert.Equal("אורך", rowOf(f, code & "2").Cells("UnitID").FormattedValue)
+            End Using
         End Sub
 
     End Class
