@@ -261,6 +261,41 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub DeliveryApprovalTakesPartOfACageRowBesideAnElementRow()
+            ' A cage stored as the cage designer stores it, with its front drawing (red here).
+            Dim ser = Guid.NewGuid().ToString("N").Substring(0, 8)
+            Using k As New Klonas_edit, frt As New Drawing.Bitmap(20, 10)
+                Drawing.Graphics.FromImage(frt).Clear(Drawing.Color.Red)
+                Dim c = k.getDefaultKlonas()
+                c.Img_frt = frt
+                SQcommands.set_EX_TBL_users_Orders_Klonas94("1", "2", "1001", "1", "N'" & Klonas_edit.SerializeKlonas(c).Replace("'", "''") & "'", "N'" & ser & "'")
+            End Using
+            Declares.wsxi.UpdateImagesToKlonas(ser, 1001)
+            Dim atar As String = Nothing
+            Dim l = SavedOrderList(atar, New ws.Order With {.CustID = 1, .OrderMEshloah = "03/5/2026", .Rows = {
+                New ws.OrderRows With {.RowID = 1, .SID = 998, .qtw = 3, .meshkal = 150, .meshkalall = 450, .ZehuiBarzel = "1. cage | " & ser, .PARMS = {}},
+                New ws.OrderRows With {.RowID = 2, .SID = 990, .qtw = 2, .meshkal = 40, .meshkalall = 80, .ZehuiBarzel = "2. beam | " & Guid.NewGuid().ToString("N").Substring(0, 8)}}})
+            Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
+            Dim e As New Edit_Eshor With {.ord = l.GetOrder(row), .OrderUid = row.ID}
+            e.Show()
+            Application.DoEvents()
+            ' The pointer on the element row and then on the cage row, whose picture (the middle of its frame) is its cage's; 1 of its 3 cages.
+            For Each i In {1, 0}
+                Hidden(GetType(DataGridView), "OnCellMouseEnter").Invoke(e.DataGridView1, {New DataGridViewCellEventArgs(0, i)})
+            Next
+            Assert.Equal(Drawing.Color.Red.ToArgb(), CType(e.BX.BackgroundImage, Drawing.Bitmap).GetPixel(837, 40).ToArgb())
+            e.QT.Text = "1"
+            Hidden(GetType(Control), "OnKeyUp").Invoke(e.QT, {New KeyEventArgs(Keys.D1)})
+            e.sapakname.Text = "ספק בדיקה"
+            e.Ctl_TextBoxBorder1.Text = "ASM"
+            e.Ctl_TextBoxBorder3.Text = "0.23"
+            e.MetroSetSwitch1.Switched = False
+            e.MetroSetButton1.PerformClick()
+            Dim items = SQcommands.get_DS_TBL_users_delivery_Approvals_Items_ucst(CStr(SQcommands.get_DS_TBL_users_delivery_Approvals51(CStr(row.ID)).Rows(0)("ID")))
+            Assert.Equal({1.0, 2.0}, items.Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r("QtwApproved"))))
+        End Sub
+
+        <Fact>
         Public Sub PendingSummaryShowsTheAccountsProductsOfTheOrder()
             ' Three of the account's products: straight 10 mm bars (item 18), the 8 mm mesh of 20 cm squares (item 82), found
             ' from the mesh row's stored parameters, and the lifting lugs (item 172) of the cage row's stored default cage.

@@ -77,7 +77,8 @@ Public Class Edit_Eshor
     End Sub
     ''' <summary>
     ''' Renders one order line as a 970x81 PNG. Any exception returns Nothing, and so does any LN
-    ''' other than ar, he or en.
+    ''' other than ar, he or en. A row with an empty IMG (an element row, whose picture is not stored with
+    ''' the order) gets an empty shape frame.
     ''' </summary>
     Function DrawImg(Row As ws.OrderRows, Mfor1Ton As Double, qt As Double) As Byte()
         Try
@@ -88,7 +89,7 @@ Public Class Edit_Eshor
                 Case "ar", "he"
                     Dim rg As String = ""
                     Dim bytes = Convert.FromBase64String(Row.IMG)
-                    Dim image As Image = System.Drawing.Image.FromStream(New MemoryStream(bytes))
+                    Dim image As Image = If(bytes.Length = 0, New Bitmap(1, 1), System.Drawing.Image.FromStream(New MemoryStream(bytes)))
                     Dim BitMap = New Bitmap(970, 81) ' define width and height
                     Dim TxtLoc As Rectangle = New Rectangle(550, 5, 100, 21)
                     Dim strFormat = New StringFormat() ' It will allow you to set text alignment
@@ -231,7 +232,7 @@ Public Class Edit_Eshor
                 Case "en"
                     Dim rg As String = ""
                     Dim bytes = Convert.FromBase64String(Row.IMG)
-                    Dim image As Image = System.Drawing.Image.FromStream(New MemoryStream(bytes))
+                    Dim image As Image = If(bytes.Length = 0, New Bitmap(1, 1), System.Drawing.Image.FromStream(New MemoryStream(bytes)))
                     Dim BitMap = New Bitmap(970, 81) ' define width and height
                     Dim TxtLoc As Rectangle = New Rectangle(550, 5, 100, 21)
                     Dim strFormat = New StringFormat() ' It will allow you to set text alignment

@@ -92,7 +92,8 @@ Partial Public Class STSVS
 
     ''' <summary>
     ''' A stored order with its rows in RowID order. The client stores rows without their picture, so each row gets
-    ''' the catalogue picture of its shape.
+    ''' the catalogue picture of its shape; a cage row (998), which has none, the stored front drawing of its cage
+    ''' (by the key after "|" in ZehuiBarzel). An element row (990) has no stored picture.
     ''' </summary>
     <WebMethod, SoapDocumentMethod(NsIL & "W_TBL_users_Order_get", RequestNamespace:=NsIL, ResponseNamespace:=NsIL)>
     Public Function W_TBL_users_Order_get(UOrderID As String, ordr As String) As ws.Order
@@ -109,7 +110,8 @@ Partial Public Class STSVS
         End If
         o.Rows = If(o.Rows, {}).OrderBy(Function(r) r.RowID).ToArray()
         For Each r In o.Rows
-            If String.IsNullOrEmpty(r.IMG) Then r.IMG = CStr(If(Db.Scalar("select IMG from Shapes where NID=@n", "@n", CInt(r.SID)), ""))
+            If String.IsNullOrEmpty(r.IMG) Then r.IMG = CStr(If(Db.Scalar("select IMG from Shapes where NID=@n union all select encode(Img_frt_image, 'base64')" &
+                " from TBL_users_Orders_Klonas where @n=998 and ser=trim(split_part(@z, '|', 2)) and Img_frt_image is not null", "@n", CInt(r.SID), "@z", If(r.ZehuiBarzel, "")), ""))
         Next
         Return o
     End Function
