@@ -279,6 +279,7 @@ Namespace EvleLin.Tests
             Dim e As New Edit_Eshor With {.ord = l.GetOrder(row), .OrderUid = row.ID}
             e.Show()
             Application.DoEvents()
+            Assert.All(e.DataGridView1.Rows.Cast(Of DataGridViewRow), Sub(g) Assert.Equal(CType(e.DataGridView1.DataSource, DataTable).Rows(g.Index)("RowData"), g.Cells(0).Value))
             ' The pointer on the element row and then on the cage row, whose picture (the middle of its frame) is its cage's; 1 of its 3 cages.
             For Each i In {1, 0}
                 Hidden(GetType(DataGridView), "OnCellMouseEnter").Invoke(e.DataGridView1, {New DataGridViewCellEventArgs(0, i)})

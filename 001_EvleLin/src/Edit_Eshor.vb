@@ -472,10 +472,11 @@ Public Class Edit_Eshor
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.RowHeadersVisible = False
 
+        ' The single grid column is the image column, bound to the PNG bytes in RowData (named before the
+        ' grid is bound: Mono binds a column by the name it has then).
+        DataGridView1.Columns(0).DataPropertyName = DG.Columns("RowData").ColumnName
         DataGridView1.DataMember = "TBL"
         DataGridView1.DataSource = DG
-        ' The single grid column is the image column, bound to the PNG bytes in RowData.
-        DataGridView1.Columns(0).DataPropertyName = DG.Columns("RowData").ColumnName
 
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DataGridView1.MultiSelect = False
