@@ -200,8 +200,39 @@ Namespace EvleLin.Tests
             Declares.UsrInfo.UserID = "1001"
         End Sub
 
+        ''' <summary>Right-click → "edit approval" on approval id once the approvals list called list shows; check runs in the
+        ''' editor, which then saves without printing, and the list is closed.</summary>
+        Private Shared Sub EditApproval(list As String, id As Long, check As Action(Of Edit_Eshor), Optional first As Action(Of Form) = Nothing)
+            WhenShown(list, Sub(d)
+                                If first IsNot Nothing Then first(d)
+                                Dim g = CType(d.Controls.Find("DataGridView1", True)(0), DataGridView)
+                                Dim dt = CType(g.DataSource, DataTable)
+                                g.CurrentCell = g.Rows(dt.Rows.IndexOf(dt.Select("ID=" & id)(0))).Cells("DeliveryASM")
+                                WhenShown("Edit_Eshor", Sub(e)
+                                                            ' Lets its Shown put in the rows first.
+                                                            Application.DoEvents()
+                                                            check(CType(e, Edit_Eshor))
+                                                            CType(e, Edit_Eshor).MetroSetSwitch1.Switched = False
+                                                            CType(e, Edit_Eshor).MetroSetButton1.PerformClick()
+                                                        End Sub)
+                                g.ContextMenuStrip.Items("ToolStripMenuItem2").PerformClick()
+                                d.Close()
+                            End Sub)
+        End Sub
+
+        ''' <summary>Types a quantity in the box of the approval's first row.</summary>
+        Private Shared Sub TypeQt(e As Edit_Eshor, typed As String)
+            Hidden(GetType(DataGridView), "OnCellMouseEnter").Invoke(e.DataGridView1, {New DataGridViewCellEventArgs(0, 0)})
+            e.QT.Text = typed
+            Hidden(GetType(Control), "OnKeyUp").Invoke(e.QT, {New KeyEventArgs(Keys.D0)})
+        End Sub
+
         <Fact>
         Public Sub DeliveryApprovalSavedComesBackInTheReport()
+            ' The program runs in its language's culture, where the day comes first.
+            Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("he")
+            Try
             Dim atar As String = Nothing
             Dim l = SavedOrderList(atar)
             Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
@@ -218,12 +249,10 @@ Namespace EvleLin.Tests
                                         e.sapakname.Text = "ספק בדיקה"
                                         e.Ctl_TextBoxBorder1.Text = asm
                                         e.Ctl_TextBoxBorder3.Text = "0.02"
+                                        e.Taspaka.Value = New Date(2026, 12, 19)
                                         ' On the row's quantity box, 6 and then 60 of the 10 ordered: the box falls back to 10, and so must the row.
-                                        Hidden(GetType(DataGridView), "OnCellMouseEnter").Invoke(e.DataGridView1, {New DataGridViewCellEventArgs(0, 0)})
-                                        For Each typed In {"6", "60"}
-                                            e.QT.Text = typed
-                                            Hidden(GetType(Control), "OnKeyUp").Invoke(e.QT, {New KeyEventArgs(Keys.D0)})
-                                        Next
+                                        TypeQt(e, "6")
+                                        TypeQt(e, "60")
                                         ' "Print the note after saving" brings up the output menu for the new note.
                                         WhenShown("Menu_SelectOutput", Sub(m)
                                                                            menu = True
@@ -245,6 +274,7 @@ Namespace EvleLin.Tests
             rpt.LoadDt()
             Dim dt = CType(rpt.DataGridView1.DataSource, DataTable)
             Assert.Single(dt.Select("DeliveryASM='" & asm & "'"))
+            Assert.Equal(CObj(New Date(2026, 12, 19)), dt.Select("DeliveryASM='" & asm & "'")(0)("DeliveryDate"))
             rpt.Dispose()
             Dim items = SQcommands.get_DS_TBL_users_delivery_Approvals_Items_ucst(CStr(dt.Select("DeliveryASM='" & asm & "'")(0)("ID")))
             Assert.Equal(10.0, CDbl(items.Rows(0)("QtwApproved")))
@@ -258,6 +288,44 @@ Namespace EvleLin.Tests
             Dim sikum = OrderFuncs.OrderSikumtm(l.GetOrder(row), CLng(dt.Select("DeliveryASM='" & asm & "'")(0)("ID")))
             Declares.TBL_Shapes = shapes
             Assert.NotEqual(0, sikum.Rows.Count)
+
+            ' Edited from the order's approvals (settings → right-click → edit): it opens with what was stored and
+            ' saves a change over it.
+            Dim id = CLng(dt.Select("DeliveryASM='" & asm & "'")(0)("ID"))
+            Dim qt = Function(f As Edit_Eshor) CDbl(CType(f.DataGridView1.DataSource, DataTable).Rows(0)("QT"))
+            EditApproval("List_eshor_tm", id, Sub(f)
+                                                  Assert.Equal(asm, f.Ctl_TextBoxBorder1.Text)
+                                                  Assert.Equal("ספק בדיקה", f.sapakname.Text)
+                                                  Assert.Equal(New Date(2026, 12, 19), f.Taspaka.Value.Date)
+                                                  Assert.Equal(10.0, qt(f))
+                                                  TypeQt(f, "4")
+                                                  f.Ctl_TextBoxBorder1.Text = asm & "e"
+                                              End Sub,
+                                              Sub(d)
+                                                  ' First a new approval, left unsaved: the whole order is approved, so it has no rows.
+                                                  WhenShown("Edit_Eshor", Sub(n)
+                                                                              Application.DoEvents()
+                                                                              Assert.Equal(0, CType(n, Edit_Eshor).DataGridView1.Rows.Count)
+                                                                              n.Close()
+                                                                          End Sub)
+                                                  CType(d, List_eshor_tm).MetroSetButton2.PerformClick()
+                                              End Sub)
+            l.DoAction(row, 101, "")
+            ' Reopened from the project's approvals, as listed from another order of the customer, it shows the change;
+            ' saved as it is, it stays this order's approval with its weights.
+            Dim other = SavedOrderList(atar)
+            EditApproval("List_eshor_tm_by_Project", id, Sub(f)
+                                                             Assert.Equal(asm & "e", f.Ctl_TextBoxBorder1.Text)
+                                                             Assert.Equal(4.0, qt(f))
+                                                         End Sub)
+            other.DoAction(Item(Of Ctl_ListView_List_Orders_Item)(other.FL, 0).row, 201, "")
+            Dim saved = Assert.Single(SQcommands.get_DS_TBL_users_delivery_Approvals51(CStr(row.ID)).Rows.Cast(Of DataRow)())
+            Assert.Equal(id, CLng(saved("ID")))
+            Assert.Equal(0.008, CDbl(saved("OrderQtw")), 6)
+            Assert.Equal(4.0, CDbl(Assert.Single(SQcommands.get_DS_TBL_users_delivery_Approvals_Items_ucst(CStr(id)).Rows.Cast(Of DataRow)())("QtwApproved")))
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
         End Sub
 
         <Fact>

@@ -59,9 +59,9 @@ Public Class Edit_Eshor
         ' A Qt of -1 means no value was given, so the ordered quantity is used.
         If Qt = -1 Then Qt = Row.qtw
         Dim img = DrawImg(Row, Mfor1Ton, Qt)
-        ' Index is set to the row's position, and the save loop finds rows by it. MS starts as the
-        ' full ordered weight and DF as 0 until DG_UPD recomputes them for this row.
-        DG.Rows.Add(DG.Rows.Count, Row.RowID, img, Qt, Row.meshkalall, 0)
+        ' Index is set to the row's position, and the save loop finds rows by it. MS and DF are
+        ' those of the quantity shown, as DG_UPD computes them (an edited approval opens with its own).
+        DG.Rows.Add(DG.Rows.Count, Row.RowID, img, Qt, Row.meshkal * Qt, Row.meshkalall - Row.meshkal * Qt)
 
         Dim r = DataGridView1.Rows(DG.Rows.Count - 1)
         ' Matches the 81-pixel height of the bitmap from DrawImg, so the zoomed image fills the

@@ -72,6 +72,8 @@ Public Class List_eshor_tm
     ''' Unlike MetroSetButton2, this passes ord without removing approved quantities.
     ''' </summary>
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
+        ' The order as stored: expellOtherEshorim takes the approved quantities off ord in place.
+        ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
         Dim f As New Edit_Eshor
         f.ord = ord
         f.OrderUid = OrderUid
@@ -167,6 +169,7 @@ Public Class List_eshor_tm
             CurrRowIndex = DataGridView1.CurrentCell.RowIndex
             Dim cid As Long = dt.Rows(CurrRowIndex)("ID")
             ' The selected approval is excluded so its own items remain in ord for the editor.
+            ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
             expellOtherEshorim(ord, cid)
             Dim f As New Edit_Eshor
             f.ord = ord
@@ -212,6 +215,7 @@ Public Class List_eshor_tm
 
     Private Sub MetroSetButton2_Click(sender As Object, e As EventArgs) Handles MetroSetButton2.Click
         ' A new approval is offered only the quantities that no approval of this order covers.
+        ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
         expellOtherEshorim(ord, 0)
         Dim f As New Edit_Eshor
         f.ord = ord

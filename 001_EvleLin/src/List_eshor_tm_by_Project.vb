@@ -142,6 +142,9 @@ Public Class List_eshor_tm_by_Project
 
         CurrRowIndex = DataGridView1.CurrentCell.RowIndex
         Dim pid As Long = dt.Rows(CurrRowIndex)("ID")
+        ' The list holds the approvals of every order of the project: each is edited against its own order.
+        OrderUid = dt.Rows(CurrRowIndex)("OrderUid")
+        ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
         ' This must run before the editor opens, so it sees only the remaining quantities, with
         ' the approval being edited not deducted.
         expellOtherEshorim(ord, pid)

@@ -130,15 +130,20 @@ Partial Public Class STSVS
         Return If(Double.TryParse(CStr(o(name)), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, v), v, 0)
     End Function
 
-    ''' <summary>Saves an approval (ID 0 = new) with its items; answers its ID, "" when not saved.</summary>
+    ''' <summary>
+    ''' Saves an approval (ID 0 = new) with its items; answers its ID, "" when not saved. The delivery date comes in
+    ''' as 'MM/d/yyyy' text (Edit_Eshor) and is kept as a date, the way the lists and the form read it back.
+    ''' </summary>
     <WebMethod, SoapDocumentMethod(NsOrders & "W_AddTM", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
     Public Function W_AddTM(UserID As String, tm As String) As String
         Dim uid = ToLong(UserID)
         Dim a = Newtonsoft.Json.Linq.JObject.Parse(tm)
+        Dim dd As Date
+        If Not Date.TryParseExact(If(CStr(a("DeliveryDate")), "").Trim("'"c), "MM/d/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dd) Then Return ""
         Dim id = CLng(JNum(a, "ID"))
         Dim orderUid = CLng(JNum(a, "OrderUid"))
         If CLng(Db.Scalar("select count(*) from TBL_users_Orders where ID=@id and UserID=@u", "@id", orderUid, "@u", uid)) = 0 Then Return ""
-        Dim vals As Object() = {"@u", uid, "@asm", If(CStr(a("DeliveryASM")), ""), "@dd", If(CStr(a("DeliveryDate")), "").Trim("'"c), "@dq", JNum(a, "DeliveryQtw"),
+        Dim vals As Object() = {"@u", uid, "@asm", If(CStr(a("DeliveryASM")), ""), "@dd", dd, "@dq", JNum(a, "DeliveryQtw"),
                                 "@oq", JNum(a, "OrderQtw"), "@oid", If(CStr(a("OrderID")), ""), "@ou", orderUid, "@df", JNum(a, "Diff"),
                                 "@an", If(CStr(a("ApprovalName")), ""), "@sn", If(CStr(a("SapakName")), ""), "@id", id}
         If id = 0 Then

@@ -11,7 +11,7 @@ CREATE TABLE IF NOT EXISTS TBL_users_Orders_Sent (
 
 -- delivery-note approvals of an order and their rows
 CREATE TABLE IF NOT EXISTS TBL_users_delivery_Approvals (
-  ID bigserial PRIMARY KEY, UserID bigint NOT NULL, dateadd timestamp NOT NULL DEFAULT now(), DeliveryASM text, DeliveryDate text,
+  ID bigserial PRIMARY KEY, UserID bigint NOT NULL, dateadd timestamp NOT NULL DEFAULT now(), DeliveryASM text, DeliveryDate date,
   DeliveryQtw float8 DEFAULT 0, OrderQtw float8 DEFAULT 0, OrderID text, OrderUid bigint NOT NULL, Diff float8 DEFAULT 0, ApprovalName text, SapakName text);
 CREATE TABLE IF NOT EXISTS TBL_users_delivery_Approvals_Items (
   ID bigserial PRIMARY KEY, DeliviryID bigint NOT NULL, RowID bigint, Qtw float8 DEFAULT 0, QtwApproved float8 DEFAULT 0, Diff float8 DEFAULT 0,
