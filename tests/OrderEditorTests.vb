@@ -155,46 +155,62 @@ Namespace EvleLin.Tests
         ''' <summary>Needs the stand-in server, as ServerTests do.</summary>
         <Fact>
         Public Sub RowMenuDeletesTheRowAndRenumbers()
-            Dim site = "אתר " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim site = "אתר " & Guid.NewGuid().ToString("N").Substring(0, 8), klSer = Guid.NewGuid().ToString("N").Substring(0, 8)
             Using f = NewEditor()
                 Global.EvleLin.Declares.UsrInfo.UserID = "1001"
                 f.Show()
                 Application.DoEvents()
-                ' An element row among shape rows: no parameters.
-                Dim el = Row(2, 990, 10, 2, 1, 50)
-                el.PARMS = Nothing : el.ZehuiBarzel = "2. el | " & Guid.NewGuid().ToString("N").Substring(0, 8)
-                Dim last = Row(3, 2, 8, 1, 4, 200)
-                last.PARMS = {New OrderRowsItems With {.RowID = 3, .SID = 2, .ParamName = "A", .PRM = 100}}
-                For Each r In {Row(1, 1, 12, 6, 10, 1000), el, last}
+                ' An element row and a cage row among shape rows: no parameters; their designs are stored.
+                Dim el = Row(2, 990, 10, 2, 1, 50), elSer = Guid.NewGuid().ToString("N").Substring(0, 8)
+                el.PARMS = Nothing : el.ZehuiBarzel = "2. el | " & elSer
+                Global.EvleLin.SQcommands.set_EX_TBL_users_Orders_Elements_insert("2", "{}", elSer, "990", "1001")
+                Dim kl = Row(3, 998, 10, 12, 1, 100)
+                kl.PARMS = Nothing : kl.ZehuiBarzel = "3. cage | " & klSer
+                Global.EvleLin.SQcommands.set_EX_TBL_users_Orders_Klonas94("3", "2", "1001", "1", "N'{}'", "N'" & klSer & "'")
+                Dim last = Row(4, 2, 8, 1, 4, 200)
+                last.PARMS = {New OrderRowsItems With {.RowID = 4, .SID = 2, .ParamName = "A", .PRM = 100}}
+                For Each r In {Row(1, 1, 12, 6, 10, 1000), el, kl, last}
                     ReDim Preserve f.Rows(f.Rows.Length)
                     f.Rows(f.Rows.Length - 1) = r
                     f.DG_ADD(r, 3, True)
                 Next
-                ' Every message box is answered "yes" (a failure's too, so it can't hold the test).
+                ' Every message box is answered with answer (a failure's too, so it can't hold the test).
+                Dim answer = DialogResult.Yes
                 Using tm As New Timer With {.Interval = 50}
                     AddHandler tm.Tick, Sub()
                                             For Each b In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name = "MetroSetMessageBox" OrElse x.GetType().Name = "MessageBoxForm").ToList()
-                                                b.DialogResult = DialogResult.Yes
+                                                b.DialogResult = answer
                                             Next
                                         End Sub
                     tm.Start()
                     ' The row menu's "delete row", on the first row.
                     f.ToolStripMenuItem10.PerformClick()
 
-                    Assert.Equal({990L, 2L}, f.Rows.Select(Function(r) r.SID).ToArray)
-                    Assert.Equal({1L, 2L}, f.Rows.Select(Function(r) r.RowID).ToArray)
-                    Assert.Equal(2L, f.Rows(1).PARMS(0).RowID)
+                    Assert.Equal({990L, 998L, 2L}, f.Rows.Select(Function(r) r.SID).ToArray)
+                    Assert.Equal({1L, 2L, 3L}, f.Rows.Select(Function(r) r.RowID).ToArray)
+                    Assert.Equal(3L, f.Rows(2).PARMS(0).RowID)
                     Assert.Equal(el.ZehuiBarzel, f.Rows(0).ZehuiBarzel)
                     ' Each line of the grid shows its row, under its new number.
                     Assert.Equal(f.Rows.Select(Function(r) f.DrawImg(r, f.getmihirformishkal(r.koter, r.SID, r.Sogbarzel) / 1000)),
                                  f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(g) CType(g.Cells(0).Value, Byte())))
-                    Assert.Equal("2", f.LNc.Text)
+                    Assert.Equal("3", f.LNc.Text)
 
-                    ' The element row's menu "delete", on the element row, now the first.
+                    ' "No" to the element row's and the cage row's menu "delete" keeps the rows and their designs.
+                    answer = DialogResult.No
+                    f.ToolStripMenuItem24.PerformClick()
+                    SetField(f, "inxd", 1)
+                    f.ToolStripMenuItem9.PerformClick()
+                    Assert.Equal({990L, 998L, 2L}, f.Rows.Select(Function(r) r.SID).ToArray)
+                    Assert.Equal(1, Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Elements_By_ser(elSer).Rows.Count)
+
+                    ' "Yes" to the element row's menu "delete", on the element row, the first.
+                    answer = DialogResult.Yes
+                    SetField(f, "inxd", 0)
                     f.ToolStripMenuItem24.PerformClick()
                 End Using
-                Assert.Equal({1L}, f.Rows.Select(Function(r) r.RowID).ToArray)
-                Assert.Equal(1, f.DataGridView1.Rows.Count)
+                Assert.Equal({998L, 2L}, f.Rows.Select(Function(r) r.SID).ToArray)
+                Assert.Equal(2, f.DataGridView1.Rows.Count)
+                Assert.Equal(0, Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Elements_By_ser(elSer).Rows.Count)
 
                 f.MetroSetSwitch1.Switched = False
                 f.MetroSetSwitch2.Switched = False
@@ -205,9 +221,10 @@ Namespace EvleLin.Tests
             End Using
             Dim w = Global.EvleLin.Declares.wsxi
             Dim saved = w.W_TBL_users_Order_get(CStr(w.W_TBL_users_Orders_getn("1001", site, "", "", 0, "", "").Single().ID), "")
-            Assert.Equal(2L, saved.Rows.Single().SID)
-            Assert.Equal(1L, saved.Rows(0).RowID)
-            Assert.Equal(1L, saved.Rows(0).PARMS(0).RowID)
+            Assert.Equal({998L, 2L}, saved.Rows.Select(Function(r) r.SID).ToArray)
+            Assert.Equal(2L, saved.Rows(1).RowID)
+            Assert.Equal(2L, saved.Rows(1).PARMS(0).RowID)
+            Assert.Equal(1, Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Klonas_By_ser("N'" & klSer & "'").Rows.Count)
         End Sub
 
         <Fact>

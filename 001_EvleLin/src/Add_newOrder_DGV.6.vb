@@ -45,7 +45,7 @@ Partial Public Class Add_newOrder_DGV
                 End If
                 Exit Select
             Case 2
-                deleteRow(inxd, MyR.RowID)
+                If Not deleteRow(inxd, MyR.RowID) Then Exit Select
                 If isKlonas Then
                     Dim serNum = Trim(MyR.ZehuiBarzel.Split("|")(1))
                     commands.Add(New ExCommand("EX_TBL_users_Orders_Klonas78", gtKV("ser", serNum)))
@@ -100,7 +100,7 @@ Partial Public Class Add_newOrder_DGV
         Next
         Return dt
     End Function
-    Sub deleteRow(index As Integer, RowID As Integer)
+    Function deleteRow(index As Integer, RowID As Integer) As Boolean
         Dim aw = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("בטוח שברצונך למחוק שורה מס'", LN) & " " & RowID & " " & "?", TrnsLN("אישור מחיקה", LN), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         Select Case aw
             Case vbYes
@@ -131,6 +131,7 @@ Partial Public Class Add_newOrder_DGV
                         End If
                     Next
                     DG.Rows(index).Delete()
+                    deleteRow = True
                     WritelocalTmp()
                 Catch ex As Exception
                     MsgBox("בעייה במחיקת שורה: " & vbNewLine + ex.Message)
@@ -140,7 +141,7 @@ Partial Public Class Add_newOrder_DGV
         End Select
 
 
-    End Sub
+    End Function
 #End Region
 
     Private Sub Tcust_LostFocus(sender As Object, e As EventArgs) Handles Tcust.LostFocus
