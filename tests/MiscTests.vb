@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Text
 Imports System.Windows.Forms
@@ -62,22 +63,25 @@ Namespace EvleLin.Tests
 
         <Fact>
         Public Sub WeighingRecordSavedIsListed()
-            Dim was = Global.EvleLin.Declares.UsrInfo.UserID
-            Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+            Dim was = Global.EvleLin.Declares.UsrInfo
+            Global.EvleLin.Declares.UsrInfo = New Global.EvleLin.ws.W_LoginIfno With {.UserID = "1001", .EmployeeID = 1, .IsDemo = 0}
+            Global.EvleLin.Declares.LocalDataPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
             Try
-                Dim driver = "נהג " & Guid.NewGuid().ToString("N").Substring(0, 8)
+                Dim driver = "נהג " & Guid.NewGuid().ToString("N").Substring(0, 8), other = "Avi " & Guid.NewGuid().ToString("N").Substring(0, 8)
                 Dim msg As String = ""
-                Using f As New Global.EvleLin.NewShkila()
-                    f.Show()
-                    f.CustName.Text = "לקוח שקילה"
-                    f.DriverName.Text = driver
-                    f.QTW.Value = 12500
-                    WhenShown("MetroSetMessageBox", Sub(box)
-                                                        msg = box.Controls.Find("MessageText", True)(0).Text
-                                                        box.DialogResult = DialogResult.OK
-                                                    End Sub)
-                    f.MetroSetButton1.PerformClick()
-                End Using
+                For Each d In {other, driver}
+                    Using f As New Global.EvleLin.NewShkila()
+                        f.Show()
+                        f.CustName.Text = "לקוח שקילה"
+                        f.DriverName.Text = d
+                        f.QTW.Value = 12500
+                        WhenShown("MetroSetMessageBox", Sub(box)
+                                                            msg = box.Controls.Find("MessageText", True)(0).Text
+                                                            box.DialogResult = DialogResult.OK
+                                                        End Sub)
+                        f.MetroSetButton1.PerformClick()
+                    End Using
+                Next
 
                 Using l As New Global.EvleLin.List_Shkila()
                     l.MetroSetTextBox3.Text = driver
@@ -87,9 +91,32 @@ Namespace EvleLin.Tests
                     Dim listed = CType(l.DataGridView1.Rows(0).DataBoundItem, Global.EvleLin.ws.WeightReport)
                     Assert.Equal(12500.0, listed.QTW)
                     Assert.EndsWith(": " & listed.AsmID, msg)
+
+                    ' A search reloads the list, and its current weighing is the one printed.
+                    l.MetroSetTextBox3.Text = other
+                    l.Ctl_buttonBorder1.PerformClick()
+                    Assert.Equal("1", l.CNT.Text)
+                    listed = CType(l.DataGridView1.Rows(0).DataBoundItem, Global.EvleLin.ws.WeightReport)
+                    Assert.Equal(other, listed.DriverName)
+                    WhenShown("Menu_SelectOutput", Sub(m) CType(m, Global.EvleLin.Menu_SelectOutput).MetroSetButton2.PerformClick())
+                    Dim open = Application.OpenForms.OfType(Of Global.EvleLin.PdfViewer)().ToList()
+                    l.Button1.PerformClick()
+                    Dim viewer As Global.EvleLin.PdfViewer = Nothing, until = Date.Now.AddSeconds(30)
+                    While viewer Is Nothing AndAlso Date.Now < until
+                        Application.DoEvents()
+                        viewer = Application.OpenForms.OfType(Of Global.EvleLin.PdfViewer)().Except(open).FirstOrDefault()
+                    End While
+                    Assert.StartsWith(listed.ID & ".pdf" & Environment.NewLine, viewer.PdfViewer1.Text)
+                    viewer.Close()
+
+                    l.MetroSetTextBox3.Text = "zzz9"
+                    l.Ctl_buttonBorder1.PerformClick()
+                    Assert.Equal("0", l.CNT.Text)
+                    l.Ctl_buttonBorder2.PerformClick()
+                    Assert.Equal(Global.EvleLin.Declares.wsxi.W_WeightReportGet("1001", "", "", 0, "ASMID", "").Length.ToString(), l.CNT.Text)
                 End Using
             Finally
-                Global.EvleLin.Declares.UsrInfo.UserID = was
+                Global.EvleLin.Declares.UsrInfo = was
             End Try
         End Sub
 

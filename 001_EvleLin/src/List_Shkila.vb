@@ -17,6 +17,8 @@ Public Class List_Shkila
         dt = Newtonsoft.Json.JsonConvert.DeserializeObject(Of System.Data.DataTable)(totalvat)
         Me.DataGridView1.AutoGenerateColumns = False
         DataGridView1.RowHeadersVisible = False
+        ' Unbound first, as at the first load: binding the array then drops "TBL", which Mono can't list on it.
+        DataGridView1.DataSource = Nothing
         DataGridView1.DataMember = "TBL"
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DataGridView1.DataSource = cust
