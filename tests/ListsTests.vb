@@ -234,9 +234,15 @@ Namespace EvleLin.Tests
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("he")
             Try
             Dim atar As String = Nothing
+            ' Another order of the customer comes first, so the approval's ID is not its own order's.
+            Dim other = SavedOrderList(atar)
             Dim l = SavedOrderList(atar)
             Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
             Dim asm = Guid.NewGuid().ToString("N").Substring(0, 8)
+            ' A paid account gets the note made for it (a demo one gets the sample).
+            Declares.UsrInfo.IsDemo = 0
+            Declares.LN_rep = "he"
+            Declares.LocalDataPath = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
 
             Dim ord = l.GetOrder(row)
             Using bmp As New Drawing.Bitmap(20, 10), ms As New IO.MemoryStream
@@ -253,15 +259,18 @@ Namespace EvleLin.Tests
                                         ' On the row's quantity box, 6 and then 60 of the 10 ordered: the box falls back to 10, and so must the row.
                                         TypeQt(e, "6")
                                         TypeQt(e, "60")
-                                        ' "Print the note after saving" brings up the output menu for the new note.
+                                        ' "Print the note after saving" brings up the output menu for the new note: 2 is view.
                                         WhenShown("Menu_SelectOutput", Sub(m)
                                                                            menu = True
-                                                                           m.Close()
+                                                                           CType(m, Menu_SelectOutput).MetroSetButton2.PerformClick()
                                                                        End Sub)
                                         e.MetroSetSwitch1.Switched = True
                                         e.MetroSetButton1.PerformClick()
                                     End Sub)
-            Using owner As New Form
+            Using owner As New Form, guard As New Timer With {.Interval = 30000}
+                ' A save that doesn't end the dialog fails the test instead of hanging it.
+                AddHandler guard.Tick, Sub() e.Close()
+                guard.Start()
                 owner.Show()
                 e.ShowDialog(owner)
                 Assert.True(menu)
@@ -276,8 +285,18 @@ Namespace EvleLin.Tests
             Assert.Single(dt.Select("DeliveryASM='" & asm & "'"))
             Assert.Equal(CObj(New Date(2026, 12, 19)), dt.Select("DeliveryASM='" & asm & "'")(0)("DeliveryDate"))
             rpt.Dispose()
-            Dim items = SQcommands.get_DS_TBL_users_delivery_Approvals_Items_ucst(CStr(dt.Select("DeliveryASM='" & asm & "'")(0)("ID")))
+            Dim id = CLng(dt.Select("DeliveryASM='" & asm & "'")(0)("ID"))
+            Dim items = SQcommands.get_DS_TBL_users_delivery_Approvals_Items_ucst(CStr(id))
             Assert.Equal(10.0, CDbl(items.Rows(0)("QtwApproved")))
+            ' The note shown is the approval's own, with what it stored (the stand-in's pages are pictures: their text is the PDF's subject).
+            Assert.NotEqual(row.ID, id)
+            Application.OpenForms.OfType(Of PdfViewer).Single(Function(v) v.PdfViewer1.Text.StartsWith(id & ".pdf")).Close()
+            Dim hex = Text.RegularExpressions.Regex.Match(IO.File.ReadAllText(IO.Path.Combine(Declares.LocalDataPath, "Download", id & ".pdf"), Text.Encoding.GetEncoding(28591)), "/Subject <FEFF(\w*)>").Groups(1).Value
+            Dim note = Text.Encoding.BigEndianUnicode.GetString(Enumerable.Range(0, hex.Length \ 2).Select(Function(k) Convert.ToByte(hex.Substring(2 * k, 2), 16)).ToArray())
+            For Each v In {"ספק: ספק בדיקה", "תעודת משלוח: " & asm, "תאריך: 19/12/2026", "משקל תעודה: 0.020", "הזמנה: " & ord.OrderID, "1 | 10 | 10"}
+                Assert.Contains(v, note)
+            Next
+            Assert.DoesNotContain(atar, note)
 
             ' Its summary (List_eshor_tm → show summary) prices the approved rows against the product catalogue;
             ' the shape's bend counts come from the local shape table.
@@ -285,13 +304,12 @@ Namespace EvleLin.Tests
             Declares.TBL_Shapes = New DataTable
             Declares.TBL_Shapes.Columns.Add("NID", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim60", GetType(Integer))
             Declares.TBL_Shapes.Rows.Add(1, 0, 0)
-            Dim sikum = OrderFuncs.OrderSikumtm(l.GetOrder(row), CLng(dt.Select("DeliveryASM='" & asm & "'")(0)("ID")))
+            Dim sikum = OrderFuncs.OrderSikumtm(l.GetOrder(row), id)
             Declares.TBL_Shapes = shapes
             Assert.NotEqual(0, sikum.Rows.Count)
 
             ' Edited from the order's approvals (settings → right-click → edit): it opens with what was stored and
             ' saves a change over it.
-            Dim id = CLng(dt.Select("DeliveryASM='" & asm & "'")(0)("ID"))
             Dim qt = Function(f As Edit_Eshor) CDbl(CType(f.DataGridView1.DataSource, DataTable).Rows(0)("QT"))
             EditApproval("List_eshor_tm", id, Sub(f)
                                                   Assert.Equal(asm, f.Ctl_TextBoxBorder1.Text)
@@ -313,7 +331,6 @@ Namespace EvleLin.Tests
             l.DoAction(row, 101, "")
             ' Reopened from the project's approvals, as listed from another order of the customer, it shows the change;
             ' saved as it is, it stays this order's approval with its weights.
-            Dim other = SavedOrderList(atar)
             EditApproval("List_eshor_tm_by_Project", id, Sub(f)
                                                              Assert.Equal(asm & "e", f.Ctl_TextBoxBorder1.Text)
                                                              Assert.Equal(4.0, qt(f))
@@ -325,6 +342,7 @@ Namespace EvleLin.Tests
             Assert.Equal(4.0, CDbl(Assert.Single(SQcommands.get_DS_TBL_users_delivery_Approvals_Items_ucst(CStr(id)).Rows.Cast(Of DataRow)())("QtwApproved")))
             Finally
                 Threading.Thread.CurrentThread.CurrentCulture = culture
+                Declares.UsrInfo.IsDemo = 1
             End Try
         End Sub
 

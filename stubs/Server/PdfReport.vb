@@ -36,12 +36,12 @@ Public Module PdfReport
         Dim folder = Path.Combine(Environment.GetEnvironmentVariable("EVLELIN_SERVER_DATA"), "site", "DATA", "TMP")
         Directory.CreateDirectory(folder)
         Dim name = Guid.NewGuid().ToString("N") & ".pdf"
-        File.WriteAllBytes(Path.Combine(folder, name), ToPdf(pages))
+        File.WriteAllBytes(Path.Combine(folder, name), ToPdf(pages, title & vbLf & String.Join(vbLf, lines)))
         Return name
     End Function
 
-    ''' <summary>A PDF whose every A4 page is one of the JPEG pictures, filling the page.</summary>
-    Private Function ToPdf(jpegs As List(Of Byte())) As Byte()
+    ''' <summary>A PDF whose every A4 page is one of the JPEG pictures, filling the page; the text drawn is its subject (UTF-16).</summary>
+    Private Function ToPdf(jpegs As List(Of Byte()), text As String) As Byte()
         Dim latin = Encoding.GetEncoding(28591)
         Dim offsets As New List(Of Long)
         Using ms As New MemoryStream()
@@ -68,12 +68,13 @@ Public Module PdfReport
                 ms.Write(jpegs(k), 0, jpegs(k).Length)
                 put(vbLf & "endstream" & vbLf & "endobj" & vbLf)
             Next
+            obj("<< /Subject <FEFF" & String.Concat(Encoding.BigEndianUnicode.GetBytes(text).Select(Function(b) b.ToString("X2"))) & "> >>")
             Dim xref = ms.Position
             put("xref" & vbLf & "0 " & (offsets.Count + 1) & vbLf & "0000000000 65535 f " & vbLf)
             For Each o In offsets
                 put(o.ToString("0000000000") & " 00000 n " & vbLf)
             Next
-            put("trailer" & vbLf & "<< /Size " & (offsets.Count + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
+            put("trailer" & vbLf & "<< /Size " & (offsets.Count + 1) & " /Root 1 0 R /Info " & offsets.Count & " 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
             Return ms.ToArray()
         End Using
     End Function

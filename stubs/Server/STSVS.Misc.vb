@@ -1,5 +1,5 @@
 ' Part of the stand-in server (see Program.vb): company settings (Config_main), weighing records (NewShkila,
-' List_Shkila), a new shape (AddNewShape) and the PDFs of orders and reports (PrintHealper), drawn by PdfReport.
+' List_Shkila), a new shape (AddNewShape) and the PDFs of orders, delivery notes and reports (PrintHealper), drawn by PdfReport.
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports Npgsql
@@ -80,9 +80,14 @@ Partial Public Class STSVS
         Return If(r.Table.Columns.Contains(name) AndAlso Not r.IsNull(name), Convert.ChangeType(r(name), empty.GetType()), empty)
     End Function
 
-    ''' <summary>The account's order (its row id as UOrderID, read as W_TBL_users_Order_get reads it) as a PDF in site/DATA/TMP; answers the file name, "" when unknown.</summary>
+    ''' <summary>
+    ''' The account's order (its row id as UOrderID, read as W_TBL_users_Order_get reads it) as a PDF in site/DATA/TMP; answers
+    ''' the file name, "" when unknown. A delivery note (TudatMeshloah_Eshor, in any report language) is the approval's own
+    ''' (its ID as UOrderID), from what W_AddTM stored.
+    ''' </summary>
     <WebMethod, SoapDocumentMethod(NsOrders & "PreparePDFtoPrint", RequestNamespace:=NsOrders, ResponseNamespace:=NsOrders)>
     Public Function PreparePDFtoPrint(UserID As String, UOrderID As String, ReportFormat As String, EmployeeID As Integer, iaction As Integer, ordr As String) As String
+        If If(ReportFormat, "").EndsWith("TudatMeshloah_Eshor") Then Return DeliveryNote(ToLong(UserID), ToLong(UOrderID))
         If CLng(Db.Scalar("select count(*) from TBL_users_Orders where ID=@id and UserID=@u", "@id", ToLong(UOrderID), "@u", ToLong(UserID))) = 0 Then Return ""
         Dim o = W_TBL_users_Order_get(UOrderID, ordr)
         Dim title = Db.Scalar("select Uname from ReportOutPut where FileName=@f", "@f", If(ReportFormat, ""))
@@ -95,6 +100,20 @@ Partial Public Class STSVS
         lines.Add("")
         lines.Add("משקל כולל: " & o.meskkal.ToString("0.00") & "   סה""כ: " & o.SumAll.ToString("0.00"))
         Return PdfReport.Write(If(title Is Nothing OrElse IsDBNull(title), "הזמנה", CStr(title)) & " " & o.OrderID, lines)
+    End Function
+
+    Private Shared Function DeliveryNote(uid As Long, id As Long) As String
+        Dim a = Db.Query("select * from TBL_users_delivery_Approvals where ID=@id and UserID=@u", "@id", id, "@u", uid)
+        If a.Rows.Count = 0 Then Return ""
+        Dim d = a.Rows(0)
+        Dim lines As New List(Of String) From {
+            "ספק: " & Convert.ToString(d("SapakName")), "תעודת משלוח: " & Convert.ToString(d("DeliveryASM")),
+            "תאריך: " & CDate(d("DeliveryDate")).ToString("dd/MM/yyyy"), "משקל תעודה: " & CDbl(d("DeliveryQtw")).ToString("0.000"),
+            "הזמנה: " & Convert.ToString(d("OrderID")), "", "שורה | כמות בהזמנה | כמות מאושרת"}
+        For Each r As DataRow In Db.Query("select RowID, Qtw, QtwApproved from TBL_users_delivery_Approvals_Items where DeliviryID=@id order by RowID", "@id", id).Rows
+            lines.Add(String.Join(" | ", r("RowID"), r("Qtw"), r("QtwApproved")))
+        Next
+        Return PdfReport.Write("אישור תעודת משלוח " & id, lines)
     End Function
 
     ''' <summary>
