@@ -254,6 +254,47 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub TheBarsAndRingsKeepTheSteelTypeChosenInTheirGrids()
+            LicensedAccount()
+            ' A smooth ф10 weighs 0.6 kg/m here, so the cage's weight tells the type of its bars and rings.
+            Global.EvleLin.Declares.TBL_TYP_Kotarim.Rows.Add(1, 10.0, 0.6)
+            Dim shown As New List(Of Object)
+            Dim grid = Function(d As Form) CType(d.Controls.Find("DG", True)(0), DataGridView)
+            Using f = OpenCage()
+                Dim sections = {Tuple.Create("Klonas_edit_mototBars", f.B_motot), Tuple.Create("Klonas_edit_tabaout", f.B_tabaout)}
+                ' The default cage: ten 12 m bars ф10 in one row and seven rings ф10 of Ø60, all ribbed; the row
+                ' and the first ring are made smooth in their grids.
+                Dim ribbed = f.MeshkalYeh
+                For Each s In sections
+                    Dialogs.WhenShown(s.Item1, Sub(d)
+                                                   shown.Add(grid(d).Rows(0).Cells("barzeltyp").FormattedValue)
+                                                   TypeCell(grid(d), 0, "barzeltyp", "חלק")
+                                                   CType(d.Controls.Find("Button2", True)(0), Button).PerformClick()
+                                               End Sub)
+                    s.Item2.PerformClick()
+                Next
+                Assert.Equal(ribbed - (120 + 1.88496) * (0.617 - 0.6), f.MeshkalYeh, 3)
+                Assert.True(f.SaveCage())
+                Dim k = Global.EvleLin.Klonas_edit.DeserializeKlonas(CStr(Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Klonas_By_ser("N'" & f.UID & "'").Rows(0)("JsonData")))
+                Assert.Equal({1, 1, 2}, {k.motot(0).barzeltyp, k.tabaout(0).barzeltyp, k.tabaout(1).barzeltyp})
+
+                ' Opened again, each shows its first row's type by name, and a click on its last row's type opens
+                ' the drop-down on that row's type.
+                For Each s In sections
+                    Dialogs.WhenShown(s.Item1, Sub(d)
+                                                   Dim c = grid(d).GetCellDisplayRectangle(grid(d).Columns("barzeltyp").Index, grid(d).Rows.Count - 1, False)
+                                                   GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                                       Invoke(grid(d), {New MouseEventArgs(MouseButtons.Left, 1, c.X + 5, c.Y + 5, 0)})
+                                                   shown.AddRange({grid(d).Rows(0).Cells("barzeltyp").FormattedValue, grid(d).EditingControl.Text})
+                                                   d.Close()
+                                               End Sub)
+                    s.Item2.PerformClick()
+                Next
+            End Using
+            Assert.Equal({"מצולע", "מצולע", "חלק", "חלק", "חלק", "מצולע"}, shown)
+        End Sub
+
+        <Fact>
         Public Sub AnElementsBarsAndWeightComeFromItsColumnAndItIsStored()
             LicensedAccount()
             Using f As New Global.EvleLin.Elements_main

@@ -148,6 +148,7 @@ Public Class Klonas_edit_mototBars
 
             ' barzeltyp (combo)
             Dim colBarzelTyp As New DataGridViewComboBoxColumn() With {
+                .CellTemplate = New ValueTextComboCell,
                 .Name = "barzeltyp",
                 .HeaderText = "סוג",
                 .Width = 120,

@@ -1048,7 +1048,6 @@ Public Class Klonas_edit_tabaout
 
     Private Sub DG_CellClick(sender As Object, e As DataGridViewCellEventArgs)
         If DG Is Nothing Then Exit Sub
-        CommitCurrentCellEdit()
         If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
 
         If e.ColumnIndex = _cOrdr Then
@@ -1201,6 +1200,7 @@ Public Class Klonas_edit_tabaout
         colOrdr.Frozen = True
 
         Dim colBarzeltyp As New DataGridViewComboBoxColumn() With {
+      .CellTemplate = New ValueTextComboCell,
       .Name = KEY_BARZELTYP,
       .HeaderText = "סוג",
       .SortMode = DataGridViewColumnSortMode.NotSortable,

@@ -124,7 +124,7 @@ Public Class Products_list
         ' UnitID (numbers) - stored as numbers, displayed as combobox
         ' ---------------------------------------------------------
         Dim colUnit As New DataGridViewComboBoxColumn With {
-            .CellTemplate = New UnitCell,
+            .CellTemplate = New ValueTextComboCell,
             .Name = COL_UNITID,
             .HeaderText = "יחידה",
             .DataPropertyName = COL_UNITID,          ' <-- binds to DB column (numeric)
@@ -197,28 +197,6 @@ Public Class Products_list
             col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
         Next
     End Sub
-
-    ''' <summary>
-    ''' The unit cell shows the Text of the stored Value and stores the Value of the Text chosen, which
-    ''' Mono's combo cell does not (it shows the number and can't turn a chosen Text back into its Value).
-    ''' </summary>
-    Private Class UnitCell
-        Inherits DataGridViewComboBoxCell
-
-        Private Function Unit(col As String, v As Object) As DataRow
-            Return CType(DataSource, DataTable).Rows.Cast(Of DataRow).FirstOrDefault(Function(r) r(col).Equals(v))
-        End Function
-
-        Protected Overrides Function GetFormattedValue(value As Object, rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, valueTypeConverter As ComponentModel.TypeConverter, formattedValueTypeConverter As ComponentModel.TypeConverter, context As DataGridViewDataErrorContexts) As Object
-            Dim u = Unit("Value", value)
-            Return If(u Is Nothing, "", u("Text"))
-        End Function
-
-        Public Overrides Function ParseFormattedValue(formattedValue As Object, cellStyle As DataGridViewCellStyle, formattedValueTypeConverter As ComponentModel.TypeConverter, valueTypeConverter As ComponentModel.TypeConverter) As Object
-            Dim u = Unit("Text", formattedValue)
-            Return If(u Is Nothing, DBNull.Value, u("Value"))
-        End Function
-    End Class
 
     ' ========= DataTable that drives the grid =========
     Private Function CreateGridDataTable() As DataTable
@@ -726,8 +704,6 @@ Public Class Products_list
                 cb.Font = DG.DefaultCellStyle.Font
                 cb.ForeColor = DG.DefaultCellStyle.ForeColor
                 cb.BackColor = DG.DefaultCellStyle.BackColor
-                ' Start on the cell's own unit (Mono's editor starts on the first)
-                cb.SelectedValue = DG.CurrentCell.Value
             End If
 
             ' Enter behavior: move to the next cell while editing
