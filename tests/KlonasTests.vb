@@ -295,6 +295,41 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub ABarPickedFromTheCageShapesAndALengthChangedAreWeighedAndStored()
+            LicensedAccount()
+            ' The shapes and diameters as the program downloads them from the stand-in.
+            Global.EvleLin.Declares.LocalDataPath = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(Global.EvleLin.Declares.LocalDataPath)
+            Global.EvleLin.Declares.System_Serial = "TEST-WORKSTATION"
+            ShapesTests.Download()
+            Dim click = Sub(c As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+            Dim seen As New List(Of Object)
+            Using f = OpenCage()
+                Dim before = f.MeshkalYeh
+                ' The default bar (253) has its picture and an open length; the picker shows the cage's shapes, and
+                ' 272 is picked as a ribbed ф20 bar of 500 with bends of 30 at both ends and no angle.
+                Dialogs.WhenShown("Klonas_edit_mototBars", Sub(d)
+                                                               Dim g = CType(d.Controls.Find("DG", True)(0), DataGridView)
+                                                               TypeCell(g, 0, "A01", "1000")
+                                                               Dialogs.WhenShown("Klonas_edit_motot_shapes", Sub(p) click(p.Controls.Find("FlowLayoutPanel1", True)(0).Controls.Cast(Of Control)().Single(Function(c) CInt(c.Tag) = 272).Controls(0).Controls(0)))
+                                                               click(d.Controls.Find("Button3", True)(0))
+                                                               For Each c In {"kot|20", "A01|500", "A02|30", "A03|30"}
+                                                                   TypeCell(g, 1, c.Split("|"c)(0), c.Split("|"c)(1))
+                                                               Next
+                                                               seen.AddRange({g.Rows(0).Cells("DRW").Value IsNot Nothing, g.Rows(1).Cells("h1").ReadOnly, g.Rows(1).Cells("meshall").Value})
+                                                               click(d.Controls.Find("Button2", True)(0))
+                                                           End Sub)
+                f.B_motot.PerformClick()
+                Assert.Equal({True, True, "13.81kg"}, seen)
+                Assert.Equal(before - 10 * 2 * 0.617 + 5.6 * 2.466, f.MeshkalYeh, 3)
+                Assert.True(f.SaveCage())
+                Dim k = Global.EvleLin.Klonas_edit.DeserializeKlonas(CStr(Global.EvleLin.SQcommands.get_DS_TBL_users_Orders_Klonas_By_ser("N'" & f.UID & "'").Rows(0)("JsonData")))
+                Assert.Equal({"253", "1000", "272", "20", "500", "30", "30"},
+                             {k.motot(0).DRW, k.motot(0).A01, k.motot(1).DRW, k.motot(1).kot, k.motot(1).A01, k.motot(1).A02, k.motot(1).A03}.Select(Function(v) CStr(v)))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub AnElementsBarsAndWeightComeFromItsColumnAndItIsStored()
             LicensedAccount()
             Using f As New Global.EvleLin.Elements_main

@@ -36,7 +36,7 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
-        Private Shared Sub Download()
+        Friend Shared Sub Download()
             Using frm As New UpdateShapesManually()
                 frm.Show()
                 Answering(Sub(f) f.DialogResult = DialogResult.OK, AddressOf frm.UpD)

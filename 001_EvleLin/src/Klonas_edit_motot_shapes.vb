@@ -198,8 +198,12 @@ Public Class Klonas_edit_motot_shapes
         Using ms As New MemoryStream(bytes)
             Using rawImage As Image = Image.FromStream(ms, True, True)
                 ' Image.FromStream needs its stream alive for the image's whole life, so a
-                ' standalone Bitmap copy is returned and the stream can be closed here.
-                Return New Bitmap(rawImage)
+                ' standalone Bitmap copy is returned and the stream can be closed here. The copy
+                ' keeps the picture's resolution: under Mono a new Bitmap has none (0), which
+                ' ResizeImageHQ could not give its thumbnail.
+                Dim copy As New Bitmap(rawImage)
+                copy.SetResolution(rawImage.HorizontalResolution, rawImage.VerticalResolution)
+                Return copy
             End Using
         End Using
     End Function

@@ -1,7 +1,7 @@
 -- Stand-in server seed: one demo account (unpaid: IsDemo 1, cage module not licensed) with an admin
 -- employee, and a small shape catalogue. The README names the account, user and password.
 
-INSERT INTO AppConfig (ID, vat, ShapeVersion) VALUES (1, 18, 3);
+INSERT INTO AppConfig (ID, vat, ShapeVersion) VALUES (1, 18, 4);
 
 INSERT INTO TBL_users (ID, username, Email, mo1, IsDemo, MamoiType, Tokef, CountOfAllowedWorkstations, KlonasMoudle)
 VALUES (1001, 'ברזל הדגמה בע"מ', 'demo@example.com', '050-0000000', 1, 'מנוי רב משתמשים', current_date + 14, 3, 0);
@@ -38,10 +38,24 @@ INSERT INTO Shape_Parameters (SID, ParamName, L, T, bold, ORDR, xColor) VALUES
  (3, 'A01', 10, 40, 1, 1, 'Black'), (3, 'A02', 60, 70, 1, 2, 'Black'), (3, 'A03', 110, 40, 1, 3, 'Black'),
  (4, 'A01', 60, 10, 1, 1, 'Black'), (4, 'A02', 110, 40, 1, 2, 'Black'), (4, 'A03', 60, 70, 1, 3, 'Black'), (4, 'A04', 10, 40, 1, 4, 'Black'),
  (116, 'A01', 60, 10, 1, 1, 'Black'), (116, 'B01', 10, 40, 1, 2, 'Black');
+-- The cage's bar shapes (Klonas_edit_motot_shapes.ShapesArray): 253-259 straight, the others bent, each with shape 116's
+-- placeholder picture. Their parameters are those the cage code reads for the code: the length A01 for each, the bend
+-- A02 for the bent ones, the second bend A03 for 272 and 282, and the angle h1 where Klonas_edit_3d draws or turns the
+-- bend by an angle.
+INSERT INTO Shapes (NID, tblGroup, IMG, IMG_Viw)
+SELECT c, CASE WHEN c BETWEEN 253 AND 259 THEN 1 ELSE 2 END, IMG, IMG_Viw
+FROM Shapes, unnest(ARRAY[177, 179, 180, 181, 182, 183, 184, 189] || ARRAY(SELECT generate_series(253, 289))) c WHERE NID = 116;
+INSERT INTO Shape_Parameters (SID, ParamName, L, T, bold, ORDR, xColor)
+SELECT NID, 'A01', 60, 10, 1, 1, 'Black' FROM Shapes WHERE NID >= 177
+UNION ALL SELECT NID, 'A02', 10, 40, 1, 2, 'Black' FROM Shapes WHERE NID >= 177 AND tblGroup = 2
+UNION ALL SELECT NID, 'A03', 110, 40, 1, 3, 'Black' FROM Shapes WHERE NID IN (272, 282)
+UNION ALL SELECT NID, 'h1', 60, 70, 1, 4, 'Black' FROM Shapes
+ WHERE NID IN (177, 179, 180, 181, 182, 183, 184, 189, 268, 273, 274, 275, 276, 277, 278, 279, 280, 281, 283, 284, 285, 286, 287, 288, 289);
 INSERT INTO TYP_Kotarim (Barzeltyp, Koter, Meshkal) VALUES
  (1, 6, 0.222), (1, 8, 0.395), (1, 10, 0.617), (1, 12, 0.888), (1, 14, 1.208), (1, 16, 1.578),
  (1, 18, 1.998), (1, 20, 2.466), (1, 22, 2.984), (1, 25, 3.853), (1, 28, 4.834), (1, 32, 6.313),
- (2, 6, 0.222), (2, 8, 0.395), (2, 10, 0.617), (2, 12, 0.888), (2, 14, 1.208), (2, 16, 1.578);
+ (2, 6, 0.222), (2, 8, 0.395), (2, 10, 0.617), (2, 12, 0.888), (2, 14, 1.208), (2, 16, 1.578),
+ (2, 18, 1.998), (2, 20, 2.466), (2, 22, 2.984), (2, 25, 3.853), (2, 28, 4.834), (2, 32, 6.313);
 INSERT INTO DRW_CFG (DRWID, KF, KT, AD, LMT) VALUES (1, 0, 1, 0, ''), (2, 1, 1, 0, ''), (3, 2, 1, 0, ''), (4, 4, 1, 0, ''), (116, 1, 1, 0, '');
 INSERT INTO LANG (HE, EN, AR) VALUES ('לקוח', 'Customer', 'زبون'), ('הזמנה', 'Order', 'طلب'), ('צורה', 'Shape', 'شكل'), ('קוטר', 'Diameter', 'قطر');
 INSERT INTO ReportOutPut (ID, Uname, Decr, FileName) VALUES
