@@ -121,7 +121,7 @@ Public Class Add_customer
             MetroSetTextBox3.Text = cust.CustName
             Ctl_TextBoxBorder1.Text = cust.mo1
             Ctl_TextBoxBorder2.Text = cust.Email
-            If cust.CustType = TrnsLN("לקוח", LN) Then
+            If cust.CustType = "לקוח" Then
                 MetroSetComboBox1.SelectedIndex = 0
             Else
                 MetroSetComboBox1.SelectedIndex = 1
