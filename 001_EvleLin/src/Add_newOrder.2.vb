@@ -49,6 +49,7 @@ Partial Public Class Add_newOrder
         Catch ex As Exception
             ' Any error while handling a key still reports the key as handled, so it is not passed
             ' on.
+            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, ex.Message, "שגיאה", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return True
         End Try
 
