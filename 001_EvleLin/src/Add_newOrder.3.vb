@@ -58,7 +58,7 @@ Partial Public Class Add_newOrder
             RecalculateSums(True)
             Panel6.Visible = False
         Else
-            ToDefault = True
+            ToDefault = (LoadOnlyRows = 0)
         End If
 
         If (LoadOnlyRows <> 0) Then
@@ -106,7 +106,7 @@ Partial Public Class Add_newOrder
             Panel6.Visible = False
             RecalculateSums(True)
         Else
-            ToDefault = True
+            If (UID = 0) Then ToDefault = True
         End If
 
         If (ToDefault = True) Then
