@@ -75,7 +75,7 @@ Partial Public Class Add_newOrder
             Dim nres = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, "?שם לקוח בכרטסת אינו זהה לשם שהוקלד, לאפשר זאת", "נתונים חסרים / שגויים", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             Select Case (nres)
                 Case (MsgBoxResult.Yes)
-                    cust.CustName = Tcust.Text
+                    cust.CustName = TCustName.Text
 
                 Case Else
 
@@ -343,6 +343,7 @@ Partial Public Class Add_newOrder
         xx.Height = 500
         xx.Width = 600
         MetroSet_UI.Forms.MetroSetMessageBox.Show(xx, "פונקצה זו אינה זמינה כעת", "השוואת גרסאות", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        xx.Dispose()
     End Sub
 
     Private Sub Ctl_buttonBorder5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ctl_buttonBorder5.Click
@@ -363,10 +364,14 @@ Partial Public Class Add_newOrder
             If nr.DialogResult = DialogResult.OK Then
                 If Not nr.Rows.Length = 0 Then
                     For Each row In nr.Rows
+                        Dim maxID As Integer = 0
+                        For Each r In Rows
+                            If r.RowID > maxID Then maxID = r.RowID
+                        Next
                         ReDim Preserve Rows(Rows.Length)
-                        ' The ID is the new array length, so each new row gets its 1-based
-                        ' position. With 3 rows already, the next row gets RowID 4.
-                        row.RowID = (Rows.Length)
+                        ' The ID is one above the highest existing RowID. With rows 1, 2 and 4
+                        ' already, the next row gets RowID 5.
+                        row.RowID = maxID + 1
                         Rows(Rows.Length - 1) = row
                         ' The per-ton price is divided by 1000 for the list view. For example,
                         ' 3500 becomes 3.5.
