@@ -118,7 +118,7 @@ Partial Public Class Add_newOrder_DGV
             RecalculateSums(True)
             Panel6.Visible = False
         Else
-            ToloadTmp = True
+            ToloadTmp = (LoadOnlyRows = Nothing)
         End If
 
         ' This copies rows and charge defaults from ord, but sets the delivery date to today and
