@@ -313,7 +313,7 @@ Partial Public Class Add_newOrder_DGV
         Add_NewOrder_ByKoter.dt_koter = dt_koter.Copy
 
         Add_NewOrder_ByKoter.ShowDialog()
-
+        Add_NewOrder_ByKoter.Dispose()
     End Sub
 
 
