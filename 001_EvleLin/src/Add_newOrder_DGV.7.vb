@@ -283,7 +283,7 @@ Partial Public Class Add_newOrder_DGV
             Dim hjk = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("?שם לקוח בכרטסת אינו זהה לשם שהוקלד, לאפשר זאת", LN), TrnsLN("נתונים חסרים / שגויים", LN), MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             Select Case hjk
                 Case MsgBoxResult.Yes
-                    Me.cust.CustName = Tcust.Text
+                    Me.cust.CustName = TCustName.Text
 
             End Select
         End If
@@ -383,26 +383,27 @@ Partial Public Class Add_newOrder_DGV
         Dim jkl = Convert.ToBase64String(encodedString)
         Dim st = wsxi.W_TBL_users_Orders_InsertOrder(UsrInfo.UserID, jkl, 0)
 
-        ' This loop runs before the GetInum(st) check below, so it runs with whatever the service
-        ' returned in st.
-        For Each x As ws.OrderRows In ord.Rows
+        ' This loop and the commands run only when the service returned a valid order id in st.
+        If GetInum(st, False) Then
+            For Each x As ws.OrderRows In ord.Rows
 
-            If x.SID = 998 Then ''Klonass
-                Dim UID As String
-                UID = Trim(x.ZehuiBarzel.Split("|")(1))
-                ' The UID is passed as an N'...' literal with its apostrophes doubled.
-                set_EX_TBL_users_Orders_Klonas_By_ser(st, "N'" & UID.Replace("'", "''") & "'")
+                If x.SID = 998 Then ''Klonass
+                    Dim UID As String
+                    UID = Trim(x.ZehuiBarzel.Split("|")(1))
+                    ' The UID is passed as an N'...' literal with its apostrophes doubled.
+                    set_EX_TBL_users_Orders_Klonas_By_ser(st, "N'" & UID.Replace("'", "''") & "'")
 
-            ElseIf x.SID = 990 Then 'Element990
-                Dim UID As String
-                UID = Trim(x.ZehuiBarzel.Split("|")(1))
-                set_EX_UPD_TBL_users_Orders_Elements_By_ser(st, UID)
+                ElseIf x.SID = 990 Then 'Element990
+                    Dim UID As String
+                    UID = Trim(x.ZehuiBarzel.Split("|")(1))
+                    set_EX_UPD_TBL_users_Orders_Elements_By_ser(st, UID)
+                End If
+            Next
+
+            If commands.Count <> 0 Then
+                ExecuteMultipleEXcommands(commands)
+
             End If
-        Next
-
-        If commands.Count <> 0 Then
-            ExecuteMultipleEXcommands(commands)
-
         End If
 
         Dim i3 = Declares.wsxi.Update_Last_Grp_Used_By_Employee(UsrInfo.UserID, UsrInfo.EmployeeID, Me.cust.CustID, MetroSetComboBox1.SelectedValue)
