@@ -44,7 +44,7 @@ Partial Public Class Add_newOrder_Row
             ' Row refers to the source row, but RowID is not taken from it. Dosave later writes
             ' the RowID this form already holds, so the copy gets the new row number.
             Row = rowToDuplicate
-            lRow.Text = rowToDuplicate.RowID
+            lRow.Text = RowID
             sog.Text = rowToDuplicate.Sogbarzel
             MetroSetComboBox1.SelectedIndex = rowToDuplicate.Sogbarzel - 1
             koter.Text = rowToDuplicate.koter
