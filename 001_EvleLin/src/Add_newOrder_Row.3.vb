@@ -299,8 +299,8 @@ Partial Public Class Add_newOrder_Row
                     ' example, B02=300, A03=30 and A01=15 give 18 bars.
                     countH = (B02 - A03 - marginMasgeret * 2) / A01
                     countH = Math.Ceiling(CDbl(countH))
-                    ' Here each countH bar is B02 long and each countG bar is B01 long.
-                    bar_len = B02 * countH + B01 * countG
+                    ' Here each countH bar is B01 long and each countG bar is B02 long.
+                    bar_len = B01 * countH + B02 * countG
                     If (bar_len <> 0) Then bar_len /= 100
                     meshkal = bar_len * MishkalFor1M
                     bar_lenall = bar_len * Q
@@ -1129,15 +1129,17 @@ Partial Public Class Add_newOrder_Row
 
                 ' t = X01·(A01/X01)·4 = 4·A01 for any nonzero X01, so the length comes to 7·A01.
                 ' For example, A01=100 gives 700, which is 7.0 after the division.
-                Dim count = (A01 / X01) * 4
-                Dim t = X01 * count
-                GetMeshkalfot1MLong(2, K03)
+                If (X01 <> 0) Then
+                    Dim count = (A01 / X01) * 4
+                    Dim t = X01 * count
+                    GetMeshkalfot1MLong(2, K03)
 
-                bar_len = bar_len + A01 * 3 + t
-                If (bar_len <> 0) Then bar_len /= 100
-                bar_lenall = bar_len * Q
-                meshkal = bar_len * MishkalFor1M
-                meshkalall = bar_lenall * MishkalFor1M
+                    bar_len = bar_len + A01 * 3 + t
+                    If (bar_len <> 0) Then bar_len /= 100
+                    bar_lenall = bar_len * Q
+                    meshkal = bar_len * MishkalFor1M
+                    meshkalall = bar_lenall * MishkalFor1M
+                End If
 
             Case 500  'רשת ברזל z X
                 Dim qty1 As Double = 0
@@ -1287,7 +1289,7 @@ Partial Public Class Add_newOrder_Row
                 ' The per-piece weight combines the straight bars, the spiral and the extra rings.
                 ' Row.lnth below receives only the spiral length.
                 meshkal = Meshkal_hi + meshkal_bar + Meshkal_i
-                bar_lenall = (bar_len + H_In_1M_Meter) * Q + bar_len_i
+                bar_lenall = (bar_len + H_In_1M_Meter + bar_len_i) * Q
                 meshkalall = (Meshkal_hi + meshkal_bar + Meshkal_i) * Q
 
         End Select
