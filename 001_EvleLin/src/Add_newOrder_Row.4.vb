@@ -164,8 +164,10 @@ Partial Public Class Add_newOrder_Row
                         Row.PARMS = newParams
 
                     Else
-                        ' A shape with no parameters sends the user back through shape selection.
-                        Me.SubTzora()
+                        ' A shape with no parameters sends the user back to the shape box.
+                        Tzora.SelectAll()
+                        Tzora.Focus()
+                        Return
                     End If
 
                 End If
@@ -351,11 +353,16 @@ Partial Public Class Add_newOrder_Row
                     fullString &= X04 & "@" & B4 & "|"
                 End If
                 If fullString <> "" Then
+                    myBrush.Dispose()
                     myBrush = New System.Drawing.SolidBrush(System.Drawing.Color.Black)
                     ' The second line is centred horizontally at a fixed height of 136.
                     g.DrawString(fullString, font, myBrush, x, 136, format)
                 End If
                 g.Dispose()
+                format.Dispose()
+                font.Dispose()
+                myBrush.Dispose()
+                myBrush1.Dispose()
             Case Else
                 For Each Param As OrderRowsItems In Row.PARMS
                     Dim frontColor As String = "BLUE"
@@ -382,15 +389,24 @@ Partial Public Class Add_newOrder_Row
                     ' parameter.
                     g.DrawString(Text, font, myBrush, Param.L, Param.T)
                     g.Dispose()
+                    font.Dispose()
+                    myBrush.Dispose()
                 Next
         End Select
 
 
+        Dim oldImage As System.Drawing.Image = DRW.Image
         DRW.Image = imageAfterDraw
+        If oldImage IsNot Nothing AndAlso oldImage IsNot imageAfterDraw AndAlso oldImage IsNot imageOriginal Then
+            oldImage.Dispose()
+        End If
     End Sub
     Public Sub LoadToFlowCTL()
 
 
+        For i As Integer = FL.Controls.Count - 1 To 0 Step -1
+            FL.Controls(i).Dispose()
+        Next
         FL.Controls.Clear()
         For Each Param As OrderRowsItems In Row.PARMS
             Dim ctl As New Ctl_ListView_List_Customers_Item_PARM
