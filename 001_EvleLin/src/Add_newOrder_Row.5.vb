@@ -151,7 +151,7 @@ Partial Public Class Add_newOrder_Row
 
     End Sub
     Private Sub koter_TextChanged(sender As Object, e As EventArgs) Handles koter.TextChanged
-        Dim regexText As New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim regexText As New System.Text.RegularExpressions.Regex("[^\d.]")
         koter.Text = regexText.Replace(koter.Text, "")
     End Sub
 
@@ -316,6 +316,7 @@ Partial Public Class Add_newOrder_Row
         View_HtmlFile_Obj.URL = SitePath & "/data/Helpfiles/" & lang & "_" & Tzora.Text & ".htm"
 
         View_HtmlFile_Obj.ShowDialog()
+        View_HtmlFile_Obj.Dispose()
 
     End Sub
 
