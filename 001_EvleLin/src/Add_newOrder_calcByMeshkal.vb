@@ -34,7 +34,7 @@ Public Class Add_newOrder_calcByMeshkal
     End Sub
 
     Private Sub p_TextChanged(sender As Object, e As EventArgs) Handles P.TextChanged
-        Dim pattern As New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim pattern As New System.Text.RegularExpressions.Regex("[^\d.]")
         P.Text = pattern.Replace(P.Text, "")
         clc()
     End Sub
