@@ -64,13 +64,13 @@ Public Class Add_newOrder_miheron
         Mihiron = MetroSetComboBox2.SelectedValue
     End Sub
     Private Sub DefaultPhat_TextChanged(sender As Object, e As EventArgs) Handles DefaultPhat.TextChanged
-        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("[^\d.]")
         DefaultPhat.Text = reg.Replace(DefaultPhat.Text, "")
 
     End Sub
 
     Private Sub DefaultMihirFor1TON_TextChanged(sender As Object, e As EventArgs) Handles DefaultMihirFor1TON.TextChanged
-        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("[^\d.]")
         DefaultMihirFor1TON.Text = reg.Replace(DefaultMihirFor1TON.Text, "")
     End Sub
 
@@ -124,12 +124,12 @@ Public Class Add_newOrder_miheron
     End Sub
 
     Private Sub DefaultmihirFor1TONHituch_TextChanged(sender As Object, e As EventArgs) Handles DefaultmihirFor1TONHituch.TextChanged
-        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("[^\d.]")
         DefaultmihirFor1TONHituch.Text = reg.Replace(DefaultmihirFor1TONHituch.Text, "")
     End Sub
 
     Private Sub DefaultmihirFor1TONKifuf_TextChanged(sender As Object, e As EventArgs) Handles DefaultmihirFor1TONKifuf.TextChanged
-        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("[^\d.]")
         DefaultmihirFor1TONKifuf.Text = reg.Replace(DefaultmihirFor1TONKifuf.Text, "")
     End Sub
 
@@ -182,7 +182,7 @@ Public Class Add_newOrder_miheron
     End Sub
 
     Private Sub DefaultmihirForyeheda_TextChanged(sender As Object, e As EventArgs) Handles DefaultmihirForyeheda.TextChanged
-        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim reg As Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("[^\d.]")
         DefaultmihirForyeheda.Text = reg.Replace(DefaultmihirForyeheda.Text, "")
     End Sub
 
@@ -196,10 +196,12 @@ Public Class Add_newOrder_miheron
             t2.TableName = "TBL"
             ' The JSON table must have ID and Uname columns for this row to be filled. The default
             ' row goes after the supplier rows.
-            Dim r As DataRow = t2.NewRow
-            r("ID") = 0
-            r("Uname") = "-" & Funcs.TrnsLN("השתמש בברירת מחדל", LN) & "-"
-            t2.Rows.Add(r)
+            If t2.Rows.Count > 0 Then
+                Dim r As DataRow = t2.NewRow
+                r("ID") = 0
+                r("Uname") = "-" & Funcs.TrnsLN("השתמש בברירת מחדל", LN) & "-"
+                t2.Rows.Add(r)
+            End If
         End If
         If t2.Rows.Count = 0 Then
             ' The columns are created here because the table came back empty or was never
