@@ -61,7 +61,7 @@ Public Class Add_sapak
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
         'בקרות
         If checkInput() = False Then
-            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("הקלד לפחות 3 תווים בתאור כרטסת", LN), TrnsLN("השלם נתונים חסרים", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If MetroSetTextBox3.Text.Length < 3 Then MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("הקלד לפחות 3 תווים בתאור כרטסת", LN), TrnsLN("השלם נתונים חסרים", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
         sapak.SapakNum = Ctl_TextBoxBorder5.Text
@@ -375,12 +375,12 @@ Public Class Add_sapak
     End Sub
 
     Private Sub Ctl_TextBoxBorder4_TextChanged(sender As Object, e As EventArgs) Handles Ctl_TextBoxBorder4.TextChanged
-        Dim regex As New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim regex As New System.Text.RegularExpressions.Regex("[^\d.]")
         Ctl_TextBoxBorder4.Text = regex.Replace(Ctl_TextBoxBorder4.Text, "")
     End Sub
 
     Private Sub cxr_TextChanged(sender As Object, e As EventArgs) Handles cxr.TextChanged
-        Dim regex As New System.Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+        Dim regex As New System.Text.RegularExpressions.Regex("[^\d.]")
         cxr.Text = regex.Replace(cxr.Text, "")
     End Sub
 
