@@ -7,6 +7,7 @@ Public Class Android_Devices_List
     Private ser As String = Guid.NewGuid.ToString
     Private f As Boolean = False
     Private istat As Integer = 0
+    Private NoDataPic As PictureBox = Nothing
     Private Sub Android_Devices_List_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         MetroSetComboBox1.SelectedIndex = 0
         loadData()
@@ -16,12 +17,17 @@ Public Class Android_Devices_List
     End Sub
     Public Sub loadData()
         Ctl_ListView_List_AndroidDevices1.Clear()
+        If NoDataPic IsNot Nothing Then
+            Ctl_PanelBorder1.Controls.Remove(NoDataPic)
+            NoDataPic.Dispose()
+            NoDataPic = Nothing
+        End If
         Try
-            ' If the call throws, Rows keeps its previous value, so the count and list show the
-            ' last result.
+            ' If the call throws, Rows is emptied and the error is shown to the user.
             Rows = wsxi.W_AndroidKopounList(Func_Security.Enc(UsrInfo.UserID, ser), ser, istat)
         Catch ex As Exception
-
+            ReDim Rows(-1)
+            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, ex.Message, TrnsLN("שגיאה", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         CNT.Text = Rows.Length
         If Rows.Length = 0 Then
@@ -46,6 +52,7 @@ Public Class Android_Devices_List
         Dim dy As Integer = (Ctl_PanelBorder1.Height - 120) / 2
         PictureBox1.Location = New Point(dx, dy)
         Ctl_PanelBorder1.Controls.Add(PictureBox1)
+        NoDataPic = PictureBox1
     End Sub
 
     Private Sub MetroSetComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MetroSetComboBox1.SelectedIndexChanged
