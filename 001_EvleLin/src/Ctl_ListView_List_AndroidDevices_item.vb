@@ -149,6 +149,7 @@ Public Class Ctl_ListView_List_AndroidDevices_item
                 ElseIf (bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside) Then
                     ' Pressed with the cursor outside: the method returns before filling, so no
                     ' gradient, border or bottom line is drawn.
+                    gp.Dispose()
                     Return
                 ElseIf (bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside) Then
                     GradientColors = ColorSchemes.SelectedPressed
@@ -163,6 +164,7 @@ Public Class Ctl_ListView_List_AndroidDevices_item
                 ElseIf (bState = ButtonState.ButtonUp And bMouse = MouseCapture.Inside) Then
                     GradientColors = ColorSchemes.UnSelectedHover
                 ElseIf (bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside) Then
+                    gp.Dispose()
                     Return
                 ElseIf (bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside) Then
                     GradientColors = ColorSchemes.UnSelectedPressed
@@ -179,10 +181,13 @@ Public Class Ctl_ListView_List_AndroidDevices_item
         FillBrush.InterpolationColors = FillBlend
 
         gfx.FillPath(FillBrush, gp)
+        FillBrush.Dispose()
         Dim bPen As New System.Drawing.Pen(bBrush)
 
 
         gfx.DrawPath(bPen, gp)
+        bPen.Dispose()
+        gp.Dispose()
 
         If bMouse = MouseCapture.Outside Then
 
@@ -195,6 +200,7 @@ Public Class Ctl_ListView_List_AndroidDevices_item
             FillBlend.Positions = New Single() {0, 0.5, 1}
             FillBrush.InterpolationColors = FillBlend
             gfx.FillRectangle(FillBrush, rTopRight)
+            FillBrush.Dispose()
 
         End If
 
