@@ -185,6 +185,7 @@ Public Class Ctl_ListView_List_Customers_Item
                 ElseIf bState = ButtonState.ButtonUp And bMouse = MouseCapture.Inside Then
                     grad = ColorSchemes.SelectedHover
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+                    vPath.Dispose()
                     Return
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     grad = ColorSchemes.SelectedPressed
@@ -200,6 +201,7 @@ Public Class Ctl_ListView_List_Customers_Item
                 ElseIf bState = ButtonState.ButtonUp And bMouse = MouseCapture.Inside Then
                     grad = ColorSchemes.UnSelectedHover
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+                    vPath.Dispose()
                     Return
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     grad = ColorSchemes.UnSelectedPressed
@@ -214,7 +216,10 @@ Public Class Ctl_ListView_List_Customers_Item
         _ColorBlend.Positions = New Single() {0.0F, 0.1F, 0.9F, 0.95F, 1.0F}
         fillBrush.InterpolationColors = _ColorBlend
         gfx.FillPath(fillBrush, vPath)
-        gfx.DrawPath(New Pen(vSolidBrush), vPath)
+        fillBrush.Dispose()
+        Using borderPen As New Pen(vSolidBrush)
+            gfx.DrawPath(borderPen, vPath)
+        End Using
 
 
         ' Without hover, a one-pixel line is drawn on the bottom row. It fades white to light gray
@@ -238,8 +243,10 @@ Public Class Ctl_ListView_List_Customers_Item
 
             ' Fill a rectangle using the LinearGradientBrush.
             gfx.FillRectangle(linGrBrush, rec)
+            linGrBrush.Dispose()
 
         End If
+        vPath.Dispose()
 
     End Sub
     Private Enum MouseCapture
@@ -287,13 +294,17 @@ Public Class Ctl_ListView_List_Customers_Item
         SumShekels.Text = formatCurr(cust.SumShekels, 0, True, 2, TrnsLN("₪", LN))
         SumTons.Text = formatCurr(cust.SumTons, 2, True, 2, TrnsLN("ט'", LN))
         CountOrders.Text = CStr(cust.CountOrders)
-        ' These lines only hide the captions. Nothing here makes them visible again.
+        ' These lines hide each caption when its value is empty and show it otherwise.
         If MO.Text = "" Then
             Label1.Visible = False
+        Else
+            Label1.Visible = True
         End If
 
         If Email.Text = "" Then
             Label3.Visible = False
+        Else
+            Label3.Visible = True
         End If
         Return True
     End Function
