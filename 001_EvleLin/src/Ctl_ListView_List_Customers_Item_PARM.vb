@@ -89,7 +89,7 @@ Public Class Ctl_ListView_List_Customers_Item_PARM
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
                     ' While pressed with the pointer outside, the method returns before drawing,
                     ' so neither the background nor the separator is painted.
-                    Return
+                    path1.Dispose() : Return
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     'SelectedPressed
                     gradientColors = ColorSchemes.SelectedPressed
@@ -105,7 +105,7 @@ Public Class Ctl_ListView_List_Customers_Item_PARM
                     'UnSelectedHover
                     gradientColors = ColorSchemes.UnSelectedHover
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
-                    Return
+                    path1.Dispose() : Return
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     'UnSelectedPressed
                     gradientColors = ColorSchemes.UnSelectedPressed
@@ -120,7 +120,11 @@ Public Class Ctl_ListView_List_Customers_Item_PARM
         bgblend.Positions = New Single() {0.0F, 0.1F, 0.9F, 0.95F, 1.0F}
         bgBrush.InterpolationColors = bgblend
         gfx.FillPath(bgBrush, path1)
-        gfx.DrawPath(New Pen(borderColor), path1)
+        bgBrush.Dispose()
+        Dim borderPen As New Pen(borderColor)
+        gfx.DrawPath(borderPen, path1)
+        borderPen.Dispose()
+        path1.Dispose()
 
         If bMouse = MouseCapture.Outside Then
             ' Sub separator
@@ -131,6 +135,7 @@ Public Class Ctl_ListView_List_Customers_Item_PARM
             bgblend.Positions = {0.0F, 0.5F, 1.0F}
             bgBrush.InterpolationColors = bgblend
             gfx.FillRectangle(bgBrush, r1)
+            bgBrush.Dispose()
         End If
     End Sub
     Private Sub PaintEvent(ByVal sender As Object, ByVal e As PaintEventArgs) Handles MyBase.Paint
@@ -166,10 +171,10 @@ Public Class Ctl_ListView_List_Customers_Item_PARM
     End Sub
 
     Private Sub PRM_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PRM.TextChanged
-        ' KeyPress does not see pasted text, so non-digits are stripped again here.
+        ' KeyPress does not see pasted text, so characters KeyPress would refuse are stripped again here.
         Dim x As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex("[^\d]")
         If UCase(Mid(pn.Text, 1, 1)) = "K" Then
-            x = New Text.RegularExpressions.Regex("/^\d*\.?\d*$/")
+            x = New Text.RegularExpressions.Regex("[^\d.]")
         Else
             x = New Text.RegularExpressions.Regex("[^\d]")
         End If
