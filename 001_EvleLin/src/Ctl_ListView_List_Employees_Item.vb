@@ -137,6 +137,7 @@ Public Class Ctl_ListView_List_Employees_Item
                     GradientColors = ColorSchemes.SelectedHover
 
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+                    GP.Dispose()
                     Exit Sub
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     GradientColors = ColorSchemes.SelectedPressed
@@ -150,6 +151,7 @@ Public Class Ctl_ListView_List_Employees_Item
                 ElseIf bState = ButtonState.ButtonUp And bMouse = MouseCapture.Inside Then
                     GradientColors = ColorSchemes.UnSelectedHover
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+                    GP.Dispose()
                     Exit Sub
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     GradientColors = ColorSchemes.UnSelectedPressed
@@ -166,11 +168,14 @@ Public Class Ctl_ListView_List_Employees_Item
         LGB.InterpolationColors = CB
 
         gfx.FillPath(LGB, GP)
-        gfx.DrawPath(New Pen(BorderColor), GP)
+        Dim BorderPen As New Pen(BorderColor)
+        gfx.DrawPath(BorderPen, GP)
+        BorderPen.Dispose()
         ' When the pointer is outside, a one-pixel line is drawn along the bottom row, fading from
         ' white to light gray and back, so that rows are visibly separated.
         If bMouse = MouseCapture.Outside Then
             R = New Rectangle(R.Left, Me.Height - 1, R.Width, 1)
+            LGB.Dispose()
             LGB = New Drawing2D.LinearGradientBrush(R, Color.Blue, Color.Yellow, Drawing2D.LinearGradientMode.Horizontal)
             CB = New Drawing2D.ColorBlend()
             CB.Colors = {Color.White, Color.LightGray, Color.White}
@@ -178,6 +183,8 @@ Public Class Ctl_ListView_List_Employees_Item
             LGB.InterpolationColors = CB
             gfx.FillRectangle(LGB, R)
         End If
+        LGB.Dispose()
+        GP.Dispose()
 
     End Sub
 
@@ -208,7 +215,7 @@ Public Class Ctl_ListView_List_Employees_Item
         Cid.Text = row.dateadd
         Return True
     End Function
-    Private Sub Ctl_ListView_List_Customers_Item_ControlRemoved(sender As Object, e As ControlEventArgs) Handles Me.ControlRemoved
+    Private Sub Ctl_ListView_List_Employees_Item_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         tmrMouseLeave.Stop()
         tmrMouseLeave.Enabled = False
         tmrMouseLeave.Dispose()
