@@ -155,6 +155,7 @@ Public Class Ctl_ListView_List_Invoice_item
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
                     ' When the button is pressed and the cursor is outside, this returns before
                     ' any fill or border is drawn.
+                    roundPath.Dispose()
                     Exit Sub
 
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
@@ -175,6 +176,7 @@ Public Class Ctl_ListView_List_Invoice_item
                     MainColors = ColorSchemes.UnSelectedHover
 
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+                    roundPath.Dispose()
                     Exit Sub
 
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
@@ -195,7 +197,11 @@ Public Class Ctl_ListView_List_Invoice_item
 
         'Fill & Draw Border
         gfx.FillPath(gradientBrush, roundPath)
-        gfx.DrawPath(New System.Drawing.Pen(borderColor), roundPath)
+        gradientBrush.Dispose()
+        Using borderPen As New System.Drawing.Pen(borderColor)
+            gfx.DrawPath(borderPen, roundPath)
+        End Using
+        roundPath.Dispose()
 
         ' Rows the cursor is not over get a one-pixel bottom line that fades white, light grey,
         ' white. The blend replaces the brush's blue and yellow end colours.
@@ -207,6 +213,7 @@ Public Class Ctl_ListView_List_Invoice_item
             ColorBlend.Positions = {0.0F, 0.5F, 1.0F}
             gradientBrush.InterpolationColors = ColorBlend
             gfx.FillRectangle(gradientBrush, rect)
+            gradientBrush.Dispose()
         End If
     End Sub
 
