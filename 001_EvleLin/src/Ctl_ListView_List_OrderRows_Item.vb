@@ -150,7 +150,7 @@ Public Class Ctl_ListView_List_OrderRows_Item
         ' The rectangle is one pixel smaller so the right and bottom edges of the path fall inside
         ' the client area.
         Dim r As Rectangle = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-        Dim path As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
+        Using path As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
         path.StartFigure()  'top left corner
         path.AddArc(New Rectangle(r.Left, r.Top, 5, 5), 180, 90)
         path.AddLine(r.Left + 5, 0, r.Right - 5, 0)
@@ -207,7 +207,10 @@ Public Class Ctl_ListView_List_OrderRows_Item
         cb.Positions = New Single() {0.0, 0.1, 0.9, 0.95, 1.0}
         background.InterpolationColors = cb
         gfx.FillPath(background, path)
-        gfx.DrawPath(New Pen(BorderColor), path)
+        background.Dispose()
+        Using borderPen As New Pen(BorderColor)
+            gfx.DrawPath(borderPen, path)
+        End Using
 
         ' When the pointer is outside, a faded gray line is drawn along the bottom edge.
         If (bMouse = MouseCapture.Outside) Then
@@ -218,7 +221,9 @@ Public Class Ctl_ListView_List_OrderRows_Item
             cb.Positions = New Single() {0.0, 0.5, 1.0}
             background.InterpolationColors = cb
             gfx.FillRectangle(background, r)
+            background.Dispose()
         End If
+        End Using
 
     End Sub
     Private Sub PaintEvent(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -268,13 +273,17 @@ Public Class Ctl_ListView_List_OrderRows_Item
         End If
 
 
-        ' Convert.FromBase64String throws on a null or malformed row.IMG, and populatedata has no
-        ' handler. The stream is left open because GDI+ may read from it for as long as the image
-        ' is shown.
+        ' Convert.FromBase64String throws on a malformed row.IMG, and populatedata has no
+        ' handler; a null or empty row.IMG shows no image. The stream is left open because GDI+
+        ' may read from it for as long as the image is shown.
+        If String.IsNullOrEmpty(row.IMG) Then
+            IMG.Image = Nothing
+        Else
         Dim ms As New System.IO.MemoryStream(Convert.FromBase64String(row.IMG))
         Dim rowImage As Image = Image.FromStream(ms)
 
         IMG.Image = rowImage
+        End If
 
         Return True
     End Function
