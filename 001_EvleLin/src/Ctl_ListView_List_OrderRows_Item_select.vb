@@ -145,6 +145,7 @@ Public Class Ctl_ListView_List_OrderRows_Item_select
                 ElseIf (bState = ButtonState.ButtonDown) And (bMouse = MouseCapture.Outside) Then
                     ' Pressed with the cursor outside paints nothing at all, not even the border,
                     ' until the state changes.
+                    gPath.Dispose()
                     Exit Sub
                 ElseIf (bState = ButtonState.ButtonDown) And (bMouse = MouseCapture.Inside) Then
                     ColorTable = ColorSchemes.SelectedPressed
@@ -160,6 +161,7 @@ Public Class Ctl_ListView_List_OrderRows_Item_select
                     ColorTable = ColorSchemes.UnSelectedHover
                 ElseIf (bState = ButtonState.ButtonDown) And (bMouse = MouseCapture.Outside) Then
                     ' Same as the selected case: no background is painted while pressed outside.
+                    gPath.Dispose()
                     Exit Sub
                 ElseIf (bState = ButtonState.ButtonDown) And (bMouse = MouseCapture.Inside) Then
                     ColorTable = ColorSchemes.UnSelectedPressed
@@ -177,11 +179,14 @@ Public Class Ctl_ListView_List_OrderRows_Item_select
         brsh.InterpolationColors = colorBlend
         ' Draw the button background
         gfx.FillPath(brsh, gPath)
-        gfx.DrawPath(New Pen(BorderColor), gPath)
+        Using borderPen As New Pen(BorderColor)
+            gfx.DrawPath(borderPen, gPath)
+        End Using
 
         ' The bottom separator line is hidden while hovering.
         If bMouse = MouseCapture.Outside Then
             rct = New Rectangle(rct.Left, Me.Height - 1, rct.Width, 1)
+            brsh.Dispose()
             brsh = New Drawing2D.LinearGradientBrush(rct, Color.Blue, Color.Yellow, Drawing2D.LinearGradientMode.Horizontal)
 
             colorBlend = New Drawing2D.ColorBlend
@@ -191,6 +196,8 @@ Public Class Ctl_ListView_List_OrderRows_Item_select
 
             gfx.FillRectangle(brsh, rct)
         End If
+        brsh.Dispose()
+        gPath.Dispose()
 
     End Sub
 
