@@ -101,6 +101,7 @@ Public Class Ctl_ListView_List_OrderRows_Item_select_ForTmp : Inherits UserContr
                     colorarr = ColorSchemes.SelectedHover
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
                     ' Pressed with the mouse outside paints nothing at all, not even the border.
+                    path.Dispose()
                     Exit Sub
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     colorarr = ColorSchemes.SelectedPressed
@@ -116,6 +117,7 @@ Public Class Ctl_ListView_List_OrderRows_Item_select_ForTmp : Inherits UserContr
                     colorarr = ColorSchemes.UnSelectedHover
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
                     ' Same as the selected case: pressed outside leaves the background unpainted.
+                    path.Dispose()
                     Exit Sub
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     colorarr = ColorSchemes.UnSelectedPressed
@@ -133,12 +135,16 @@ Public Class Ctl_ListView_List_OrderRows_Item_select_ForTmp : Inherits UserContr
         lgb.InterpolationColors = cb
 
         gfx.FillPath(lgb, path)
-        gfx.DrawPath(New Pen(br), path)
+        Using borderPen As New Pen(br)
+            gfx.DrawPath(borderPen, path)
+        End Using
+        path.Dispose()
 
         If bMouse = MouseCapture.Outside Then
             ' A one-pixel white-gray-white line on the last row, drawn only while the mouse is
             ' outside.
             rect = New Rectangle(rect.Left, Height - 1, rect.Width, 1)
+            lgb.Dispose()
             lgb = New LinearGradientBrush(rect, Color.Blue, Color.Yellow, LinearGradientMode.Horizontal)
             cb = New ColorBlend
             cb.Colors = New Color() {Color.White, Color.LightGray, Color.White}
@@ -146,6 +152,7 @@ Public Class Ctl_ListView_List_OrderRows_Item_select_ForTmp : Inherits UserContr
             lgb.InterpolationColors = cb
             gfx.FillRectangle(lgb, rect)
         End If
+        lgb.Dispose()
 
     End Sub
 
