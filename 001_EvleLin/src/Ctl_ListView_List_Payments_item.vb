@@ -140,7 +140,7 @@ Public Class Ctl_ListView_List_Payments_item
         ' Width - 1 and Height - 1 keep the right and bottom border lines inside the client area.
         Dim gr = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
 
-        Dim path As GraphicsPath = New GraphicsPath()
+        Using path As GraphicsPath = New GraphicsPath()
         path.StartFigure()
         ' Each corner is a quarter arc in a 5 by 5 box, and the straight edges start and end 5 px
         ' from the corners.
@@ -200,8 +200,11 @@ Public Class Ctl_ListView_List_Payments_item
         blend.Positions = {0.0!, 0.1!, 0.9!, 0.95!, 1.0!}
         InteriorBrush.InterpolationColors = blend
         gfx.FillPath(InteriorBrush, path)
+        InteriorBrush.Dispose()
 
-        gfx.DrawPath(New Pen(borderColor), path)
+        Using borderPen As New Pen(borderColor)
+            gfx.DrawPath(borderPen, path)
+        End Using
 
         ' The bottom separator line shows only while the mouse is outside, and it fades white to
         ' light gray to white.
@@ -213,7 +216,9 @@ Public Class Ctl_ListView_List_Payments_item
             blend.Positions = {0.0!, 0.5!, 1.0!}
             InteriorBrush.InterpolationColors = blend
             gfx.FillRectangle(InteriorBrush, gr)
+            InteriorBrush.Dispose()
         End If
+        End Using
 
     End Sub
 
