@@ -121,6 +121,7 @@ Public Class Ctl_ListView_List_ShapeList_byUsage_Item
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
                     ' When pressed with the cursor outside, nothing at all is painted for the
                     ' background.
+                    GraphPath.Dispose()
                     Exit Sub
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     ArrBlend = ColorSchemes.SelectedPressed
@@ -135,6 +136,7 @@ Public Class Ctl_ListView_List_ShapeList_byUsage_Item
                 ElseIf bState = ButtonState.ButtonUp And bMouse = MouseCapture.Inside Then
                     ArrBlend = ColorSchemes.UnSelectedHover
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+                    GraphPath.Dispose()
                     Exit Sub
                 ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                     ArrBlend = ColorSchemes.UnSelectedPressed
@@ -150,7 +152,10 @@ Public Class Ctl_ListView_List_ShapeList_byUsage_Item
         ColorBlend_.Positions = {0.0F, 0.1F, 0.9F, 0.95F, 1.0F}
         lgBrush.InterpolationColors = ColorBlend_
         gfx.FillPath(lgBrush, GraphPath)
-        gfx.DrawPath(New Pen(B_B), GraphPath)
+        Using borderPen As New Pen(B_B)
+            gfx.DrawPath(borderPen, GraphPath)
+        End Using
+        lgBrush.Dispose()
         If bMouse = MouseCapture.Outside Then
             ' This is a one-pixel line along the bottom, gray in the middle and fading to white at
             ' both ends. It is drawn only when the cursor is outside.
@@ -161,7 +166,9 @@ Public Class Ctl_ListView_List_ShapeList_byUsage_Item
             ColorBlend_.Positions = {0.0F, 0.5F, 1.0F}
             lgBrush.InterpolationColors = ColorBlend_
             gfx.FillRectangle(lgBrush, Rect)
+            lgBrush.Dispose()
         End If
+        GraphPath.Dispose()
     End Sub
     Private Sub PaintEvent(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim gfx As Graphics = e.Graphics
