@@ -144,6 +144,7 @@ Public Class Ctl_ListView_ReportSelector_Item
                 GradientColors = ColorSchemes.SelectedHover
             ElseIf bState = 1 And bMouse = 0 Then ' if pressed and is outside
                 ' Pressed with the cursor outside paints no background, border or shadow.
+                RoundedShape.Dispose()
                 Exit Sub
             ElseIf bState = 1 And bMouse = 1 Then ' if pressed and is inside
                 GradientColors = ColorSchemes.SelectedPressed
@@ -160,6 +161,7 @@ Public Class Ctl_ListView_ReportSelector_Item
                 GradientColors = ColorSchemes.UnSelectedHover
             ElseIf bState = 1 And bMouse = 0 Then ' if pressed and is outside
                 ' Same as the selected case: pressed and outside draws nothing.
+                RoundedShape.Dispose()
                 Exit Sub
             ElseIf bState = 1 And bMouse = 1 Then ' if pressed and is inside
                 GradientColors = ColorSchemes.UnSelectedPressed
@@ -179,7 +181,9 @@ Public Class Ctl_ListView_ReportSelector_Item
         gfx.FillPath(GradientBrush, RoundedShape)
 
         ' Draw the border
-        gfx.DrawPath(New System.Drawing.Pen(BorderColor), RoundedShape)
+        Using BorderPen As New System.Drawing.Pen(BorderColor)
+            gfx.DrawPath(BorderPen, RoundedShape)
+        End Using
 
         ' The shadow line appears only while the cursor is outside. Hovering hides it.
         If bMouse = MouseCapture.Outside Then
@@ -187,6 +191,7 @@ Public Class Ctl_ListView_ReportSelector_Item
             ' The line is set higher to prevent blur. A shadow line is drawn on the bottom
             GradientBox = New Rectangle(GradientBox.Left, Height - 1, GradientBox.Width, 1)
 
+            GradientBrush.Dispose()
             GradientBrush = New Drawing2D.LinearGradientBrush(GradientBox, Color.Blue, Color.Yellow, Drawing2D.LinearGradientMode.Horizontal)
             ColorBlend = New Drawing2D.ColorBlend
             ColorBlend.Colors = {Color.White, Color.LightGray, Color.White}
@@ -196,6 +201,9 @@ Public Class Ctl_ListView_ReportSelector_Item
             gfx.FillRectangle(GradientBrush, GradientBox)
 
         End If
+
+        GradientBrush.Dispose()
+        RoundedShape.Dispose()
 
     End Sub
 
