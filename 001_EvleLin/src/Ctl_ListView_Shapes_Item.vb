@@ -146,6 +146,7 @@ Public Class Ctl_ListView_Shapes_Item
                     pColors = ColorSchemes.SelectedHover
                 Else
                     If bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+                        bgPath.Dispose()
                         Return
                     ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                         pColors = ColorSchemes.SelectedPressed
@@ -162,6 +163,7 @@ Public Class Ctl_ListView_Shapes_Item
                     pColors = ColorSchemes.UnSelectedHover
                 Else
                     If bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+                        bgPath.Dispose()
                         Return
                     ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Inside Then
                         pColors = ColorSchemes.UnSelectedPressed
@@ -178,13 +180,16 @@ Public Class Ctl_ListView_Shapes_Item
         flatColors.Positions = New Single() {0.0F, 0.1F, 0.9F, 0.95F, 1.0F}
         bgBrush.InterpolationColors = flatColors
         gfx.FillPath(bgBrush, bgPath)
-        gfx.DrawPath(New Pen(brushColor), bgPath)
+        Using outlinePen As Pen = New Pen(brushColor)
+            gfx.DrawPath(outlinePen, bgPath)
+        End Using
 
         ' The grey bottom line appears only while the pointer is outside, and it overdraws the
         ' outline's bottom edge.
         If bMouse = MouseCapture.Outside Then
             'Bottom level
             topRect = New Rectangle(topRect.Left, Me.Height - 1, topRect.Width, 1)
+            bgBrush.Dispose()
             bgBrush = New LinearGradientBrush(topRect, Color.Blue, Color.Yellow, LinearGradientMode.Horizontal)
             flatColors = New ColorBlend
             flatColors.Colors = New Color() {Color.White, Color.LightGray, Color.White}
@@ -192,6 +197,8 @@ Public Class Ctl_ListView_Shapes_Item
             bgBrush.InterpolationColors = flatColors
             gfx.FillRectangle(bgBrush, topRect)
         End If
+        bgBrush.Dispose()
+        bgPath.Dispose()
     End Sub
     Private Sub PaintEvent(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim gfx As Graphics = e.Graphics
