@@ -21,6 +21,7 @@ Public Class DoBackUP
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
 
 
+        MetroSetButton1.Enabled = False
         VisualProgressIndicator2.Visible = True
 
         ' Five steps follow, each adding one to Value, so keep this in step with the number of
@@ -63,10 +64,13 @@ Public Class DoBackUP
             sv.Filter = "Miledex Back-Up File (*.sfb*)|*.sfb"
             If sv.ShowDialog = DialogResult.OK Then
                 Try
-                    ' Overwrites the chosen target; a failed copy is ignored and the local file is
+                    ' Overwrites the chosen target; a failed copy is reported and the local file is
                     ' kept.
                     IO.File.Copy(LocalDataPath & FileName, sv.FileName, True)
                 Catch ex As Exception
+                    MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, ex.Message,
+                                                    TrnsLN("בסיס נתונים", LN), MessageBoxButtons.OK,
+                                                MessageBoxIcon.Error)
                 End Try
             End If
         End If
