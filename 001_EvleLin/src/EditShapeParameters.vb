@@ -17,26 +17,29 @@ Public Class EditShapeParameters
         tz()
     End Sub
     Sub tz()
-        If TBL_Shapes.Select("NID='" & Tzora.Text & "'", "", DataViewRowState.CurrentRows).Length = 0 Then
+        If TBL_Shapes.Select("NID='" & Tzora.Text.Replace("'", "''") & "'", "", DataViewRowState.CurrentRows).Length = 0 Then
             Tzora.SelectAll()
             Tzora.Focus()
         Else
             Tzora.BorderColor = Color.FromArgb(65, 177, 225)
-            dr_shape_tmp = TBL_Shapes.Select("NID='" & Tzora.Text & "'", "", DataViewRowState.CurrentRows)(0)
+            dr_shape_tmp = TBL_Shapes.Select("NID='" & Tzora.Text.Replace("'", "''") & "'", "", DataViewRowState.CurrentRows)(0)
             LoadShape()
         End If
     End Sub
     Sub LoadShape(Optional isFromEdit As Boolean = False, Optional fromDups As Boolean = False)
+        Dim oldImage As Image = imageAfterDraw
         Try
-            ' A bad or missing picture is ignored and the parameters still load over the previous
-            ' image.
+            ' A bad or missing picture leaves no image shown, and the parameters still load.
             Dim bytes As Byte() = Convert.FromBase64String(dr_shape_tmp("IMG"))
             imageOriginal = Image.FromStream(New IO.MemoryStream(bytes))
             imageAfterDraw = imageOriginal.Clone()
             DRW.Image = imageAfterDraw
         Catch ex As Exception
-
+            imageOriginal = Nothing
+            imageAfterDraw = Nothing
+            DRW.Image = Nothing
         End Try
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         LoadParams(isFromEdit, fromDups)
     End Sub
     Private Sub LoadParams(Optional isFromEdit As Boolean = False, Optional fromDups As Boolean = False)
@@ -62,15 +65,20 @@ Public Class EditShapeParameters
                 PARMS(i) = url
                 i = i + 1
             Next
+        Else
+            PARMS = New OrderRowsItems() {}
+            FL.Controls.Clear()
         End If
         If PARMS.Length Then
             LoadToFlowCTL()
             DrawPARMs()
         End If
         FL.Focus()
-        ' Assumes FL holds at least one item.
-        Dim CTLPARM As Ctl_ListView_List_Customers_Item_PARM = FL.Controls(0)
-        CTLPARM.PRM.Focus()
+        ' Focuses the first item when FL holds one.
+        If FL.Controls.Count > 0 Then
+            Dim CTLPARM As Ctl_ListView_List_Customers_Item_PARM = FL.Controls(0)
+            CTLPARM.PRM.Focus()
+        End If
     End Sub
     Sub LoadToFlowCTL()
         FL.Controls.Clear()
@@ -95,6 +103,8 @@ Public Class EditShapeParameters
     Sub DrawPARMs()
         ' Each redraw starts from a fresh copy of the original, so a moved label leaves no trace
         ' at its old spot.
+        If imageOriginal Is Nothing Then Exit Sub
+        Dim oldImage As Image = imageAfterDraw
         imageAfterDraw = imageOriginal.Clone()
         For Each u In PARMS
             Dim ForColor As String = "BLUE"
@@ -117,9 +127,13 @@ Public Class EditShapeParameters
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAliasGridFit
             g.DrawString(ParamText, f, sb, u.L, u.T)
             g.Dispose()
+            f.Dispose()
+            sb.Dispose()
+            p.Dispose()
         Next
 
         DRW.Image = imageAfterDraw
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub DRW_MouseClick(sender As Object, e As MouseEventArgs) Handles DRW.MouseClick
@@ -138,6 +152,7 @@ Public Class EditShapeParameters
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If PARMS Is Nothing Then Exit Sub
         Dim ar(PARMS.Length - 1) As ShapelistParameters
         Dim i As Integer = 0
         For Each u As OrderRowsItems In PARMS
