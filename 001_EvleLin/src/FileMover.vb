@@ -33,6 +33,12 @@ Public Class FileMover
                     Dim fileName = Path.GetFileName(filePath)
                     Dim destPath = Path.Combine(NewPth, fileName)
 
+                    ' A file that is already at its destination path is left where it is
+                    If String.Equals(Path.GetFullPath(filePath), Path.GetFullPath(destPath), StringComparison.OrdinalIgnoreCase) Then
+                        errLst.Add("Skipped (already in destination): " & fileName)
+                        Continue For
+                    End If
+
                     ' Handle overwrite: delete existing file in destination if it exists
                     If File.Exists(destPath) Then
                         ' File.Move on .NET Framework throws if the destination exists, so the old
