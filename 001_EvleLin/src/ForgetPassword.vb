@@ -48,7 +48,7 @@ Public Class ForgetPassword
                     Application.DoEvents()
                 Else
                     Dim DR = DT.Rows(0)
-                    eml = DR!Email
+                    eml = GetIStr(DR!Email, False)
                     If GetIStr(eml, False) = "" Then
                         MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("לא קיים במערכת דוא""ל עבור משתמש שבחרת, לא ניתן להמשיך", LN), TrnsLN("משתמש לא קיים", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Me.Close()
