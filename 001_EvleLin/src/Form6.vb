@@ -64,12 +64,14 @@ Public Class Form6
 
         ' A new blank bitmap replaces the old one, so resizing discards everything drawn. The
         ' segment list is cleared below so snap targets match the blank canvas.
+        Dim oldBitmap As Bitmap = canvasBitmap
         canvasBitmap = New Bitmap(picCanvas.Width, picCanvas.Height)
         Using g = Graphics.FromImage(canvasBitmap)
             g.Clear(Color.White)
         End Using
 
         picCanvas.Image = canvasBitmap
+        If oldBitmap IsNot Nothing Then oldBitmap.Dispose()
 
         ' キャンバスが変わるので、直線一覧もクリア
         lineSegments.Clear()
