@@ -96,25 +96,28 @@ Public Class FrmImageViewer
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Dim bmp = ImageCanvas1.RenderComposite()
         If bmp Is Nothing Then Exit Sub
-        Using sfd As New SaveFileDialog()
-            sfd.Filter = "PNG Image (*.png)|*.png|JPEG Image (*.jpg)|*.jpg|Bitmap (*.bmp)|*.bmp"
-            sfd.FileName = "image.png"
-            If sfd.ShowDialog(Me) = DialogResult.OK Then
-                ' The format comes from the typed extension, not the chosen filter. Anything other
-                ' than jpg, jpeg or bmp, for example "scan.gif", is written as PNG data.
-                Dim ext = IO.Path.GetExtension(sfd.FileName).ToLowerInvariant()
-                If ext = ".jpg" OrElse ext = ".jpeg" Then
-                    bmp.Save(sfd.FileName, Imaging.ImageFormat.Jpeg)
-                ElseIf ext = ".bmp" Then
-                    bmp.Save(sfd.FileName, Imaging.ImageFormat.Bmp)
-                Else
-                    bmp.Save(sfd.FileName, Imaging.ImageFormat.Png)
+        Try
+            Using sfd As New SaveFileDialog()
+                sfd.Filter = "PNG Image (*.png)|*.png|JPEG Image (*.jpg)|*.jpg|Bitmap (*.bmp)|*.bmp"
+                sfd.FileName = "image.png"
+                If sfd.ShowDialog(Me) = DialogResult.OK Then
+                    ' The format comes from the typed extension, not the chosen filter. Anything other
+                    ' than jpg, jpeg or bmp, for example "scan.gif", is written as PNG data.
+                    Dim ext = IO.Path.GetExtension(sfd.FileName).ToLowerInvariant()
+                    If ext = ".jpg" OrElse ext = ".jpeg" Then
+                        bmp.Save(sfd.FileName, Imaging.ImageFormat.Jpeg)
+                    ElseIf ext = ".bmp" Then
+                        bmp.Save(sfd.FileName, Imaging.ImageFormat.Bmp)
+                    Else
+                        bmp.Save(sfd.FileName, Imaging.ImageFormat.Png)
+                    End If
                 End If
-            End If
-        End Using
-        ' The rendered bitmap belongs to this handler and is released whether or not the dialog
-        ' was confirmed.
-        bmp.Dispose()
+            End Using
+        Finally
+            ' The rendered bitmap belongs to this handler and is released whether or not the dialog
+            ' was confirmed.
+            bmp.Dispose()
+        End Try
     End Sub
     Private Sub btnRotateCW_Click(sender As Object, e As EventArgs) Handles btnRotateCW.Click
         ImageCanvas1.Rotate90(True)
