@@ -82,7 +82,7 @@ Public Module GatewayClient_Json
             Try
                 respJson = NormalizeJsonText(respJson)
 
-                Dim objStr As String = respJson
+                Dim objStr As Object = respJson
                 objStr = JObject.Parse(respJson)
                 Return objStr
 
@@ -852,7 +852,8 @@ Public Module GatewayClient_Json
         Dim src As String = If(cmdRaw, "")
         If src.Length = 0 Then Return res
 
-        Dim parts = src.Split(";"c)
+        ' A semicolon splits only where an even number of quotes follows it, so not inside 'a;b'.
+        Dim parts = Regex.Split(src, ";(?=(?:[^']*'[^']*')*[^']*$)")
         For i As Integer = 0 To parts.Length - 1
             Dim x As String = parts(i)
             If x Is Nothing Then Continue For
@@ -945,12 +946,12 @@ Public Module GatewayClient_Json
                 End If
             End If
 
-            ' Splits at every semicolon and drops blank pieces. "SELECT 1; SELECT 2;" gives two
-            ' statements, and a lone "SELECT 1;" gives one.
+            ' Splits at every semicolon outside a quoted literal and drops blank pieces.
+            ' "SELECT 1; SELECT 2;" gives two statements, and a lone "SELECT 1;" gives one.
             Dim cmdList As List(Of String) = ForceSplitBatch(cmdRaw)
             If cmdList IsNot Nothing AndAlso cmdList.Count = 1 Then
                 If cmdRaw.IndexOf(";"c) >= 0 Then
-                    Dim parts = cmdRaw.Split(";"c)
+                    Dim parts = ForceSplitBatch(cmdRaw).ToArray()
                     Dim accum As New List(Of String)
                     For i As Integer = 0 To parts.Length - 1
                         Dim x As String = If(parts(i), "").Trim()
