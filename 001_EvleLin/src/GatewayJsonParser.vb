@@ -84,7 +84,11 @@ Public Module GatewayJsonParser
                     Try
                         dr(col) = ConvertToken(token, col.DataType)
                     Catch
-                        dr(col) = token.ToString()
+                        Try
+                            dr(col) = token.ToString()
+                        Catch
+                            dr(col) = DBNull.Value
+                        End Try
                     End Try
                 Next
 
