@@ -38,10 +38,14 @@ Public NotInheritable Class GatewaySoftwareClient
         req.ReadWriteTimeout = timeoutMs
 
         If headers IsNot Nothing Then
-            For Each kvp In headers
-                ' Blank keys are skipped, and a Nothing value is sent as an empty header.
-                If Not String.IsNullOrWhiteSpace(kvp.Key) Then req.Headers(kvp.Key) = If(kvp.Value, "")
-            Next
+            Try
+                For Each kvp In headers
+                    ' Blank keys are skipped, and a Nothing value is sent as an empty header.
+                    If Not String.IsNullOrWhiteSpace(kvp.Key) Then req.Headers(kvp.Key) = If(kvp.Value, "")
+                Next
+            Catch ex As ArgumentException
+                Return New SoftwareCheckResult With {.Ok = False, .ErrorMessage = "Invalid header: " & ex.Message}
+            End Try
         End If
 
         Dim responseText As String = Nothing
