@@ -1,5 +1,6 @@
 Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
+Imports Newtonsoft.Json.Converters
 
 Public Class IgnoreEmptyParmsConverter
 
@@ -31,7 +32,9 @@ Public Class IgnoreEmptyParmsConverter
             End If
         Next
         ' Map to DataTable using serializer
-        Return array.ToObject(Of DataTable)(serializer)
+        Dim tableReader As JsonReader = array.CreateReader()
+        tableReader.Read()
+        Return New DataTableConverter().ReadJson(tableReader, objectType, Nothing, serializer)
     End Function
 
     Public Overrides Sub WriteJson(writer As JsonWriter, value As Object, serializer As JsonSerializer)
