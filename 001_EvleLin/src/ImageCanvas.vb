@@ -116,6 +116,7 @@ Public Class ImageCanvas
 
     Public Sub Rotate90CW()
         If _img Is Nothing Then Return
+        RotateAnnotations(True, _img.Width, _img.Height)
         ' RotateFlip works in place and swaps width and height, so the view is refit.
         _img.RotateFlip(RotateFlipType.Rotate90FlipNone)
         ResetViewToFit()
@@ -124,10 +125,34 @@ Public Class ImageCanvas
 
     Public Sub Rotate90CCW()
         If _img Is Nothing Then Return
+        RotateAnnotations(False, _img.Width, _img.Height)
         _img.RotateFlip(RotateFlipType.Rotate270FlipNone)
         ResetViewToFit()
         Invalidate()
     End Sub
+
+    Private Sub RotateAnnotations(clockwise As Boolean, oldW As Integer, oldH As Integer)
+        For Each st In _strokes
+            If st.Points Is Nothing Then Continue For
+            For i = 0 To st.Points.Count - 1
+                st.Points(i) = RotatePoint(st.Points(i), clockwise, oldW, oldH)
+            Next
+        Next
+        If _currentStroke IsNot Nothing Then
+            For i = 0 To _currentStroke.Count - 1
+                _currentStroke(i) = RotatePoint(_currentStroke(i), clockwise, oldW, oldH)
+            Next
+        End If
+        If _measureStart <> PointF.Empty OrElse _measureEnd <> PointF.Empty Then
+            _measureStart = RotatePoint(_measureStart, clockwise, oldW, oldH)
+            _measureEnd = RotatePoint(_measureEnd, clockwise, oldW, oldH)
+        End If
+    End Sub
+
+    Private Shared Function RotatePoint(pt As PointF, clockwise As Boolean, oldW As Integer, oldH As Integer) As PointF
+        If clockwise Then Return New PointF(oldH - pt.Y, pt.X)
+        Return New PointF(pt.Y, oldW - pt.X)
+    End Function
 
     ' Export the current image with annotations at image resolution
     Public Function RenderComposite(Optional includeLastMeasure As Boolean = True) As Bitmap
@@ -215,7 +240,7 @@ Public Class ImageCanvas
         End If
 
         ' Draw measurement
-        If _mode = ToolMode.Measure AndAlso _isMeasuring Then
+        If _mode = ToolMode.Measure AndAlso (_isMeasuring OrElse (_measureStart <> PointF.Empty AndAlso _measureEnd <> PointF.Empty)) Then
             Dim aView = ImageToView(_measureStart)
             Dim bView = ImageToView(_measureEnd)
             DrawMeasureOnViewGraphics(e.Graphics, aView, bView)
