@@ -344,6 +344,16 @@ Public Class ImageCanvas_Pro
             RecalcBounds()
         End Sub
 
+        Public Overrides Sub ResizeByHandle(handle As HandleType, imgPt As PointF)
+            Dim oldR = BoundsImg
+            MyBase.ResizeByHandle(handle, imgPt)
+            Dim newR = BoundsImg
+            For i = 0 To Points.Count - 1
+                Points(i) = MapPointToBounds(Points(i), oldR, newR)
+            Next
+            RecalcBounds()
+        End Sub
+
         Public Overrides Function CreateMemento() As Object
             ' The point list is copied so later moves of the live stroke do not alter the saved
             ' state.
@@ -481,6 +491,15 @@ Public Class ImageCanvas_Pro
         Public Overrides Sub MoveBy(dx As Single, dy As Single)
             A = New PointF(A.X + dx, A.Y + dy)
             B = New PointF(B.X + dx, B.Y + dy)
+            UpdateBounds()
+        End Sub
+
+        Public Overrides Sub ResizeByHandle(handle As HandleType, imgPt As PointF)
+            Dim oldR = BoundsImg
+            MyBase.ResizeByHandle(handle, imgPt)
+            Dim newR = BoundsImg
+            A = MapPointToBounds(A, oldR, newR)
+            B = MapPointToBounds(B, oldR, newR)
             UpdateBounds()
         End Sub
 
@@ -910,6 +929,7 @@ Public Class ImageCanvas_Pro
 
     Private _tempCalibStart As PointF = PointF.Empty
     Private _tempCalibEnd As PointF = PointF.Empty
+    Private _calibStartSet As Boolean = False
 
     Private _activeHandle As HandleType = HandleType.None
     Private _isDraggingSelection As Boolean = False
@@ -977,7 +997,7 @@ Public Class ImageCanvas_Pro
             DrawSelectionHandles(g, _selected)
         End If
 
-        If Mode = ToolMode.Calibrate AndAlso _tempCalibStart <> PointF.Empty Then
+        If Mode = ToolMode.Calibrate AndAlso _calibStartSet Then
             Dim p1 = ImageToView(_tempCalibStart)
             Dim p2 = ImageToView(_tempCalibEnd)
             Using pen As New Pen(Color.DeepSkyBlue, 2)
@@ -1090,6 +1110,7 @@ Public Class ImageCanvas_Pro
         Dim cmd = _undo.Pop()
         cmd.UndoIt()
         _redo.Push(cmd)
+        If _selected IsNot Nothing AndAlso Not _objects.Contains(_selected) Then ClearSelection()
         Invalidate()
     End Sub
 
@@ -1147,6 +1168,9 @@ Public Class ImageCanvas_Pro
         For Each obj In _objects
             RotateObject90(obj, clockwise, oldW, oldH)
         Next
+        ' Saved mementos hold coordinates in the old orientation, so history is dropped.
+        _undo.Clear()
+        _redo.Clear()
 
         ResetViewToFit()
         Invalidate()
@@ -1363,12 +1387,14 @@ Public Class ImageCanvas_Pro
                 If e.Button = MouseButtons.Left Then
                     ' The first click sets the start of the calibration line. The second click
                     ' sets the end and asks for the real length.
-                    If _tempCalibStart = PointF.Empty Then
+                    If Not _calibStartSet Then
                         _tempCalibStart = imgPt
                         _tempCalibEnd = imgPt
+                        _calibStartSet = True
                     Else
                         _tempCalibEnd = imgPt
                         FinishCalibration()
+                        _calibStartSet = False
                     End If
                     Invalidate()
                 End If
@@ -1468,7 +1494,7 @@ Public Class ImageCanvas_Pro
             Me.Cursor = Cursors.Default
         End If
 
-        If Mode = ToolMode.Calibrate AndAlso _tempCalibStart <> PointF.Empty Then
+        If Mode = ToolMode.Calibrate AndAlso _calibStartSet Then
             _tempCalibEnd = imgPt
             Invalidate()
         End If
@@ -1620,10 +1646,14 @@ Public Class ImageCanvas_Pro
     ''' An open text box is left alone.
     ''' </summary>
     Private Sub CancelCurrentAction()
+        If _isDraggingSelection AndAlso _selected IsNot Nothing AndAlso _origMemento IsNot Nothing Then
+            _selected.RestoreMemento(_origMemento)
+        End If
         _isCreating = False
         _currentStroke = Nothing
         _tempCalibStart = PointF.Empty
         _tempCalibEnd = PointF.Empty
+        _calibStartSet = False
         _activeHandle = HandleType.None
         _isDraggingSelection = False
         _origMemento = Nothing
@@ -1760,7 +1790,7 @@ Public Class ImageCanvas_Pro
             If Not tb.IsDisposed Then tb.Dispose()
 
             If oldM IsNot Nothing AndAlso newM IsNot Nothing AndAlso Not MementosEqual(oldM, newM) Then
-                ExecuteCommand(New ModifyObjectCommand(_selected, oldM, newM))
+                ExecuteCommand(New ModifyObjectCommand(t, oldM, newM))
             End If
 
             Invalidate()
@@ -1797,7 +1827,7 @@ Public Class ImageCanvas_Pro
 #Region "Calibration"
 
     Private Sub FinishCalibration()
-        If _tempCalibStart = PointF.Empty OrElse _tempCalibEnd = PointF.Empty Then Return
+        If Not _calibStartSet Then Return
 
         Dim lenImg = Distance(_tempCalibStart, _tempCalibEnd)
         ' Lines under 2 image pixels are treated as stray clicks and dropped without prompting.
@@ -1840,6 +1870,12 @@ Public Class ImageCanvas_Pro
 
     Private Function Distance(a As PointF, b As PointF) As Single
         Return CSng(Math.Sqrt((b.X - a.X) * (b.X - a.X) + (b.Y - a.Y) * (b.Y - a.Y)))
+    End Function
+
+    Private Shared Function MapPointToBounds(p As PointF, oldR As RectangleF, newR As RectangleF) As PointF
+        Dim x As Single = If(oldR.Width > 0, newR.Left + (p.X - oldR.Left) * newR.Width / oldR.Width, p.X + newR.Left - oldR.Left)
+        Dim y As Single = If(oldR.Height > 0, newR.Top + (p.Y - oldR.Top) * newR.Height / oldR.Height, p.Y + newR.Top - oldR.Top)
+        Return New PointF(x, y)
     End Function
 
 #End Region
