@@ -244,7 +244,7 @@ Public Class Import_From_old_Miledex
                             PRMX.SID = GetInum(pr("SID"), False)
                             PRMX.num = GetInum(pr("RowNumber"), False)
                             Try
-                                Dim tbprm = Declares.TBL_Shape_Parameters.Select("SID=" & PRMX.SID & " and ParamName='" & PRMX.ParamName & "'", "", DataViewRowState.CurrentRows)(0)
+                                Dim tbprm = Declares.TBL_Shape_Parameters.Select("SID=" & PRMX.SID & " and ParamName='" & Replace(PRMX.ParamName, "'", "''") & "'", "", DataViewRowState.CurrentRows)(0)
                                 PRMX.bold = tbprm("bold")
                                 PRMX.IsToShow = 1
                                 PRMX.L = tbprm("L")
@@ -270,7 +270,8 @@ Public Class Import_From_old_Miledex
                         Dim tbsh As DataRow = TBL_Shapes.Select("NID='" & r.SID & "'", "", DataViewRowState.CurrentRows)(0)
 
                         Dim btimage() As Byte = Convert.FromBase64String(tbsh("IMG"))
-                        Dim img1 As Image = Image.FromStream(New IO.MemoryStream(btimage))
+                        Dim ms As New IO.MemoryStream(btimage)
+                        Dim img1 As Image = Image.FromStream(ms)
 
                         For Each PRM As ws.OrderRowsItems In r.PARMS
                             Dim colr As String = "BLUE"
@@ -292,8 +293,12 @@ Public Class Import_From_old_Miledex
                             iGraph.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAliasGridFit
                             iGraph.DrawString(txt, f, b, PRM.L, PRM.T)
                             iGraph.Dispose()
+                            f.Dispose()
+                            b.Dispose()
 
                         Next
+                        img1.Dispose()
+                        ms.Dispose()
                         r.IMG = ""
                         rws(CountRows) = r
                         CountRows += 1
