@@ -68,10 +68,10 @@ Module Json_funcs
     Public Function LoadConfFromREG() As ClassArrays.WorkstationConfig
         Dim MainArray As New ClassArrays.WorkstationConfig
 
-        LoadregHKCU("MainPrinter", "", Funcs.GetIStr(MainArray.MainPrinter, False))
-        LoadregHKCU("PitkitSelectionStyle", "", Funcs.GetIStr(MainArray.PitkitSelectionStyle, False))
-        LoadregHKCU("PitkitPrinterPaperSource", "", Funcs.GetIStr(MainArray.PitkitPrinterPaperSource, False))
-        LoadregHKCU("PitkitPrinterName", "", Funcs.GetIStr(MainArray.PitkitPrinterName, False))
+        LoadregHKCU("MainPrinter", "", MainArray.MainPrinter)
+        LoadregHKCU("PitkitSelectionStyle", "", MainArray.PitkitSelectionStyle)
+        LoadregHKCU("PitkitPrinterPaperSource", "", MainArray.PitkitPrinterPaperSource)
+        LoadregHKCU("PitkitPrinterName", "", MainArray.PitkitPrinterName)
 
         Return MainArray
     End Function
