@@ -139,10 +139,10 @@ Public Module KlonasDataSetBuilder
         rK("Notes") = SafeStr(root.Notes)
 
         ' Images
-        rK("Img_frt") = BitmapToPngBytes(root.Img_frt)
-        ' Each image is re-encoded as PNG bytes; a missing bitmap gives Nothing instead of bytes.
-        rK("Img_top") = BitmapToPngBytes(root.Img_top)
-        rK("Img_3d") = BitmapToPngBytes(root.Img_3d)
+        rK("Img_frt") = If(CObj(BitmapToPngBytes(root.Img_frt)), DBNull.Value)
+        ' Each image is re-encoded as PNG bytes; a missing bitmap leaves the cell DBNull.
+        rK("Img_top") = If(CObj(BitmapToPngBytes(root.Img_top)), DBNull.Value)
+        rK("Img_3d") = If(CObj(BitmapToPngBytes(root.Img_3d)), DBNull.Value)
 
         ' KlonasRowId is the primary key, and only this one row is ever added, so the key cannot
         ' collide.
@@ -176,7 +176,7 @@ Public Module KlonasDataSetBuilder
                 rS("meshkal") = s.meshkal
                 rS("degcount") = s.degcount
                 rS("Descr") = SafeStr(s.Descr)
-                rS("img") = BitmapToPngBytes(s.img)
+                rS("img") = If(CObj(BitmapToPngBytes(s.img)), DBNull.Value)
                 tSpirala.Rows.Add(rS)
 
                 ' spirala_miktaim
@@ -225,7 +225,7 @@ Public Module KlonasDataSetBuilder
                 r("kot") = mo.kot
                 r("lnth") = mo.lnth
                 r("qtw") = mo.qtw
-                r("img") = BitmapToPngBytes(mo.img)
+                r("img") = If(CObj(BitmapToPngBytes(mo.img)), DBNull.Value)
                 tMotot.Rows.Add(r)
             Next
         End If
@@ -252,7 +252,7 @@ Public Module KlonasDataSetBuilder
                 r("Profile_bars_type") = a.Profile_bars_type
                 r("Profile_bars_koter") = a.Profile_bars_koter
                 r("notes") = SafeStr(a.notes)
-                r("img") = BitmapToPngBytes(a.img)
+                r("img") = If(CObj(BitmapToPngBytes(a.img)), DBNull.Value)
                 tAraka.Rows.Add(r)
             Next
         End If
@@ -280,7 +280,7 @@ Public Module KlonasDataSetBuilder
                 r("helixoffset") = om.helixoffset
                 r("thickness") = om.thickness
                 r("qtw") = om.qtw
-                r("img") = BitmapToPngBytes(om.img)
+                r("img") = If(CObj(BitmapToPngBytes(om.img)), DBNull.Value)
                 tOmega.Rows.Add(r)
 
                 ' omega_places
@@ -322,7 +322,7 @@ Public Module KlonasDataSetBuilder
                 r("ordr") = t.ordr
                 r("koter") = t.koter
                 r("psia") = t.psia
-                r("img") = BitmapToPngBytes(t.img)
+                r("img") = If(CObj(BitmapToPngBytes(t.img)), DBNull.Value)
                 tTabaout.Rows.Add(r)
             Next
         End If
@@ -361,7 +361,7 @@ Public Module KlonasDataSetBuilder
                 r("X02") = h.X02
                 r("lnth") = h.lnth
                 r("mesh") = h.mesh
-                r("img") = BitmapToPngBytes(h.img)
+                r("img") = If(CObj(BitmapToPngBytes(h.img)), DBNull.Value)
                 tHarama.Rows.Add(r)
             Next
         End If
