@@ -32,15 +32,16 @@ Partial Public Class Klonas_edit
         ' Any exception reading the transform is swallowed, and the method falls back to 1 instead
         ' of failing the paint.
         Try
-            Dim m = g.Transform
-            Dim elems = m.Elements
-            ' Without a first element the method falls through to the default of 1.
-            If elems IsNot Nothing AndAlso elems.Length >= 1 Then
-                Dim sx = elems(0)
-                ' Only the first matrix element is read and used as the scale for both axes. Abs
-                ' keeps a mirrored transform positive: a transform scaled by -2 returns 2.
-                If sx <> 0.0F Then Return Math.Abs(sx)
-            End If
+            Using m = g.Transform
+                Dim elems = m.Elements
+                ' Without a first element the method falls through to the default of 1.
+                If elems IsNot Nothing AndAlso elems.Length >= 1 Then
+                    Dim sx = elems(0)
+                    ' Only the first matrix element is read and used as the scale for both axes. Abs
+                    ' keeps a mirrored transform positive: a transform scaled by -2 returns 2.
+                    If sx <> 0.0F Then Return Math.Abs(sx)
+                End If
+            End Using
         Catch
         End Try
         ' Zero, a missing element or an error all return 1, so a caller dividing by this scale
