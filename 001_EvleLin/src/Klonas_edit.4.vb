@@ -207,12 +207,12 @@ Partial Public Class Klonas_edit
 
         If hasSpirala Then
             btn.ForeColor = HelixColor
-            btn.Font = New Font(btn.Font, FontStyle.Bold)
+            SetButtonFontStyle(btn, FontStyle.Bold)
             ' The segment count comes from the first spiral only.
             btn.Text = "ספירלה (" & miktaimCount.ToString & ") מקטעים"
         Else
             btn.ForeColor = Color.Black
-            btn.Font = New Font(btn.Font, FontStyle.Regular)
+            SetButtonFontStyle(btn, FontStyle.Regular)
             btn.Text = "ספירלה"
         End If
 
@@ -235,12 +235,12 @@ Partial Public Class Klonas_edit
         End If
 
         If hasMotot Then
-            btn.Font = New Font(btn.Font, FontStyle.Bold)
+            SetButtonFontStyle(btn, FontStyle.Bold)
             ' The doubled quote inside the literal produces a single quote character in the label.
             btn.Text = "מוטות (" & mototCount.ToString & ") סוגים, סה""כ (" & sumQtw.ToString & ") מוטות"
         Else
 
-            btn.Font = New Font(btn.Font, FontStyle.Regular)
+            SetButtonFontStyle(btn, FontStyle.Regular)
             btn.Text = "מוטות"
         End If
     End Sub
@@ -295,7 +295,7 @@ Partial Public Class Klonas_edit
 
         If hasTabaout Then
             btn.ForeColor = EllipseColor
-            btn.Font = New Font(btn.Font, FontStyle.Bold)
+            SetButtonFontStyle(btn, FontStyle.Bold)
             If kotsStr <> "" Then
                 btn.Text = "טבעות " & kotsStr & " ф " & qtwSum.ToString & " Q"
             Else
@@ -303,7 +303,7 @@ Partial Public Class Klonas_edit
             End If
         Else
             btn.ForeColor = Color.Black
-            btn.Font = New Font(btn.Font, FontStyle.Regular)
+            SetButtonFontStyle(btn, FontStyle.Regular)
             btn.Text = "טבעות"
         End If
     End Sub
@@ -325,13 +325,24 @@ Partial Public Class Klonas_edit
 
         If hasOmega Then
             btn.ForeColor = omega_DrawColor
-            btn.Font = New Font(btn.Font, FontStyle.Bold)
+            SetButtonFontStyle(btn, FontStyle.Bold)
             btn.Text = "צינור אומגה " & FormatNum(a01) & "L"
         Else
             btn.ForeColor = Color.Black
-            btn.Font = New Font(btn.Font, FontStyle.Regular)
+            SetButtonFontStyle(btn, FontStyle.Regular)
             btn.Text = "צינור אומגה"
         End If
+    End Sub
+
+    Private ReadOnly _ownedButtonFonts As New HashSet(Of Font)
+
+    Private Sub SetButtonFontStyle(btn As Button, style As FontStyle)
+        Dim oldFont As Font = btn.Font
+        If oldFont.Style = style Then Exit Sub
+        Dim newFont As New Font(oldFont, style)
+        btn.Font = newFont
+        If _ownedButtonFonts.Remove(oldFont) Then oldFont.Dispose()
+        _ownedButtonFonts.Add(newFont)
     End Sub
 
     Private Function FindButtonByName(controlName As String) As Button
