@@ -33,8 +33,8 @@ Partial Class Klonas_edit
 
             Dim sp = GetFirstSpiralaFromRoot(root)
             Dim r As Double = 0.0
-            ' r is the spiral radius in real units. Every real-to-px factor below divides by it,
-            ' so r <= 0 clears the view instead.
+            ' r is the helix diameter in real units (stored as radious). Every real-to-px factor
+            ' below divides by it, so r <= 0 clears the view instead.
             If sp IsNot Nothing Then r = GetD(sp, "radious", 0.0)
             If r <= 0 Then
                 Dim old = P_top.Image
@@ -617,7 +617,7 @@ Partial Class Klonas_edit
                         totalWantedRowsLimited += rowsQ
 
                         ' qtwCount is qtw rounded to an integer, not divided by 360. It is the
-                        ' required length of a manual deg list and the row's weight in auto mode.
+                        ' required length of a manual deg list.
                         qtwCount(iRow) = CInt(Math.Max(0.0, q))
 
                         ' ---- manual deg collection (per row) ----
@@ -840,9 +840,9 @@ Partial Class Klonas_edit
 
                             Dim totalRowsFromGrid As Integer = 0
                             For iRow As Integer = 0 To nRows - 1
-                                ' A row's weight is qtwCount, which is qtw rounded to an integer;
+                                ' A row's weight is qtwQuarters, its number of grid places;
                                 ' the virtual row weighs rowsLeft.
-                                Dim cap As Integer = qtwCount(iRow)
+                                Dim cap As Integer = qtwQuarters(iRow)
                                 If cap < 0 Then cap = 0
                                 rowsPerRow(iRow) = cap
                                 totalRowsFromGrid += cap
