@@ -1101,7 +1101,8 @@ Public Class Klonas_edit_3d
         If barOffsetCm <= 0.0 Then barOffsetCm = Math.Max(0.0, helixRadius * 0.65)
 
         For Each arakaRow In arakaRows
-            Dim qtwVal As Double? = TryGetDouble(arakaRow, "qtw", "QTW", "qty", "Qty", "count", "Count")
+            Dim qtwVal As Double? = TryGetDouble(arakaRow, "qtw", "QTW", "qty", "Qty")
+            If Not qtwVal.HasValue AndAlso HasCountKey(arakaRow) Then qtwVal = TryGetDouble(arakaRow, "count", "Count")
             ' Quantity is at least 1, even when qtw is missing or 0.
             Dim qty As Integer = 1
             If qtwVal.HasValue Then
@@ -1200,7 +1201,8 @@ Public Class Klonas_edit_3d
             Dim rowObj As Object = omegaRow
 
             ' Qty
-            Dim qtwVal As Double? = TryGetDouble(rowObj, "qtw", "Qtw", "qty", "Qty", "count", "Count")
+            Dim qtwVal As Double? = TryGetDouble(rowObj, "qtw", "Qtw", "qty", "Qty")
+            If Not qtwVal.HasValue AndAlso HasCountKey(rowObj) Then qtwVal = TryGetDouble(rowObj, "count", "Count")
             ' qtw is rounded, and defaults to 1 when missing or not positive.
             Dim _qty As Integer = If(qtwVal.HasValue AndAlso qtwVal.Value > 0.0,
                                      CInt(Math.Round(qtwVal.Value)), 1)
@@ -1689,6 +1691,7 @@ Public Class Klonas_edit_3d
                 Dim pAng = t.GetProperty("angles", Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public)
                 If pAng IsNot Nothing Then degStr = TryCast(pAng.GetValue(row, Nothing), String)
             End If
+            If String.IsNullOrWhiteSpace(degStr) AndAlso TypeOf row Is JToken Then degStr = TryGetString(row, "deg", "Deg", "angles", "Angles")
 
             If Not String.IsNullOrWhiteSpace(degStr) Then
                 ' Accepts commas, semicolons, spaces, pipes and tabs as separators, so "0,90;180"
@@ -1741,6 +1744,15 @@ Public Class Klonas_edit_3d
 
     Private Shared Function NormalizeMototDrw(rawDrw As Integer) As Integer
         Return rawDrw
+    End Function
+
+    Private Shared Function HasCountKey(row As Object) As Boolean
+        If TypeOf row Is JProperty Then row = DirectCast(row, JProperty).Value
+        Dim jo = TryCast(row, JObject)
+        If jo IsNot Nothing Then Return jo.Properties().Any(Function(p) String.Equals(p.Name, "count", StringComparison.OrdinalIgnoreCase))
+        Dim dict = TryCast(row, System.Collections.IDictionary)
+        If dict IsNot Nothing Then Return dict.Keys.Cast(Of Object)().Any(Function(k) k IsNot Nothing AndAlso String.Equals(Convert.ToString(k), "count", StringComparison.OrdinalIgnoreCase))
+        Return Not TypeOf row Is JToken
     End Function
 
 
@@ -1870,7 +1882,15 @@ Public Class Klonas_edit_3d
         Dim model As GeometryModel3D = DirectCast(hit.Model, GeometryModel3D)
         _lastHitTime = DateTime.Now
         ' Selected models never take the hover material, so the selection colour stays visible.
-        If _selectedModels.Contains(model) Then Return
+        If _selectedModels.Contains(model) Then
+            If _hoveredModel IsNot Nothing Then
+                ClearHover()
+                _tooltip.Hide(Me)
+                _lastTipText = String.Empty
+                _tipVisible = False
+            End If
+            Return
+        End If
         ' Staying on the same model changes nothing, so the tooltip stays where it first appeared.
         If model Is _hoveredModel Then Return
 
@@ -2099,7 +2119,8 @@ Public Class Klonas_edit_3d
         For Each omegaRow In omegaRows
             If omegaRow Is Nothing Then Continue For
 
-            Dim qtwVal As Double? = TryGetDouble(omegaRow, "qtw", "Qtw", "qty", "Qty", "count", "Count")
+            Dim qtwVal As Double? = TryGetDouble(omegaRow, "qtw", "Qtw", "qty", "Qty")
+            If Not qtwVal.HasValue AndAlso HasCountKey(omegaRow) Then qtwVal = TryGetDouble(omegaRow, "count", "Count")
             Dim qty As Integer = If(qtwVal.HasValue AndAlso qtwVal.Value > 0.0, CInt(qtwVal.Value), 1)
 
             Dim koterVal As Double? = TryGetDouble(omegaRow, "kot", "Kot", "koter", "Koter")
@@ -2627,6 +2648,7 @@ Public Class Klonas_edit_3d
         End Using
     End Sub
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        RemoveHandler CompositionTarget.Rendering, AddressOf OnRender
         MyBase.Dispose()
     End Sub
     Public Function CaptureViewportBitmapSource(Optional oversampling As Integer = 4,
