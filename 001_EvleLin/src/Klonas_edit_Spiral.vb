@@ -596,6 +596,7 @@ Public Class Klonas_edit_Spiral
             DG.CurrentCell = DG.Rows(r).Cells(_cPsia)
             DG.BeginEdit(True)
         ElseIf c = _cPsia Then
+            If Not IsRowValid(r) Then Exit Sub
             If r = MaxRows - 1 Then Exit Sub
             DG.CurrentCell = DG.Rows(r + 1).Cells(_cLnth)
             DG.BeginEdit(True)
@@ -1201,6 +1202,9 @@ Public Class Klonas_edit_Spiral
                         DG.Rows(r).Cells(_cMesh).Value = ""
                     End If
                 End If
+            Else
+                DG.Rows(r).Cells(_cMotLen).Value = ""
+                DG.Rows(r).Cells(_cMesh).Value = ""
             End If
         Next
 
@@ -1345,9 +1349,15 @@ Public Class Klonas_edit_Spiral
             ' A pitch larger than the length sends the cursor back into the pitch cell with its
             ' text selected.
             If lnth > 0 AndAlso psia > lnth Then
-                DG.CurrentCell = DG.Rows(e.RowIndex).Cells(_cPsia)
-                _selectAllNextEdit = True : _selectAllTargetRow = e.RowIndex : _selectAllTargetCol = _cPsia
-                DG.BeginEdit(True)
+                Dim badRow As Integer = e.RowIndex
+                Me.BeginInvoke(New Action(Sub()
+                                              Try
+                                                  _selectAllNextEdit = True : _selectAllTargetRow = badRow : _selectAllTargetCol = _cPsia
+                                                  DG.CurrentCell = DG.Rows(badRow).Cells(_cPsia)
+                                                  DG.BeginEdit(True)
+                                              Catch
+                                              End Try
+                                          End Sub))
             End If
 
             RecalcComputedColumnsAndMotLen()
@@ -1629,9 +1639,9 @@ Public Class Klonas_edit_Spiral
         ' first such pitch cell.
         For r = 0 To MaxRows - 1
             If Not IsRowValid(r) Then
+                _selectAllNextEdit = True : _selectAllTargetRow = r : _selectAllTargetCol = _cPsia
                 DG.CurrentCell = DG.Rows(r).Cells(_cPsia)
                 DG.BeginEdit(True)
-                _selectAllNextEdit = True : _selectAllTargetRow = r : _selectAllTargetCol = _cPsia
                 Return
             End If
         Next
