@@ -182,23 +182,25 @@ Public Class Klonas_edit_araka
         Me.Close()
     End Sub
     Public Sub loadJson()
-        ' A missing araka or an out-of-range value stops loading silently. Fields already set keep
-        ' the loaded values.
+        ' A missing araka stops loading silently. Spinner values outside a spinner's range are
+        ' moved to the nearest end of that range.
         Try
-            NumericUpDown2.Value = klonas_Json.araka(0).A01
-            NumericUpDown3.Value = klonas_Json.araka(0).qtw
+            NumericUpDown2.Value = InRange(NumericUpDown2, klonas_Json.araka(0).A01)
+            NumericUpDown3.Value = InRange(NumericUpDown3, klonas_Json.araka(0).qtw)
             TextBox2.Text = klonas_Json.araka(0).notes
-            ' The diameter is set before the bar type. A type change then re-snaps it to that
-            ' type's sizes.
-            NumericUpDown1.Value = klonas_Json.araka(0).Profile_bars_koter
             ' Stored types are 1-based; combo indices are 0-based.
             MetroSetComboBox2.SelectedIndex = CInt(klonas_Json.araka(0).Profile_bars_type - 1)
+            ' The diameter is set after the bar type, so it is snapped to that type's sizes.
+            NumericUpDown1.Value = InRange(NumericUpDown1, klonas_Json.araka(0).Profile_bars_koter)
             TextBox1.Text = klonas_Json.araka(0).Profile_descr
             MetroSetComboBox1.SelectedIndex = CInt(klonas_Json.araka(0).Profile_type - 1)
-            cnt_places.Value = klonas_Json.araka(0).startpoint
+            cnt_places.Value = InRange(cnt_places, klonas_Json.araka(0).startpoint)
         Catch ex As Exception
         End Try
     End Sub
+    Private Shared Function InRange(nud As NumericUpDown, v As Decimal) As Decimal
+        Return Math.Max(nud.Minimum, Math.Min(nud.Maximum, v))
+    End Function
     ''' <summary>
     ''' Replaces araka with a one-element array holding this extension.
     ''' </summary>
