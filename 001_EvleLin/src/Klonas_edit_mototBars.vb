@@ -390,7 +390,9 @@ Public Class Klonas_edit_mototBars
         End If
         Dim img As Image = Base64ToImage(b64)
         If img Is Nothing Then Return Nothing
-        Return ScaleImageQuarter(img)
+        Using img
+            Return ScaleImageQuarter(img)
+        End Using
     End Function
     ''' <summary>
     ''' Copies src into a new bitmap of the same pixel size, each side at least 1, at src's
@@ -460,8 +462,8 @@ Public Class Klonas_edit_mototBars
         ' Re-validate kot on any change related to kot or barzeltyp
         If colNameForBlank = "barzeltyp" Then
             ' CellFormatting runs whenever these cells paint, so this kot check repeats on every
-            ' repaint. From the barzeltyp cell, an invalid pair also posts a move into kot.
-            ValidateKotForRow(DG.Rows(e.RowIndex), True)
+            ' repaint. From the barzeltyp cell, an invalid pair only paints kot.
+            ValidateKotForRow(DG.Rows(e.RowIndex), False)
         ElseIf colNameForBlank = "kot" Then
             ValidateKotForRow(DG.Rows(e.RowIndex), False)
         End If
@@ -674,11 +676,10 @@ Public Class Klonas_edit_mototBars
 
 
         Dim c = DG.Rows(e.RowIndex).Cells(e.ColumnIndex)
-        If c Is Nothing OrElse c.Value Is Nothing Then Exit Sub
+        If c Is Nothing Then Exit Sub
 
-        Dim s As String = c.Value.ToString().Trim()
-        ' An emptied cell exits here, so neither the range check nor the recalc runs for it.
-        If s = "" Then Exit Sub
+        Dim s As String = If(c.Value, "").ToString().Trim()
+        ' An emptied cell is not normalised, but the range check and recalc still run for it.
 
         ' Committed values become invariant text: "007" becomes "7" and kot "12" becomes "12.0".
         ' Unparsable text is left as typed.
@@ -1180,17 +1181,17 @@ Public Class Klonas_edit_mototBars
         If Char.IsDigit(e.KeyChar) Then Exit Sub
         Dim tb As TextBox = TryCast(sender, TextBox)
         If tb Is Nothing Then e.Handled = True : Exit Sub
-        ' The current culture's decimal separator is the one kept in the text; only its first
-        ' character is used.
-        Dim decSep As Char = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator(0)
+        ' The invariant decimal separator is the one kept in the text, matching validation; only
+        ' its first character is used.
+        Dim decSep As Char = Globalization.CultureInfo.InvariantCulture.NumberFormat.NumberDecimalSeparator(0)
         If e.KeyChar = decSep Then
             If tb.Text.Contains(decSep) Then e.Handled = True
 
             Exit Sub
         End If
 
-        ' A '.' or ',' that is not the culture separator is replaced by it at the caret. In a
-        ' culture using ',', typing '.' inserts ','. A second separator is refused.
+        ' A '.' or ',' that is not the invariant separator is replaced by it at the caret, so
+        ' typing ',' inserts '.'. A second separator is refused.
         If e.KeyChar = "."c OrElse e.KeyChar = ","c Then
             If e.KeyChar <> decSep Then
                 If tb.Text.Contains(decSep) Then
