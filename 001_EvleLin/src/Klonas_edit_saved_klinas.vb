@@ -507,7 +507,37 @@ Public Class Klonas_edit_saved_klinas
             Exit Sub
         End If
 
-        _suppressSelectionUpdate = True
+    End Sub
+
+    Private Sub DG_MouseDown(
+            sender As Object,
+            e As MouseEventArgs
+    ) Handles DG.MouseDown
+
+        Dim hit = DG.HitTest(e.X, e.Y)
+
+        _suppressSelectionUpdate =
+            hit.RowIndex >= 0 AndAlso
+            hit.ColumnIndex >= 0 AndAlso
+            DG.Columns(hit.ColumnIndex).Name = COL_Allow
+
+    End Sub
+
+    Private Sub DG_MouseUp(
+            sender As Object,
+            e As MouseEventArgs
+    ) Handles DG.MouseUp
+
+        If Not _suppressSelectionUpdate Then
+            Exit Sub
+        End If
+
+        _suppressSelectionUpdate = False
+
+        RestoreLastSelectionIfAny()
+
+        ApplyAllRowStyles()
+        UpdateDeleteButtonState()
 
     End Sub
 
@@ -520,20 +550,9 @@ Public Class Klonas_edit_saved_klinas
             Exit Sub
         End If
 
-        If _suppressSelectionUpdate AndAlso
-           DG.CurrentCell IsNot Nothing AndAlso
-           DG.Columns(DG.CurrentCell.ColumnIndex).Name = COL_Allow Then
-
-            _suppressSelectionUpdate = False
-
-            RestoreLastSelectionIfAny()
-
-            ApplyAllRowStyles()
-            UpdateDeleteButtonState()
+        If _suppressSelectionUpdate Then
             Exit Sub
         End If
-
-        _suppressSelectionUpdate = False
 
         ApplyAllRowStyles()
 
