@@ -161,7 +161,10 @@ Public Class Klonas_edit_tabaout
                 AddHandler _btnDuplicateRow.Click, AddressOf Button5_DuplicateSelectedRow_Click
             End If
             If _btnAddRow IsNot Nothing Then AddHandler _btnAddRow.Click, AddressOf Button3_AddNewRow_Click
-            If _btnSave IsNot Nothing Then AddHandler _btnSave.Click, AddressOf Button2_Save_Click
+            If _btnSave IsNot Nothing Then
+                RemoveHandler _btnSave.Click, AddressOf Button2_Click
+                AddHandler _btnSave.Click, AddressOf Button2_Save_Click
+            End If
         Catch
         End Try
 
