@@ -958,6 +958,7 @@ Public Class Klonas_manualdistribution
 
         If Not chk.Checked Then
             ResetVisual(chk)
+            selectedmototrowID = GetActiveLevel()
             Exit Sub
         End If
 
