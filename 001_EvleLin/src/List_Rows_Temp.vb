@@ -114,6 +114,10 @@ Public Class List_Rows_Temp
         Next
         ' Replaces the held rows with the ticked ones, then rebuilds the list.
         Temp_Rows = NewILs
+        If Temp_Rows.Length = 0 Then
+            FL.Clear()
+            L1.Text = Temp_Rows.Length
+        End If
         loadss()
     End Sub
 
