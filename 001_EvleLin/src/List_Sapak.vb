@@ -47,9 +47,12 @@ Public Class List_Sapak
         Else
             CurrRowIndex = DataGridView1.CurrentCell.RowIndex
             rowID = DataGridView1.Rows(CurrRowIndex).Cells(0).Value
-            ' Cells(0) is the SapakNum column. Throws if no row in dt has that sapaknum.
-            Uid = dt.Select("sapaknum=" & rowID, "", DataViewRowState.CurrentRows)(0)("ID")
-            OpenForUPD()
+            ' Cells(0) is the SapakNum column. Nothing opens if no row in dt has that sapaknum.
+            Dim found() As DataRow = dt.Select("sapaknum=" & rowID, "", DataViewRowState.CurrentRows)
+            If found.Length > 0 Then
+                Uid = found(0)("ID")
+                OpenForUPD()
+            End If
         End If
     End Sub
     Private Sub OpenForUPD()
