@@ -50,9 +50,8 @@ Public Class List_eshor_rpt
 
         CurrRowIndex = Me.DataGridView1.CurrentCell.RowIndex
 
-        ' Grid row index is used as the DataTable row index, so this matches only while the grid
-        ' shows rows in the table's own order.
-        Dim Oid As Long = dt.Rows(CurrRowIndex)("ID")
+        ' The grid row's bound item is read, so this matches whatever order the grid shows.
+        Dim Oid As Long = CType(Me.DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
 
         PrintHealper.PrintOrder(Me, Oid, "TudatMeshloah_Eshor", Oid, 1, 0, "", Oid)
     End Sub
@@ -63,7 +62,7 @@ Public Class List_eshor_rpt
         ' columns with those names.
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.RowHeadersVisible = False
-        DataGridView1.DataMember = "TBL"
+        DataGridView1.DataMember = String.Empty
         DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
 
         DataGridView1.DefaultCellStyle.FormatProvider = Declares.culture
