@@ -8,6 +8,7 @@ Public Class List_shapesByGroups
     Dim h As Integer = 150
     Dim w As Integer = 300
     Dim xIndex As Integer = 0
+    Dim loadGen As Integer = 0
     Dim tmp_dr As DataRow
     Public isFromOrder As Boolean = False
     Public isFrmFav As Boolean = False
@@ -59,6 +60,8 @@ Public Class List_shapesByGroups
 
     Sub LoadShapes(indx As Integer)
         If dt_grp.Rows.Count = 0 Then Exit Sub
+        loadGen += 1
+        Dim myGen As Integer = loadGen
         Panel6.BringToFront()
         VisualProgressIndicator1.Refresh()
         Panel6.Visible = True
@@ -97,6 +100,7 @@ Public Class List_shapesByGroups
             Ctl_ListView_Shapes1.Add(rws, h, w)
             ' DoEvents lets the label and indicator repaint while the thumbnails are added.
             Application.DoEvents()
+            If myGen <> loadGen Then Exit Sub
         Next
         Panel6.Visible = False
     End Sub
