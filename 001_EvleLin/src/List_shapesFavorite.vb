@@ -54,12 +54,21 @@ Public Class List_shapesFavorite
         Me.Ctl_ListView_Shapes1.Clear()
         Dim i As Integer = 0
         Dim dr As DataRow
-        For Each dr In Me.Shapes.Rows
-            i += 1
-            Me.Label1.Text = TrnsLN("התאזר בסבלנות, טוען", LN) & " (" & Me.Shapes.Rows.Count & " / " & i & ") " & TrnsLN("צורות ...", LN)
-            Me.Ctl_ListView_Shapes1.Add(dr, h, w)
-            System.Windows.Forms.Application.DoEvents()
-        Next
+        Me.MetroSetComboBox1.Enabled = False
+        Me.Button1.Enabled = False
+        Me.Button2.Enabled = False
+        Try
+            For Each dr In Me.Shapes.Rows
+                i += 1
+                Me.Label1.Text = TrnsLN("התאזר בסבלנות, טוען", LN) & " (" & Me.Shapes.Rows.Count & " / " & i & ") " & TrnsLN("צורות ...", LN)
+                Me.Ctl_ListView_Shapes1.Add(dr, h, w)
+                System.Windows.Forms.Application.DoEvents()
+            Next
+        Finally
+            Me.MetroSetComboBox1.Enabled = True
+            Me.Button1.Enabled = True
+            Me.Button2.Enabled = True
+        End Try
         Me.Panel6.Visible = False
     End Sub
     Dim h As Integer = 150
