@@ -230,6 +230,7 @@ Public Class Manage_Users
                 addcst = New Manage_Users_asocate_custs
                 addcst.EmployeeID = rowToDelete.ID
                 addcst.ShowDialog()
+                addcst.Dispose()
         End Select
 
 
