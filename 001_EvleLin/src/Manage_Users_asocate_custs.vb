@@ -86,8 +86,8 @@ Public Class Manage_Users_asocate_custs
                 End If
             Next
 
-            dt.AcceptChanges()
             wsXI.W_AssocateProj(d)
+            dt.AcceptChanges()
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("שוייך", LN) & " [" & n & "] " & TrnsLN("פרויקטים למשתמש", LN), TrnsLN("שמירת נתונים", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Me.Close()
         Else
