@@ -48,7 +48,9 @@ Friend Class ModernButton
 
         ' The Region clips painting and hit-testing to the rounded outline and has a fixed size,
         ' so it is rebuilt on every resize.
-        Region = New Region(CreateRoundRectPath(New Rectangle(0, 0, Width, Height), 14))
+        Using regionPath = CreateRoundRectPath(New Rectangle(0, 0, Width, Height), 14)
+            Region = New Region(regionPath)
+        End Using
     End Sub
 
     Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
