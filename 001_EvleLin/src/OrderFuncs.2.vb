@@ -104,7 +104,7 @@ Partial Module OrderFuncs
                             sum1 += val("Amount")
                             ' Waste is summed only for kg rows that reach this branch, so sum2
                             ' always lines up with sum1 and never with unit items.
-                            sum2 += val("pht")
+                            If GetIStr(val("pht"), False) <> "" Then sum2 += val("pht")
                     End Select
                 Case 2
                     ' Unit items add to sum3 only. They have no waste total.
@@ -238,7 +238,7 @@ Partial Module OrderFuncs
                         Case 25, 26, 32, 33, 36, 37, 38, 40, 42, 43, 45, 46
                         Case Else
                             sum1 += val("Amount")
-                            sum2 += val("pht")
+                            If GetIStr(val("pht"), False) <> "" Then sum2 += val("pht")
                     End Select
                 Case 2
                     sum3 += val("Amount")
