@@ -10,13 +10,19 @@ Partial Module OrderFuncs
         Dim list2 As New DataTable
         Dim sendTbl As DataTable = SQcommands.get_DS_ProductIDs62
 
-        ' This clears PARMS on the caller's own order rows, not on a copy.
+        ' PARMS is left out of the flattened rows. Each row's parameters are kept by RowID and put
+        ' back on the caller's own order rows once serialized.
+        Dim keptParms As New Dictionary(Of String, Object)
         For Each bro As ws.OrderRows In ord.Rows
+            keptParms(CStr(bro.RowID)) = bro.PARMS
             bro.PARMS = Nothing
         Next
         Dim aout As New Newtonsoft.Json.JsonSerializerSettings() With {.NullValueHandling = Newtonsoft.Json.NullValueHandling.Ignore, .MissingMemberHandling = Newtonsoft.Json.MissingMemberHandling.Ignore}
 
         Dim json As String = Newtonsoft.Json.JsonConvert.SerializeObject(ord.Rows)
+        For Each bro As ws.OrderRows In ord.Rows
+            bro.PARMS = keptParms(CStr(bro.RowID))
+        Next
         ' Flattens the order rows into a DataTable. Column types are inferred from the JSON.
         list2 = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(json)
 
@@ -132,7 +138,7 @@ Partial Module OrderFuncs
             Dim sheur As Long = 0
             ' Only the A01 value of the last matching parameter is kept as the width.
             For Each drK As DataRow In list2.Select("sid>=500 and sid<=507", "", DataViewRowState.CurrentRows)
-                Dim MtablePRMs As DataTable = drK.Item("PARMS")
+                Dim MtablePRMs As DataTable = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(Newtonsoft.Json.JsonConvert.SerializeObject(keptParms(CStr(drK.Item("RowID")))))
                 For Each drP As DataRow In MtablePRMs.Rows
 
                     If UCase(GetIStr(drP("paramname"), net:=False)) = "A01" Then
@@ -150,8 +156,10 @@ Partial Module OrderFuncs
                     If roho >= 1601 And roho <= 1900 Then sheur = 151
                     If roho >= 1901 And roho <= 2400 Then sheur = 152
                 End If
-                Dim drP150_152 As DataRow = sendTbl.Select("ID=" & sheur, "", DataViewRowState.CurrentRows)(0)
-                drP150_152("Amount") = 1
+                If sheur Then
+                    Dim drP150_152 As DataRow = sendTbl.Select("ID=" & sheur, "", DataViewRowState.CurrentRows)(0)
+                    drP150_152("Amount") = 1
+                End If
             End If
         Else
             Dim others As Long = 0
