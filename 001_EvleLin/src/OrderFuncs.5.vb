@@ -15,15 +15,20 @@ Partial Module OrderFuncs
         Dim DS As New DataTable
         Dim Dselements As New DataTable
         Dim TBL_Gmar As DataTable = SQcommands.get_DS_ProductIDs
+        ' PARMS is left out of the flattened rows. Each row's parameters are kept by RowID and put
+        ' back on the caller's own order rows once serialized.
+        Dim keptParms As New Dictionary(Of String, Object)
         For Each rw In ord.Rows
-            ' This clears PARMS on the caller's own order rows, so the order is changed for the
-            ' caller too.
+            keptParms(CStr(rw.RowID)) = rw.PARMS
             rw.PARMS = Nothing
         Next
         Dim settings = New JsonSerializerSettings()
         settings.NullValueHandling = NullValueHandling.Ignore
         settings.MissingMemberHandling = MissingMemberHandling.Ignore
         Dim JSON = JsonConvert.SerializeObject((ord.Rows))
+        For Each rw In ord.Rows
+            rw.PARMS = keptParms(CStr(rw.RowID))
+        Next
         Dselements = JsonConvert.DeserializeObject(Of DataTable)(JSON)
 
         ' Every later Select(...)(0) expects the ID it looks up to exist in this table; a missing
@@ -136,7 +141,7 @@ Partial Module OrderFuncs
             Dim theidtotake As Long = 0
             ' Only the last A01 value found across all 500–507 elements is kept.
             For Each dr In Dselements.Select("sid>=500 and sid<=507", "", DataViewRowState.CurrentRows)
-                Dim dparams As DataTable = dr.Item("PARMS")
+                Dim dparams As DataTable = JsonConvert.DeserializeObject(Of DataTable)(JsonConvert.SerializeObject(keptParms(CStr(dr.Item("RowID")))))
                 For Each dr2 As DataRow In dparams.Rows
                     If UCase(GetIStr(dr2("paramname"), False)) = "A01" Then
                         mm = GetInum(dr2("PRM"), False)
@@ -158,10 +163,12 @@ Partial Module OrderFuncs
                         theidtotake = 152
                     End If
                 End If
-                Dim rwmmXclips = TBL_Gmar.Select("ID=" & theidtotake, "", DataViewRowState.CurrentRows)(0)
-                ' This is set to 1 rather than added, so the order gets one of this item however
-                ' many elements qualify.
-                rwmmXclips("Amount") = 1
+                If theidtotake Then
+                    Dim rwmmXclips = TBL_Gmar.Select("ID=" & theidtotake, "", DataViewRowState.CurrentRows)(0)
+                    ' This is set to 1 rather than added, so the order gets one of this item however
+                    ' many elements qualify.
+                    rwmmXclips("Amount") = 1
+                End If
             End If
 
         Else
