@@ -100,7 +100,7 @@ Partial Module OrderFuncs
 
 
         Catch ex As Exception
-
+            Throw
         End Try
         Return TBL_Pro
     End Function
