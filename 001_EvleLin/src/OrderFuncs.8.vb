@@ -133,7 +133,7 @@ Partial Module OrderFuncs
 
         ' Sorts the weight rows by diameter, then SID. This is the only sort, so every row added
         ' after this stays in insertion order.
-        tblRet = tblRet.Select("", "koter,SID").CopyToDataTable
+        If tblRet.Rows.Count <> 0 Then tblRet = tblRet.Select("", "koter,SID").CopyToDataTable
 
         If tblRet.Rows.Count <> 0 Then
             dradd("Descr") = TrnsLN("סה''כ משקל", LN)
@@ -437,8 +437,8 @@ Partial Module OrderFuncs
                         Else
                             ' Without a supplier unit value, rows are merged per shape group and
                             ' named after the group.
-                            If tblRet.Select("grp=" & sGID).Length <> 0 Then
-                                Dim drrADD = tblRet.Select("grp=" & sGID)(0)
+                            If tblRet.Select("RowType=4 and SID is null and grp=" & sGID).Length <> 0 Then
+                                Dim drrADD = tblRet.Select("RowType=4 and SID is null and grp=" & sGID)(0)
                                 drrADD("mishkal") += dr.meshkalall
                                 drrADD("sm") += dr.SumYehedot
                                 drrADD("yeh") += dr.qtw
@@ -462,8 +462,8 @@ Partial Module OrderFuncs
 
 
                     Else
-                        If tblRet.Select("grp=" & sGID).Length <> 0 Then
-                            Dim drrADD = tblRet.Select("grp=" & sGID)(0)
+                        If tblRet.Select("RowType=4 and SID is null and grp=" & sGID).Length <> 0 Then
+                            Dim drrADD = tblRet.Select("RowType=4 and SID is null and grp=" & sGID)(0)
                             drrADD("mishkal") += dr.meshkalall
                             drrADD("sm") += dr.SumYehedot
                             drrADD("yeh") += dr.qtw
