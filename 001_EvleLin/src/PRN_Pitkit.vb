@@ -22,6 +22,15 @@ Public Class PRN_Pitkit
     ''' Print_ call.
     ''' </summary>
     Dim dt_pak As New DataTable
+    ''' <summary>
+    ''' Set once a print job of this instance has failed and the user was told, so the later
+    ''' batches of the same order don't repeat the message.
+    ''' </summary>
+    Dim printFailed As Boolean = False
+    Sub TellPrintFailed(ex As Exception)
+        If Not printFailed Then MsgBox(Funcs.TrnsLN("הדפסת הפתקיות נכשלה", Declares.LN) & vbNewLine & ex.Message)
+        printFailed = True
+    End Sub
     Sub PrePareDB_pitkit16p2(order As ws.Order, printername As String, printerpapersource As String, Optional optionA As String = "", Optional _IsToPrintSUM As Boolean = False)
         ' Rows are expanded before grouping, so the counts below, the page breaks and orderIs all
         ' see the repeated rows.
@@ -459,8 +468,8 @@ Public Class PRN_Pitkit
     ''' </summary>
     Sub Print_pitkit16p2(printername As String, printerpapersource As String, Optional optionA As String = "", Optional _IsToPrintSUM As Boolean = False)
         ' Any exception in printer setup, paper lookup or the PrintPage handler is caught below
-        ' and not rethrown. The caller gets no signal and goes on to the next batch. A printername
-        ' that names no installed printer ends here too, because Print throws
+        ' and told to the user once per instance; the caller goes on to the next batch. A
+        ' printername that names no installed printer ends here too, because Print throws
         ' InvalidPrinterException.
         Try
             Dim ppd As New System.Drawing.Printing.PrintDocument
@@ -503,11 +512,12 @@ Public Class PRN_Pitkit
                 RemoveHandler Ppd.PrintPage, AddressOf Print_pitkit16_handlerp2
             End Using
         Catch ex As Exception
+            TellPrintFailed(ex)
         End Try
     End Sub
     ''' <summary>
     ''' Same job setup as Print_pitkit16p2, bound to Print_pitkit16_handler: landscape, the optional
-    ''' tray index, the A4 search, no status window, and every exception absorbed.
+    ''' tray index, the A4 search, no status window, and every exception told to the user.
     ''' </summary>
     Sub Print_pitkit16(printername As String, printerpapersource As String, Optional optionA As String = "", Optional _IsToPrintSUM As Boolean = False)
         Try
@@ -539,6 +549,7 @@ Public Class PRN_Pitkit
                 RemoveHandler Ppd.PrintPage, AddressOf Print_pitkit16_handler
             End Using
         Catch ex As Exception
+            TellPrintFailed(ex)
         End Try
     End Sub
     ''' <summary>
@@ -563,6 +574,7 @@ Public Class PRN_Pitkit
                 RemoveHandler Ppd.PrintPage, AddressOf Print_pitkit8f2_handler
             End Using
         Catch ex As Exception
+            TellPrintFailed(ex)
         End Try
     End Sub
     ''' <summary>
@@ -584,6 +596,7 @@ Public Class PRN_Pitkit
                 RemoveHandler Ppd.PrintPage, AddressOf Print_pitkit8_handler
             End Using
         Catch ex As Exception
+            TellPrintFailed(ex)
         End Try
     End Sub
     ''' <summary>
@@ -605,12 +618,13 @@ Public Class PRN_Pitkit
                 RemoveHandler Ppd.PrintPage, AddressOf Print_pitkit8_5_handler
             End Using
         Catch ex As Exception
+            TellPrintFailed(ex)
         End Try
     End Sub
     ''' <summary>
     ''' Unlike the sheet formats, this sets no paper source, paper size, orientation or print
-    ''' controller, so the printer's own defaults decide all of them. An exception is still absorbed
-    ''' by the Catch.
+    ''' controller, so the printer's own defaults decide all of them. An exception is still told to
+    ''' the user by the Catch.
     ''' </summary>
     Sub Print_pitkit100x154(printername As String, printerpapersource As String, Optional optionA As String = "", Optional _IsToPrintSUM As Boolean = False)
         Try
@@ -624,6 +638,7 @@ Public Class PRN_Pitkit
                 RemoveHandler Ppd.PrintPage, AddressOf Print_pitkit100x154_handler
             End Using
         Catch ex As Exception
+            TellPrintFailed(ex)
         End Try
     End Sub
     ''' <summary>
@@ -758,6 +773,8 @@ Public Class PRN_Pitkit
             args.Graphics.DrawString(printquantityAndWeigth, drawFont, Brushes.Black, rectf, Me.getstringformat("LEFT", False))
 
 
+            img.Dispose()
+            ms.Dispose()
         Next
 
     End Sub
@@ -1381,6 +1398,8 @@ Public Class PRN_Pitkit
                 rectf = New Rectangle(thisx + w - 160, thisy0 + 96, 105, 15)
                 drawFont = New Font("arial", 11, Me.getFontstyle("BOLD"))
                 args.Graphics.DrawString(barzel.qtw, drawFont, Brushes.Black, rectf, Me.getstringformat("RIGHT", True))
+                img.Dispose()
+                ms.Dispose()
             End If
 
             ' cx advances even when a slot is empty, so a card's column always matches its slot.
@@ -1454,6 +1473,8 @@ Public Class PRN_Pitkit
                 rectf = New Rectangle(thisx + w - 160, thisy0 + 96, 105, 15)
                 drawFont = New Font("arial", 11, Me.getFontstyle("BOLD"))
                 args.Graphics.DrawString(barzel.qtw, drawFont, Brushes.Black, rectf, Me.getstringformat("RIGHT", True))
+                img.Dispose()
+                ms.Dispose()
 
 
             End If
@@ -1528,6 +1549,8 @@ Public Class PRN_Pitkit
                 rectf = New Rectangle(thisx + w - 160, thisy0 + 96, 105, 15)
                 drawFont = New Font("arial", 11, Me.getFontstyle("BOLD"))
                 args.Graphics.DrawString(barzel.qtw, drawFont, Brushes.Black, rectf, Me.getstringformat("RIGHT", True))
+                img.Dispose()
+                ms.Dispose()
 
 
             End If
@@ -1601,6 +1624,8 @@ Public Class PRN_Pitkit
                 rectf = New Rectangle(thisx + w - 160, thisy0 + 96, 105, 15)
                 drawFont = New Font("arial", 11, Me.getFontstyle("BOLD"))
                 args.Graphics.DrawString(barzel.qtw, drawFont, Brushes.Black, rectf, Me.getstringformat("RIGHT", True))
+                img.Dispose()
+                ms.Dispose()
 
 
                 ' cx returns to 0 only when S4 is filled. Only the last table row of the whole
@@ -1707,6 +1732,8 @@ Public Class PRN_Pitkit
                 rectf = New Rectangle(thisx + w - 160, thisy0 + 96, 105, 15)
                 drawFont = New Font("arial", 11, Me.getFontstyle("BOLD"))
                 args.Graphics.DrawString(barzel.qtw, drawFont, Brushes.Black, rectf, Me.getstringformat("RIGHT", True))
+                img.Dispose()
+                ms.Dispose()
             End If
 
             ' As in the p2 handler, cx counts slots and not drawn cards, and is reset only inside
@@ -1781,6 +1808,8 @@ Public Class PRN_Pitkit
                 rectf = New Rectangle(thisx + w - 160, thisy0 + 96, 105, 15)
                 drawFont = New Font("arial", 11, Me.getFontstyle("BOLD"))
                 args.Graphics.DrawString(barzel.qtw, drawFont, Brushes.Black, rectf, Me.getstringformat("RIGHT", True))
+                img.Dispose()
+                ms.Dispose()
 
 
             End If
@@ -1855,6 +1884,8 @@ Public Class PRN_Pitkit
                 rectf = New Rectangle(thisx + w - 160, thisy0 + 96, 105, 15)
                 drawFont = New Font("arial", 11, Me.getFontstyle("BOLD"))
                 args.Graphics.DrawString(barzel.qtw, drawFont, Brushes.Black, rectf, Me.getstringformat("RIGHT", True))
+                img.Dispose()
+                ms.Dispose()
 
 
             End If
@@ -1928,6 +1959,8 @@ Public Class PRN_Pitkit
                 rectf = New Rectangle(thisx + w - 160, thisy0 + 96, 105, 15)
                 drawFont = New Font("arial", 11, Me.getFontstyle("BOLD"))
                 args.Graphics.DrawString(barzel.qtw, drawFont, Brushes.Black, rectf, Me.getstringformat("RIGHT", True))
+                img.Dispose()
+                ms.Dispose()
 
 
                 ' The reset happens only after a filled S4. That holds for every table row except
