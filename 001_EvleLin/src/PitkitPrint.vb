@@ -31,6 +31,7 @@ Public Class PitkitPrint
                 If (WrkStationCFG.PitkitPrinterName <> "") Then
                     Try
                         cboInstalledPrinters.SelectedItem = WrkStationCFG.PitkitPrinterName
+                        If cboInstalledPrinters.SelectedIndex = -1 Then cboInstalledPrinters.SelectedIndex = 0
                     Catch exp As Exception
                         cboInstalledPrinters.SelectedIndex = 0
                     End Try
@@ -111,7 +112,7 @@ Public Class PitkitPrint
 
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
         WrkStationCFG.PitkitPrinterName = cboInstalledPrinters.SelectedItem
-        WrkStationCFG.PitkitPrinterPaperSource = cboPaperSource.SelectedItem
+        If cboPaperSource.SelectedItem IsNot Nothing Then WrkStationCFG.PitkitPrinterPaperSource = cboPaperSource.SelectedItem
         WrkStationCFG.PitkitSelectionStyle = MetroSetComboBox1.SelectedItem
 
 
