@@ -28,9 +28,10 @@ Public Class PrintDocHandler
                     ' The handler is attached only around ShowDialog, because the preview renders
                     ' its pages through PrintPage while the dialog is open.
                     AddHandler .PrintPage, AddressOf Print_title_handler
-                    Dim preview As New PdocPreview
-                    preview.PrintPreviewControl1.Document = pdoc
-                    preview.ShowDialog()
+                    Using preview As New PdocPreview
+                        preview.PrintPreviewControl1.Document = pdoc
+                        preview.ShowDialog()
+                    End Using
                     RemoveHandler .PrintPage, AddressOf Print_title_handler
                 End With
             End Using
@@ -101,7 +102,7 @@ Public Class PrintDocHandler
     ''' Prints numbered rows, 51 per page. i is the row index within the page and count is the
     ''' running total. Page 1 holds rows 1..51 and count ends at 51. Five full pages bring count to
     ''' 255, and the sixth page prints 46 rows before count reaches 301 and the loop ends with
-    ''' HasMorePages False. count is only ever increased here.
+    ''' HasMorePages False. After the last page, count and i are set back to 0.
     ''' </summary>
     Private Sub Print_title_handler(ByVal sender As System.Object, ByVal args As PrintPageEventArgs)
         Dim rectg As New Rectangle(0, 0, 0, 0)
@@ -143,10 +144,16 @@ Public Class PrintDocHandler
                 Else
                     i = 0
                     args.HasMorePages = True
+                    font.Dispose()
+                    pen.Dispose()
                     Exit Sub
                 End If
 
             End While
+            font.Dispose()
+            pen.Dispose()
+            count = 0
+            i = 0
         End With
     End Sub
     ''' <summary>
