@@ -79,7 +79,7 @@ Public Module PrintHealper
             M = M & "body=" & Body
         End If
         If Attachments <> "" Then
-            M = M & IIf(Body = "", "?", "&")
+            M = M & IIf(Subject = "" And Body = "", "?", "&")
             M = M & "Attachments=" & Attachments
         End If
 
@@ -145,10 +145,10 @@ Public Module PrintHealper
                             If f3.ShowDialog = DialogResult.OK Then
                                 Try
 
-                                    IO.File.Copy(Declares.LocalDataPath & "\Download\" & ASM & ".pdf", f3.FileName)
+                                    IO.File.Copy(Declares.LocalDataPath & "\Download\" & ASM & ".pdf", f3.FileName, True)
 
                                 Catch ex As Exception
-
+                                    MetroSet_UI.Forms.MetroSetMessageBox.Show(GetOwnerForm(sender), ex.Message, TrnsLN("שמירה בשם", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             End If
                         End If
@@ -338,10 +338,11 @@ Public Module PrintHealper
                          }
                             If f3.ShowDialog = DialogResult.OK Then
                                 Try
-                                    ' Unlike PrintOrderinvo, this copy overwrites the chosen
+                                    ' Like PrintOrderinvo, this copy overwrites the chosen
                                     ' target.
                                     IO.File.Copy(downloadedFile, f3.FileName, True)
-                                Catch
+                                Catch ex As Exception
+                                    MetroSet_UI.Forms.MetroSetMessageBox.Show(frm, ex.Message, TrnsLN("שמירה בשם", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             End If
                         End Using
