@@ -224,18 +224,21 @@ Public Class Products_list
         Dim sqlDt As DataTable = Nothing
 
         Try
-            ' Any fetch error gives an empty grid rather than a failed load.
+            ' A fetch error is passed on to the caller rather than binding an empty grid, whose save
+            ' would delete every stored product.
             sqlDt = SQcommands.get_DS_TBL_users_ProDuct_exportTable_By_UserID(userId)
         Catch
             sqlDt = Nothing
+            _isLoading = False
+            Throw
         End Try
 
         Dim gridDt As DataTable
 
-        ' Both branches use the same typed table, so an empty or column-less result still binds a
-        ' grid with all five columns.
+        ' A failed read comes back as a table without columns (an empty list still has its columns).
         If sqlDt Is Nothing OrElse sqlDt.Columns.Count = 0 Then
-            gridDt = CreateGridDataTable()
+            _isLoading = False
+            Throw New InvalidOperationException("The product list could not be read.")
         Else
             gridDt = CreateGridDataTable()
 
