@@ -26,6 +26,11 @@ Public Class Products_list_PickBarz_List
     ''' </summary>
     Private _isLoading As Boolean = False
 
+    ''' <summary>
+    ''' IDs of the ticked rows, kept so the ticks can be put back after the grid is sorted.
+    ''' </summary>
+    Private _checkedIds As New HashSet(Of Integer)()
+
     Private Sub Products_list_PickBarz_List_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             _isLoading = True
@@ -181,6 +186,7 @@ Public Class Products_list_PickBarz_List
         DG.DataSource = dt
 
         Dim resultSet As HashSet(Of Integer) = ParseIds(cResult)
+        _checkedIds = resultSet
 
         For Each row As DataGridViewRow In DG.Rows
             If row Is Nothing OrElse row.IsNewRow Then Continue For
@@ -263,6 +269,29 @@ Public Class Products_list_PickBarz_List
         End Try
 
         row.Cells(COL_CHECK).Value = Not current
+
+        Dim id As Integer = 0
+        Try
+            id = Convert.ToInt32(row.Cells(COL_ID).Value)
+        Catch
+            id = 0
+        End Try
+        If current Then _checkedIds.Remove(id) Else _checkedIds.Add(id)
+    End Sub
+
+    Private Sub DG_Sorted(sender As Object, e As EventArgs) Handles DG.Sorted
+        For Each row As DataGridViewRow In DG.Rows
+            If row Is Nothing OrElse row.IsNewRow Then Continue For
+
+            Dim sID As Integer = 0
+            Try
+                sID = Convert.ToInt32(row.Cells(COL_ID).Value)
+            Catch
+                sID = 0
+            End Try
+
+            row.Cells(COL_CHECK).Value = _checkedIds.Contains(sID)
+        Next
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
