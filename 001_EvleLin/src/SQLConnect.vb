@@ -11,7 +11,7 @@ Public Module SQLConnect
     Public Function EXSQL(ByVal iSQL As String, Optional Iconn As String = "") As String
         Try
             Console.WriteLine(iSQL)
-            Dim sqlConnection As SqlConnection = New SqlConnection(Iconn)
+            Using sqlConnection As SqlConnection = New SqlConnection(Iconn)
 
             sqlConnection.Open()
             Dim sqlCommand As New SqlCommand(iSQL, sqlConnection)
@@ -19,6 +19,7 @@ Public Module SQLConnect
             sqlConnection.Close()
             Console.WriteLine("EXSQL-OK=" & cmdresult)
             Return CType(cmdresult, String)
+            End Using
 
         Catch ex As Exception
 
@@ -38,7 +39,7 @@ Public Module SQLConnect
             Console.WriteLine("SQL EXEc: " & SQLcommand)
             Dim dt As System.Data.DataTable
 
-            Dim sqlconn As New SqlConnection(Iconn)
+            Using sqlconn As New SqlConnection(Iconn)
             sqlconn.Open()
 
             Dim da As New SqlDataAdapter(SQLcommand, sqlconn)
@@ -57,6 +58,7 @@ Public Module SQLConnect
             Console.WriteLine("Table Row Count: " & dt.Rows.Count)
             Console.WriteLine("Action Ststus: Suceess")
             Return dt
+            End Using
 
         Catch ex As Exception
 
