@@ -486,6 +486,7 @@ Partial Public Class StartUP
                         If TBL_users_DRW_CFG.Rows.Count <> 0 Then
                             For Each r As DataRow In TBL_users_DRW_CFG.Rows
                                 Dim dtx = TBL_DRW_CFG.Select("DRWID=" & r("DRWID"), "", DataViewRowState.CurrentRows)
+                                If dtx.Length = 0 Then Continue For
                                 dtx(0).Delete()
                                 TBL_DRW_CFG.Rows.Add(r.ItemArray)
                             Next
