@@ -77,13 +77,12 @@ Partial Public Class StartUP
 
                         End If
                     Catch ex As Exception
-
+                        MetroSet_UI.Forms.MetroSetMessageBox.Show(Me.p, TrnsLN("שגיאת נתונים", LN) & vbCrLf & ex.Message, TrnsLN("שגיאת נתונים", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
                 Else
-                    ' This branch runs when the file dialog is cancelled, so cancelling also shows
-                    ' the "not a config file" message.
-                    MetroSet_UI.Forms.MetroSetMessageBox.Show(Me.p, TrnsLN("קובץ שבחרת אינו קובץ הגדרות zalraro", LN), TrnsLN("שגיאת נתונים", LN), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    ' This branch runs when the file dialog is cancelled, and simply ends the
+                    ' handler.
                     Exit Sub
 
                 End If
@@ -376,7 +375,8 @@ Partial Public Class StartUP
     Private Sub ToolStripMenuItem51_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem51.Click
 
         Dim result As DialogResult = ModernMsgBox.Show(Me, "עדכון חדש", "קיים עדכון חדש לתוכנה האם לבצע עדכון כעת?", ModernMsgBox.MsgKind.Warning, ModernMsgBox.MsgButtons.YesNo)
-        If result = DialogResult.Yes Then
+        If result <> DialogResult.Yes Then
+            Exit Sub
         End If
         Dim MsgTitle As String = "עדכון חדש"
         Dim MsgStr As String = "ישנו עדכון חדש לתוכנה" & vbCrLf & "שים לב אתה לא יכול לבצע עדכון לתוכנה בעצמך בסביבת השרתים" & vbCrLf & "נא פנה למחלקת IT אצלכם ובקש שיבצעו עדכון לתוכנה" & vbCrLf & "שים לב עדכונים הנם דבר חשוב מאוד לשמירה על תקינות פעולת התוכנה"
