@@ -39,8 +39,8 @@ Partial Public Class StartUP
 
         End If
 
-        ' False means the key was not handled, so normal key processing continues.
-        Return False
+        ' Keys not handled here go to the base class, so normal key processing continues.
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     Private Sub StartUP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
