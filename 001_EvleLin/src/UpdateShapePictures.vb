@@ -21,6 +21,7 @@ Public Class UpdateShapePictures
                 ' The limit matches the picture box size of 300×150. Larger images are rejected,
                 ' not scaled.
                 If x1.Width > 300 Or x1.Height > 150 Then
+                    x1.Dispose()
                     MetroSetMessageBox.Show(Me, "גודל קובץ הלוגו שבחרת אינו מתאים" + vbCrLf + "גודל מכסימלי 300X150", "תמונה לא תקינה", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else
                     ' Image.FromFile keeps the file open until the image is disposed. The clone is
@@ -44,6 +45,7 @@ Public Class UpdateShapePictures
             Try
                 Dim x1 = Image.FromFile(FIL.FileName)
                 If x1.Width > 300 Or x1.Height > 150 Then
+                    x1.Dispose()
                     MetroSetMessageBox.Show(Me, "גודל קובץ הלוגו שבחרת אינו מתאים" + vbCrLf + "גודל מכסימלי 300X150", "תמונה לא תקינה", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else
                     img2 = DirectCast(x1.Clone(), Image)
