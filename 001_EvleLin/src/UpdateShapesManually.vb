@@ -19,7 +19,7 @@ Public Class UpdateShapesManually
         Me.MetroSetProgressBar1.Value = 0
         Dim ContentCheck As String = ""
 
-        Dim ShapelistDS() As ws.Shapelist = New ws.Shapelist(0) {}
+        Dim ShapelistDS() As ws.Shapelist = Nothing
         Try
             ShapelistDS = wsxi.TBL_Shapes_get(System_Serial)
         Catch ex As Exception
@@ -45,8 +45,8 @@ Public Class UpdateShapesManually
         Dim sShapelist = JsonConvert.SerializeObject(ShapelistDS)
         Dim ContentCheckShape As String
 
-        ' The fallback applies only when the service returned Nothing, which serializes to "null".
-        ' An empty fallback file leaves "null" in place.
+        ' The fallback applies only when the service failed or returned Nothing, which serializes
+        ' to "null". An empty fallback file leaves "null" in place.
         If sShapelist = "null" Then
             ContentCheckShape = File.ReadAllText(Application.StartupPath & "\Perfich_tmp.ico")
             If ContentCheckShape <> "" Then
@@ -150,9 +150,10 @@ Public Class UpdateShapesManually
                 For Each item As DataRow In TBL_users_DRW_CFG.Rows
                     ' Each user row replaces the base row with the same DRWID: the old row is
                     ' marked deleted and the user row is appended at the end. A DRWID with no
-                    ' match throws, and the catch then ends the loop, so later rows are not
-                    ' applied.
-                    Dim DrPerf As DataRow = TBL_DRW_CFG.Select("DRWID=" & item("DRWID"), "", DataViewRowState.CurrentRows)(0)
+                    ' match is skipped, and later rows are still applied.
+                    Dim DrPerfs() As DataRow = TBL_DRW_CFG.Select("DRWID=" & item("DRWID"), "", DataViewRowState.CurrentRows)
+                    If DrPerfs.Length = 0 Then Continue For
+                    Dim DrPerf As DataRow = DrPerfs(0)
                     DrPerf.Delete()
                     TBL_DRW_CFG.Rows.Add(item.ItemArray)
                 Next
