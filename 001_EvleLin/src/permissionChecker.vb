@@ -21,7 +21,7 @@ Public Module permissionChecker
                 Try
                     File.Delete(LocalDataPath & "\ctf.sfx")
                 Catch ex As Exception
-                    If ex.Message.ToString.Contains("Access to the path") Then
+                    If TypeOf ex Is UnauthorizedAccessException Then
                         Dim pwSH As New DeleteWithElevatedPowerShell
                         flgok = pwSH.ha(LocalDataPath & "\ctf.sfx")
                     End If
@@ -41,6 +41,8 @@ Public Module permissionChecker
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
+            selectfolder()
         End Try
     End Sub
 
