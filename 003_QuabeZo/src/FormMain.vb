@@ -232,6 +232,13 @@ Public Class FormMain
 
             If InstallMsiPassiveAndLaunch(dest, _SoftwarePath) Then
                 Ui(Sub() Me.Close())
+            Else
+                Ui(Sub()
+                       lblStatus.Text = "Install failed"
+                       lblBytes.Text = "The installer did not complete."
+                   End Sub)
+                Threading.Thread.Sleep(2500)
+                Ui(Sub() Me.Close())
             End If
 
         Catch ex As Exception
