@@ -456,10 +456,10 @@ Namespace Controls
                 End Using
 
                 ' Clip to rounded path and render scene content
-                Dim saved = g.Clip.Clone()
-                ' The clip is cloned beforehand and restored afterwards, so the border below is
+                Dim saved = g.Clip
+                ' The clip is copied beforehand and restored afterwards, so the border below is
                 ' drawn outside the rounded clip and later painting on this Graphics is not
-                ' narrowed. The clone is disposed once it has been restored.
+                ' narrowed. The copy is disposed once it has been restored.
                 g.SetClip(path, CombineMode.Intersect)
                 _renderer.Background = BackColor
                 _renderer.Render(g, _scene, _cam, ClientRectangle)
