@@ -1794,7 +1794,7 @@ Public Module SceneJson
                 If Not xLeftDimDone Then
                     scene.Dimensions.Add(New DimensionDef() With {
                         .FromPt = leftEnd, .ToPt = bEnd,
-                        .Offset = New Vector3(0, 0, 0), .Style = "bendDimXR", .Label = ""
+                        .Offset = New Vector3(0, 0, 0), .Style = "bendDimXL", .Label = ""
                     })
                     xLeftDimDone = True
                 End If
