@@ -514,7 +514,8 @@ Namespace Model
                 Dim bestIdx As Integer = -1
                 Dim bestLen As Double = Double.PositiveInfinity
                 For i As Integer = 0 To nS - 1
-                    If gapsWant(i) > 1 AndAlso bestLen = segLen(i) Then
+                    If gapsWant(i) > 1 AndAlso segLen(i) < bestLen Then
+                        bestLen = segLen(i)
                         bestIdx = i
                     End If
                 Next
