@@ -63,7 +63,7 @@ Namespace Model
                 Next
                 ' Fallback: use maximum length from any section
                 If totalMeshHeightMm <= 0 Then
-                    totalMeshHeightMm = Math.Max(0.0, MeshSections.Max(Function(m) m.Lngth))
+                    totalMeshHeightMm = Math.Max(0.0, MeshSections.Max(Function(m) If(m Is Nothing, 0.0, m.Lngth)))
                 End If
             End If
 
@@ -90,7 +90,7 @@ Namespace Model
             End If
             ' If the step is still unset, it falls back to the first section's Psia, then to this
             ' mesh's Psia, and is never below 1 mm.
-            If meshStepMm <= 0.0001 Then meshStepMm = Math.Max(1.0, If(MeshSections.Count > 0, MeshSections(0).Psia, Psia))
+            If meshStepMm <= 0.0001 Then meshStepMm = Math.Max(1.0, If(MeshSections.Count > 0 AndAlso MeshSections(0) IsNot Nothing, MeshSections(0).Psia, Psia))
 
             ' Generate horizontal lines with angles on both sides for each ShapePsia step
             Dim meshStartY = Origin.Y + kozUp ' Lines start after Koz
@@ -154,7 +154,7 @@ Namespace Model
                 ' A non-positive bent-bar diameter falls back to the first section's KoterMm, then
                 ' to this mesh's KoterMm.
                 Dim meshDia As Double = ShapeKoterMm
-                If meshDia <= 0 Then meshDia = If(MeshSections.Count > 0, MeshSections(0).KoterMm, KoterMm)
+                If meshDia <= 0 Then meshDia = If(MeshSections.Count > 0 AndAlso MeshSections(0) IsNot Nothing, MeshSections(0).KoterMm, KoterMm)
 
                 ' Create three line segments forming the angled line
                 list.Add(New Segment3D With {.A = pStartOffset, .B = pStart, .StyleKey = styleKey, .ColorHtml = shapeColorHtml, .DiameterMm = meshDia, .OwnerId = Id})
@@ -262,7 +262,7 @@ Namespace Model
                 Dim adjustedDz = adjustedSectionEnd.Z - adjustedSectionStart.Z
                 Dim adjustedSectionLength = Math.Sqrt(adjustedDx * adjustedDx + adjustedDz * adjustedDz)
 
-                If adjustedSectionLength < 0.0001 Then Continue For
+                If adjustedSectionLength < 0.0001 OrElse sectionInside + sectionOutside > baseLen Then Continue For
 
                 ' A step of at least 1 mm keeps the loop below finite.
                 Dim stepMm As Double = Math.Max(1.0, meshDef.Psia)
