@@ -574,7 +574,7 @@ Public Class Renderer
         Dim pB As New PointF(ai.V.X + CSng(Math.Cos(a2) * r), ai.V.Y + CSng(Math.Sin(a2) * r))
 
         ' 切線（沿弧延伸方向），用來決定箭頭怎麼下
-        Dim tA As New PointF(CSng(-Math.Sin(a1) * Math.Sign(ai.SweepDeg)), CSng(Math.Cos(a1) * Math.Sign(ai.SweepDeg)))
+        Dim tA As New PointF(CSng(Math.Sin(a1) * Math.Sign(ai.SweepDeg)), CSng(-Math.Cos(a1) * Math.Sign(ai.SweepDeg)))
         Dim tB As New PointF(CSng(-Math.Sin(a2) * Math.Sign(ai.SweepDeg)), CSng(Math.Cos(a2) * Math.Sign(ai.SweepDeg)))
 
         ' 弧端箭頭
@@ -1342,6 +1342,7 @@ Public Class Renderer
                 Dim dd As Single = baseOff + (If(r.IsTotal, totalGap, 0.0F)) + liftPx
                 r.B1 = New PointF(r.A1.X + r.ExtDir.X * dd, r.A1.Y + r.ExtDir.Y * dd)
                 r.B2 = New PointF(r.A2.X + r.ExtDir.X * dd, r.A2.Y + r.ExtDir.Y * dd)
+                r.ExtraShiftPx = 0.0F
             Next
         Next
     End Sub
@@ -1450,6 +1451,7 @@ Public Class Renderer
             info.ExtDir = chosen
             info.B1 = New PointF(a1.X + info.ExtDir.X * off, a1.Y + info.ExtDir.Y * off)
             info.B2 = New PointF(a2.X + info.ExtDir.X * off, a2.Y + info.ExtDir.Y * off)
+            info.ExtraShiftPx = 0.0F
         Next
     End Sub
     Private Sub EnsureDoubleMeshDimOutside(ByVal info As DimScreenInfo, ByVal geomBounds As RectangleF, ByVal viewportCenter As PointF)
