@@ -54,6 +54,7 @@ Partial Public Class Add_newOrder_DGV
                     Return True
             End Select
         Catch ex As Exception
+            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, ex.Message, TrnsLN("שגיאה", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return True
         End Try
         Return False
