@@ -95,6 +95,24 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub CustomerOpenedInAnotherLanguageStaysACustomer()
+            ' The seeded customer's type is stored in Hebrew; the interface shows English.
+            Dim stored = Declares.wsxi.W_TBL_users_customers_get(Declares.UsrInfo.UserID, "", "100", "", "", 0, "", "", 0)(0)
+            Dim lang = Declares.LN, tbl = Declares.TBL_LANG
+            Try
+                Declares.LN = "en"
+                Declares.TBL_LANG = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(Newtonsoft.Json.JsonConvert.SerializeObject({New ws.LANG With {.he = "לקוח", .en = "Customer", .ar = ""}}))
+                Using f As New Add_customer With {.cust = stored}
+                    f.Show()
+                    Assert.Equal(0, f.MetroSetComboBox1.SelectedIndex)
+                End Using
+            Finally
+                Declares.LN = lang
+                Declares.TBL_LANG = tbl
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub CustomerCardNewOrderWithoutTheShapeDataAsksToUpdateIt()
             Dim l = SearchCustomers("")
             l.Show()
