@@ -385,7 +385,7 @@ Namespace EvleLin.Tests
             Using f = NewEditor()
                 ' As Orders > Open hands over a .Brz order (StartUP.ToolStripMenuItem47_Click).
                 f.ord = New Order With {.OrderID = 77, .Atar = "אתר", .Phat = 5, .MihirFor1TON = 3000, .mihirFor1TONKifuf = 400,
-                    .mihirFor1TONHituch = 200, .mihirForyeheda = 2, .PitkitColor = "", .OrderDate = Date.Today.ToShortDateString,
+                    .mihirFor1TONHituch = 200, .mihirForyeheda = 2, .PitkitColor = "כחול", .OrderDate = Date.Today.ToShortDateString,
                     .Rows = {Row(1, 1, 12, 6, 10, 1000), Row(2, 2, 8, 1, 4, 200)}}
                 f.LoadOnlyRows = 1
                 f.Show()
@@ -394,6 +394,8 @@ Namespace EvleLin.Tests
                 Assert.Equal(2, f.DataGridView1.Rows.Count)
                 Assert.Equal("77", f.TSapakOrderNum.Text)
                 Assert.Equal("אתר", f.Tatar.Text)
+                ' Its tag colour is kept, not the new order's white.
+                Assert.Equal(1, f.Tcolor.SelectedIndex)
                 Assert.Equal(Global.EvleLin.Funcs.formatCurr(3600 * 1.05 + 608, 2, True, 2, Global.EvleLin.Funcs.TrnsLN("₪", "he")), f.lsumXXmeshkalallAndAvoda.Text)
             End Using
         End Sub
