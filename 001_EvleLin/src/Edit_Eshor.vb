@@ -561,7 +561,7 @@ Public Class Edit_Eshor
         QT.Focus()
     End Sub
     Private Sub QT_TextChanged(sender As Object, e As EventArgs) Handles QT.TextChanged
-        Dim reg As New Regex("/^\d*\.?\d*$/")
+        Dim reg As New Regex("[^\d.]")
         QT.Text = reg.Replace(QT.Text, "")
     End Sub
     Private Sub QT_KeyPress(sender As Object, e As KeyPressEventArgs) Handles QT.KeyPress
@@ -594,7 +594,7 @@ Public Class Edit_Eshor
     ''' Each edit of the delivered weight recomputes the difference label.
     ''' </summary>
     Private Sub Ctl_TextBoxBorder3_TextChanged(sender As Object, e As EventArgs) Handles Ctl_TextBoxBorder3.TextChanged
-        Dim reg As New Regex("/^\d*\.?\d*$/")
+        Dim reg As New Regex("[^\d.]")
         Ctl_TextBoxBorder3.Text = reg.Replace(Ctl_TextBoxBorder3.Text, "")
         CalcSums()
     End Sub
