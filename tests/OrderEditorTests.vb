@@ -319,6 +319,51 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub RowDialogMeasuresTheOneSidedSpikedMeshAndTheSpiralCage()
+            Dim kot As New DataTable
+            kot.Columns.Add("Barzeltyp", GetType(String)) : kot.Columns.Add("Koter", GetType(String)) : kot.Columns.Add("Meshkal", GetType(Double))
+            kot.Rows.Add("2", "12", 0.888) : kot.Rows.Add("2", "8", 0.395)
+            Global.EvleLin.Declares.TBL_TYP_Kotarim = kot
+            ' Three pieces of 12 mm bar of the shape, its parameters typed in the order given.
+            Dim measure = Function(sid As Integer, prms As String()) As OrderRows
+                              Dim shapes As New DataTable
+                              shapes.Columns.Add("NID", GetType(String)) : shapes.Columns.Add("IMG", GetType(String))
+                              shapes.Columns.Add("tblGroup", GetType(Integer)) : shapes.Columns.Add("MathMaticFunction1", GetType(Integer))
+                              shapes.Rows.Add(CStr(sid), Row(1, 1, 1, 1, 1, 1).IMG, 1, sid)
+                              Global.EvleLin.Declares.TBL_Shapes = shapes
+                              Dim prm As New DataTable
+                              For Each c In {"SID", "L", "T", "bold", "ORDR", "IsToShow"} : prm.Columns.Add(c, GetType(Integer)) : Next
+                              prm.Columns.Add("ParamName", GetType(String)) : prm.Columns.Add("xColor", GetType(String)) : prm.Columns.Add("ParamCount", GetType(Double))
+                              For i = 0 To prms.Length - 1 : prm.Rows.Add(sid, 5, 5, 0, i + 1, 1, prms(i).Split("="c)(0), "BLUE", 1) : Next
+                              Global.EvleLin.Declares.TBL_Shape_Parameters = prm
+                              Using r As New Global.EvleLin.Add_newOrder_Row
+                                  r.Show()
+                                  Application.DoEvents()
+                                  r.koter.Text = "12" : r.SubKoter()
+                                  r.qtw.Text = "3"
+                                  r.Tzora.Text = CStr(sid) : r.SubTzora()
+                                  For i = 0 To prms.Length - 1
+                                      CType(r.FL.Controls(i), Global.EvleLin.Ctl_ListView_List_Customers_Item_PARM).PRM.Text = prms(i).Split("="c)(1)
+                                      r.UpdateDrawing(i + 1)
+                                  Next
+                                  r.DoCalc()
+                                  Return r.Row
+                              End Using
+                          End Function
+
+            ' A 300 x 220 mesh of 20 x 25 squares with a 20 cm spike strip along B02: 12 bars of
+            ' 220 and 10 of 300 = 56.4 m a piece.
+            Dim mesh = measure(4, {"A01=20", "A02=25", "A03=20", "B01=300", "B02=220"})
+            Assert.Equal(56.4, mesh.lnth, 6)
+            Assert.Equal(56.4 * 3 * 0.888, mesh.meshkalall, 6)
+
+            ' A cage of four 3 m bars, a spiral of 20 turns of 30 cm (8 mm) and a ring every 50 cm
+            ' (6 rings of 8 mm): 12 + 18.85 + 5.65 m a piece.
+            Dim cage = measure(500, {"A01=300", "C01=4", "R01=30", "B1=15", "X01=300", "S01=2", "K01=8", "HK1=8", "HL1=50"})
+            Assert.Equal(3 * (12 + 3.14159265 * 30 * 26 / 100), cage.lnthall, 6)
+        End Sub
+
+        <Fact>
         Public Sub StandardMeshRowFromTheAddRowMenu()
             Using f = NewEditor()
                 Dim png = Row(1, 1, 1, 1, 1, 1).IMG
