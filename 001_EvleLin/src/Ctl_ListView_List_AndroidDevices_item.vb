@@ -248,9 +248,9 @@ Public Class Ctl_ListView_List_AndroidDevices_item
     End Function
 
     ''' <summary>
-    ''' Removing any child control stops and disposes the hover timer.
+    ''' Disposing the item stops and disposes the hover timer.
     ''' </summary>
-    Private Sub Ctl_ListView_List_Customers_Item_ControlRemoved(sender As Object, e As ControlEventArgs) Handles Me.ControlRemoved
+    Private Sub Ctl_ListView_List_AndroidDevices_item_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         tmrMouseLeave.Stop()
         tmrMouseLeave.Enabled = False
         tmrMouseLeave.Dispose()

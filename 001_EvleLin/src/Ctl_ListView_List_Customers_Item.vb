@@ -310,9 +310,9 @@ Public Class Ctl_ListView_List_Customers_Item
     End Function
 
     ''' <summary>
-    ''' This runs when a child control is removed from this item, and it disposes the hover timer.
+    ''' This runs when the item is disposed, and it disposes the hover timer.
     ''' </summary>
-    Private Sub Ctl_ListView_List_Customers_Item_ControlRemoved(sender As Object, e As ControlEventArgs) Handles Me.ControlRemoved
+    Private Sub Ctl_ListView_List_Customers_Item_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         tmrMouseLeave.Stop()
         tmrMouseLeave.Enabled = False
         tmrMouseLeave.Dispose()

@@ -235,7 +235,7 @@ Public Class Ctl_ListView_List_Invoice_item
         Return True
     End Function
 
-    Private Sub Ctl_ListView_List_Customers_Item_ControlRemoved(sender As Object, e As ControlEventArgs) Handles Me.ControlRemoved
+    Private Sub Ctl_ListView_List_Invoice_item_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         Me.tmrMouseLeave.Stop()
         Me.tmrMouseLeave.Enabled = False
         tmrMouseLeave.Dispose()

@@ -252,7 +252,7 @@ Public Class Ctl_ListView_List_Payments_item
         Return True
     End Function
 
-    Private Sub Ctl_ListView_List_Customers_Item_ControlRemoved(sender As Object, e As ControlEventArgs) Handles Me.ControlRemoved
+    Private Sub Ctl_ListView_List_Payments_item_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
 
         tmrMouseLeave.Stop()
         tmrMouseLeave.Enabled = False
