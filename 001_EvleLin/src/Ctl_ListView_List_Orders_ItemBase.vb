@@ -200,6 +200,7 @@ Public Class Ctl_ListView_List_Orders_ItemBase(Of TRow As New)
             vSolidBrush = ColorSchemes.DisabledBorder
             grad = ColorSchemes.DisabledAllColor
         ElseIf bState = ButtonState.ButtonDown And bMouse = MouseCapture.Outside Then
+            vPath.Dispose()
             Return
         ElseIf mSelected Then
             vSolidBrush = ColorSchemes.SelectedBorder
@@ -233,6 +234,7 @@ Public Class Ctl_ListView_List_Orders_ItemBase(Of TRow As New)
                 gfx.FillRectangle(linGrBrush, rec)
             End Using
         End If
+        vPath.Dispose()
     End Sub
 
 #End Region

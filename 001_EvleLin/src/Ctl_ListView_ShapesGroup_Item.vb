@@ -142,6 +142,7 @@ Public Class Ctl_ListView_ShapesGroup_Item
                     'Return hover state brush
                     currClr = ColorSchemes.SelectedHover
                 ElseIf Me.bState = ButtonState.ButtonDown And Me.bMouse = MouseCapture.Outside Then
+                    p.Dispose()
                     Exit Sub
                 ElseIf Me.bState = ButtonState.ButtonDown And Me.bMouse = MouseCapture.Inside Then
                     'Return pressed state brush
@@ -158,6 +159,7 @@ Public Class Ctl_ListView_ShapesGroup_Item
                     'Return hover state brush
                     currClr = ColorSchemes.UnSelectedHover
                 ElseIf Me.bState = ButtonState.ButtonDown And Me.bMouse = MouseCapture.Outside Then
+                    p.Dispose()
                     Exit Sub
                 ElseIf Me.bState = ButtonState.ButtonDown And Me.bMouse = MouseCapture.Inside Then
                     'Return pressed state brush
@@ -172,11 +174,14 @@ Public Class Ctl_ListView_ShapesGroup_Item
         gBlend.Positions = New Single() {0, 0.1, 0.9, 0.95, 1.0F}
         currGBrush.InterpolationColors = gBlend
         gfx.FillPath(currGBrush, p)
-        gfx.DrawPath(New Pen(currPen), p)
+        Using borderPen As New Pen(currPen)
+            gfx.DrawPath(borderPen, p)
+        End Using
 
         If Me.bMouse = MouseCapture.Outside Then
             'Draw bottom highlight line if mouse is outside
             ctlRect = New Rectangle(ctlRect.Left, Me.Height - 1, ctlRect.Width, 1)
+            currGBrush.Dispose()
             currGBrush = New LinearGradientBrush(ctlRect, Color.Blue, Color.Yellow, LinearGradientMode.Horizontal)
             gBlend = New ColorBlend
             gBlend.Colors = New Color() {Color.White, Color.LightGray, Color.White}
@@ -184,6 +189,8 @@ Public Class Ctl_ListView_ShapesGroup_Item
             currGBrush.InterpolationColors = gBlend
             gfx.FillRectangle(currGBrush, ctlRect)
         End If
+        currGBrush.Dispose()
+        p.Dispose()
     End Sub
 
     Private Sub PaintEvent(sender As Object, e As PaintEventArgs) Handles Me.Paint
