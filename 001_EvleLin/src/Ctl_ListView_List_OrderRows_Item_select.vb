@@ -258,10 +258,11 @@ Public Class Ctl_ListView_List_OrderRows_Item_select
 
         'set images
 
+        ' A null or empty IMG shows no picture.
+        If String.IsNullOrEmpty(row.IMG) Then Return True
         Dim Bytes() As Byte = Convert.FromBase64String(row.IMG)
-        ' The MemoryStream is left open because GDI+ reads from it for the image's lifetime. An
-        ' empty IMG string decodes to no bytes and FromStream throws; invalid base64 throws in
-        ' FromBase64String before this.
+        ' The MemoryStream is left open because GDI+ reads from it for the image's lifetime.
+        ' Invalid base64 throws in FromBase64String before this.
         Dim rowImage As Image = Image.FromStream(New MemoryStream(Bytes))
         Me.IMG.Image = rowImage
 

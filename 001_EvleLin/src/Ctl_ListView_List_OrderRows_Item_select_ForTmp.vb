@@ -189,8 +189,9 @@ Public Class Ctl_ListView_List_OrderRows_Item_select_ForTmp : Inherits UserContr
         End If
 
         Dim bytes As Byte()
-        ' row.IMG must be valid Base64; a null or malformed string throws here, after the labels
+        ' A null or empty row.IMG shows no picture; a malformed one throws here, after the labels
         ' above have already been filled.
+        If String.IsNullOrEmpty(row.IMG) Then Return True
         bytes = Convert.FromBase64String(row.IMG) ' Convert string to array of bytes
         ' The stream stays open because an Image made by FromStream keeps reading from it for its
         ' whole lifetime.
