@@ -104,6 +104,21 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub SupplierWithAnIncompletePriceRowIsToldOnlyOfThatRow()
+            Using f As New Add_sapak
+                f.Show()
+                f.MetroSetTextBox3.Text = "ספק חלקי"
+                ' A debt pasted with its currency sign keeps its number.
+                f.Ctl_TextBoxBorder4.Text = "₪1500.5"
+                Assert.Equal("1500.5", f.Ctl_TextBoxBorder4.Text)
+                TypeInLastRow(f.DataGridView1, "1")
+                Dim captions = Answering(DialogResult.OK, Sub() f.MetroSetButton1.PerformClick())
+                Assert.Equal({"השלם נתונים חסרים"}, captions)
+                Assert.False(f.IsDisposed)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub ProductCodeSavedIsListed()
             Dim code = "P" & Guid.NewGuid().ToString("N").Substring(0, 6)
             ' Products are typed into the grid's last line, each cell ended with Tab: two in one visit, then a third and a fourth beside them.
