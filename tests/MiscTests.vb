@@ -21,6 +21,48 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        ''' <summary>A left-button drag on the picture viewer's canvas (FrmImageViewer), in view pixels.</summary>
+        Private Shared Sub Drag(c As Global.EvleLin.ImageCanvas_Pro, x0 As Integer, y0 As Integer, x1 As Integer, y1 As Integer)
+            For Each ev In {Tuple.Create("OnMouseDown", x0, y0), Tuple.Create("OnMouseMove", x1, y1), Tuple.Create("OnMouseUp", x1, y1)}
+                GetType(Global.EvleLin.ImageCanvas_Pro).GetMethod(ev.Item1, BindingFlags.NonPublic Or BindingFlags.Instance).
+                    Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, ev.Item2, ev.Item3, 0)})
+            Next
+        End Sub
+
+        ''' <summary>Whether the saved picture shows the green of a drawn shape at this image pixel (or beside it).</summary>
+        Private Shared Function Drawn(c As Global.EvleLin.ImageCanvas_Pro, x As Integer, y As Integer) As Boolean
+            Using b = c.RenderComposite()
+                Return Enumerable.Range(x - 1, 3).Any(Function(i) CInt(b.GetPixel(i, y).G) - b.GetPixel(i, y).R > 60)
+            End Using
+        End Function
+
+        <Fact>
+        Public Sub PictureViewerUndoRemovesAShapeForGoodAndKeepsARotatedShapeInPlace()
+            Dim white As New Drawing.Bitmap(100, 50)
+            Using g = Drawing.Graphics.FromImage(white)
+                g.Clear(Drawing.Color.White)
+            End Using
+            ' A 200x100 canvas shows the 100x50 picture at twice its size.
+            Using c As New Global.EvleLin.ImageCanvas_Pro With {.Size = New Drawing.Size(200, 100), .ImageBitmap = white}
+                ' A rectangle from (10,10) to (30,30), undone: Delete and Undo don't bring it back.
+                c.Mode = Global.EvleLin.ImageCanvas_Pro.ToolMode.Rect
+                Drag(c, 20, 20, 60, 60)
+                c.Undo()
+                c.DeleteSelected()
+                c.Undo()
+                Assert.False(Drawn(c, 10, 20))
+
+                ' Drawn again and moved 20 to the right, then the picture turns clockwise: Undo leaves the
+                ' rectangle where the turn put it, (20,30) to (40,50).
+                Drag(c, 20, 20, 60, 60)
+                c.Mode = Global.EvleLin.ImageCanvas_Pro.ToolMode.SelectTool
+                Drag(c, 40, 40, 80, 40)
+                c.Rotate90(True)
+                c.Undo()
+                Assert.True(Drawn(c, 20, 40))
+            End Using
+        End Sub
+
         ' The tests below need the stand-in server (stubs/Server/start.sh) and its seeded account 1001.
 
         <Fact>
