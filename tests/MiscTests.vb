@@ -63,6 +63,22 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        <Fact>
+        Public Sub PictureViewerLineFollowsTheHandleItIsResizedBy()
+            Dim white As New Drawing.Bitmap(100, 50)
+            Using g = Drawing.Graphics.FromImage(white)
+                g.Clear(Drawing.Color.White)
+            End Using
+            Using c As New Global.EvleLin.ImageCanvas_Pro With {.Size = New Drawing.Size(200, 100), .ImageBitmap = white}
+                ' A line from (10,10) to (30,30), its lower right handle dragged to (40,40).
+                c.Mode = Global.EvleLin.ImageCanvas_Pro.ToolMode.Line
+                Drag(c, 20, 20, 60, 60)
+                c.Mode = Global.EvleLin.ImageCanvas_Pro.ToolMode.SelectTool
+                Drag(c, 60, 60, 80, 80)
+                Assert.True(Drawn(c, 36, 36))
+            End Using
+        End Sub
+
         ' The tests below need the stand-in server (stubs/Server/start.sh) and its seeded account 1001.
 
         <Fact>
