@@ -467,7 +467,11 @@ Public Module GatewayClient_Json
                     If cell Is Nothing OrElse cell.Type = JTokenType.Null OrElse cell.Type = JTokenType.Undefined Then
                         r(col) = DBNull.Value
                     Else
-                        r(col) = ConvertTokenToColumnType(cell, col.DataType)
+                        Try
+                            r(col) = ConvertTokenToColumnType(cell, col.DataType)
+                        Catch
+                            r(col) = DBNull.Value
+                        End Try
                     End If
                 Next
 
