@@ -84,7 +84,7 @@ Module Json_funcs
             Try
                 System.IO.File.Delete(LocalDataPath & "\" & filex & ".vfx")
             Catch ex As Exception
-                If ex.Message.ToString.Contains("Access to the path") Then
+                If TypeOf ex Is UnauthorizedAccessException Then
                     Dim del As New DeleteWithElevatedPowerShell()
                     del.Delete(LocalDataPath & "\" & filex & ".vfx")
                 End If

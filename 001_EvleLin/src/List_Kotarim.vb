@@ -74,7 +74,7 @@ Public Class List_Kotarim
 
                 IO.File.Delete(pathx)
             Catch ex As Exception
-                If ex.Message.ToString.Contains("Access to the path") Then
+                If TypeOf ex Is UnauthorizedAccessException Then
                     Dim pr = New DeleteWithElevatedPowerShell
                     pr.ha(pathx)
                 End If

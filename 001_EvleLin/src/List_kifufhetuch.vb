@@ -123,7 +123,7 @@ Public Class List_kifufhetuch
                 IO.File.Delete(pathx)
             Catch ex As Exception
                 ' Other delete failures are swallowed.
-                If ex.Message.ToString.Contains("Access to the path") Then
+                If TypeOf ex Is UnauthorizedAccessException Then
                     Dim ds As New EvleLin.DeleteWithElevatedPowerShell
                     ds.ha(pathx)
                 End If

@@ -173,7 +173,7 @@ Public Class UpdateShapesManually
             Catch ex As Exception
                 ' Only access-denied failures go to elevated deletion. Any other error is
                 ' swallowed and the file stays.
-                If ex.Message.ToString.Contains("Access to the path") Then
+                If TypeOf ex Is UnauthorizedAccessException Then
                     Dim D As New DeleteWithElevatedPowerShell
                     D.ha(pathx)
                 End If

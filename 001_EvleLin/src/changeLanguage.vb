@@ -72,7 +72,7 @@ Public Class changeLanguage
             Catch ex As Exception
                 ' Only access-denied failures retry with the elevated delete; other failures are
                 ' ignored.
-                If ex.Message.ToString().Contains("Access to the path") Then
+                If TypeOf ex Is UnauthorizedAccessException Then
 
 
                     Dim de As New DeleteWithElevatedPowerShell
