@@ -57,7 +57,7 @@ Partial Public Class Add_newOrder_DGV
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, ex.Message, TrnsLN("שגיאה", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return True
         End Try
-        Return False
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     Private Sub Ctl_buttonBorder1_Click(sender As Object, e As EventArgs) Handles Ctl_buttonBorder1.Click
