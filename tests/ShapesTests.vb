@@ -128,6 +128,22 @@ Namespace EvleLin.Tests
             End Try
         End Sub
 
+        <Fact>
+        Public Sub AChargeFlagOfAShapeNoLongerServedLeavesTheOtherFlagsApplied()
+            Download()
+            ' The account's flags as List_kifufhetuch stores them; the first names a shape the server no longer sends.
+            Dim flags = Declares.TBL_DRW_CFG.Clone()
+            flags.ImportRow(Declares.TBL_DRW_CFG.Select("DRWID=2")(0))
+            flags.ImportRow(Declares.TBL_DRW_CFG.Select("DRWID=2")(0))
+            flags.Rows(0)("DRWID") = 999999
+            flags.Rows(1)("KF") = 0
+            Funcs.WritenewFile(dataDir & "\TBL_users_DRW_CFG.sfx", Func_Security.Enc(Newtonsoft.Json.JsonConvert.SerializeObject(flags), "TEST-WORKSTATION"))
+
+            Call New UpdateShapesManually().UpdateTBLS()
+            Assert.Equal(0, CInt(Declares.TBL_DRW_CFG.Select("DRWID=2")(0)("KF")))
+            Assert.Empty(Declares.TBL_DRW_CFG.Select("DRWID=999999"))
+        End Sub
+
         ''' <summary>Order rows of the shape counted in the usage list (0 when the list has no such shape).</summary>
         Private Shared Function UsageRows(sid As Integer) As Integer
             Using lst As New List_shapes_Usage()
