@@ -154,7 +154,7 @@ Public Module KlonasDataSetBuilderClass
         KR("tabaout_Mesh") = root.tabaout_Mesh
         KR("Notes") = SafeStr(root.Notes)
         ' Pictures are re-encoded as PNG bytes whatever their source format; a missing picture
-        ' gives Nothing.
+        ' gives DBNull.
         KR("Img_frt") = BitmapToPngBytes(root.Img_frt)
         KR("Img_top") = BitmapToPngBytes(root.Img_top)
         KR("Img_3d") = BitmapToPngBytes(root.Img_3d)
@@ -880,9 +880,9 @@ Public Module KlonasDataSetBuilderClass
     Private Function SafeStr(ByVal s As String) As String
         Return If(s Is Nothing, String.Empty, s)
     End Function
-    Private Function BitmapToPngBytes(ByVal bmp As System.Drawing.Bitmap) As Byte()
-        ' A missing picture yields Nothing, not an empty array.
-        If bmp Is Nothing Then Return Nothing
+    Private Function BitmapToPngBytes(ByVal bmp As System.Drawing.Bitmap) As Object
+        ' A missing picture yields DBNull, not an empty array: a byte-array column refuses Nothing.
+        If bmp Is Nothing Then Return DBNull.Value
         Using ms As New System.IO.MemoryStream
             ' ToArray copies the whole stream regardless of position, so no rewind is needed. The
             ' bitmap is not disposed here and stays with the caller's object.
