@@ -295,6 +295,22 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub AnExtensionOpenedAgainKeepsItsBarTypeAndDiameter()
+            LicensedAccount()
+            ' Smooth bars come in 8 to 12 here, so a ribbed ф18 extension has a diameter no smooth bar has.
+            For Each k In {8.0, 10.0, 12.0}
+                Global.EvleLin.Declares.TBL_TYP_Kotarim.Rows.Add(1, k, k * k / 162)
+            Next
+            Using f = OpenCage()
+                f.klonas_Json.araka(0).Profile_bars_type = 2
+                Dialogs.WhenShown("Klonas_edit_araka", Sub(d) CType(d.Controls.Find("Button1", True)(0), Button).PerformClick())
+                f.B_araka.PerformClick()
+                Dim a = f.klonas_Json.araka(0)
+                Assert.Equal({2.0, 18.0, 23.2}, {a.Profile_bars_type, a.Profile_bars_koter, Math.Round(a.meshAll, 3)})
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub ABarPickedFromTheCageShapesAndALengthChangedAreWeighedAndStored()
             LicensedAccount()
             ' The shapes and diameters as the program downloads them from the stand-in.
