@@ -290,6 +290,26 @@ Namespace EvleLin.Tests
                                                End Sub)
                     s.Item2.PerformClick()
                 Next
+
+                ' A ring moved past the spiral's end: OK warns once.
+                Dim boxes As New List(Of String)
+                Using tm As New Timer With {.Interval = 50}
+                    AddHandler tm.Tick, Sub()
+                                            For Each b In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                                boxes.Add(b.Text)
+                                                b.DialogResult = DialogResult.OK
+                                            Next
+                                        End Sub
+                    tm.Start()
+                    Dialogs.WhenShown("Klonas_edit_tabaout", Sub(d)
+                                                                 TypeCell(grid(d), grid(d).Rows.Count - 1, "psia", "900")
+                                                                 boxes.Clear()
+                                                                 CType(d.Controls.Find("Button2", True)(0), Button).PerformClick()
+                                                                 d.Close()
+                                                             End Sub)
+                    f.B_tabaout.PerformClick()
+                End Using
+                Assert.Single(boxes)
             End Using
             Assert.Equal({"מצולע", "מצולע", "חלק", "חלק", "חלק", "מצולע"}, shown)
         End Sub
