@@ -211,6 +211,32 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        <Fact>
+        Public Sub SharingAnotherLibraryDesignKeepsThePickedOne()
+            LicensedAccount()
+            Using f = OpenCage()
+                For Each n In {"A ", "B "}
+                    f.TextBox1.Text = "ספרייה " & n & Guid.NewGuid().ToString("N").Substring(0, 6)
+                    Assert.True(f.SaveToLibrary())
+                Next
+            End Using
+            ' A click on the first line picks it; a click on the second line's share box leaves it picked.
+            Using lb = OpenLibrary()
+                Dim click = Sub(row As Integer, col As String)
+                                Dim c = lb.DG.GetCellDisplayRectangle(lb.DG.Columns(col).Index, row, False)
+                                For Each ev In {"OnMouseDown", "OnMouseUp"}
+                                    GetType(DataGridView).GetMethod(ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                        Invoke(lb.DG, {New MouseEventArgs(MouseButtons.Left, 1, c.X + c.Width \ 2, c.Y + c.Height \ 2, 0)})
+                                Next
+                            End Sub
+                click(0, "colTit")
+                Dim picked = lb.selectedRow
+                Assert.NotEqual(0L, picked)
+                click(1, "colAllow")
+                Assert.Equal(picked, lb.selectedRow)
+            End Using
+        End Sub
+
         ' Types text into a grid cell as the user does: the cell's editor, then the end of the edit.
         Private Shared Sub TypeCell(g As DataGridView, row As Integer, col As String, text As String)
             g.CurrentCell = g.Rows(row).Cells(col)
