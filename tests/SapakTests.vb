@@ -169,6 +169,27 @@ Namespace EvleLin.Tests
             End Using
         End Sub
 
+        <Fact>
+        Public Sub ProductsStayStoredWhenTheListCouldNotBeRead()
+            Dim code = "K" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            SQcommands.ExecuteMultipleEXcommands({New GatewayClient.ExCommand("EX_Insert_TBL_users_ProDuct_exportTable143",
+                GatewayClient.gtKV("UserProID", "N'" & code & "'"), GatewayClient.gtKV("ProDescription", "N''"), GatewayClient.gtKV("UnitID", 1),
+                GatewayClient.gtKV("ProIds", "N''"), GatewayClient.gtKV("UserID", 1001))})
+            ' The gateway can't be reached while the screen opens; it answers again by the time the user saves.
+            Dim url = GetType(GatewayClient_Json).GetField("GatewayBaseUrl", BindingFlags.NonPublic Or BindingFlags.Static)
+            Dim served = url.GetValue(Nothing)
+            Using f As New Products_list
+                url.SetValue(Nothing, "http://127.0.0.1:9/Miledex")
+                Try
+                    Answering(DialogResult.OK, Sub() f.Show())
+                Finally
+                    url.SetValue(Nothing, served)
+                End Try
+                Answering(DialogResult.Yes, Sub() f.Button2.PerformClick())
+            End Using
+            Assert.Single(SQcommands.get_DS_TBL_users_ProDuct_exportTable_By_UserID("1001").Select("UserProID='" & code & "'"))
+        End Sub
+
     End Class
 
 End Namespace
