@@ -50,7 +50,7 @@ Public Class List_eshor_tm
             ur = 0
         Else
             CurrRowIndex = DataGridView1.CurrentCell.RowIndex
-            Dim orid As Long = dt.Rows(CurrRowIndex)("ID")
+            Dim orid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
             PrintOrder(Me, orid, "TudatMeshloah_Eshor", orid, 1, 0, "", orid)
         End If
 
@@ -156,7 +156,7 @@ Public Class List_eshor_tm
             ur = 0
         Else
             CurrRowIndex = DataGridView1.CurrentCell.RowIndex
-            Dim orid As Long = dt.Rows(CurrRowIndex)("ID")
+            Dim orid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
             PrintOrder(Me, orid, "TudatMeshloah_Eshor", orid, 1, 0, "", orid)
         End If
     End Sub
@@ -167,14 +167,14 @@ Public Class List_eshor_tm
             ur = 0
         Else
             CurrRowIndex = DataGridView1.CurrentCell.RowIndex
-            Dim cid As Long = dt.Rows(CurrRowIndex)("ID")
+            Dim cid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
             ' The selected approval is excluded so its own items remain in ord for the editor.
             ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
             expellOtherEshorim(ord, cid)
             Dim f As New Edit_Eshor
             f.ord = ord
             f.cid = cid
-            f.cid_tbl = dt.Rows(CurrRowIndex)
+            f.cid_tbl = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView).Row
             f.OrderUid = OrderUid
             f.MetroSetTile1.Text = MetroSetTile1.Text
             f.ShowDialog()
@@ -191,7 +191,7 @@ Public Class List_eshor_tm
             ur = 0
         Else
             CurrRowIndex = DataGridView1.CurrentCell.RowIndex
-            Dim cid As Long = dt.Rows(CurrRowIndex)("ID")
+            Dim cid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
             Dim cw As New wrk
             ' The wait dialog runs on its own thread while the summary is built. Both branches
             ' close it through Me.Invoke.

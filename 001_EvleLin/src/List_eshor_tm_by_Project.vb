@@ -46,8 +46,8 @@ Public Class List_eshor_tm_by_Project
             Exit Sub
         End If
         CurrRowIndex = DataGridView1.CurrentCell.RowIndex
-        ' The grid row index is used directly as the dt row index, so grid order must match dt.
-        Dim pid As Long = dt.Rows(CurrRowIndex)("ID")
+        ' The grid row's bound item is read, so this matches whatever order the grid shows.
+        Dim pid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
         PrintHealper.PrintOrder(Me, pid, "TudatMeshloah_Eshor", pid, 1, 0, "", pid)
     End Sub
 
@@ -129,7 +129,7 @@ Public Class List_eshor_tm_by_Project
             Exit Sub
         End If
         CurrRowIndex = DataGridView1.CurrentCell.RowIndex
-        Dim pid As Long = dt.Rows(CurrRowIndex)("ID")
+        Dim pid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
         PrintHealper.PrintOrder(Me, pid, "TudatMeshloah_Eshor", pid, 1, 0, "", pid)
     End Sub
 
@@ -141,9 +141,9 @@ Public Class List_eshor_tm_by_Project
         End If
 
         CurrRowIndex = DataGridView1.CurrentCell.RowIndex
-        Dim pid As Long = dt.Rows(CurrRowIndex)("ID")
+        Dim pid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
         ' The list holds the approvals of every order of the project: each is edited against its own order.
-        OrderUid = dt.Rows(CurrRowIndex)("OrderUid")
+        OrderUid = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("OrderUid")
         ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
         ' This must run before the editor opens, so it sees only the remaining quantities, with
         ' the approval being edited not deducted.
@@ -153,7 +153,7 @@ Public Class List_eshor_tm_by_Project
         Dim f As New Edit_Eshor
         f.ord = ord
         f.cid = pid
-        f.cid_tbl = dt.Rows(CurrRowIndex)
+        f.cid_tbl = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView).Row
         f.OrderUid = OrderUid
         f.MetroSetTile1.Text = MetroSetTile1.Text
         f.ShowDialog()
@@ -171,7 +171,7 @@ Public Class List_eshor_tm_by_Project
         End If
 
         CurrRowIndex = DataGridView1.CurrentCell.RowIndex
-        Dim pid As Long = dt.Rows(CurrRowIndex)("ID")
+        Dim pid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
 
         Dim ps As New wrk
         ' The progress form runs on its own thread while the summary is built. It is closed before

@@ -39,7 +39,7 @@ Public Class List_orders_Sapaka
     ''' </summary>
     Private Sub MetroSetButton2_Click(sender As Object, e As EventArgs) Handles MetroSetButton2.Click
         If DataGridView1.CurrentCell Is Nothing Then Exit Sub
-        Dim uid As Long = GetInum(dt.Rows(DataGridView1.CurrentCell.RowIndex)("ID"), False)
+        Dim uid As Long = GetInum(CType(DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex).DataBoundItem, DataRowView)("ID"), False)
         Dim r As Integer = wsxi.W_TBL_Update_OrderAspaka(Enc(CStr(UsrInfo.UserID), ser), ser, uid, 1, Format(DateTimePicker1.Value, "MM/d/yyyy"))
         If r > 0 Then loaddata()
     End Sub
