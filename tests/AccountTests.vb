@@ -143,12 +143,11 @@ Namespace EvleLin.Tests
                 Application.DoEvents()
                 Dim item = Items(f).Single(Function(i) i.row.EmpUserName = "starter")
                 ' Each visit finds the new project's row by the number and name it shows.
-                Dim shown As Form = Nothing, ticked As New List(Of Boolean)
+                Dim selfDisposed As Boolean, ticked As New List(Of Boolean)
                 Dim visit = Sub(last As Boolean)
                                 Dim assign = [Step]("Manage_Users_asocate_custs",
                                     Sub(d)
                                         Application.DoEvents()
-                                        shown = d
                                         Dim a = CType(d, Global.EvleLin.Manage_Users_asocate_custs)
                                         Dim row = a.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).FormattedValue) = num AndAlso CStr(r.Cells(1).FormattedValue) = name)
                                         ticked.Add(CBool(row.Cells(2).Value))
@@ -156,13 +155,14 @@ Namespace EvleLin.Tests
                                         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(a.DataGridView1, {New DataGridViewCellEventArgs(2, row.Index)})
                                         WhenShown("MetroSetMessageBox", Sub(b) b.DialogResult = DialogResult.OK)
                                         Click(a.MetroSetButton1)
+                                        selfDisposed = a.IsDisposed
                                     End Sub)
                                 Answer(assign)
                                 Click(item.Button2)
                             End Sub
                 visit(False)
                 ' Saved, it closes without disposing itself (under Mono that would leave the user list disabled).
-                Assert.False(shown.IsDisposed)
+                Assert.False(selfDisposed)
                 visit(True)
                 Assert.Equal({False, True}, ticked)
             End Using
