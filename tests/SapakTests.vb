@@ -170,6 +170,21 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub ProductsTickedInThePickerStayTickedWhenTheListIsSorted()
+            Using f As New Products_list_PickBarz_List
+                f.Show()
+                ' Two products ticked with a double-click, then the list sorted by name.
+                For Each id In {2, 27}
+                    Dim row = f.DG.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("ID").Value) = id)
+                    GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DG, {New DataGridViewCellEventArgs(1, row.Index)})
+                Next
+                f.DG.Sort(f.DG.Columns("ProName"), System.ComponentModel.ListSortDirection.Descending)
+                f.Button2.PerformClick()
+                Assert.Equal({2, 27}, f.cResult.Split(","c).Select(Function(s) CInt(s)).OrderBy(Function(i) i))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub ProductsStayStoredWhenTheListCouldNotBeRead()
             Dim code = "K" & Guid.NewGuid().ToString("N").Substring(0, 6)
             SQcommands.ExecuteMultipleEXcommands({New GatewayClient.ExCommand("EX_Insert_TBL_users_ProDuct_exportTable143",
