@@ -38,7 +38,19 @@ Namespace EvleLin.Tests
             Dim saved = Ws.W_TBL_users_Order_get(st, "")
 
             Dim pr As New Global.EvleLin.PRN_Pitkit
-            pr.PrePareDB_pitkit8(saved, "no such printer", "-1")
+            ' No printer has that name: the user is told so, once.
+            Dim told = 0
+            Using tm As New Timer With {.Interval = 50}
+                AddHandler tm.Tick, Sub()
+                                        For Each b In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible).ToList()
+                                            told += 1
+                                            b.Close()
+                                        Next
+                                    End Sub
+                tm.Start()
+                pr.PrePareDB_pitkit8(saved, "no such printer", "-1")
+            End Using
+            Assert.Equal(1, told)
 
             Dim cards = Field(Of DataTable)(pr, "dt")
             Assert.Equal(2, cards.Rows.Count)
