@@ -108,7 +108,7 @@ Partial Module OrderFuncs
                             ' The kg total keeps both the amount and the waste sums, and the waste
                             ' sum is shown only when pht is nonzero.
                             sumAmountKG += r("Amount")
-                            sumPhtKG += r("pht")
+                            If GetIStr(r("pht"), False) <> "" Then sumPhtKG += r("pht")
                     End Select
 
                 Case 2
@@ -300,7 +300,7 @@ Partial Module OrderFuncs
                                 ' excluded. A row with ProIds "10,12" and Amount 50 therefore adds
                                 ' 100 to the kg total, and ProIds "10,25" adds 50.
                                 sumAmountKG += r("Amount")
-                                sumPhtKG += r("pht")
+                                If GetIStr(r("pht"), False) <> "" Then sumPhtKG += r("pht")
                             Next
 
                         End If
