@@ -441,6 +441,22 @@ Namespace EvleLin.Tests
             Assert.Contains("<b>2.10</b>", html)
         End Sub
 
+        <Fact>
+        Public Sub PendingSummaryCountsACageByItsWidth()
+            ' An account product made of item 150, the cage width of 1001 to 1600; the cage row is 1200 wide.
+            Dim code = "W" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            SQcommands.ExecuteMultipleEXcommands({New GatewayClient.ExCommand("EX_Insert_TBL_users_ProDuct_exportTable143",
+                GatewayClient.gtKV("UserProID", "N'" & code & "'"), GatewayClient.gtKV("ProDescription", "N''"), GatewayClient.gtKV("UnitID", 2),
+                GatewayClient.gtKV("ProIds", "N'150'"), GatewayClient.gtKV("UserID", 1001))})
+            Declares.CompanyInfo = Declares.wsxi.W_TBL_users_Company_Get("1001")
+            Dim ord As New ws.Order With {.UserID = "1001", .Rows = {
+                New ws.OrderRows With {.RowID = 1, .SID = 500, .qtw = 1, .meshkal = 90, .meshkalall = 90, .PARMS = {New ws.OrderRowsItems With {.ParamName = "A01", .PRM = 1200}}}}}
+            Dim sikum = OrderFuncs.OrderSikumbyClientProID(ord)
+            Assert.Equal(1.0, CDbl(sikum.Select("ID='" & code & "'").Single()("Amount")))
+            ' The order keeps its rows' parameters.
+            Assert.Equal(1200.0, ord.Rows(0).PARMS.Single().PRM)
+        End Sub
+
     End Class
 
 End Namespace
