@@ -248,7 +248,7 @@ Partial Public Class Add_newOrder
                 Try
                     File.Delete(LocalDataPath & "\TmpOrders\" & nameFile)
                 Catch ex As Exception
-                    If ex.Message.ToString.Contains("Access to the path") Then
+                    If TypeOf ex Is UnauthorizedAccessException Then
                         Dim de As New DeleteWithElevatedPowerShell
                         de.ha(LocalDataPath & "\TmpOrders\" & nameFile)
                     End If

@@ -255,9 +255,9 @@ Partial Public Class Add_newOrder_DGV
         Try
             If IO.File.Exists(TmpFileName) Then IO.File.Delete(TmpFileName)
         Catch ex As Exception
-            ' Only an exception whose message contains this English phrase triggers the elevated
-            ' delete. Any other failure is ignored.
-            If ex.Message.ToString.Contains("Access to the path") Then
+            ' Only an access-denied failure triggers the elevated delete. Any other failure is
+            ' ignored.
+            If TypeOf ex Is UnauthorizedAccessException Then
                 Dim dd As New DeleteWithElevatedPowerShell
                 dd.DeleteWithElevatedPowerShell(TmpFileName)
             End If
@@ -272,7 +272,7 @@ Partial Public Class Add_newOrder_DGV
             ' swallowed, a failed write leaves no backup file at all.
             If IO.File.Exists(TmpFileName) Then IO.File.Delete(TmpFileName)
         Catch ex As Exception
-            If ex.Message.ToString.Contains("Access to the path") Then
+            If TypeOf ex Is UnauthorizedAccessException Then
                 Dim dd As New DeleteWithElevatedPowerShell
                 dd.DeleteWithElevatedPowerShell(TmpFileName)
             End If

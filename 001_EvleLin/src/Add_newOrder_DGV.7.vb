@@ -532,9 +532,9 @@ Partial Public Class Add_newOrder_DGV
                 Try
                     System.IO.File.Delete(LocalDataPath & "\TmpOrders\" & lll)
                 Catch ex As Exception
-                    ' Elevated deletion is tried only when the message text contains that phrase.
+                    ' Elevated deletion is tried only for an access-denied failure.
                     ' Other failures are ignored.
-                    If ex.Message.ToString.Contains("Access to the path") Then
+                    If TypeOf ex Is UnauthorizedAccessException Then
                         Dim ep As New DeleteWithElevatedPowerShell
                         ep.Delete(LocalDataPath & "\TmpOrders\" & lll)
 

@@ -85,9 +85,9 @@ Public Class DoBackUP
             Try
                 IO.File.Delete(pathx)
             Catch ex As Exception
-                ' Only a failure whose message contains this text is retried with elevation; any
-                ' other delete failure is ignored.
-                If ex.Message.ToString.Contains("Access to the path") Then
+                ' Only an access-denied failure is retried with elevation; any other delete failure
+                ' is ignored.
+                If TypeOf ex Is UnauthorizedAccessException Then
 
                     Dim eps As New DeleteWithElevatedPowerShell
                     eps.ha(pathx)

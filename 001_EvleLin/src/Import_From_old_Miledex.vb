@@ -383,9 +383,8 @@ Public Class Import_From_old_Miledex
             Try
                 IO.File.Delete(pathx)
             Catch ex As Exception
-                ' This matches the English exception text, so only that message triggers the
-                ' elevated delete.
-                If ex.Message.ToString.Contains("Access to the path") Then
+                ' Only an access-denied failure triggers the elevated delete.
+                If TypeOf ex Is UnauthorizedAccessException Then
                     Dim DLTP As New DeleteWithElevatedPowerShell
                     DLTP.ha(pathx)
 

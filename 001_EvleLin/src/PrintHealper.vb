@@ -108,9 +108,9 @@ Public Module PrintHealper
 
 
             Catch ex As Exception
-                ' Only a message starting with "Access to the path" triggers the elevated delete.
-                ' Any other failure is ignored and the download still goes ahead.
-                If ex.Message.ToString.Contains("Access to the path") Then
+                ' Only an access-denied failure triggers the elevated delete. Any other failure is
+                ' ignored and the download still goes ahead.
+                If TypeOf ex Is UnauthorizedAccessException Then
                     Dim _dev As New DeleteWithElevatedPowerShell
                     _dev.ha(LocalDataPath & "\Download\" & ASM & ".pdf")
                 End If
@@ -262,7 +262,7 @@ Public Module PrintHealper
                                                     Try
                                                         IO.File.Delete(fl)
                                                     Catch ex As Exception
-                                                        If ex.Message.Contains("Access to the path") Then
+                                                        If TypeOf ex Is UnauthorizedAccessException Then
                                                             Dim _dev As New DeleteWithElevatedPowerShell()
                                                             _dev.ha(fl)
                                                         End If
