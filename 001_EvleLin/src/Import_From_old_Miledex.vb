@@ -116,7 +116,7 @@ Public Class Import_From_old_Miledex
                 c.CustName = row("Cname")
                 c.Phat = row("Phat")
                 c.CountOrders = 0
-                c.CustType = TrnsLN("לקוח", LN)
+                c.CustType = "לקוח"
                 c.Email = ""
                 c.LastOrder = Date.Today
                 c.MihirFor1TON = 0
