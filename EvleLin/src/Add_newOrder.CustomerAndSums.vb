@@ -82,10 +82,10 @@ Partial Public Class Add_newOrder
             Tcust.Focus()
 
         Else
-            Dim usr = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, Tcust.Text(), "", "", Me.Top(), "", "", 0)
-            If usr.Length <> 0 Then
+            Dim customers = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, Tcust.Text(), "", "", Me.Top(), "", "", 0)
+            If customers.Length <> 0 Then
                 ' Only the first match is used when the lookup returns several customers.
-                cust = usr(0)
+                cust = customers(0)
             End If
 
             If cust Is Nothing Then
@@ -170,18 +170,18 @@ Partial Public Class Add_newOrder
                 End If
 
                 If GetInum(dr1("KT")) <> 0 Then
-                    Dim isq As Boolean = False
-                    Dim dir As String() = Nothing
+                    Dim skipHituch As Boolean = False
+                    Dim lmtLengths As String() = Nothing
                     If GetIStr(dr1("LMT")) <> "" Then
-                        dir = GetIStr(dr1("LMT")).Split(",")
-                        For s As Integer = 0 To dir.Length - 1
+                        lmtLengths = GetIStr(dr1("LMT")).Split(",")
+                        For s As Integer = 0 To lmtLengths.Length - 1
                             ' The cutting charge is skipped when the row length equals any value
                             ' in the comma-separated LMT list.
-                            If r.lnth = GetInum(dir(s)) Then isq = True
+                            If r.lnth = GetInum(lmtLengths(s)) Then skipHituch = True
                         Next
                     End If
 
-                    If isq = False Then
+                    If skipHituch = False Then
                         r.SumHetoch = r.meshkalall * (DefaultmihirFor1TONHituch / 1000)
                         avodamshkalhituch = avodamshkalhituch + r.meshkalall
                     End If

@@ -239,8 +239,8 @@ Partial Public Class Add_newOrder
         Add_newOrder_Row.RowID = Rows.Length + 1
         ' The JSON round trip hands the dialog a separate copy, so edits made there do not change
         ' the row being duplicated, which stays in Rows unchanged.
-        Dim ss = JsonConvert.SerializeObject(rowToDuplicate)
-        Add_newOrder_Row.rowToDuplicate = JsonConvert.DeserializeObject(Of ws.OrderRows)(ss)
+        Dim rowJson = JsonConvert.SerializeObject(rowToDuplicate)
+        Add_newOrder_Row.rowToDuplicate = JsonConvert.DeserializeObject(Of ws.OrderRows)(rowJson)
         Add_newOrder_Row.ShowDialog()
         If (Add_newOrder_Row.DialogResult = DialogResult.OK) Then
             ReDim Preserve Rows(Rows.Length)

@@ -23,11 +23,11 @@ Partial Public Class Add_newOrder
             Tcust.Refresh()
         Else
 
-            Dim tmp() As ws.Customer = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, Tcust.Text, "", "", Top, "", "", 0)
+            Dim customers() As ws.Customer = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, Tcust.Text, "", "", Top, "", "", 0)
 
             ' An empty result counts as an unknown customer number.
-            If Not tmp.Length = 0 Then
-                tmpcust = tmp(0)
+            If Not customers.Length = 0 Then
+                tmpcust = customers(0)
 
                 If (tmpcust Is Nothing) Then
                     str &= "מס' לקוח שהוקלד אינו קיים במאגר" & vbNewLine
@@ -72,8 +72,8 @@ Partial Public Class Add_newOrder
         End If
         '''''''''''''''''changed customer name
         If Not (cust.CustName = TCustName.Text) Then
-            Dim nres = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, "?שם לקוח בכרטסת אינו זהה לשם שהוקלד, לאפשר זאת", "נתונים חסרים / שגויים", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            Select Case (nres)
+            Dim answer = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, "?שם לקוח בכרטסת אינו זהה לשם שהוקלד, לאפשר זאת", "נתונים חסרים / שגויים", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            Select Case (answer)
                 Case (MsgBoxResult.Yes)
                     cust.CustName = TCustName.Text
 
@@ -167,33 +167,33 @@ Partial Public Class Add_newOrder
                     MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, "לא תוכל להדפיס פתקיות בגרסת דמו", "הדגמה בלבד", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else
                     Dim cancel As Boolean = False
-                    Dim prt2 As New PitkitPrint
-                    prt2.ShowDialog()
-                    If prt2.DialogResult = DialogResult.OK Then
+                    Dim tagPrint As New PitkitPrint
+                    tagPrint.ShowDialog()
+                    If tagPrint.DialogResult = DialogResult.OK Then
 
                         Dim lorder As ws.Order = wsxi.W_TBL_users_Order_get(res, CompanyInfo.HzmnaOrder)
                         ' The user may narrow the rows to print. Closing that picker cancels the
                         ' tags only, and the report switch is still honoured.
-                        If prt2.SelectRows Then
-                            Dim firorow As New List_OrderRows
-                            firorow.Lorder = lorder
-                            firorow.ShowDialog()
-                            If firorow.DialogResult = DialogResult.OK Then
-                                lorder = firorow.Lorder
+                        If tagPrint.SelectRows Then
+                            Dim rowPicker As New List_OrderRows
+                            rowPicker.Lorder = lorder
+                            rowPicker.ShowDialog()
+                            If rowPicker.DialogResult = DialogResult.OK Then
+                                lorder = rowPicker.Lorder
                             Else
                                 cancel = True
                             End If
-                            firorow.Dispose()
+                            rowPicker.Dispose()
                         End If
 
                         If Not cancel = True Then
 
-                            Dim strPrinterinfo As String = CType(prt2.cboInstalledPrinters, ComboBox).SelectedItem.ToString
-                            Dim PaperSource As String = CType(prt2.cboPaperSource, ComboBox).SelectedIndex
-                            Dim PitkitFormatVal As Integer = CType(prt2.MetroSetComboBox1, ComboBox).SelectedIndex
+                            Dim strPrinterinfo As String = CType(tagPrint.cboInstalledPrinters, ComboBox).SelectedItem.ToString
+                            Dim PaperSource As String = CType(tagPrint.cboPaperSource, ComboBox).SelectedIndex
+                            Dim PitkitFormatVal As Integer = CType(tagPrint.MetroSetComboBox1, ComboBox).SelectedIndex
                             ' A disabled format box forces -1, which matches no Case below, so no
                             ' tags are printed.
-                            If Not CType(prt2.MetroSetComboBox1, ComboBox).Enabled Then PitkitFormatVal = -1
+                            If Not CType(tagPrint.MetroSetComboBox1, ComboBox).Enabled Then PitkitFormatVal = -1
 
                             Select Case PitkitFormatVal
                                 Case 0 'pitkit8x154format1 2 in 1
@@ -216,7 +216,7 @@ Partial Public Class Add_newOrder
                         End If
 
                     End If
-                    prt2.Dispose()
+                    tagPrint.Dispose()
                 End If
 
 
@@ -224,12 +224,12 @@ Partial Public Class Add_newOrder
 
             ' The report is printed independently of the tag switch, and also in demo mode.
             If MetroSetSwitch1.Switched Then
-                Dim ors As New Order_ReportSelector
-                ors.ShowDialog()
-                If ors.DialogResult = DialogResult.OK Then
-                    Call PrintOrder(Me, res, ors.FileName, UID, 1, 0, "", "")
+                Dim reportSelector As New Order_ReportSelector
+                reportSelector.ShowDialog()
+                If reportSelector.DialogResult = DialogResult.OK Then
+                    Call PrintOrder(Me, res, reportSelector.FileName, UID, 1, 0, "", "")
                 End If
-                ors.Dispose()
+                reportSelector.Dispose()
 
 
             End If
@@ -283,16 +283,16 @@ Partial Public Class Add_newOrder
 
                 ' If no row matches, index 0 is passed on. If several rows match, the last one
                 ' wins.
-                Dim rtod As Integer = 0
+                Dim editIndex As Integer = 0
                 Dim i As Integer = 0
                 For Each row In Rows
                     If (row.RowID = rowToDelete.RowID) Then
-                        rtod = i
+                        editIndex = i
                     End If
                     i = i + 1
                 Next
 
-                EditRow(rtod, rowToDelete, item)
+                EditRow(editIndex, rowToDelete, item)
 
             Case 2
 
@@ -332,26 +332,26 @@ Partial Public Class Add_newOrder
 
 
     Private Sub Ctl_buttonBorder2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ctl_buttonBorder2.Click
-        Call tmp()
+        Call ShowNotAvailable()
     End Sub
 
     ''' <summary>
     ''' Shared by several buttons; it only shows a notice and saves nothing.
     ''' </summary>
-    Sub tmp()
-        Dim xx As New Form
-        xx.Height = 500
-        xx.Width = 600
-        MetroSet_UI.Forms.MetroSetMessageBox.Show(xx, "פונקצה זו אינה זמינה כעת", "השוואת גרסאות", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        xx.Dispose()
+    Sub ShowNotAvailable()
+        Dim noticeOwner As New Form
+        noticeOwner.Height = 500
+        noticeOwner.Width = 600
+        MetroSet_UI.Forms.MetroSetMessageBox.Show(noticeOwner, "פונקצה זו אינה זמינה כעת", "השוואת גרסאות", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        noticeOwner.Dispose()
     End Sub
 
     Private Sub Ctl_buttonBorder5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ctl_buttonBorder5.Click
-        Call tmp()
+        Call ShowNotAvailable()
     End Sub
 
     Private Sub Ctl_buttonBorder8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ctl_buttonBorder8.Click
-        Call tmp()
+        Call ShowNotAvailable()
     End Sub
 
     Private Sub Ctl_buttonBorder6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ctl_buttonBorder6.Click
@@ -359,11 +359,11 @@ Partial Public Class Add_newOrder
         If Not (Temp_Rows.Length = 0) Then
 
 
-            Dim nr As New Add_newOrder_List_Rows_Temp
-            nr.ShowDialog()
-            If nr.DialogResult = DialogResult.OK Then
-                If Not nr.Rows.Length = 0 Then
-                    For Each row In nr.Rows
+            Dim storedRowsDialog As New Add_newOrder_List_Rows_Temp
+            storedRowsDialog.ShowDialog()
+            If storedRowsDialog.DialogResult = DialogResult.OK Then
+                If Not storedRowsDialog.Rows.Length = 0 Then
+                    For Each row In storedRowsDialog.Rows
                         Dim maxID As Integer = 0
                         For Each r In Rows
                             If r.RowID > maxID Then maxID = r.RowID
@@ -380,7 +380,7 @@ Partial Public Class Add_newOrder
                     RecalculateSums(False)
                 End If
             End If
-            nr.Dispose()
+            storedRowsDialog.Dispose()
         Else
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, "לא שמרת שורות בזיכרון להציג", "הודעה", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
