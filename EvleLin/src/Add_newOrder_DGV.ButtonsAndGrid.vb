@@ -75,27 +75,27 @@ Partial Public Class Add_newOrder_DGV
                 ' compared as numbers. For example, with LMT "6,12", a row of length 12 is not
                 ' charged.
                 If dt_Mihiron_SID.Select("SID=" & Add_newOrder_Row.Row.SID).Length <> 0 Then
-                    Dim mihiron As Boolean = False
+                    Dim skipHituch As Boolean = False
                     If GetIStr(drc("LMT"), False) <> "" Then
-                        Dim ar() As String = GetIStr(drc("LMT"), False).Split(",")
-                        For i = 0 To ar.Length - 1
-                            If Add_newOrder_Row.Row.lnth = GetInum(ar(i), False) Then mihiron = True
+                        Dim lmtLengths() As String = GetIStr(drc("LMT"), False).Split(",")
+                        For i = 0 To lmtLengths.Length - 1
+                            If Add_newOrder_Row.Row.lnth = GetInum(lmtLengths(i), False) Then skipHituch = True
                         Next
                     End If
-                    If mihiron = False Then
+                    If skipHituch = False Then
                         Add_newOrder_Row.Row.SumHetoch = (Add_newOrder_Row.Row.meshkalall * mihir1TonLtimmhituch)
                         Add_newOrder_Row.Row.Hetoch = (Add_newOrder_Row.Row.meshkalall)
                     End If
                 Else
                     If GetInum(drc("KT"), False) <> 0 Then
-                        Dim mihiron As Boolean = False
+                        Dim skipHituch As Boolean = False
                         If GetIStr(drc("LMT"), False) <> "" Then
-                            Dim ar() As String = GetIStr(drc("LMT"), False).Split(",")
-                            For i = 0 To ar.Length - 1
-                                If Add_newOrder_Row.Row.lnth = GetInum(ar(i), False) Then mihiron = True
+                            Dim lmtLengths() As String = GetIStr(drc("LMT"), False).Split(",")
+                            For i = 0 To lmtLengths.Length - 1
+                                If Add_newOrder_Row.Row.lnth = GetInum(lmtLengths(i), False) Then skipHituch = True
                             Next
                         End If
-                        If mihiron = False Then
+                        If skipHituch = False Then
                             Add_newOrder_Row.Row.SumHetoch = (Add_newOrder_Row.Row.meshkalall * mihir1TonLtimmhituch)
                             Add_newOrder_Row.Row.Hetoch = (Add_newOrder_Row.Row.meshkalall)
                         End If
@@ -275,16 +275,16 @@ Partial Public Class Add_newOrder_DGV
             End If
         End Using
     End Sub
-    Sub tmp()
-        Dim tsk As New Form
-        tsk.Height = 500
-        tsk.Width = 600
-        MetroSet_UI.Forms.MetroSetMessageBox.Show(tsk, TrnsLN("פונקצה זו אינה זמינה כעת", LN), TrnsLN("השוואת גרסאות", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+    Sub ShowNotAvailable()
+        Dim noticeOwner As New Form
+        noticeOwner.Height = 500
+        noticeOwner.Width = 600
+        MetroSet_UI.Forms.MetroSetMessageBox.Show(noticeOwner, TrnsLN("פונקצה זו אינה זמינה כעת", LN), TrnsLN("השוואת גרסאות", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
     End Sub
 
     Private Sub Ctl_buttonBorder5_Click(sender As Object, e As EventArgs) Handles Ctl_buttonBorder5.Click
-        tmp()
+        ShowNotAvailable()
 
 
     End Sub

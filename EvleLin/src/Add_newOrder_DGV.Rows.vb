@@ -206,12 +206,12 @@ Partial Public Class Add_newOrder_DGV
                 Panel6.BringToFront()
                 Panel6.Visible = True
                 Application.DoEvents()
-                For Each tmpRes As ws.OrderRows In RowsInMemory
+                For Each memoryRow As ws.OrderRows In RowsInMemory
                     ' Rows grows by one slot, and the appended row gets RowID equal to the new
                     ' length. For example, 3 rows become 4 and the new row gets RowID 4.
                     ReDim Preserve Rows(Rows.Length)
-                    tmpRes.RowID = Rows.Length
-                    Rows(Rows.Length - 1) = tmpRes
+                    memoryRow.RowID = Rows.Length
+                    Rows(Rows.Length - 1) = memoryRow
                     NormalizeRowIds(Rows)
                 Next
 
@@ -258,14 +258,14 @@ Partial Public Class Add_newOrder_DGV
             ' Only an access-denied failure triggers the elevated delete. Any other failure is
             ' ignored.
             If TypeOf ex Is UnauthorizedAccessException Then
-                Dim dd As New DeleteWithElevatedPowerShell
-                dd.DeleteWithElevatedPowerShell(TmpFileName)
+                Dim elevatedDelete As New DeleteWithElevatedPowerShell
+                elevatedDelete.DeleteWithElevatedPowerShell(TmpFileName)
             End If
         End Try
     End Sub
     Sub WritelocalTmp()
         ' Rows is serialized as a whole, so the backup always mirrors the full current row array.
-        Dim fx As String = JsonConvert.SerializeObject(Rows)
+        Dim rowsJson As String = JsonConvert.SerializeObject(Rows)
         Dim TmpFileName As String = LocalDataPath & "\TmporarySavedOrder.tmp"
         Try
             ' The old backup is deleted before the new one is written. Because write errors are
@@ -273,92 +273,92 @@ Partial Public Class Add_newOrder_DGV
             If IO.File.Exists(TmpFileName) Then IO.File.Delete(TmpFileName)
         Catch ex As Exception
             If TypeOf ex Is UnauthorizedAccessException Then
-                Dim dd As New DeleteWithElevatedPowerShell
-                dd.DeleteWithElevatedPowerShell(TmpFileName)
+                Dim elevatedDelete As New DeleteWithElevatedPowerShell
+                elevatedDelete.DeleteWithElevatedPowerShell(TmpFileName)
             End If
         End Try
         Try
-            Funcs.WritenewFile(TmpFileName, fx)
+            Funcs.WritenewFile(TmpFileName, rowsJson)
         Catch ex As Exception
         End Try
 
     End Sub
 
     Sub EditRow(ByVal RowToMinipulate As Integer, rowToEdit As ws.OrderRows, ByVal itemName As String)
-        Dim fa As New Add_newOrder_Row
-        fa.rowToEdit = rowToEdit
-        fa.dt_fav = dt_fav
-        fa.ShowDialog()
+        Dim rowForm As New Add_newOrder_Row
+        rowForm.rowToEdit = rowToEdit
+        rowForm.dt_fav = dt_fav
+        rowForm.ShowDialog()
         ' Favourites are copied back whatever the dialog result, so changes made in the row dialog
         ' survive Cancel.
-        dt_fav = fa.dt_fav.Copy
-        If fa.DialogResult = DialogResult.OK Then
+        dt_fav = rowForm.dt_fav.Copy
+        If rowForm.DialogResult = DialogResult.OK Then
 
             'calculations
-            If TBL_DRW_CFG.Select("DRWID='" & fa.Row.SID & "'", "", DataViewRowState.CurrentRows).Length Then
-                Dim drCFG As DataRow = TBL_DRW_CFG.Select("DRWID='" & fa.Row.SID & "'", "", DataViewRowState.CurrentRows)(0)
+            If TBL_DRW_CFG.Select("DRWID='" & rowForm.Row.SID & "'", "", DataViewRowState.CurrentRows).Length Then
+                Dim drCFG As DataRow = TBL_DRW_CFG.Select("DRWID='" & rowForm.Row.SID & "'", "", DataViewRowState.CurrentRows)(0)
                 'kefuf
 
-                Dim tmpKef As Double = getmihirforkifuf(fa.Row.koter, fa.Row.SID) / 1000
+                Dim kefufRate As Double = getmihirforkifuf(rowForm.Row.koter, rowForm.Row.SID) / 1000
                 'kefuf
-                If dt_Mihiron_SID.Select("SID=" & fa.Row.SID, "", DataViewRowState.CurrentRows).Length Then
+                If dt_Mihiron_SID.Select("SID=" & rowForm.Row.SID, "", DataViewRowState.CurrentRows).Length Then
                     ' If the SID is listed in dt_Mihiron_SID, bending is always charged. Otherwise
                     ' it is charged only when the config's KF is non-zero. If neither applies,
                     ' Sumkefuf and kefuf keep the values the dialog returned.
-                    fa.Row.Sumkefuf = fa.Row.meshkalall * (tmpKef)
-                    fa.Row.kefuf = fa.Row.meshkalall
+                    rowForm.Row.Sumkefuf = rowForm.Row.meshkalall * (kefufRate)
+                    rowForm.Row.kefuf = rowForm.Row.meshkalall
                 Else
                     If Not GetInum(drCFG("KF"), False) = 0 Then
-                        fa.Row.Sumkefuf = fa.Row.meshkalall * (tmpKef)
-                        fa.Row.kefuf = fa.Row.meshkalall
+                        rowForm.Row.Sumkefuf = rowForm.Row.meshkalall * (kefufRate)
+                        rowForm.Row.kefuf = rowForm.Row.meshkalall
                     End If
                 End If
 
                 'hituch
-                Dim tmphet As Double = getmihirforhituch(fa.Row.koter, fa.Row.SID) / 1000
+                Dim hituchRate As Double = getmihirforhituch(rowForm.Row.koter, rowForm.Row.SID) / 1000
                 ' Cutting follows the same rule with KT. It is skipped when lnth equals one of the
                 ' comma-separated values in LMT. For example, with LMT "6,12", a row with lnth 12
                 ' gets no cutting charge.
-                If dt_Mihiron_SID.Select("SID=" & fa.Row.SID, "", DataViewRowState.CurrentRows).Length Then
+                If dt_Mihiron_SID.Select("SID=" & rowForm.Row.SID, "", DataViewRowState.CurrentRows).Length Then
                     Dim skipHituchmachla As Boolean = False
                     If GetIStr(drCFG("LMT"), False) <> "" Then
-                        Dim tmpArr() As String = GetIStr(drCFG("LMT"), False).Split(",")
-                        For i As Integer = 0 To tmpArr.Length - 1
-                            If fa.Row.lnth = GetInum(tmpArr(i), False) Then skipHituchmachla = True
+                        Dim lmtLengths() As String = GetIStr(drCFG("LMT"), False).Split(",")
+                        For i As Integer = 0 To lmtLengths.Length - 1
+                            If rowForm.Row.lnth = GetInum(lmtLengths(i), False) Then skipHituchmachla = True
                         Next
                     End If
 
                     If skipHituchmachla = False Then
-                        fa.Row.SumHetoch = fa.Row.meshkalall * (tmphet)
-                        fa.Row.Hetoch = fa.Row.meshkalall
+                        rowForm.Row.SumHetoch = rowForm.Row.meshkalall * (hituchRate)
+                        rowForm.Row.Hetoch = rowForm.Row.meshkalall
                     End If
                 Else
                     If Not GetInum(drCFG("KT"), False) = 0 Then
                         Dim skipHituchmachla As Boolean = False
                         If GetIStr(drCFG("LMT"), False) <> "" Then
-                            Dim tmpArr() As String = GetIStr(drCFG("LMT"), False).Split(",")
-                            For i As Integer = 0 To tmpArr.Length - 1
-                                If fa.Row.lnth = GetInum(tmpArr(i), False) Then skipHituchmachla = True
+                            Dim lmtLengths() As String = GetIStr(drCFG("LMT"), False).Split(",")
+                            For i As Integer = 0 To lmtLengths.Length - 1
+                                If rowForm.Row.lnth = GetInum(lmtLengths(i), False) Then skipHituchmachla = True
                             Next
                         End If
 
                         If skipHituchmachla = False Then
-                            fa.Row.SumHetoch = fa.Row.meshkalall * (tmphet)
-                            fa.Row.Hetoch = fa.Row.meshkalall
+                            rowForm.Row.SumHetoch = rowForm.Row.meshkalall * (hituchRate)
+                            rowForm.Row.Hetoch = rowForm.Row.meshkalall
                         End If
                     End If
 
                 End If
                 'yeheda
-                If dt_Mihiron_SID.Select("SID=" & fa.Row.SID, "", DataViewRowState.CurrentRows).Length Then
+                If dt_Mihiron_SID.Select("SID=" & rowForm.Row.SID, "", DataViewRowState.CurrentRows).Length Then
                     ' Unit charge is qtw times the SID's unit rate. For example, 40 pieces at 0.5
                     ' gives 20.
-                    fa.Row.SumYehedot = fa.Row.qtw * getmihirforyeheda(fa.Row.SID)
-                    fa.Row.Yehedot = fa.Row.qtw
+                    rowForm.Row.SumYehedot = rowForm.Row.qtw * getmihirforyeheda(rowForm.Row.SID)
+                    rowForm.Row.Yehedot = rowForm.Row.qtw
                 Else
                     If Not GetInum(drCFG("AD"), False) = 0 Then
-                        fa.Row.SumYehedot = fa.Row.qtw * getmihirforyeheda(fa.Row.SID)
-                        fa.Row.Yehedot = fa.Row.qtw
+                        rowForm.Row.SumYehedot = rowForm.Row.qtw * getmihirforyeheda(rowForm.Row.SID)
+                        rowForm.Row.Yehedot = rowForm.Row.qtw
                     Else
                         ' This fallback applies only when a rate table is loaded and the supplier
                         ' threshold is set. The threshold is divided by 100 before the strict
@@ -366,15 +366,15 @@ Partial Public Class Add_newOrder_DGV
                         ' and lnth 1.5 is not.
                         If Not mihironid = Nothing Then
                             If Not sapak.LintCMToCalcAsUnitCM = Nothing Then
-                                If fa.Row.lnth < sapak.LintCMToCalcAsUnitCM / 100 Then
+                                If rowForm.Row.lnth < sapak.LintCMToCalcAsUnitCM / 100 Then
                                     ' A supplier amount of 0 means the SID's unit rate is used
                                     ' instead of a fixed price per piece.
                                     If sapak.LintCMToCalcAsUnitCMMoney = 0 Then
-                                        fa.Row.SumYehedot = fa.Row.qtw * getmihirforyeheda(fa.Row.SID)
-                                        fa.Row.Yehedot = fa.Row.qtw
+                                        rowForm.Row.SumYehedot = rowForm.Row.qtw * getmihirforyeheda(rowForm.Row.SID)
+                                        rowForm.Row.Yehedot = rowForm.Row.qtw
                                     Else
-                                        fa.Row.SumYehedot = fa.Row.qtw * sapak.LintCMToCalcAsUnitCMMoney
-                                        fa.Row.Yehedot = fa.Row.qtw
+                                        rowForm.Row.SumYehedot = rowForm.Row.qtw * sapak.LintCMToCalcAsUnitCMMoney
+                                        rowForm.Row.Yehedot = rowForm.Row.qtw
                                     End If
                                 End If
                             End If
@@ -383,22 +383,22 @@ Partial Public Class Add_newOrder_DGV
 
                 End If
             End If
-            fa.Row.summishkal = getmihirformishkal(fa.Row.koter, fa.Row.SID, fa.Row.Sogbarzel) / 1000 * fa.Row.meshkalall
+            rowForm.Row.summishkal = getmihirformishkal(rowForm.Row.koter, rowForm.Row.SID, rowForm.Row.Sogbarzel) / 1000 * rowForm.Row.meshkalall
 
 
             ' RowToMinipulate is an index into Rows and must be in range. The edited row replaces
             ' the old one entirely.
-            Rows(RowToMinipulate) = fa.Row
+            Rows(RowToMinipulate) = rowForm.Row
 
             RecalculateSums(False)
 
             ' The backup is written after the sums are recalculated, so it holds the edited row
             ' before the grid is updated.
             WritelocalTmp()
-            DG_UPD(Rows(RowToMinipulate), getmihirformishkal(fa.Row.koter, fa.Row.SID, fa.Row.Sogbarzel) / 1000, itemName)
+            DG_UPD(Rows(RowToMinipulate), getmihirformishkal(rowForm.Row.koter, rowForm.Row.SID, rowForm.Row.Sogbarzel) / 1000, itemName)
 
         End If
-        fa.Dispose()
+        rowForm.Dispose()
     End Sub
 
     Sub AddNewRow()
@@ -413,7 +413,7 @@ Partial Public Class Add_newOrder_DGV
         End If
 
 
-        Dim fa As New Add_newOrder_Row
+        Dim rowForm As New Add_newOrder_Row
         Dim RowIDForNewRow As Int32 = 1
         'If not first line check for next line...
         If Not Rows.Length = Nothing Then
@@ -421,81 +421,81 @@ Partial Public Class Add_newOrder_DGV
             ' example, if the last row has RowID 7, the new row gets 8. The first row gets 1.
             RowIDForNewRow = Rows(Rows.Length - 1).RowID + 1
         End If
-        fa.dt_fav = dt_fav
-        fa.RowID = RowIDForNewRow
-        fa.ShowDialog()
-        dt_fav = fa.dt_fav.Copy
-        If fa.DialogResult = DialogResult.OK Then
+        rowForm.dt_fav = dt_fav
+        rowForm.RowID = RowIDForNewRow
+        rowForm.ShowDialog()
+        dt_fav = rowForm.dt_fav.Copy
+        If rowForm.DialogResult = DialogResult.OK Then
             ' The slot is added only after OK, so cancelling leaves Rows unchanged.
             ReDim Preserve Rows(Rows.Length)
 
             'calculations
-            If TBL_DRW_CFG.Select("DRWID='" & fa.Row.SID & "'", "", DataViewRowState.CurrentRows).Length Then
-                Dim drCFG As DataRow = TBL_DRW_CFG.Select("DRWID='" & fa.Row.SID & "'", "", DataViewRowState.CurrentRows)(0)
+            If TBL_DRW_CFG.Select("DRWID='" & rowForm.Row.SID & "'", "", DataViewRowState.CurrentRows).Length Then
+                Dim drCFG As DataRow = TBL_DRW_CFG.Select("DRWID='" & rowForm.Row.SID & "'", "", DataViewRowState.CurrentRows)(0)
                 'kefuf
 
-                Dim tmpKef As Double = getmihirforkifuf(fa.Row.koter, fa.Row.SID) / 1000
+                Dim kefufRate As Double = getmihirforkifuf(rowForm.Row.koter, rowForm.Row.SID) / 1000
                 'kefuf
-                If dt_Mihiron_SID.Select("SID=" & fa.Row.SID, "", DataViewRowState.CurrentRows).Length Then
-                    fa.Row.Sumkefuf = fa.Row.meshkalall * (tmpKef)
-                    fa.Row.kefuf = fa.Row.meshkalall
+                If dt_Mihiron_SID.Select("SID=" & rowForm.Row.SID, "", DataViewRowState.CurrentRows).Length Then
+                    rowForm.Row.Sumkefuf = rowForm.Row.meshkalall * (kefufRate)
+                    rowForm.Row.kefuf = rowForm.Row.meshkalall
                 Else
                     If Not GetInum(drCFG("KF"), False) = 0 Then
-                        fa.Row.Sumkefuf = fa.Row.meshkalall * (tmpKef)
-                        fa.Row.kefuf = fa.Row.meshkalall
+                        rowForm.Row.Sumkefuf = rowForm.Row.meshkalall * (kefufRate)
+                        rowForm.Row.kefuf = rowForm.Row.meshkalall
                     End If
                 End If
 
                 'hituch
-                Dim tmphet As Double = getmihirforhituch(fa.Row.koter, fa.Row.SID) / 1000
-                If dt_Mihiron_SID.Select("SID=" & fa.Row.SID, "", DataViewRowState.CurrentRows).Length Then
+                Dim hituchRate As Double = getmihirforhituch(rowForm.Row.koter, rowForm.Row.SID) / 1000
+                If dt_Mihiron_SID.Select("SID=" & rowForm.Row.SID, "", DataViewRowState.CurrentRows).Length Then
                     Dim skipHituchmachla As Boolean = False
                     If GetIStr(drCFG("LMT"), False) <> "" Then
-                        Dim tmpArr() As String = GetIStr(drCFG("LMT"), False).Split(",")
-                        For i As Integer = 0 To tmpArr.Length - 1
-                            If fa.Row.lnth = GetInum(tmpArr(i), False) Then skipHituchmachla = True
+                        Dim lmtLengths() As String = GetIStr(drCFG("LMT"), False).Split(",")
+                        For i As Integer = 0 To lmtLengths.Length - 1
+                            If rowForm.Row.lnth = GetInum(lmtLengths(i), False) Then skipHituchmachla = True
                         Next
                     End If
 
                     If skipHituchmachla = False Then
-                        fa.Row.SumHetoch = fa.Row.meshkalall * (tmphet)
-                        fa.Row.Hetoch = fa.Row.meshkalall
+                        rowForm.Row.SumHetoch = rowForm.Row.meshkalall * (hituchRate)
+                        rowForm.Row.Hetoch = rowForm.Row.meshkalall
                     End If
                 Else
                     If Not GetInum(drCFG("KT"), False) = 0 Then
                         Dim skipHituchmachla As Boolean = False
                         If GetIStr(drCFG("LMT"), False) <> "" Then
-                            Dim tmpArr() As String = GetIStr(drCFG("LMT"), False).Split(",")
-                            For i As Integer = 0 To tmpArr.Length - 1
-                                If fa.Row.lnth = GetInum(tmpArr(i), False) Then skipHituchmachla = True
+                            Dim lmtLengths() As String = GetIStr(drCFG("LMT"), False).Split(",")
+                            For i As Integer = 0 To lmtLengths.Length - 1
+                                If rowForm.Row.lnth = GetInum(lmtLengths(i), False) Then skipHituchmachla = True
                             Next
                         End If
 
                         If skipHituchmachla = False Then
-                            fa.Row.SumHetoch = fa.Row.meshkalall * (tmphet)
-                            fa.Row.Hetoch = fa.Row.meshkalall
+                            rowForm.Row.SumHetoch = rowForm.Row.meshkalall * (hituchRate)
+                            rowForm.Row.Hetoch = rowForm.Row.meshkalall
                         End If
                     End If
 
                 End If
                 'yeheda
-                If dt_Mihiron_SID.Select("SID=" & fa.Row.SID, "", DataViewRowState.CurrentRows).Length Then
-                    fa.Row.SumYehedot = fa.Row.qtw * getmihirforyeheda(fa.Row.SID)
-                    fa.Row.Yehedot = fa.Row.qtw
+                If dt_Mihiron_SID.Select("SID=" & rowForm.Row.SID, "", DataViewRowState.CurrentRows).Length Then
+                    rowForm.Row.SumYehedot = rowForm.Row.qtw * getmihirforyeheda(rowForm.Row.SID)
+                    rowForm.Row.Yehedot = rowForm.Row.qtw
                 Else
                     If Not GetInum(drCFG("AD"), False) = 0 Then
-                        fa.Row.SumYehedot = fa.Row.qtw * getmihirforyeheda(fa.Row.SID)
-                        fa.Row.Yehedot = fa.Row.qtw
+                        rowForm.Row.SumYehedot = rowForm.Row.qtw * getmihirforyeheda(rowForm.Row.SID)
+                        rowForm.Row.Yehedot = rowForm.Row.qtw
                     Else
                         If Not mihironid = Nothing Then
                             If Not sapak.LintCMToCalcAsUnitCM = Nothing Then
-                                If fa.Row.lnth < sapak.LintCMToCalcAsUnitCM / 100 Then
+                                If rowForm.Row.lnth < sapak.LintCMToCalcAsUnitCM / 100 Then
                                     If sapak.LintCMToCalcAsUnitCMMoney = 0 Then
-                                        fa.Row.SumYehedot = fa.Row.qtw * getmihirforyeheda(fa.Row.SID)
-                                        fa.Row.Yehedot = fa.Row.qtw
+                                        rowForm.Row.SumYehedot = rowForm.Row.qtw * getmihirforyeheda(rowForm.Row.SID)
+                                        rowForm.Row.Yehedot = rowForm.Row.qtw
                                     Else
-                                        fa.Row.SumYehedot = fa.Row.qtw * sapak.LintCMToCalcAsUnitCMMoney
-                                        fa.Row.Yehedot = fa.Row.qtw
+                                        rowForm.Row.SumYehedot = rowForm.Row.qtw * sapak.LintCMToCalcAsUnitCMMoney
+                                        rowForm.Row.Yehedot = rowForm.Row.qtw
                                     End If
                                 End If
                             End If
@@ -506,21 +506,21 @@ Partial Public Class Add_newOrder_DGV
             End If
             ' The same per-unit weight rate is used for summishkal and for the grid row, so the
             ' two values agree.
-            Dim lawMihir As Double = getmihirformishkal(fa.Row.koter, fa.Row.SID, fa.Row.Sogbarzel) / 1000
-            fa.Row.summishkal = lawMihir * fa.Row.meshkalall
+            Dim weightRate As Double = getmihirformishkal(rowForm.Row.koter, rowForm.Row.SID, rowForm.Row.Sogbarzel) / 1000
+            rowForm.Row.summishkal = weightRate * rowForm.Row.meshkalall
 
 
-            Rows(Rows.Length - 1) = fa.Row
+            Rows(Rows.Length - 1) = rowForm.Row
             NormalizeRowIds(Rows)
 
             WritelocalTmp()
             CalcSumsAll()
 
 
-            DG_ADD(fa.Row, lawMihir, False)
+            DG_ADD(rowForm.Row, weightRate, False)
 
         End If
-        fa.Dispose()
+        rowForm.Dispose()
 
     End Sub
 
