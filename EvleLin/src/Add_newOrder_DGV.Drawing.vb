@@ -17,9 +17,9 @@ Partial Public Class Add_newOrder_DGV
                     ' is shown as the identifier and the text after it as the structure. With no
                     ' "|", index 1 throws, and because this branch is outside the Try the
                     ' exception reaches the caller.
-                    Dim Drill As String = Trim(Row.ZehuiBarzel.Split("|")(0))
+                    Dim identifier As String = Trim(Row.ZehuiBarzel.Split("|")(0))
                     Dim Strctr As String = Trim(Row.ZehuiBarzel.Split("|")(1))
-                    Dim Kefuf As String = ""
+                    Dim cageText As String = ""
 
                     ' The 998 shape comes from the DRW998 resource, filled in by LoadPrm with the
                     ' structure text, rather than from Row.IMG.
@@ -57,123 +57,123 @@ Partial Public Class Add_newOrder_DGV
                             ' RagelRatich equal to 1 selects the first label; any other value, 0
                             ' included, selects the second.
                             If Row.RagelRatich = 1 Then
-                                Kefuf = Funcs.TrnsLN("רגיל", LN)
+                                cageText = Funcs.TrnsLN("רגיל", LN)
                             Else
-                                Kefuf = Funcs.TrnsLN("רתיך", LN)
+                                cageText = Funcs.TrnsLN("רתיך", LN)
                             End If
                             rect4 = New Rectangle(655, 5, 45, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
                             sf4.Alignment = StringAlignment.Near
                             rect4 = New Rectangle(610, 5, 45, 23)
                             g.DrawString(Funcs.TrnsLN("זיהוי", LN) & ":", New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
                             rect4 = New Rectangle(390, 5, 220, 23)
-                            g.DrawString(Drill, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.FromArgb(65, 177, 225)), rect4, sf4)
-                            Dim sz As SizeF = g.MeasureString(Kefuf, New Font("Arial", 13, FontStyle.Bold))
+                            g.DrawString(identifier, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.FromArgb(65, 177, 225)), rect4, sf4)
+                            Dim sz As SizeF = g.MeasureString(cageText, New Font("Arial", 13, FontStyle.Bold))
                             ' dx is a right-to-left cursor for the second text row. It starts at
                             ' 655 minus the width of the processing value; for a 40 px value, dx
                             ' is 615. The Single result is rounded to Integer on assignment.
                             Dim dx As Integer = 655 - sz.Width
                             rect4 = New Rectangle(700, 28, 50, 23)
                             g.DrawString(Funcs.TrnsLN("אורך", LN) & ":", New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
-                            Kefuf = Funcs.formatCurr(Row.lnth, 2, True, 2, "מ'")
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13))
+                            cageText = Funcs.formatCurr(Row.lnth, 2, True, 2, "מ'")
+                            sz = g.MeasureString(cageText, New Font("Arial", 13))
                             sf4.Alignment = StringAlignment.Center
                             rect4 = New Rectangle(dx, 28, sz.Width, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
-                            Kefuf = Funcs.TrnsLN("משקל", LN) & ":"
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13))
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            cageText = Funcs.TrnsLN("משקל", LN) & ":"
+                            sz = g.MeasureString(cageText, New Font("Arial", 13))
                             ' Moves the cursor left by the label width. With dx at 615 and a 50 px
                             ' label, the label covers 565–615.
                             dx -= sz.Width
                             rect4 = New Rectangle(dx, 28, sz.Width, 23)
                             sf4.Alignment = StringAlignment.Near
-                            g.DrawString(Kefuf, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
-                            Kefuf = Funcs.formatCurr(Row.meshkal, 2, True, 2, "ק''ג")
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13, FontStyle.Bold))
+                            g.DrawString(cageText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                            cageText = Funcs.formatCurr(Row.meshkal, 2, True, 2, "ק''ג")
+                            sz = g.MeasureString(cageText, New Font("Arial", 13, FontStyle.Bold))
                             ' The weight value box is 30 px wider than its text. With dx at 565
                             ' and a 70 px value, it spans 465–565.
                             dx = dx - sz.Width - 30
                             rect4 = New Rectangle(dx, 28, sz.Width + 30, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
-                            Kefuf = Funcs.TrnsLN("אורך ∑", LN) & ":"
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13))
+                            cageText = Funcs.TrnsLN("אורך ∑", LN) & ":"
+                            sz = g.MeasureString(cageText, New Font("Arial", 13))
                             ' The third row is right-aligned to x 750, 5 px left of the shape
                             ' frame at 755, and grows leftward. A 60 px label with 5 px padding
                             ' starts at 685.
                             dx = 750 - (sz.Width + 5)
                             rect4 = New Rectangle(750 - (sz.Width + 5), 51, sz.Width + 5, 23)
                             sf4.Alignment = StringAlignment.Near
-                            g.DrawString(Kefuf, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
-                            Kefuf = Funcs.formatCurr(Row.lnthall, 0, True, 2, Funcs.TrnsLN("מ'", LN))
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13, FontStyle.Bold))
+                            g.DrawString(cageText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                            cageText = Funcs.formatCurr(Row.lnthall, 0, True, 2, Funcs.TrnsLN("מ'", LN))
+                            sz = g.MeasureString(cageText, New Font("Arial", 13, FontStyle.Bold))
                             ' Each item on this row gets its measured width plus a fixed gap of 5
                             ' or 3 px, and the cursor moves left by the same amount, so the boxes
                             ' touch without overlapping.
                             dx = dx - sz.Width - 5
                             rect4 = New Rectangle(dx, 51, sz.Width + 5, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
-                            Kefuf = Funcs.TrnsLN("משקל ∑", LN) & ":"
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13))
+                            cageText = Funcs.TrnsLN("משקל ∑", LN) & ":"
+                            sz = g.MeasureString(cageText, New Font("Arial", 13))
                             dx = dx - sz.Width - 3
                             rect4 = New Rectangle(dx, 51, sz.Width + 3, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
-                            Kefuf = Funcs.formatCurr(Row.meshkalall, 0, True, 2, Funcs.TrnsLN("ק''ג", LN))
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13, FontStyle.Bold))
+                            g.DrawString(cageText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                            cageText = Funcs.formatCurr(Row.meshkalall, 0, True, 2, Funcs.TrnsLN("ק''ג", LN))
+                            sz = g.MeasureString(cageText, New Font("Arial", 13, FontStyle.Bold))
                             dx = dx - sz.Width - 5
                             rect4 = New Rectangle(dx, 51, sz.Width + 5, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
                             'price
                             Dim Sm As Double = (Mfor1Ton * Row.meshkalall)
                             ' Sm is Mfor1Ton times Row.meshkalall, for example 2.5 × 1200 = 3000.
                             ' It fills the first price row, and the third row adds the three work
                             ' sums to it.
-                            Kefuf = Funcs.formatCurr(Sm, 0, True, 2, Funcs.TrnsLN("₪", LN))
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13, FontStyle.Bold))
+                            cageText = Funcs.formatCurr(Sm, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                            sz = g.MeasureString(cageText, New Font("Arial", 13, FontStyle.Bold))
                             dx = 10
                             rect4 = New Rectangle(dx, 5, 110, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
-                            Kefuf = Funcs.formatCurr(Sm, 0, True, 2, Funcs.TrnsLN("₪", LN))
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13, FontStyle.Bold))
+                            cageText = Funcs.formatCurr(Sm, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                            sz = g.MeasureString(cageText, New Font("Arial", 13, FontStyle.Bold))
                             dx = 10
                             rect4 = New Rectangle(dx, 5, 110, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
                             ' The middle price row shows only SumHetoch + Sumkefuf + SumYehedot,
                             ' for example 100 + 50 + 25 = 175.
-                            Kefuf = Funcs.formatCurr(Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
-                            sz = g.MeasureString(Kefuf, New Font("Arial", 13, FontStyle.Bold))
+                            cageText = Funcs.formatCurr(Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                            sz = g.MeasureString(cageText, New Font("Arial", 13, FontStyle.Bold))
                             dx = 10
                             rect4 = New Rectangle(dx, 28, 110, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
                             ' The total price is Sm plus the three work sums; with the numbers
                             ' above, 3000 + 175 = 3175.
-                            Kefuf = Funcs.formatCurr(Sm + Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                            cageText = Funcs.formatCurr(Sm + Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
                             dx = 10
                             rect4 = New Rectangle(dx, 51, 110, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
                             ' Price labels sit in x 120–215, right of the values in 10–120. The
                             ' vertical line at x 218 separates the price area from the rest of the
                             ' row.
-                            Kefuf = Funcs.TrnsLN("מחיר משקל", LN) & ":"
+                            cageText = Funcs.TrnsLN("מחיר משקל", LN) & ":"
                             dx = 120
                             rect4 = New Rectangle(dx, 5, 95, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
-                            Kefuf = Funcs.TrnsLN("מחיר עבודה", LN) & ":"
+                            cageText = Funcs.TrnsLN("מחיר עבודה", LN) & ":"
                             dx = 120
                             rect4 = New Rectangle(dx, 28, 95, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
-                            Kefuf = Funcs.TrnsLN("מחיר סה''כ", LN) & ":"
+                            cageText = Funcs.TrnsLN("מחיר סה''כ", LN) & ":"
                             dx = 120
                             rect4 = New Rectangle(dx, 51, 95, 23)
-                            g.DrawString(Kefuf, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
                             sf4.Alignment = StringAlignment.Center
                             sf4.LineAlignment = StringAlignment.Center
@@ -184,14 +184,14 @@ Partial Public Class Add_newOrder_DGV
                             g.DrawString(Strctr, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
                             g.DrawRectangle(pen, rect4)
                             g.DrawLine(pen, 218, 7, 218, 74)
-                            Kefuf = Row.qtw
+                            cageText = Row.qtw
                             sf4.Alignment = StringAlignment.Center
                             sf4.LineAlignment = StringAlignment.Center
                             dx = 120
                             ' The quantity box starts at y 28, directly under the structure box at
                             ' y 5–28. Other rows place it at y 22.
                             rect4 = New Rectangle(251, 28, 100, 37)
-                            g.DrawString(Kefuf, New Font("Arial", 17, FontStyle.Bold), New SolidBrush(Color.Black), rect4, sf4)
+                            g.DrawString(cageText, New Font("Arial", 17, FontStyle.Bold), New SolidBrush(Color.Black), rect4, sf4)
                             g.DrawRectangle(pen, rect4)
                             pen = New Pen(Color.FromArgb(65, 177, 225), 1)
                             ' y 80 is the last pixel row of the 81 px bitmap, so rows stacked in
@@ -208,9 +208,9 @@ Partial Public Class Add_newOrder_DGV
 
                 ' Only this part is inside Try. A malformed Base64 IMG or unreadable image data
                 ' here yields Nothing instead of an exception.
-                Dim Kefuf1 = ""
+                Dim rowText = ""
                 Try
-                    Kefuf1 = ""
+                    rowText = ""
                     ' Row.IMG must be Base64 text of an image that Image.FromStream can read, or empty: a row
                     ' whose picture is not stored with the order (an element row) gets an empty shape frame.
                     Dim Img2Arr As Byte() = Convert.FromBase64String(Row.IMG)
@@ -235,12 +235,12 @@ Partial Public Class Add_newOrder_DGV
                         rect4 = New Rectangle(700, 5, 50, 23)
                         g.DrawString(Funcs.TrnsLN("עיבוד", LN) & ":", New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
                         If Row.RagelRatich = 1 Then
-                            Kefuf1 = Funcs.TrnsLN("רגיל", LN)
+                            rowText = Funcs.TrnsLN("רגיל", LN)
                         Else
-                            Kefuf1 = Funcs.TrnsLN("רתיך", LN)
+                            rowText = Funcs.TrnsLN("רתיך", LN)
                         End If
                         rect4 = New Rectangle(655, 5, 45, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
                         sf4.Alignment = StringAlignment.Near
                         rect4 = New Rectangle(610, 5, 45, 23)
                         g.DrawString(Funcs.TrnsLN("זיהוי", LN) & ":", New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
@@ -257,84 +257,84 @@ Partial Public Class Add_newOrder_DGV
                         sf4.Alignment = StringAlignment.Near
                         g.DrawString(Funcs.TrnsLN("אורך", LN) & ":", New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
-                        Kefuf1 = Funcs.formatCurr(Row.lnth, 2, True, 2, Funcs.TrnsLN("מ'", LN))
-                        Dim sz As SizeF = g.MeasureString(Kefuf1, New Font("Arial", 13, FontStyle.Bold))
+                        rowText = Funcs.formatCurr(Row.lnth, 2, True, 2, Funcs.TrnsLN("מ'", LN))
+                        Dim sz As SizeF = g.MeasureString(rowText, New Font("Arial", 13, FontStyle.Bold))
                         ' The per-piece length is drawn immediately left of x 610, where the
                         ' length label ends. A 55 px value occupies 555–610, and the weight label
                         ' and value continue leftward from there.
                         Dim dx As Integer = 610 - sz.Width
                         rect4 = New Rectangle(dx, 28, sz.Width, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
-                        Kefuf1 = Funcs.TrnsLN("משקל", LN) & ":"
-                        sz = g.MeasureString(Kefuf1, New Font("Arial", 13))
+                        g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                        rowText = Funcs.TrnsLN("משקל", LN) & ":"
+                        sz = g.MeasureString(rowText, New Font("Arial", 13))
                         dx -= sz.Width
                         rect4 = New Rectangle(dx, 28, sz.Width, 23)
                         sf4.Alignment = StringAlignment.Near
-                        g.DrawString(Kefuf1, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
-                        Kefuf1 = Funcs.formatCurr(Row.meshkal, 2, True, 2, Funcs.TrnsLN("ק''ג", LN))
-                        sz = g.MeasureString(Kefuf1, New Font("Arial", 13, FontStyle.Bold))
+                        g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                        rowText = Funcs.formatCurr(Row.meshkal, 2, True, 2, Funcs.TrnsLN("ק''ג", LN))
+                        sz = g.MeasureString(rowText, New Font("Arial", 13, FontStyle.Bold))
                         dx = dx - sz.Width - 30
                         rect4 = New Rectangle(dx, 28, sz.Width + 30, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
-                        Kefuf1 = Funcs.TrnsLN("סה''כ אורך", LN) & ":"
-                        sz = g.MeasureString(Kefuf1, New Font("Arial", 13))
+                        rowText = Funcs.TrnsLN("סה''כ אורך", LN) & ":"
+                        sz = g.MeasureString(rowText, New Font("Arial", 13))
                         ' The total row is right-aligned to x 750 and built leftward with the same
                         ' cursor.
                         dx = 750 - (sz.Width)
                         rect4 = New Rectangle(750 - (sz.Width), 51, sz.Width, 23)
                         sf4.Alignment = StringAlignment.Near
-                        g.DrawString(Kefuf1, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
-                        Kefuf1 = Funcs.formatCurr(Row.lnthall, 0, True, 2, Funcs.TrnsLN("מ'", LN))
-                        sz = g.MeasureString(Kefuf1, New Font("Arial", 13, FontStyle.Bold))
+                        g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                        rowText = Funcs.formatCurr(Row.lnthall, 0, True, 2, Funcs.TrnsLN("מ'", LN))
+                        sz = g.MeasureString(rowText, New Font("Arial", 13, FontStyle.Bold))
                         dx = dx - sz.Width - 5
                         rect4 = New Rectangle(dx, 51, sz.Width + 5, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
-                        Kefuf1 = Funcs.TrnsLN("סה''כ משקל", LN) & ":"
-                        sz = g.MeasureString(Kefuf1, New Font("Arial", 13))
+                        rowText = Funcs.TrnsLN("סה''כ משקל", LN) & ":"
+                        sz = g.MeasureString(rowText, New Font("Arial", 13))
                         dx = dx - sz.Width - 3
                         rect4 = New Rectangle(dx, 51, sz.Width + 3, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
-                        Kefuf1 = Funcs.formatCurr(Row.meshkalall, 0, True, 2, Funcs.TrnsLN("ק''ג", LN))
-                        sz = g.MeasureString(Kefuf1, New Font("Arial", 13, FontStyle.Bold))
+                        g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                        rowText = Funcs.formatCurr(Row.meshkalall, 0, True, 2, Funcs.TrnsLN("ק''ג", LN))
+                        sz = g.MeasureString(rowText, New Font("Arial", 13, FontStyle.Bold))
                         dx = dx - sz.Width - 5
                         rect4 = New Rectangle(dx, 51, sz.Width + 5, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
                         'price
                         Dim Sm As Double = (Mfor1Ton * Row.meshkalall)
-                        Kefuf1 = Funcs.formatCurr(Sm, 0, True, 2, Funcs.TrnsLN("₪", LN))
-                        sz = g.MeasureString(Kefuf1, New Font("Arial", 13, FontStyle.Bold))
+                        rowText = Funcs.formatCurr(Sm, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                        sz = g.MeasureString(rowText, New Font("Arial", 13, FontStyle.Bold))
                         dx = 10
                         rect4 = New Rectangle(dx, 5, 110, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
-                        Kefuf1 = Funcs.formatCurr(Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
-                        sz = g.MeasureString(Kefuf1, New Font("Arial", 13, FontStyle.Bold))
+                        rowText = Funcs.formatCurr(Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                        sz = g.MeasureString(rowText, New Font("Arial", 13, FontStyle.Bold))
                         dx = 10
                         rect4 = New Rectangle(dx, 28, 110, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
-                        Kefuf1 = Funcs.formatCurr(Sm + Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                        rowText = Funcs.formatCurr(Sm + Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
                         dx = 10
                         rect4 = New Rectangle(dx, 51, 110, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
 
-                        Kefuf1 = Funcs.TrnsLN("מחיר משקל", LN) & ":"
+                        rowText = Funcs.TrnsLN("מחיר משקל", LN) & ":"
                         dx = 120
                         rect4 = New Rectangle(dx, 5, 95, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
-                        Kefuf1 = Funcs.TrnsLN("מחיר עבודה", LN) & ":"
+                        rowText = Funcs.TrnsLN("מחיר עבודה", LN) & ":"
                         dx = 120
                         rect4 = New Rectangle(dx, 28, 95, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
-                        Kefuf1 = Funcs.TrnsLN("מחיר סה''כ", LN) & ":"
+                        rowText = Funcs.TrnsLN("מחיר סה''כ", LN) & ":"
                         dx = 120
                         rect4 = New Rectangle(dx, 51, 95, 23)
-                        g.DrawString(Kefuf1, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
 
                         g.DrawLine(pen, 218, 7, 218, 74)
@@ -355,13 +355,13 @@ Partial Public Class Add_newOrder_DGV
                         Else
                             g.DrawImage(My.Resources.unchecked, 222, 53, 22, 22)
                         End If
-                        Kefuf1 = Row.qtw
+                        rowText = Row.qtw
                         sf4.Alignment = StringAlignment.Center
                         sf4.LineAlignment = StringAlignment.Center
                         dx = 120
                         ' The quantity is centered both ways in its box at y 22–59.
                         rect4 = New Rectangle(251, 22, 100, 37)
-                        g.DrawString(Kefuf1, New Font("Arial", 17, FontStyle.Bold), New SolidBrush(Color.Black), rect4, sf4)
+                        g.DrawString(rowText, New Font("Arial", 17, FontStyle.Bold), New SolidBrush(Color.Black), rect4, sf4)
                         g.DrawRectangle(pen, rect4)
                         pen = New Pen(Color.FromArgb(65, 177, 225), 1)
                         g.DrawLine(pen, 0, 80, 970, 80)
