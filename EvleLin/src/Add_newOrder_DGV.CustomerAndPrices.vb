@@ -93,8 +93,8 @@ Partial Public Class Add_newOrder_DGV
             Tcust.Focus()
         Else
             Dim found As ws.Customer = Nothing
-            Dim usr = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, Tcust.Text, "", "", Me.Top, "", "", 0)
-            If usr IsNot Nothing AndAlso usr.Length <> 0 Then found = usr(0)
+            Dim customers = wsxi.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, Tcust.Text, "", "", Me.Top, "", "", 0)
+            If customers IsNot Nothing AndAlso customers.Length <> 0 Then found = customers(0)
 
             If found Is Nothing Then
                 Tcust.BorderColor = Color.Red

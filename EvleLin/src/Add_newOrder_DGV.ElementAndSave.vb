@@ -61,10 +61,10 @@ Partial Public Class Add_newOrder_DGV
 
             ' A stored element found by UID supplies its ID and JSON. If none is found, the
             ' template is used.
-            Dim xdt As DataTable = get_DS_TBL_users_Orders_Elements_By_ser(UID)
-            If xdt.Rows.Count <> 0 Then
-                ele990.ElementID = xdt.Rows(0)("ID")
-                ele990._jsonText = xdt.Rows(0)("Jsontxt")
+            Dim elementTable As DataTable = get_DS_TBL_users_Orders_Elements_By_ser(UID)
+            If elementTable.Rows.Count <> 0 Then
+                ele990.ElementID = elementTable.Rows(0)("ID")
+                ele990._jsonText = elementTable.Rows(0)("Jsontxt")
             Else
                 ele990._jsonText = jelement990
             End If
@@ -115,15 +115,15 @@ Partial Public Class Add_newOrder_DGV
                 .summishkal = mihirformishkalsum * .meshkalall
 
                 Dim ms As New IO.MemoryStream
-                Dim jkl = ele990.IMGs
+                Dim elementImage = ele990.IMGs
 
 
 
                 ' LoadPrm gets the image and the UID. The PNG bytes are stored on the row as
                 ' Base64 text.
-                jkl = LoadPrm(jkl, ele990.UID)
+                elementImage = LoadPrm(elementImage, ele990.UID)
 
-                jkl.Save(ms, Imaging.ImageFormat.Png)
+                elementImage.Save(ms, Imaging.ImageFormat.Png)
 
                 Dim img As Byte() = ms.ToArray
 
@@ -280,19 +280,19 @@ Partial Public Class Add_newOrder_DGV
 
         ' The answer does not stop the save. ord.CustName is taken from TCustName.Text either way.
         If Me.cust.CustName <> TCustName.Text Then
-            Dim hjk = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("?שם לקוח בכרטסת אינו זהה לשם שהוקלד, לאפשר זאת", LN), TrnsLN("נתונים חסרים / שגויים", LN), MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            Select Case hjk
+            Dim answer = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("?שם לקוח בכרטסת אינו זהה לשם שהוקלד, לאפשר זאת", LN), TrnsLN("נתונים חסרים / שגויים", LN), MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            Select Case answer
                 Case MsgBoxResult.Yes
                     Me.cust.CustName = TCustName.Text
 
             End Select
         End If
 
-        Dim mainform As New wrk
+        Dim waitForm As New wrk
 
         ' The wait dialog runs on a pool thread. The Sleep blocks this thread for two seconds
         ' before the service calls below.
-        Task.Factory.StartNew(Sub() mainform.ShowDialog())
+        Task.Factory.StartNew(Sub() waitForm.ShowDialog())
         Threading.Thread.Sleep(2000)
 
         ' Ids and totals are refreshed here so the order fields below read current values.
@@ -378,10 +378,10 @@ Partial Public Class Add_newOrder_DGV
 
         ' The order is serialised to JSON, encoded as UTF-8, then Base64. The returned st is used
         ' as the order id from here on.
-        Dim oxd = JsonConvert.SerializeObject(ord)
-        Dim encodedString As Byte() = Encoding.UTF8.GetBytes(oxd)
-        Dim jkl = Convert.ToBase64String(encodedString)
-        Dim st = wsxi.W_TBL_users_Orders_InsertOrder(UsrInfo.UserID, jkl, 0)
+        Dim orderJson = JsonConvert.SerializeObject(ord)
+        Dim orderBytes As Byte() = Encoding.UTF8.GetBytes(orderJson)
+        Dim orderBase64 = Convert.ToBase64String(orderBytes)
+        Dim st = wsxi.W_TBL_users_Orders_InsertOrder(UsrInfo.UserID, orderBase64, 0)
 
         ' This loop and the commands run only when the service returned a valid order id in st.
         If GetInum(st, False) Then
@@ -410,7 +410,7 @@ Partial Public Class Add_newOrder_DGV
 
         ' The wait dialog is closed on its own thread, the one running its modal loop, so that
         ' ShowDialog returns there and enables the other windows again.
-        mainform.Invoke(New MethodInvoker(Sub() mainform.Close()))
+        waitForm.Invoke(New MethodInvoker(Sub() waitForm.Close()))
 
         ' GetInum(st) decides between the print path and the failure message.
         If GetInum(st, False) Then
@@ -427,26 +427,26 @@ Partial Public Class Add_newOrder_DGV
                     print.ShowDialog()
 
                     If print.DialogResult = System.Windows.Forms.DialogResult.OK Then
-                        Dim oo = Declares.wsxi.W_TBL_users_Order_get(st, Declares.CompanyInfo.HzmnaOrder)
+                        Dim savedOrder = Declares.wsxi.W_TBL_users_Order_get(st, Declares.CompanyInfo.HzmnaOrder)
 
 
                         If print.SelectRows Then
-                            Dim lo As New List_OrderRows
-                            lo.Lorder = oo
-                            lo.ShowDialog()
-                            If lo.DialogResult = System.Windows.Forms.DialogResult.OK Then
-                                oo = lo.Lorder
+                            Dim rowPicker As New List_OrderRows
+                            rowPicker.Lorder = savedOrder
+                            rowPicker.ShowDialog()
+                            If rowPicker.DialogResult = System.Windows.Forms.DialogResult.OK Then
+                                savedOrder = rowPicker.Lorder
 
                             Else
                                 ' Cancelling row selection skips label printing but still disposes
                                 ' the print dialog.
                                 userCancel = True
                             End If
-                            lo.Dispose()
+                            rowPicker.Dispose()
                         End If
 
                         If Not userCancel Then
-                            Dim swh As String = print.cboInstalledPrinters.SelectedItem.ToString
+                            Dim printerName As String = print.cboInstalledPrinters.SelectedItem.ToString
                             Dim CboPaperSourceSelectedIndex As String = print.cboPaperSource.SelectedIndex
 
                             Dim idx As Integer = print.MetroSetComboBox1.SelectedIndex
@@ -455,37 +455,37 @@ Partial Public Class Add_newOrder_DGV
                             If Not print.MetroSetComboBox1.Enabled Then idx = -1
                             Select Case idx
                             Case 0
-                                Dim mainord = oo
+                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
-                                pr.PrePareDB_pitkit8format1(mainord, swh, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit8format1(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
 
                             Case 1
-                                Dim mainord = oo
+                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
-                                pr.PrePareDB_pitkit8(mainord, swh, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit8(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
 
                             Case 2
-                                Dim mainord = oo
+                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
-                                pr.PrePareDB_pitkit16(mainord, swh, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit16(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
 
                             Case 3
-                                Dim mainord = oo
+                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
-                                pr.PrePareDB_pitkit16p2(mainord, swh, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit16p2(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
 
                             Case 4
-                                Dim mainord = oo
+                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
 
 
-                                pr.PrePareDB_pitkit100x154(mainord, swh, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit100x154(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
                             Case 5
-                                Dim mainord = oo
+                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
 
 
-                                pr.PrePareDB_pitkit8_5(mainord, swh, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit8_5(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
                             End Select
                         End If
                     End If
@@ -502,17 +502,17 @@ Partial Public Class Add_newOrder_DGV
             If MetroSetSwitch1.Switched Then
 
 
-                Dim oo As New Order_ReportSelector
+                Dim reportSelector As New Order_ReportSelector
 
 
-                oo.ShowDialog()
-                If oo.DialogResult = System.Windows.Forms.DialogResult.OK Then
+                reportSelector.ShowDialog()
+                If reportSelector.DialogResult = System.Windows.Forms.DialogResult.OK Then
                     ' UID here is the form's Integer field, not the per-row string above.
-                    Await PrintHealper.PrintOrder(Me, st, oo.FileName, UID, 1, 0, "", "")
+                    Await PrintHealper.PrintOrder(Me, st, reportSelector.FileName, UID, 1, 0, "", "")
 
 
                 End If
-                oo.Dispose()
+                reportSelector.Dispose()
             End If
             ' Temp data is deleted only after a successful save.
             DeleteTemp()
@@ -526,24 +526,24 @@ Partial Public Class Add_newOrder_DGV
 
             If Not Directory.Exists(LocalDataPath & "\TmpOrders") Then Directory.CreateDirectory(LocalDataPath & "\TmpOrders")
             ' The name is a yyyyMMddHHmmss stamp with the .Brz extension.
-            Dim lll = addZ(DatePart(DateInterval.Year, Date.Now), 4, "0", False, True) & addZ(DatePart(DateInterval.Month, Date.Now), 2, "0", False, True) & addZ(DatePart(DateInterval.Day, Date.Now), 2, "0", False, True) & addZ(DatePart(DateInterval.Hour, Date.Now), 2, "0", False, True) & addZ(DatePart(DateInterval.Minute, Date.Now), 2, "0", False, True) & addZ(DatePart(DateInterval.Second, Date.Now), 2, "0", False, True) & ".Brz"
+            Dim orderFileName = addZ(DatePart(DateInterval.Year, Date.Now), 4, "0", False, True) & addZ(DatePart(DateInterval.Month, Date.Now), 2, "0", False, True) & addZ(DatePart(DateInterval.Day, Date.Now), 2, "0", False, True) & addZ(DatePart(DateInterval.Hour, Date.Now), 2, "0", False, True) & addZ(DatePart(DateInterval.Minute, Date.Now), 2, "0", False, True) & addZ(DatePart(DateInterval.Second, Date.Now), 2, "0", False, True) & ".Brz"
 
-            If System.IO.File.Exists(LocalDataPath & "\TmpOrders\" & lll) Then
+            If System.IO.File.Exists(LocalDataPath & "\TmpOrders\" & orderFileName) Then
                 Try
-                    System.IO.File.Delete(LocalDataPath & "\TmpOrders\" & lll)
+                    System.IO.File.Delete(LocalDataPath & "\TmpOrders\" & orderFileName)
                 Catch ex As Exception
                     ' Elevated deletion is tried only for an access-denied failure.
                     ' Other failures are ignored.
                     If TypeOf ex Is UnauthorizedAccessException Then
                         Dim ep As New DeleteWithElevatedPowerShell
-                        ep.Delete(LocalDataPath & "\TmpOrders\" & lll)
+                        ep.Delete(LocalDataPath & "\TmpOrders\" & orderFileName)
 
                     End If
 
                 End Try
             End If
             ' The order is kept in the same form an order file has (Orders > Open reads it back).
-            Funcs.WritenewFile(LocalDataPath & "\TmpOrders\" & lll, jkl)
+            Funcs.WritenewFile(LocalDataPath & "\TmpOrders\" & orderFileName, orderBase64)
 
 
         End If

@@ -19,11 +19,11 @@ Partial Public Class Add_newOrder_DGV
             Case 1
                 'edit row
                 Dim MR As New ws.OrderRows
-                Dim xRW = 0
+                Dim rowIndex = 0
                 Dim mi As Integer = 0
                 For Each RS In Rows
                     If RS.RowID = MyR.RowID Then
-                        xRW = mi
+                        rowIndex = mi
                         MR = RS
                     End If
                     mi += 1
@@ -33,15 +33,15 @@ Partial Public Class Add_newOrder_DGV
                         Exit Sub
                     End If
                     Dim rx_json As String = JsonConvert.SerializeObject(MR)
-                    loadKlonas(rx_json, xRW, inxd) 'special edit case
+                    loadKlonas(rx_json, rowIndex, inxd) 'special edit case
                 ElseIf MR.SID = 990 Then
                     If Not CheckKlonassPermission(Me) Then
                         Exit Sub
                     End If
                     Dim rx_json As String = JsonConvert.SerializeObject(MR)
-                    loadelement990(rx_json, xRW, inxd)
+                    loadelement990(rx_json, rowIndex, inxd)
                 Else
-                    EditRow(xRW, MyR, inxd)
+                    EditRow(rowIndex, MyR, inxd)
                 End If
                 Exit Select
             Case 2
@@ -101,25 +101,25 @@ Partial Public Class Add_newOrder_DGV
         Return dt
     End Function
     Function deleteRow(index As Integer, RowID As Integer) As Boolean
-        Dim aw = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("בטוח שברצונך למחוק שורה מס'", LN) & " " & RowID & " " & "?", TrnsLN("אישור מחיקה", LN), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
-        Select Case aw
+        Dim answer = MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("בטוח שברצונך למחוק שורה מס'", LN) & " " & RowID & " " & "?", TrnsLN("אישור מחיקה", LN), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+        Select Case answer
             Case vbYes
                 Try
                     ' Serialize the Rows object to JSON, convert to a DataTable
                     Dim json = JsonConvert.SerializeObject(Rows)
-                    Dim dx = JsonArrayToDataTable(json)
+                    Dim rowsTable = JsonArrayToDataTable(json)
                     ' Use the DataTable.Select method to retrieve the desired row
                     ' and the DataRow.Delete method to delete it
-                    Dim the_row As DataRow = dx.Select("RowID='" & RowID & "'", "", DataViewRowState.CurrentRows)(0)
+                    Dim the_row As DataRow = rowsTable.Select("RowID='" & RowID & "'", "", DataViewRowState.CurrentRows)(0)
                     the_row.Delete()
-                    dx.AcceptChanges()
+                    rowsTable.AcceptChanges()
                     ' Loop through the remaining rows of the DataTable and update their RowID values
                     Dim newRowID As Integer = 1
-                    For Each row As DataRow In dx.Rows
+                    For Each row As DataRow In rowsTable.Rows
                         row("RowID") = newRowID
                         newRowID += 1
                     Next
-                    json = JsonConvert.SerializeObject(dx)
+                    json = JsonConvert.SerializeObject(rowsTable)
                     json = JsonFixers.NormalizeParmsToken(json)
                     Rows = JsonConvert.DeserializeObject(Of ws.OrderRows())(json)
                     For Each w In Rows
@@ -163,8 +163,8 @@ Partial Public Class Add_newOrder_DGV
                             Else
                                 Dim GID = Guid.NewGuid.ToString
                                 SQcommands.set_EX_TBL_users_customers_groups79(UsrInfo.UserID, Tcust.Text, "N'" & Str_hndlr(ln) & "'", "N'" & Str_hndlr(GID) & "'")
-                                Dim iserd As String = SQcommands.get_DS_TBL_users_customers_groups_By_iser("N'" & GID & "'").Rows(0)("ID")
-                                LoadGrpx(iserd)
+                                Dim groupId As String = SQcommands.get_DS_TBL_users_customers_groups_By_iser("N'" & GID & "'").Rows(0)("ID")
+                                LoadGrpx(groupId)
                             End If
                         End If
                     Else
@@ -559,24 +559,24 @@ Partial Public Class Add_newOrder_DGV
     End Sub
     Function getRowMototImage(a As Long, b1 As Long, b2 As Long) As Bitmap
         Dim shape = TBL_Shapes.Select("NID='116'", "", DataViewRowState.CurrentRows)(0)
-        Dim rtl = Convert.FromBase64String(shape("IMG"))
-        Dim frq As Bitmap = Image.FromStream(New MemoryStream(rtl))
-        frq = LoadPrmx(frq, a, "A01", 116)
-        frq = LoadPrmx(frq, a, "A02", 116)
-        frq = LoadPrmx(frq, b1, "B01", 116)
-        frq = LoadPrmx(frq, b2, "B02", 116)
-        Return frq
+        Dim imageBytes = Convert.FromBase64String(shape("IMG"))
+        Dim shapeImage As Bitmap = Image.FromStream(New MemoryStream(imageBytes))
+        shapeImage = LoadPrmx(shapeImage, a, "A01", 116)
+        shapeImage = LoadPrmx(shapeImage, a, "A02", 116)
+        shapeImage = LoadPrmx(shapeImage, b1, "B01", 116)
+        shapeImage = LoadPrmx(shapeImage, b2, "B02", 116)
+        Return shapeImage
 
     End Function
     Function LoadPrmx(img As Bitmap, txt As String, parmname As String, drw As Long) As Bitmap
         Try
-            Dim sdf = TBL_Shape_Parameters.Select("SID=" & drw & " and ParamName='" & parmname & "'", "", DataViewRowState.CurrentRows)(0)
-            Dim ClrP As String = sdf("xColor")
+            Dim paramRow = TBL_Shape_Parameters.Select("SID=" & drw & " and ParamName='" & parmname & "'", "", DataViewRowState.CurrentRows)(0)
+            Dim ClrP As String = paramRow("xColor")
             Dim L As Long = 0
             Dim T As Long = 0
 
-            L = sdf("L")
-            T = sdf("T")
+            L = paramRow("L")
+            T = paramRow("T")
 
             Dim Font_Size_prm = 20
             Dim FontStyleprm As FontStyle = FontStyle.Regular
@@ -589,10 +589,10 @@ Partial Public Class Add_newOrder_DGV
             End If
             Dim prmColor As Color = Color.FromName(ClrP)
             Dim prmFont As New Font("arial", Font_Size_prm, FontStyleprm)
-            Dim ccx As SolidBrush = New SolidBrush(prmColor)
+            Dim prmBrush As SolidBrush = New SolidBrush(prmColor)
             Dim oGraphic As Graphics = Graphics.FromImage(img)
             oGraphic.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAliasGridFit
-            oGraphic.DrawString(txt, prmFont, ccx, L - 10, T)
+            oGraphic.DrawString(txt, prmFont, prmBrush, L - 10, T)
             oGraphic.Dispose()
             Return img
         Catch ex As Exception
