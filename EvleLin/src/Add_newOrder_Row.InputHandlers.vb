@@ -100,16 +100,16 @@ Partial Public Class Add_newOrder_Row
         ' And evaluates both sides. The second operand is a Double converted to Boolean, so it is
         ' true for any nonzero value.
         If GetInum(koter.Text, False) <> 0 And GetInum(sog.Text, False) Then
-            Dim ODRD_SHP_L As New List_shapesByGroups
-            ODRD_SHP_L.isFromOrder = True
-            ODRD_SHP_L.ShowDialog()
-            If ODRD_SHP_L.DialogResult = Windows.Forms.DialogResult.OK Then
-                Tzora.Text = ODRD_SHP_L.SelectedDRW
+            Dim shapeList As New List_shapesByGroups
+            shapeList.isFromOrder = True
+            shapeList.ShowDialog()
+            If shapeList.DialogResult = Windows.Forms.DialogResult.OK Then
+                Tzora.Text = shapeList.SelectedDRW
                 SubTzora(False, False, False)
             End If
             ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here
             ' after its result has been read.
-            ODRD_SHP_L.Dispose()
+            shapeList.Dispose()
         Else
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("סוג ברזל וקוטר לא הוקלדו", LN) & vbNewLine & TrnsLN("נא הקלד את החסר לפני בחירת צורה", LN), TrnsLN("נתונים חסרים", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             If sog.Text = "" Then

@@ -13,21 +13,21 @@ Partial Public Class Add_newOrder_Row
         Return retval
     End Function
 
-    Public Sub SetParm(ByVal sid As String, ByVal parm As Integer, Optional ByVal param1 As Integer = 0)
+    Public Sub SetParm(ByVal paramName As String, ByVal parm As Integer, Optional ByVal param1 As Integer = 0)
 
         ' The parameters are updated only when boxes are shown. The match is by parameter name, in
         ' both the box and Row.PARMS, so the screen and the row stay the same.
         If FL.Controls.Count <> 0 Then
             For i As Integer = 0 To FL.Controls.Count - 1
                 Dim ctl As Ctl_ListView_List_Customers_Item_PARM = FL.Controls(i)
-                If ctl.pn.Text = sid.ToString Then
+                If ctl.pn.Text = paramName.ToString Then
                     ctl.PRM.Text = parm
                 End If
             Next
 
             For Each Param In Row.PARMS
 
-                If Param.ParamName = sid.ToString Then
+                If Param.ParamName = paramName.ToString Then
                     Param.PRM = parm
                 End If
             Next
@@ -38,13 +38,13 @@ Partial Public Class Add_newOrder_Row
     Public Sub NavigateONFL()
         ' Control names are "item1", "item2" and so on, so this is the 1-based position of the
         ' focused box. Used 0-based, the same number points at the next box.
-        Dim Setvalue As Integer = Replace(Me.ActiveControl.Name, "item", "")
-        UpdateDrawing(Setvalue)
+        Dim boxNumber As Integer = Replace(Me.ActiveControl.Name, "item", "")
+        UpdateDrawing(boxNumber)
 
         ' If a next box exists, move to it. After the last box, every value is checked before the
         ' row is calculated.
-        If FL.Controls.Count > Setvalue Then
-            Dim ctl As Ctl_ListView_List_Customers_Item_PARM = FL.Controls(Setvalue)
+        If FL.Controls.Count > boxNumber Then
+            Dim ctl As Ctl_ListView_List_Customers_Item_PARM = FL.Controls(boxNumber)
             ctl.PRM.Focus()
         Else
             Dim isOk As Boolean = True
