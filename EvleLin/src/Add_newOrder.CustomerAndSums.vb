@@ -158,9 +158,9 @@ Partial Public Class Add_newOrder
             Lnth += r.lnthall
             Dim SerachStr As String = "DRWID='" & r.SID & "'"
             'TBL_DRW_CFG
-            If DirectCast(TBL_DRW_CFG.Select(SerachStr, "", DataViewRowState.CurrentRows), DataRow()).Count <> 0 Then
+            If TBL_DRW_CFG.Select(SerachStr, "", DataViewRowState.CurrentRows).Count <> 0 Then
 
-                Dim dr1 = DirectCast(TBL_DRW_CFG.Select(SerachStr, "", DataViewRowState.CurrentRows), DataRow())(0)
+                Dim dr1 = TBL_DRW_CFG.Select(SerachStr, "", DataViewRowState.CurrentRows)(0)
 
                 If GetInum(dr1("KF")) <> 0 Then
                     ' Per-ton prices are divided by 1000 to apply them to the row weight in

@@ -124,7 +124,7 @@ Partial Public Class Add_newOrder
         ord.EmployeeID = EMPID
 
         ' A colour must be selected, otherwise SelectedItem is Nothing and ToString throws.
-        ord.PitkitColor = CType(Tcolor, ComboBox).SelectedItem.ToString
+        ord.PitkitColor = Tcolor.SelectedItem.ToString
 
         ' A non-zero UID marks an edit of an existing order. In that case the shown order number
         ' and the current user's employee ID replace the values set above.
@@ -188,12 +188,12 @@ Partial Public Class Add_newOrder
 
                         If Not cancel = True Then
 
-                            Dim strPrinterinfo As String = CType(tagPrint.cboInstalledPrinters, ComboBox).SelectedItem.ToString
-                            Dim PaperSource As String = CType(tagPrint.cboPaperSource, ComboBox).SelectedIndex
-                            Dim PitkitFormatVal As Integer = CType(tagPrint.MetroSetComboBox1, ComboBox).SelectedIndex
+                            Dim strPrinterinfo As String = tagPrint.cboInstalledPrinters.SelectedItem.ToString
+                            Dim PaperSource As String = tagPrint.cboPaperSource.SelectedIndex
+                            Dim PitkitFormatVal As Integer = tagPrint.MetroSetComboBox1.SelectedIndex
                             ' A disabled format box forces -1, which matches no Case below, so no
                             ' tags are printed.
-                            If Not CType(tagPrint.MetroSetComboBox1, ComboBox).Enabled Then PitkitFormatVal = -1
+                            If Not tagPrint.MetroSetComboBox1.Enabled Then PitkitFormatVal = -1
 
                             Select Case PitkitFormatVal
                                 Case 0 'pitkit8x154format1 2 in 1

@@ -149,7 +149,7 @@ Partial Public Class Add_newOrder_DGV
     End Sub
     Private Sub MetroSetComboBox1_SelectedIndexChanged_2(sender As Object, e As EventArgs) Handles MetroSetComboBox1.SelectedIndexChanged
         Try
-            Dim selRow = CType(DirectCast(MetroSetComboBox1, ComboBox).SelectedItem, DataRowView)
+            Dim selRow = CType(MetroSetComboBox1.SelectedItem, DataRowView)
             Select Case CInt(selRow("ID"))
                 Case -1
                     Dim frm As New Tool_writeLine()
@@ -168,7 +168,7 @@ Partial Public Class Add_newOrder_DGV
                             End If
                         End If
                     Else
-                        DirectCast(MetroSetComboBox1, ListControl).SelectedValue = 0
+                        MetroSetComboBox1.SelectedValue = 0
                     End If
                     frm.Dispose()
                     Exit Select

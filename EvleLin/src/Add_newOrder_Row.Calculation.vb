@@ -89,9 +89,9 @@ Partial Public Class Add_newOrder_Row
                     ' gets a bar. marginMasgeret is 0, so the whole span counts. For example,
                     ' B01=200 and A02=15 give 13.33, so 14 bars.
                     countG = (B01 - marginMasgeret * 2) / A02
-                    countG = Math.Ceiling(CDbl(countG))
+                    countG = Math.Ceiling(countG)
                     countH = (B02 - marginMasgeret * 2) / A01
-                    countH = Math.Ceiling(CDbl(countH))
+                    countH = Math.Ceiling(countH)
                     ' Each of the countG bars runs B02 long, and each of the countH bars runs B01
                     ' long. For example, B01=200, B02=300 and A01=A02=15 give 300·14 + 200·20 =
                     ' 8200, which is 82 after the division.
@@ -133,9 +133,9 @@ Partial Public Class Add_newOrder_Row
                     Dim countG As Double = 0
                     Dim countH As Double = 0
                     countG = (B01 - marginMasgeret * 2) / A02
-                    countG = Math.Ceiling(CDbl(countG))
+                    countG = Math.Ceiling(countG)
                     countH = (B02 - marginMasgeret * 2) / A01
-                    countH = Math.Ceiling(CDbl(countH))
+                    countH = Math.Ceiling(countH)
                     Dim lenV As Double = B02 * countG
                     Dim lenH As Double = B01 * countH
                     If (lenV <> 0) Then lenV /= 100
@@ -294,11 +294,11 @@ Partial Public Class Add_newOrder_Row
                     Dim countG As Double = 0
                     Dim countH As Double = 0
                     countG = (B01 - marginMasgeret * 2) / A02
-                    countG = Math.Ceiling(CDbl(countG))
+                    countG = Math.Ceiling(countG)
                     ' The A03 strip is taken off B02 before counting bars at spacing A01. For
                     ' example, B02=300, A03=30 and A01=15 give 18 bars.
                     countH = (B02 - A03 - marginMasgeret * 2) / A01
-                    countH = Math.Ceiling(CDbl(countH))
+                    countH = Math.Ceiling(countH)
                     ' Here each countH bar is B01 long and each countG bar is B02 long.
                     bar_len = B01 * countH + B02 * countG
                     If (bar_len <> 0) Then bar_len /= 100
@@ -359,9 +359,9 @@ Partial Public Class Add_newOrder_Row
                     ' unitKk2 counts bars across B03 at spacing A02, and unitKk1 counts bars
                     ' across B01 at spacing A01, both rounded up.
                     unitKk2 = B03 / A02
-                    unitKk2 = Math.Ceiling(CDbl(unitKk2))
+                    unitKk2 = Math.Ceiling(unitKk2)
                     unitKk1 = B01 / A01
-                    unitKk1 = Math.Ceiling(CDbl(unitKk1))
+                    unitKk1 = Math.Ceiling(unitKk1)
                     ' countv and counth hold lengths. Each of the unitKk1 bars runs B03+B04, and
                     ' each of the unitKk2 bars runs B01+B02.
                     Dim countv As Double = (B03 + B04) * unitKk1
@@ -522,9 +522,9 @@ Partial Public Class Add_newOrder_Row
                     ' Counts bars across B01 at spacing A02 and across B03 at spacing A01, rounded
                     ' up.
                     countG = B01 / A02
-                    countG = Math.Ceiling(CDbl(countG))
+                    countG = Math.Ceiling(countG)
                     countH = B03 / A01
-                    countH = Math.Ceiling(CDbl(countH))
+                    countH = Math.Ceiling(countH)
 
                     ' Each of the countG bars runs B03+B04, and each of the countH bars runs
                     ' B01+B02. One diameter covers both, so the summed length is weighed once.
@@ -571,10 +571,10 @@ Partial Public Class Add_newOrder_Row
                     Dim countH As Double = 0
 
                     countG = (B01 - marginMasgeret * 2) / A02
-                    countG = Math.Ceiling(CDbl(countG))
+                    countG = Math.Ceiling(countG)
 
                     countH = (B02 - marginMasgeret * 2) / A01
-                    countH = Math.Ceiling(CDbl(countH))
+                    countH = Math.Ceiling(countH)
 
                     ' The countG bars carry the B03 extension on top of B02, while the countH bars
                     ' are B01 long.

@@ -157,7 +157,7 @@ Partial Public Class Add_newOrder_Row
                             ' "itemN" maps to zero-based index N-1. For example, item3 gives curRN
                             ' 2, and Up focuses FL index 1 (item2). The first entry stays where it
                             ' is.
-                            Dim curRN As Integer = Me.ActiveControl.Name.ToString.Replace("item", "") - 1
+                            Dim curRN As Integer = Me.ActiveControl.Name.Replace("item", "") - 1
 
                             If curRN > 0 Then
                                 With CType(FL.Controls.Item(curRN - 1), Ctl_ListView_List_Customers_Item_PARM)
@@ -170,7 +170,7 @@ Partial Public Class Add_newOrder_Row
                 Case Keys.Down
                     Select Case Mid(Me.ActiveControl.Name, 1, 4)
                         Case "item"
-                            Dim curRN As Integer = Me.ActiveControl.Name.ToString.Replace("item", "") - 1
+                            Dim curRN As Integer = Me.ActiveControl.Name.Replace("item", "") - 1
                             If curRN < FL.Controls.Count - 1 Then
                                 With CType(FL.Controls.Item(curRN + 1), Ctl_ListView_List_Customers_Item_PARM)
                                     .PRM.Focus()

@@ -20,14 +20,14 @@ Partial Public Class Add_newOrder_Row
         If FL.Controls.Count <> 0 Then
             For i As Integer = 0 To FL.Controls.Count - 1
                 Dim ctl As Ctl_ListView_List_Customers_Item_PARM = FL.Controls(i)
-                If ctl.pn.Text = paramName.ToString Then
+                If ctl.pn.Text = paramName Then
                     ctl.PRM.Text = parm
                 End If
             Next
 
             For Each Param In Row.PARMS
 
-                If Param.ParamName = paramName.ToString Then
+                If Param.ParamName = paramName Then
                     Param.PRM = parm
                 End If
             Next
