@@ -128,8 +128,7 @@ Partial Public Class Add_newOrder_DGV
                 Dim img As Byte() = ms.ToArray
 
 
-                Dim imgstr As String = Convert.ToBase64String(img)
-                .IMG = imgstr
+                .IMG = Convert.ToBase64String(img)
 
             End With
             If Not ele990.IsEdit Then
@@ -406,7 +405,7 @@ Partial Public Class Add_newOrder_DGV
             End If
         End If
 
-        Dim i3 = Declares.wsxi.Update_Last_Grp_Used_By_Employee(UsrInfo.UserID, UsrInfo.EmployeeID, Me.cust.CustID, MetroSetComboBox1.SelectedValue)
+        Declares.wsxi.Update_Last_Grp_Used_By_Employee(UsrInfo.UserID, UsrInfo.EmployeeID, Me.cust.CustID, MetroSetComboBox1.SelectedValue)
 
         ' The wait dialog is closed on its own thread, the one running its modal loop, so that
         ' ShowDialog returns there and enables the other windows again.
@@ -455,37 +454,31 @@ Partial Public Class Add_newOrder_DGV
                             If Not print.MetroSetComboBox1.Enabled Then idx = -1
                             Select Case idx
                             Case 0
-                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
-                                pr.PrePareDB_pitkit8format1(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit8format1(savedOrder, printerName, CboPaperSourceSelectedIndex, "", False)
 
                             Case 1
-                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
-                                pr.PrePareDB_pitkit8(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit8(savedOrder, printerName, CboPaperSourceSelectedIndex, "", False)
 
                             Case 2
-                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
-                                pr.PrePareDB_pitkit16(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit16(savedOrder, printerName, CboPaperSourceSelectedIndex, "", False)
 
                             Case 3
-                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
-                                pr.PrePareDB_pitkit16p2(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit16p2(savedOrder, printerName, CboPaperSourceSelectedIndex, "", False)
 
                             Case 4
-                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
 
 
-                                pr.PrePareDB_pitkit100x154(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit100x154(savedOrder, printerName, CboPaperSourceSelectedIndex, "", False)
                             Case 5
-                                Dim mainord = savedOrder
                                 Dim pr = New PRN_Pitkit
 
 
-                                pr.PrePareDB_pitkit8_5(mainord, printerName, CboPaperSourceSelectedIndex, "", False)
+                                pr.PrePareDB_pitkit8_5(savedOrder, printerName, CboPaperSourceSelectedIndex, "", False)
                             End Select
                         End If
                     End If

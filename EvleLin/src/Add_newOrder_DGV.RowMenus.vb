@@ -524,8 +524,7 @@ Partial Public Class Add_newOrder_DGV
 
             RowImg.Save(imgStream, ImageFormat.Png)
             Dim byteArray() As Byte = imgStream.ToArray()
-            Dim IMG64 = Convert.ToBase64String(byteArray)
-            MyRoww.IMG = IMG64
+            MyRoww.IMG = Convert.ToBase64String(byteArray)
 
             Dim jsonString = "[{""RowID"":1,""SID"":116,""num"":1,""ParamCount"":1.0,""ParamName"":""A01"",""PRM"":20.0,""T"":19,""L"":185,""xColor"":""BLUE"",""bold"":0,""ORDR"":1001,""IsToShow"":1},{""RowID"":1,""SID"":116,""num"":2,""ParamCount"":1.0,""ParamName"":""A02"",""PRM"":20.0,""T"":48,""L"":158,""xColor"":""BLUE"",""bold"":0,""ORDR"":1002,""IsToShow"":1},{""RowID"":1,""SID"":116,""num"":3,""ParamCount"":1.0,""ParamName"":""B01"",""PRM"":250.0,""T"":50,""L"":8,""xColor"":""BLACK"",""bold"":0,""ORDR"":1003,""IsToShow"":1},{""RowID"":1,""SID"":116,""num"":4,""ParamCount"":1.0,""ParamName"":""B02"",""PRM"":600.0,""T"":126,""L"":106,""xColor"":""BLACK"",""bold"":0,""ORDR"":1004,""IsToShow"":1}]"
             Dim PRMSz = JsonConvert.DeserializeObject(Of ws.OrderRowsItems())(jsonString)

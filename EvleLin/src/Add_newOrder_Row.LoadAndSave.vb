@@ -235,8 +235,7 @@ Partial Public Class Add_newOrder_Row
         Dim ms As New System.IO.MemoryStream()
         imageAfterDraw.Save(ms, Imaging.ImageFormat.Png)
         Dim byteImage As Byte() = ms.ToArray()
-        Dim b_64 As String = Convert.ToBase64String(byteImage)
-        Row.IMG = b_64
+        Row.IMG = Convert.ToBase64String(byteImage)
 
         ' This is remembered as the default steel mark for the next new row.
         tekenstr = MetroSetComboBox3.SelectedItem
