@@ -376,7 +376,7 @@ Partial Public Class Add_newOrder_DGV
                 End Try
 
             Case "en"
-                Dim d = ""
+                Dim rowText = ""
                 ' This path has no Try, so a malformed IMG or unreadable image throws to the
                 ' caller; an empty one gets an empty shape frame.
                 Dim Img2Arr As Byte() = Convert.FromBase64String(Row.IMG)
@@ -401,143 +401,143 @@ Partial Public Class Add_newOrder_DGV
                     g.DrawImage(prmimg, 50, 5, 165, 71)
                     g.DrawRectangle(pen, prmrct)
                     Dim f As New Font("Arial", 13, FontStyle.Bold)
-                    Dim sz = TextRenderer.MeasureText(d, f)
+                    Dim sz = TextRenderer.MeasureText(rowText, f)
                     Dim posx As Integer = 0
-                    d = Funcs.TrnsLN("עיבוד", LN) & ":"
+                    rowText = Funcs.TrnsLN("עיבוד", LN) & ":"
                     f = New Font("Arial", 13)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(220, 5, sz.Width, 23)
                     ' posx is a left-to-right cursor. Each item is placed at posx, then posx
                     ' advances by its measured width; a 60 px label at 220 moves it to 280. Widths
                     ' come from TextRenderer, while drawing uses Graphics.DrawString.
                     posx = 220 + sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
                     If Row.RagelRatich = 1 Then
-                        d = Funcs.TrnsLN("רגיל", LN)
+                        rowText = Funcs.TrnsLN("רגיל", LN)
                     Else
-                        d = Funcs.TrnsLN("רתיך", LN)
+                        rowText = Funcs.TrnsLN("רתיך", LN)
                     End If
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 5, sz.Width, 23)
                     posx += sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
                     sf4.Alignment = StringAlignment.Near
-                    d = Funcs.TrnsLN("זיהוי", LN) & ":"
+                    rowText = Funcs.TrnsLN("זיהוי", LN) & ":"
                     f = New Font("Arial", 13)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 5, sz.Width, 23)
                     posx += sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Row.ZehuiBarzel
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Row.ZehuiBarzel
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 5, sz.Width, 23)
                     posx += sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.FromArgb(65, 177, 225)), rect4, sf4)
+                    g.DrawString(rowText, f, New SolidBrush(Color.FromArgb(65, 177, 225)), rect4, sf4)
 
                     ' Each text row restarts the cursor at x 220.
                     posx = 220
-                    d = Funcs.TrnsLN("קוטר", LN) & ":"
+                    rowText = Funcs.TrnsLN("קוטר", LN) & ":"
                     f = New Font("Arial", 13)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 28, sz.Width, 23)
                     ' Subtracting 7 pulls the next value 7 px closer to its label.
                     posx += (sz.Width) - 7
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Row.koter
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Row.koter
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     sf4.Alignment = StringAlignment.Center
                     rect4 = New Rectangle(posx, 28, sz.Width, 23)
                     g.DrawString(Row.koter, f, New SolidBrush(Color.Gray), rect4, sf4)
                     posx += sz.Width
-                    d = Funcs.TrnsLN("אורך", LN) & ":"
+                    rowText = Funcs.TrnsLN("אורך", LN) & ":"
                     f = New Font("Arial", 13)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 28, sz.Width, 23)
                     posx += (sz.Width) - 7
                     sf4.Alignment = StringAlignment.Near
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Funcs.formatCurr(Row.lnth, 2, True, 2, Funcs.TrnsLN("מ'", LN))
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Funcs.formatCurr(Row.lnth, 2, True, 2, Funcs.TrnsLN("מ'", LN))
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 28, sz.Width, 23)
                     posx += sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
 
-                    d = Funcs.TrnsLN("משקל", LN) & ":"
+                    rowText = Funcs.TrnsLN("משקל", LN) & ":"
                     f = New Font("Arial", 13)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 28, sz.Width, 23)
                     posx += sz.Width
                     sf4.Alignment = StringAlignment.Near
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Funcs.formatCurr(Row.meshkal, 2, True, 2, Funcs.TrnsLN("ק''ג", LN))
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Funcs.formatCurr(Row.meshkal, 2, True, 2, Funcs.TrnsLN("ק''ג", LN))
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 28, sz.Width, 23)
                     posx += sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
                     posx = 220
 
-                    d = Funcs.TrnsLN("סה''כ אורך", LN) & ":"
+                    rowText = Funcs.TrnsLN("סה''כ אורך", LN) & ":"
                     f = New Font("Arial", 13)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 51, sz.Width, 23)
                     posx += sz.Width
                     sf4.Alignment = StringAlignment.Near
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Funcs.formatCurr(Row.lnthall, 0, True, 2, Funcs.TrnsLN("מ'", LN))
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Funcs.formatCurr(Row.lnthall, 0, True, 2, Funcs.TrnsLN("מ'", LN))
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 51, sz.Width, 23)
                     posx += sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
 
-                    d = Funcs.TrnsLN("סה''כ משקל", LN) & ":"
+                    rowText = Funcs.TrnsLN("סה''כ משקל", LN) & ":"
                     f = New Font("Arial", 13)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 51, sz.Width, 23)
                     posx += sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Funcs.formatCurr(Row.meshkalall, 0, True, 2, Funcs.TrnsLN("ק''ג", LN))
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Funcs.formatCurr(Row.meshkalall, 0, True, 2, Funcs.TrnsLN("ק''ג", LN))
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 51, sz.Width, 23)
                     posx += sz.Width
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
                     Dim sm As Double = (Mfor1Ton * Row.meshkalall)
                     ' Price values sit in x 850–960 with their labels in 745–850. The divider at x
                     ' 743 and the checkboxes at x 719 lie just left of them.
                     posx = 850
-                    d = Funcs.formatCurr(sm, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                    rowText = Funcs.formatCurr(sm, 0, True, 2, Funcs.TrnsLN("₪", LN))
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 5, 110, 23)
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Funcs.formatCurr(Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Funcs.formatCurr(Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
                     f = New Font("Arial", 13, FontStyle.Bold)
-                    sz = TextRenderer.MeasureText(d, f)
+                    sz = TextRenderer.MeasureText(rowText, f)
                     rect4 = New Rectangle(posx, 28, 110, 23)
-                    g.DrawString(d, f, New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Funcs.formatCurr(sm + Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
+                    g.DrawString(rowText, f, New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Funcs.formatCurr(sm + Row.SumHetoch + Row.Sumkefuf + Row.SumYehedot, 0, True, 2, Funcs.TrnsLN("₪", LN))
                     rect4 = New Rectangle(posx, 51, 110, 23)
-                    g.DrawString(d, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
-                    d = Funcs.TrnsLN("מחיר משקל", LN) & ":"
+                    g.DrawString(rowText, New Font("Arial", 13, FontStyle.Bold), New SolidBrush(Color.Gray), rect4, sf4)
+                    rowText = Funcs.TrnsLN("מחיר משקל", LN) & ":"
                     posx = 745
                     rect4 = New Rectangle(posx, 5, 105, 23)
-                    g.DrawString(d, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
-                    d = Funcs.TrnsLN("מחיר עבודה", LN) & ":"
+                    rowText = Funcs.TrnsLN("מחיר עבודה", LN) & ":"
                     posx = 745
                     rect4 = New Rectangle(posx, 28, 105, 23)
-                    g.DrawString(d, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
 
-                    d = Funcs.TrnsLN("מחיר סה''כ", LN) & ":"
+                    rowText = Funcs.TrnsLN("מחיר סה''כ", LN) & ":"
                     posx = 745
                     rect4 = New Rectangle(posx, 51, 105, 23)
-                    g.DrawString(d, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
+                    g.DrawString(rowText, New Font("Arial", 13), New SolidBrush(Color.Gray), rect4, sf4)
                     g.DrawLine(pen, 743, 7, 743, 74)
                     posx = 719
                     If Row.kefuf <> 0 Then
@@ -556,12 +556,12 @@ Partial Public Class Add_newOrder_DGV
                         g.DrawImage(My.Resources.unchecked, posx, 53, 22, 22)
                     End If
 
-                    d = Row.qtw
+                    rowText = Row.qtw
                     sf4.Alignment = StringAlignment.Center
                     sf4.LineAlignment = StringAlignment.Center
                     ' The quantity box spans x 617–717, just left of the checkboxes at 719.
                     rect4 = New Rectangle(617, 22, 100, 37)
-                    g.DrawString(d, New Font("Arial", 17, FontStyle.Bold), New SolidBrush(Color.Black), rect4, sf4)
+                    g.DrawString(rowText, New Font("Arial", 17, FontStyle.Bold), New SolidBrush(Color.Black), rect4, sf4)
                     g.DrawRectangle(pen, rect4)
                     pen = New Pen(Color.FromArgb(65, 177, 225), 1)
                     g.DrawLine(pen, 0, 80, 970, 80)
