@@ -2,7 +2,7 @@ Imports System.Globalization
 
 ''' <summary>
 ''' The program's globals. The parts typed by the web service and read from My.Settings are in
-''' Declares.2.vb.
+''' Declares.WebService.vb.
 ''' </summary>
 Public Module Declares
 

@@ -3,7 +3,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Shared helpers of the whole program: translation, safe conversions, formatting, local files
-''' and the rebar tables. The gateway and licence helpers are in Funcs.2.vb.
+''' and the rebar tables. The gateway and licence helpers are in Funcs.GatewayAndDemo.vb.
 ''' </summary>
 Public Module Funcs
 
