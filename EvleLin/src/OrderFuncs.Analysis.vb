@@ -409,7 +409,6 @@ Partial Module OrderFuncs
                         Dim drrM = dtMitchks.Select("SID=" & dr.SID)(0)
                         Dim sName As String
                         sName = drrM("Uname")
-                        Dim sSIDMin = 0
                         If GetInum(drrM("yeheda"), False) <> 0 Then
                             If tblRet.Select("grp=" & sGID & " and SID=" & dr.SID).Length <> 0 Then
                                 Dim drrADD = tblRet.Select("grp=" & sGID & " and SID=" & dr.SID)(0)

@@ -6,8 +6,8 @@ Partial Module OrderFuncs
     ''' </summary>
     Function OrderSikumtm(ord As ws.Order, eshorID As Long) As DataTable
 
-        Dim List As New DataTable
-        Dim list2 As New DataTable
+        Dim List As DataTable
+        Dim list2 As DataTable
         Dim sendTbl As DataTable = SQcommands.get_DS_ProductIDs62
 
         ' PARMS is left out of the flattened rows. Each row's parameters are kept by RowID and put
@@ -17,7 +17,6 @@ Partial Module OrderFuncs
             keptParms(CStr(bro.RowID)) = bro.PARMS
             bro.PARMS = Nothing
         Next
-        Dim aout As New Newtonsoft.Json.JsonSerializerSettings() With {.NullValueHandling = Newtonsoft.Json.NullValueHandling.Ignore, .MissingMemberHandling = Newtonsoft.Json.MissingMemberHandling.Ignore}
 
         Dim json As String = Newtonsoft.Json.JsonConvert.SerializeObject(ord.Rows)
         For Each bro As ws.OrderRows In ord.Rows

@@ -13,7 +13,7 @@ Partial Module OrderFuncs
     ''' </summary>
     Public Function OrderSikumbyClientProID(ord As ws.Order) As DataTable
         Dim DS As New DataTable
-        Dim Dselements As New DataTable
+        Dim Dselements As DataTable
         Dim TBL_Gmar As DataTable = SQcommands.get_DS_ProductIDs
         ' PARMS is left out of the flattened rows. Each row's parameters are kept by RowID and put
         ' back on the caller's own order rows once serialized.
@@ -22,9 +22,6 @@ Partial Module OrderFuncs
             keptParms(CStr(rw.RowID)) = rw.PARMS
             rw.PARMS = Nothing
         Next
-        Dim settings = New JsonSerializerSettings()
-        settings.NullValueHandling = NullValueHandling.Ignore
-        settings.MissingMemberHandling = MissingMemberHandling.Ignore
         Dim JSON = JsonConvert.SerializeObject((ord.Rows))
         For Each rw In ord.Rows
             rw.PARMS = keptParms(CStr(rw.RowID))

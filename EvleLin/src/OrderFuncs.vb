@@ -145,9 +145,6 @@ Partial Module OrderFuncs
         ' Only the first approval row for EshorID is read. If that query returns no rows, Rows(0)
         ' throws and no page is produced.
         Dim dr As DataRow = DS_TBL_users_delivery_Approvals73(EshorID).Rows(0)
-        _DeliveryQtw = 0
-        _OrderQtw = 0
-        _Diff = 0
         _DeliveryQtw = GetInum(dr("DeliveryQtw"), False)
         _OrderQtw = GetInum(dr("OrderQtw"), False)
         _Diff = GetInum(dr("Diff"), False)
@@ -283,8 +280,7 @@ Partial Module OrderFuncs
                             ' String.Split always returns at least one element, so an empty ProIds
                             ' still runs this loop once with an empty string.
                             For vv = 0 To arr.Length - 1
-                                Dim arr_IDv = arr(vv)
-                                Dim arr_ID As Double = GetInum(arr_IDv, False)
+                                Dim arr_ID As Double = GetInum(arr(vv), False)
                                 If arr_ID = 25 _
                                 OrElse arr_ID = 26 _
                                 OrElse arr_ID = 32 _

@@ -30,7 +30,7 @@ Partial Public Class StartUP
                     Em.body = "@UpdateAdminInfo"
                     If AdminEmail <> "" Then Em.SenderBounceAddress = AdminEmail
                     Dim z() As Email_env_params = {}
-                    Dim z2 As New Email_env_params
+                    Dim z2 As Email_env_params
                     z2 = New Email_env_params
                     z2.ParamName = "{AccountName}"
                     z2.ParamData = CompanyInfo.InvoCompany
@@ -183,7 +183,7 @@ Partial Public Class StartUP
               "אם אתה מנהל (אדמן / IT) לחץ על OK להתקין אם לא לחץ ביטול לכניסה לתוכנה "
 
             Dim s = ModernMsgBoxStyle.FromAppTheme(
-                Color.FromArgb(CType(CType(65, Byte), Integer), CType(CType(177, Byte), Integer), CType(CType(225, Byte), Integer)), Nothing, 14.0F)
+                Color.FromArgb(65, 177, 225), Nothing, 14.0F)
             Select Case ModernMsgBox.Show(Me, title, msg, ModernMsgBox.MsgKind.Information, ModernMsgBox.MsgButtons.OKCancel, s)
 
                 Case Windows.Forms.DialogResult.OK
@@ -385,7 +385,7 @@ Partial Public Class StartUP
         If UsrInfo.IsAdmin = 0 Then
             If CompanyInfo.AllowUserToAddNewProject = 0 Then
                 Dim DesktopAlertStyle = ModernMsgBoxStyle.FromAppTheme(
-                      Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer)), Nothing, 14.0F)
+                      Color.FromArgb(192, 64, 0), Nothing, 14.0F)
 
                 ModernMsgBox.Show(Me, "הרשאות גישה", "אינך יכול להוסיף פרויקט/לקוח חדש" & vbCrLf & "במידה ואתה רואה שזה טעות נא פנה למנהל מערכת שלך", ModernMsgBox.MsgKind.Information, ModernMsgBox.MsgButtons.OK, DesktopAlertStyle)
                 Exit Sub
@@ -535,7 +535,7 @@ Partial Public Class StartUP
     Private Sub ToolStripMenuItem26_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem26.Click
         Try
             For Each prog As Process In Process.GetProcesses()
-                If prog.ProcessName.ToString.ToLower = "teamviewer" Then
+                If prog.ProcessName.ToLower = "teamviewer" Then
                     prog.Kill()
                 End If
             Next

@@ -430,7 +430,6 @@ Partial Public Class StartUP
             CheckSystemMsg()
             CheckDemoUser()
         Catch ex As Exception
-            Dim Err As Exception = ex
 
         End Try
 

@@ -74,7 +74,7 @@ Partial Public Class StartUP
 
 
         ' Line breaks are stripped so the company name stays on one line in the status text.
-        CompanyInfo.InvoCompany = CompanyInfo.InvoCompany.ToString.Replace(vbNewLine, "").Replace(vbCr, "").Replace(vbLf, "")
+        CompanyInfo.InvoCompany = CompanyInfo.InvoCompany.Replace(vbNewLine, "").Replace(vbCr, "").Replace(vbLf, "")
 
         If CompanyInfo.InvoCompany <> "" Then
             ' The company is added only when it is non-empty and differs from the user name. For
