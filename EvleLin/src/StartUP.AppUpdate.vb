@@ -17,8 +17,8 @@ Partial Public Class StartUP
         ' exception ends the check with nothing shown.
         Task.Run(Async Function()
                      Try
-                         Dim showNoChanges As Boolean = False
-                         Dim installIfAvailable As Boolean = False
+                         Dim stageUpdate As Boolean = False
+                         Dim notifyIfAvailable As Boolean = False
                          Dim dt As DataTable = SQcommands.set_EX_TBL_users_Updates_config(UsrInfo.UserID)
                          If dt.Rows.Count <> 0 Then
                              Dim row As DataRow = dt.Rows(0)
@@ -26,13 +26,13 @@ Partial Public Class StartUP
                              ' nonzero IsToDoUpdateOnLoad selects the download path, and a
                              ' zero value only notifies, and only when
                              ' IfUpdateAvailableShowMsg is 1.
-                             If CInt(row("IsToDoUpdateOnLoad")) = 0 Then installIfAvailable = CInt(row("IfUpdateAvailableShowMsg")) = 1 Else showNoChanges = True
+                             If CInt(row("IsToDoUpdateOnLoad")) = 0 Then notifyIfAvailable = CInt(row("IfUpdateAvailableShowMsg")) = 1 Else stageUpdate = True
                          Else
                              ' With no settings row for the user, the download path runs.
-                             showNoChanges = True
+                             stageUpdate = True
                          End If
 
-                         If installIfAvailable Then
+                         If notifyIfAvailable Then
                              Dim HasUpdate As Boolean = Await Updates.HasUpdateAsync()
                              If HasUpdate Then
                                  Dim title As String = "עדכון חדש"
@@ -46,7 +46,7 @@ Partial Public Class StartUP
                              End If
                          End If
 
-                         If showNoChanges Then
+                         If stageUpdate Then
                              Dim progress As IProgress(Of Integer) = Nothing
                              Me.BeginInvoke(Sub()
                                                 ToolStripProgressBar1.Visible = True

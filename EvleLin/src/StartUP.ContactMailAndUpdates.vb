@@ -16,32 +16,32 @@ Partial Public Class StartUP
         Dim dta = SQcommands.get_DS_TBL_users_Admin_Contact_By_UserID(UsrInfo.UserID)
         Dim Sws As New ws.STSVS
 
-        Dim x As Integer = 0
-        For Each r As DataRow In dtxr.Rows
+        Dim rowsDone As Integer = 0
+        For Each r As DataRow In employeesToMail.Rows
             If bg.CancellationPending Then
                 e.Cancel = True
                 Exit For
             Else
                 If GetIStr(r("Email"), False) <> "" Then
 
-                    Dim Em As New Email_env
-                    Em.toAddress = r("Email")
-                    Em.subject = "פרטי גישה למערכת ברזלית"
-                    Em.body = "@UpdateAdminInfo"
-                    If AdminEmail <> "" Then Em.SenderBounceAddress = AdminEmail
-                    Dim z() As Email_env_params = {}
-                    Dim z2 As Email_env_params
-                    z2 = New Email_env_params
-                    z2.ParamName = "{AccountName}"
-                    z2.ParamData = CompanyInfo.InvoCompany
-                    ReDim Preserve z(z.Length)
-                    z(z.Length - 1) = z2
+                    Dim mail As New Email_env
+                    mail.toAddress = r("Email")
+                    mail.subject = "פרטי גישה למערכת ברזלית"
+                    mail.body = "@UpdateAdminInfo"
+                    If AdminEmail <> "" Then mail.SenderBounceAddress = AdminEmail
+                    Dim mailParams() As Email_env_params = {}
+                    Dim mailParam As Email_env_params
+                    mailParam = New Email_env_params
+                    mailParam.ParamName = "{AccountName}"
+                    mailParam.ParamData = CompanyInfo.InvoCompany
+                    ReDim Preserve mailParams(mailParams.Length)
+                    mailParams(mailParams.Length - 1) = mailParam
 
-                    z2 = New Email_env_params
-                    z2.ParamName = "{UserName}"
-                    z2.ParamData = r("EmpName")
-                    ReDim Preserve z(z.Length)
-                    z(z.Length - 1) = z2
+                    mailParam = New Email_env_params
+                    mailParam.ParamName = "{UserName}"
+                    mailParam.ParamData = r("EmpName")
+                    ReDim Preserve mailParams(mailParams.Length)
+                    mailParams(mailParams.Length - 1) = mailParam
 
                     Dim ContactPerson_name As String = "", ContactPerson_Email As String = "", ContactPerson_Tel As String = ""
                     If dta.Rows.Count <> 0 Then
@@ -51,48 +51,48 @@ Partial Public Class StartUP
                     End If
 
 
-                    z2 = New Email_env_params
-                    z2.ParamName = "{ContactPerson_name}"
-                    z2.ParamData = ContactPerson_name
-                    ReDim Preserve z(z.Length)
-                    z(z.Length - 1) = z2
+                    mailParam = New Email_env_params
+                    mailParam.ParamName = "{ContactPerson_name}"
+                    mailParam.ParamData = ContactPerson_name
+                    ReDim Preserve mailParams(mailParams.Length)
+                    mailParams(mailParams.Length - 1) = mailParam
 
 
-                    z2 = New Email_env_params
-                    z2.ParamName = "{ContactPerson_Mo}"
-                    z2.ParamData = ContactPerson_Tel
-                    ReDim Preserve z(z.Length)
+                    mailParam = New Email_env_params
+                    mailParam.ParamName = "{ContactPerson_Mo}"
+                    mailParam.ParamData = ContactPerson_Tel
+                    ReDim Preserve mailParams(mailParams.Length)
 
-                    z(z.Length - 1) = z2
+                    mailParams(mailParams.Length - 1) = mailParam
 
-                    z2 = New Email_env_params
-                    z2.ParamName = "{ContactPerson_Email}"
-                    z2.ParamData = ContactPerson_Email
-                    ReDim Preserve z(z.Length)
-                    z(z.Length - 1) = z2
+                    mailParam = New Email_env_params
+                    mailParam.ParamName = "{ContactPerson_Email}"
+                    mailParam.ParamData = ContactPerson_Email
+                    ReDim Preserve mailParams(mailParams.Length)
+                    mailParams(mailParams.Length - 1) = mailParam
 
-                    Em.Params = z
+                    mail.Params = mailParams
 
                     Dim sset As New JsonSerializerSettings
                     sset.DateFormatHandling = DateFormatHandling.IsoDateFormat
                     sset.DateTimeZoneHandling = DateTimeZoneHandling.Utc
                     sset.DateParseHandling = DateParseHandling.DateTimeOffset
                     sset.DateFormatString = "yyyy-MM-dd'T'HH:mm:ss.fff'Z'"
-                    Dim s As String = JsonConvert.SerializeObject(Em, sset)
+                    Dim s As String = JsonConvert.SerializeObject(mail, sset)
 
                     Dim rs As Boolean = Sws.SendEmail(UsrInfo.UserID, s)
 
                     Console.WriteLine(s)
                 End If
             End If
-            x = x + 1
+            rowsDone = rowsDone + 1
             Thread.Sleep(50)
-            bg.ReportProgress(x)
+            bg.ReportProgress(rowsDone)
         Next
     End Sub
     Public Sub sendadminContactoall(dtx As DataTable)
         If dtx.Rows.Count <> 0 Then
-            dtxr = dtx.Copy
+            employeesToMail = dtx.Copy
             pf = New ProgressBarFormvb
             pf.Init(dtx.Rows.Count)
             pf.Show(Me)
@@ -137,9 +137,9 @@ Partial Public Class StartUP
         Admin_contact_edit.Dispose()
     End Sub
     Private Sub ToolStripMenuItem18_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem18.Click
-        Dim Usrs_Reg As New aboutapp
-        Usrs_Reg.MdiParent = Me
-        Usrs_Reg.Show()
+        Dim frm As New aboutapp
+        frm.MdiParent = Me
+        frm.Show()
     End Sub
     Private Sub StartUP_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' When Application.Exit is what closes this window, the exit is already under way (Mono
@@ -355,8 +355,8 @@ Partial Public Class StartUP
                     msg = TrnsLN("קיים עידכון חדש למערכת", LN) & vbCrLf & TrnsLN("גרסה נוכחית", LN) & ": " & My.Application.Deployment.CurrentVersion.ToString & vbCrLf &
                             TrnsLN("גרסת עדכון", LN) & ": " & NewVersionAvailable & vbCrLf & TrnsLN("האם להוריד ולהתקין עדכון?", LN)
 
-                    Dim campMsg = MsgBox(msg, MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation + MsgBoxStyle.MsgBoxRight + MsgBoxStyle.MsgBoxRtlReading, TrnsLN("שרת התקנה ועדכונים", LN))
-                    Select Case campMsg
+                    Dim answer = MsgBox(msg, MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation + MsgBoxStyle.MsgBoxRight + MsgBoxStyle.MsgBoxRtlReading, TrnsLN("שרת התקנה ועדכונים", LN))
+                    Select Case answer
                         Case MsgBoxResult.Yes
                             msg = TrnsLN("שים לב!! המערכת תוריד עדכון חדש שגודלו", LN) & " (" & formatCurr(My.Application.Deployment.CheckForDetailedUpdate.UpdateSizeBytes / 1024, 2, True, 4, "") & ")" & TrnsLN(" ותתקין את העדכון ברקע, תוך כדי עבודה", LN) & vbCrLf & TrnsLN("באפשרותך להמשיך עבודה בינתיים", LN)
                             MsgBox(msg, MsgBoxStyle.Exclamation + MsgBoxStyle.MsgBoxRight + MsgBoxStyle.MsgBoxRtlReading, TrnsLN("שרת התקנה ועדכונים", LN))
@@ -376,9 +376,9 @@ Partial Public Class StartUP
         End Try
     End Sub
     Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
-        Dim Usrs_Reg As New List_Customers_DG()
-        Usrs_Reg.MdiParent = Me
-        Usrs_Reg.Show()
+        Dim frm As New List_Customers_DG()
+        frm.MdiParent = Me
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click

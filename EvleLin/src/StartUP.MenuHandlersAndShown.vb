@@ -102,8 +102,8 @@ Partial Public Class StartUP
 
     Private Sub ToolStripMenuItem49_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem49.Click
 
-        Dim m As New Form3
-        m.Show()
+        Dim frm As New Form3
+        frm.Show()
 
     End Sub
 
@@ -143,9 +143,9 @@ Partial Public Class StartUP
     Private Sub ToolStripMenuItem27_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem27.Click
 
         If UsrInfo.IsAdmin = 1 Then
-            Dim Lst As New Add_sapak
-            Lst.MdiParent = Me
-            Lst.Show()
+            Dim frm As New Add_sapak
+            frm.MdiParent = Me
+            frm.Show()
         Else
             ShowAdminMsg(p)
 
@@ -257,8 +257,8 @@ Partial Public Class StartUP
     End Sub
 
     Private Sub ToolStripMenuItem59_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem59.Click
-        Dim n As New Form6
-        n.Show()
+        Dim frm As New Form6
+        frm.Show()
 
 
     End Sub
@@ -270,23 +270,23 @@ Partial Public Class StartUP
     End Sub
 
     Private Sub ToolStripMenuItem61_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem61.Click
-        Dim obj As New Form4
-        obj.Show()
+        Dim frm As New Form4
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem62_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem62.Click
-        Dim obj As New Form8
-        obj.Show()
+        Dim frm As New Form8
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem63_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem63.Click
-        Dim obj As New Form7
-        obj.Show()
+        Dim frm As New Form7
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem64_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem64.Click
-        Dim obj As New Form100
-        obj.Show()
+        Dim frm As New Form100
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem65_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem65.Click
@@ -384,8 +384,8 @@ Partial Public Class StartUP
         ModernMsgBox.Show(Me, MsgTitle, MsgStr, ModernMsgBox.MsgKind.Information, ModernMsgBox.MsgButtons.OK, MsgStyle)
 
 
-        Dim Tmp2 As New Update_products_in_orders
-        Tmp2.Show()
+        Dim frm As New Update_products_in_orders
+        frm.Show()
 
     End Sub
 
@@ -433,13 +433,13 @@ Partial Public Class StartUP
 
         End Try
 
-        Dim BirthdayShowAdminAny As String = ""
+        Dim showAdminContact As String = ""
 
-        LoadregHKCU("ShowAdminContact", "1", BirthdayShowAdminAny)
+        LoadregHKCU("ShowAdminContact", "1", showAdminContact)
 
         ' The admin-contact check runs only when the registry value read back equals "1". The menu
         ' item calls the same check with True instead of False.
-        If BirthdayShowAdminAny = "1" Then
+        If showAdminContact = "1" Then
             Me.checkAdminContact(False)
         End If
 

@@ -18,12 +18,12 @@ Partial Public Class StartUP
         Dim vh As New View_HtmlFile
         vh.MetroSetTile1.Text = ToolStripMenuItem36.Text
         vh.MetroSetTile1.Refresh()
-        Dim flz = "paymentPlans.htm"
+        Dim htmlPage = "paymentPlans.htm"
         ' UCase lets "ar" in any letter case select the Arabic page.
         If UCase(LN) = "AR" Then
-            flz = "AR_paymentPlans.htm"
+            htmlPage = "AR_paymentPlans.htm"
         End If
-        vh.URL = SitePath & "/data/files/" & flz
+        vh.URL = SitePath & "/data/files/" & htmlPage
         vh.ShowDialog()
     End Sub
     Private Sub ToolStripMenuItem37_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem37.Click
@@ -80,12 +80,12 @@ Partial Public Class StartUP
         End If
     End Sub
     Private Sub ToolStripMenuItem14_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem14.Click
-        tmp()
+        ShowNotAvailableMessage()
     End Sub
     ''' <summary>
     ''' The new Form is never shown and only serves as the owner of the message box.
     ''' </summary>
-    Sub tmp()
+    Sub ShowNotAvailableMessage()
         Dim f As New Form
         f.Height = 500
         f.Width = 600
@@ -106,7 +106,7 @@ Partial Public Class StartUP
         End If
     End Sub
     Private Sub ToolStripMenuItem22_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem22.Click
-        tmp()
+        ShowNotAvailableMessage()
     End Sub
 
     Private Sub ToolStripMenuItem24_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem24.Click
@@ -259,11 +259,11 @@ Partial Public Class StartUP
     Private Sub ToolStripMenuItem41_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem41.Click
         ' The list opens only when rows have been stored; an empty array shows a message instead.
         If Temp_Rows.Length <> 0 Then
-            Dim tmp As New List_Rows_Temp
-            tmp.MetroSetTile1.Text = TrnsLN("שורות בזיכרון", LN)
-            tmp.MetroSetTile1.Refresh()
-            tmp.ShowDialog()
-            tmp.Dispose()
+            Dim frm As New List_Rows_Temp
+            frm.MetroSetTile1.Text = TrnsLN("שורות בזיכרון", LN)
+            frm.MetroSetTile1.Refresh()
+            frm.ShowDialog()
+            frm.Dispose()
         Else
             Forms.MetroSetMessageBox.Show(p, TrnsLN("לא שמרת שורות בזיכרון להציג", LN), TrnsLN("הודעה", LN), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -403,13 +403,13 @@ Partial Public Class StartUP
     End Sub
 
     Private Sub ToolStripMenuItem16_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem16.Click
-        Dim pf As New List_EmployeeActivity
-        pf.MdiParent = Me
-        pf.Show()
+        Dim frm As New List_EmployeeActivity
+        frm.MdiParent = Me
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem34_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem34.Click
-        tmp()
+        ShowNotAvailableMessage()
     End Sub
 
     Private Sub ToolStripMenuItem42_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem42.Click
@@ -420,20 +420,20 @@ Partial Public Class StartUP
     End Sub
 
     Private Sub ToolStripMenuItem45_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem45.Click
-        Dim pf As New changeLanguage
-        pf.ShowDialog()
+        Dim frm As New changeLanguage
+        frm.ShowDialog()
     End Sub
 
     Private Sub ToolStripMenuItem31_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem31.Click
-        Dim pf As New NewShkila
-        pf.MdiParent = Me
-        pf.Show()
+        Dim frm As New NewShkila
+        frm.MdiParent = Me
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem32_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem32.Click
-        Dim pf As New List_Shkila
-        pf.MdiParent = Me
-        pf.Show()
+        Dim frm As New List_Shkila
+        frm.MdiParent = Me
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem47_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem47.Click

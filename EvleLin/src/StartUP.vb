@@ -65,7 +65,7 @@ Partial Public Class StartUP
     ''' Starts at 0 until assigned.
     ''' </summary>
     Dim total As Integer
-    Dim dtxr As DataTable
+    Dim employeesToMail As DataTable
     Dim AdminEmail As String
     Dim Tmpstat As String
 

@@ -15,25 +15,25 @@ Partial Public Class StartUP
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = (Keys.F4 Or Keys.Shift Or Keys.Alt Or Keys.Control) Then
 
-            Dim ncontbar As New EditShapeParameters
+            Dim frm As New EditShapeParameters
 
             ' Opens a new non-modal window on every press, so repeated presses open several
             ' copies.
-            ncontbar.Show()
+            frm.Show()
             Return True
 
         End If
         If keyData = (Keys.F5 Or Keys.Shift Or Keys.Alt Or Keys.Control) Then
 
-            Dim ncontbar As New AddNewShape
+            Dim frm As New AddNewShape
 
-            ncontbar.Show()
+            frm.Show()
             Return True
 
         End If
         If keyData = (Keys.F6 Or Keys.Shift Or Keys.Alt Or Keys.Control) Then
-            Dim ncontbar As New UpdateShapePictures
-            ncontbar.Show()
+            Dim frm As New UpdateShapePictures
+            frm.Show()
             Return True
 
 
@@ -146,65 +146,65 @@ Partial Public Class StartUP
         End If
 
         Dim res As Boolean = False
-        Dim adminC As Integer = 0
+        Dim contactChoice As Integer = 0
 
         If UsrInfo.IsAdmin = 1 Then
             If dt.Rows.Count <> 0 Then
 
-                Dim newc2 As New Admin_contact_show()
+                Dim contactForm As New Admin_contact_show()
 
-                newc2.Label6.Text = adc_dateUpdate
+                contactForm.Label6.Text = adc_dateUpdate
 
-                newc2.AdminName.Text = adc_AdminName
-                newc2.Admin_Email.Text = adc_AdminEmail
-                newc2.Admin_Tel.Text = adc_AdminTel
+                contactForm.AdminName.Text = adc_AdminName
+                contactForm.Admin_Email.Text = adc_AdminEmail
+                contactForm.Admin_Tel.Text = adc_AdminTel
 
-                newc2.ShowDialog()
+                contactForm.ShowDialog()
                 ' Res must be read before Dispose. A form shown with ShowDialog is not disposed
                 ' when it closes, so Dispose is called explicitly.
-                adminC = newc2.Res
+                contactChoice = contactForm.Res
 
-                newc2.Dispose()
+                contactForm.Dispose()
             Else
-                Dim newc2 As New Admin_contact_show()
+                Dim contactForm As New Admin_contact_show()
 
-                newc2.Label6.Text = adc_dateUpdate
+                contactForm.Label6.Text = adc_dateUpdate
 
-                newc2.AdminName.Text = adc_AdminName
-                newc2.Admin_Email.Text = adc_AdminEmail
-                newc2.Admin_Tel.Text = adc_AdminTel
+                contactForm.AdminName.Text = adc_AdminName
+                contactForm.Admin_Email.Text = adc_AdminEmail
+                contactForm.Admin_Tel.Text = adc_AdminTel
 
-                newc2.ShowDialog()
+                contactForm.ShowDialog()
                 ' An admin with no stored contact always goes on to ChangeAdminContact, whatever
                 ' was chosen in the dialog.
-                adminC = 2
+                contactChoice = 2
 
-                newc2.Dispose()
+                contactForm.Dispose()
             End If
 
 
         Else
-            Dim newc2 As New Admin_contact_show()
+            Dim contactForm As New Admin_contact_show()
 
-            newc2.Label6.Text = adc_dateUpdate
+            contactForm.Label6.Text = adc_dateUpdate
 
-            newc2.AdminName.Text = adc_AdminName
-            newc2.Admin_Email.Text = adc_AdminEmail
-            newc2.Admin_Tel.Text = adc_AdminTel
+            contactForm.AdminName.Text = adc_AdminName
+            contactForm.Admin_Email.Text = adc_AdminEmail
+            contactForm.Admin_Tel.Text = adc_AdminTel
 
             ' Non-admins get the dialog with this button hidden, and their result still comes from
             ' Res.
-            newc2.MetroSetButton1.Visible = False
+            contactForm.MetroSetButton1.Visible = False
 
-            newc2.ShowDialog()
-            adminC = newc2.Res
+            contactForm.ShowDialog()
+            contactChoice = contactForm.Res
 
-            newc2.Dispose()
+            contactForm.Dispose()
         End If
 
 
         ' Results 1 and 2 both edit the same values, and any other result changes nothing.
-        Select Case adminC
+        Select Case contactChoice
             Case 1
                 ChangeAdminContact(adc_AdminName, adc_AdminEmail, adc_AdminTel, CInt(adc_ID))
 
