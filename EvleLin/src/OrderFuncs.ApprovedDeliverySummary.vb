@@ -156,8 +156,8 @@ Partial Module OrderFuncs
                     If roho >= 1901 And roho <= 2400 Then sheur = 152
                 End If
                 If sheur Then
-                    Dim drP150_152 As DataRow = sendTbl.Select("ID=" & sheur, "", DataViewRowState.CurrentRows)(0)
-                    drP150_152("Amount") = 1
+                    Dim drP150_153 As DataRow = sendTbl.Select("ID=" & sheur, "", DataViewRowState.CurrentRows)(0)
+                    drP150_153("Amount") = 1
                 End If
             End If
         Else
@@ -170,8 +170,8 @@ Partial Module OrderFuncs
             End If
 
             If others Then
-                Dim drP152_153 As DataRow = sendTbl.Select("ID=" & others, "", DataViewRowState.CurrentRows)(0)
-                drP152_153("Amount") = 1
+                Dim drP154_155 As DataRow = sendTbl.Select("ID=" & others, "", DataViewRowState.CurrentRows)(0)
+                drP154_155("Amount") = 1
             End If
         End If
 

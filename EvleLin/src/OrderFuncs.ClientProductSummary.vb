@@ -100,9 +100,9 @@ Partial Module OrderFuncs
                 If r = True Then
                 Else
                     rr = TBL_Shapes.Select("NID=" & dr("SID"), "", DataViewRowState.CurrentRows)(0)
-                    Dim mm As Long = GetInum(rr("Kifufim"), False) + GetInum(rr("Kifufim60"), False)
+                    Dim kifufTotal As Long = GetInum(rr("Kifufim"), False) + GetInum(rr("Kifufim60"), False)
                     ' Kifufim plus Kifufim60 above 2 means three or more bends in total.
-                    If mm > 2 Then
+                    If kifufTotal > 2 Then
                         Dim rr2 = TBL_Gmar.Select("ID=157", "", DataViewRowState.CurrentRows)(0)
                         rr2("Amount") += dr("qtw")
                     End If
@@ -124,8 +124,8 @@ Partial Module OrderFuncs
                         For Each r As DataRow In Dszehuiklons.Rows
                             ' Each returned product adds its val to the TBL_Gmar row with the same
                             ' ID.
-                            Dim rrmddp = TBL_Gmar.Select("ID=" & r("ID"), "", DataViewRowState.CurrentRows)(0)
-                            rrmddp("Amount") += r("val")
+                            Dim drS = TBL_Gmar.Select("ID=" & r("ID"), "", DataViewRowState.CurrentRows)(0)
+                            drS("Amount") += r("val")
                         Next
                     End If
                 End If
@@ -134,37 +134,37 @@ Partial Module OrderFuncs
 
 
         If Dselements.Select("sid>=500 and sid<=507", "", DataViewRowState.CurrentRows).Length Then
-            Dim mm As Long = 0
+            Dim roho As Long = 0
             Dim theidtotake As Long = 0
             ' Only the last A01 value found across all 500–507 elements is kept.
             For Each dr In Dselements.Select("sid>=500 and sid<=507", "", DataViewRowState.CurrentRows)
                 Dim dparams As DataTable = JsonConvert.DeserializeObject(Of DataTable)(JsonConvert.SerializeObject(keptParms(CStr(dr.Item("RowID")))))
                 For Each dr2 As DataRow In dparams.Rows
                     If UCase(GetIStr(dr2("paramname"), False)) = "A01" Then
-                        mm = GetInum(dr2("PRM"), False)
+                        roho = GetInum(dr2("PRM"), False)
                     End If
                 Next
             Next
-            If mm Then
+            If roho Then
                 ' For example, A01 = 1700 selects 151. A value of 0 sets no item.
-                If mm <= 1000 Then
+                If roho <= 1000 Then
                     theidtotake = 153
                 Else
-                    If mm >= 1001 And mm <= 1600 Then
+                    If roho >= 1001 And roho <= 1600 Then
                         theidtotake = 150
                     End If
-                    If mm >= 1601 And mm <= 1900 Then
+                    If roho >= 1601 And roho <= 1900 Then
                         theidtotake = 151
                     End If
-                    If mm >= 1901 And mm <= 2400 Then
+                    If roho >= 1901 And roho <= 2400 Then
                         theidtotake = 152
                     End If
                 End If
                 If theidtotake Then
-                    Dim rwmmXclips = TBL_Gmar.Select("ID=" & theidtotake, "", DataViewRowState.CurrentRows)(0)
+                    Dim drItem = TBL_Gmar.Select("ID=" & theidtotake, "", DataViewRowState.CurrentRows)(0)
                     ' This is set to 1 rather than added, so the order gets one of this item however
                     ' many elements qualify.
-                    rwmmXclips("Amount") = 1
+                    drItem("Amount") = 1
                 End If
             End If
 
@@ -174,8 +174,8 @@ Partial Module OrderFuncs
             ' Orders without 500–507 elements always get exactly one of 154 or 155.
             If ord.MeshkalandPhat > 7 Then idtotake = 155 Else idtotake = 154
             If idtotake Then
-                Dim rwmmXclips = TBL_Gmar.Select("ID=" & idtotake, "", DataViewRowState.CurrentRows)(0)
-                rwmmXclips("Amount") = 1
+                Dim drItem = TBL_Gmar.Select("ID=" & idtotake, "", DataViewRowState.CurrentRows)(0)
+                drItem("Amount") = 1
             End If
         End If
 
@@ -187,13 +187,13 @@ Partial Module OrderFuncs
             Dim prodidss As String = GetIStr(rr1("ProIds"), False)
             prodidss = Trim(prodidss)
             Dim select1 As String = ""
-            Dim mlk As Integer
+            Dim i As Integer
             If prodidss <> "" Then
                 Dim idsProd() As String = prodidss.Split(",")
 
                 If idsProd.Length Then
-                    For mlk = 0 To idsProd.Length - 1
-                        Dim id As String = idsProd(mlk)
+                    For i = 0 To idsProd.Length - 1
+                        Dim id As String = idsProd(i)
                         If select1 <> "" Then select1 &= " or "
                         select1 &= "ID=" & id
                     Next

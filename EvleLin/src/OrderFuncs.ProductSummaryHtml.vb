@@ -79,9 +79,9 @@ Partial Module OrderFuncs
             txt &= "<td Class=""auto-style1"">" & TrnsLN("פחת", LN) & "</td>"
         End If
         txt &= "</tr>"
-        Dim sum1 As Double = 0
-        Dim sum2 As Double = 0
-        Dim sum3 As Double = 0
+        Dim sumAmountKG As Double = 0
+        Dim sumPhtKG As Double = 0
+        Dim sumAmountYhd As Double = 0
         For Each val As DataRow In dt.Rows
             txt = txt &
                         "<tr>
@@ -101,14 +101,14 @@ Partial Module OrderFuncs
                         ' waste total.
                         Case 25, 26, 32, 33, 36, 37, 38, 40, 42, 43, 45, 46
                         Case Else
-                            sum1 += val("Amount")
-                            ' Waste is summed only for kg rows that reach this branch, so sum2
-                            ' always lines up with sum1 and never with unit items.
-                            If GetIStr(val("pht"), False) <> "" Then sum2 += val("pht")
+                            sumAmountKG += val("Amount")
+                            ' Waste is summed only for kg rows that reach this branch, so sumPhtKG
+                            ' always lines up with sumAmountKG and never with unit items.
+                            If GetIStr(val("pht"), False) <> "" Then sumPhtKG += val("pht")
                     End Select
                 Case 2
-                    ' Unit items add to sum3 only. They have no waste total.
-                    sum3 += val("Amount")
+                    ' Unit items add to sumAmountYhd only. They have no waste total.
+                    sumAmountYhd += val("Amount")
             End Select
 
             txt &= "</tr>"
@@ -118,14 +118,14 @@ Partial Module OrderFuncs
         ' directly with its unit label.
         txt &= "<td class=""auto-style2"" colspan=""2"" rowspan=""2"">סיכום שורות</td>"
         txt &= "<td>&nbsp;ק&quot;ג&nbsp; </td>"
-        txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sum1, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
+        txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sumAmountKG, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
         If pht <> 0 Then
-            txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sum2, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
+            txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sumPhtKG, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
         End If
         txt &= "</tr>"
         txt &= "<tr>"
         txt &= "<td>&nbsp;יח&#39;&nbsp; </td>"
-        txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sum3, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
+        txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sumAmountYhd, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
         If pht <> 0 Then
             ' This empty cell keeps the unit total row as wide as the header when the waste column
             ' is shown.
@@ -217,9 +217,9 @@ Partial Module OrderFuncs
             txt &= "<td Class=""auto-style1"">" & TrnsLN("פחת", LN) & "</td>"
         End If
         txt &= "</tr>"
-        Dim sum1 As Double = 0
-        Dim sum2 As Double = 0
-        Dim sum3 As Double = 0
+        Dim sumAmountKG As Double = 0
+        Dim sumPhtKG As Double = 0
+        Dim sumAmountYhd As Double = 0
         ' Rows are not grouped by ID. A product that appears in several orders prints once per
         ' row.
         For Each val As DataRow In dt.Rows
@@ -237,11 +237,11 @@ Partial Module OrderFuncs
                     Select Case val("ID")
                         Case 25, 26, 32, 33, 36, 37, 38, 40, 42, 43, 45, 46
                         Case Else
-                            sum1 += val("Amount")
-                            If GetIStr(val("pht"), False) <> "" Then sum2 += val("pht")
+                            sumAmountKG += val("Amount")
+                            If GetIStr(val("pht"), False) <> "" Then sumPhtKG += val("pht")
                     End Select
                 Case 2
-                    sum3 += val("Amount")
+                    sumAmountYhd += val("Amount")
             End Select
 
             txt &= "</tr>"
@@ -249,14 +249,14 @@ Partial Module OrderFuncs
         txt &= "<tr>"
         txt &= "<td class=""auto-style2"" colspan=""2"" rowspan=""2"">סיכום שורות</td>"
         txt &= "<td>&nbsp;ק&quot;ג&nbsp; </td>"
-        txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sum1, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
+        txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sumAmountKG, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
         If pht <> 0 Then
-            txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sum2, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
+            txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sumPhtKG, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
         End If
         txt &= "</tr>"
         txt &= "<tr>"
         txt &= "<td>&nbsp;יח&#39;&nbsp; </td>"
-        txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sum3, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
+        txt &= "<td><font color=""#0000FF"">&nbsp;<b>" & FUNCS.formatCurr(sumAmountYhd, 2, True, 1, "") & " </b>&nbsp; </font> </td>"
         If pht <> 0 Then
             txt &= "<td><font color=""#0000FF"">&nbsp;&nbsp; </font> </td>"
         End If
