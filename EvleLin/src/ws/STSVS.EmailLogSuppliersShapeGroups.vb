@@ -14,7 +14,7 @@ Namespace ws
         
         ' The five operations the program calls whose methods were missing (their callback fields,
         ' events and event args are in STSVS.vb and Reference*.vb). The only trace of their
-        ' namespace is that STSVS.8.vb, a rebarservice.example piece, holds the completion callback
+        ' namespace is that STSVS.SuppliersImagesCoupons.vb, a rebarservice.example piece, holds the completion callback
         ' of W_GetSapakCard, so all five take that namespace. Parameters follow the callers; the
         ' parameter names are the element names on the wire.
         
