@@ -54,7 +54,7 @@ Partial Public Class Klonas_edit
         Next
 
         Dim vwBound As Single = vw - padX   ' absolute right viewport boundary
-        Dim vhBound As Single = padX        ' absolute left  viewport edge
+        Dim leftBound As Single = padX        ' absolute left  viewport edge
 
         ' bnd = largest X of the moot cell edges on the chosen side (in pixel coords)
         Dim bnd As Single = Single.MinValue
@@ -72,7 +72,7 @@ Partial Public Class Klonas_edit
             If startPosX > maxStartX Then startPosX = maxStartX
             If startPosX < bnd + 6 * S Then startPosX = bnd + 6 * S
         Else
-            startPosX = vhBound + 40 * S
+            startPosX = leftBound + 40 * S
         End If
 
         ' On the right the stack grows upward from the bottom edge; on the left it grows downward
@@ -110,7 +110,7 @@ Partial Public Class Klonas_edit
                 lnX1 = lnX2 - tsz.Width
                 textX = lnX1
             Else
-                lnX1 = vhBound
+                lnX1 = leftBound
                 textX = lnX1
                 lnX2 = lnX1 + tsz.Width
             End If
@@ -132,10 +132,10 @@ Partial Public Class Klonas_edit
                         ' Clamping avoids division by zero when P1 lands on the circle centre. The
                         ' unit vector is then (0,0), and P0 becomes the centre itself.
                         If sdl < 0.001F Then sdl = 0.001F
-                        Dim uraX = sdx / sdl, uraY = sdy / sdl
+                        Dim ux = sdx / sdl, uy = sdy / sdl
                     ' P0 is where the ray from the centre toward P1 crosses the circle of radius
                     ' Diameter / 2.
-                    Dim P0 As PointF = New PointF(p.Center.X + uraX * (p.Diameter / 2), p.Center.Y + uraY * (p.Diameter / 2))
+                    Dim P0 As PointF = New PointF(p.Center.X + ux * (p.Diameter / 2), p.Center.Y + uy * (p.Diameter / 2))
 
                         ' No rotation: arrowhead goes directly toward the circle in screen space.
                         g.DrawLine(pen, P0, P1)

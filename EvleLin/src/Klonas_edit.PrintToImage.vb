@@ -384,13 +384,13 @@ Partial Public Class Klonas_edit
         Dim lnth As Double = GetD(spirala, "lnth", 0)
         Dim KozU As Double = GetD(spirala, "Koz_U", 0)
         Dim KozD As Double = GetD(spirala, "Koz_D", 0)
-        Dim misArr = TryCast(GetObj(spirala, "miktaim"), Object())
-        If misArr Is Nothing Then misArr = {}
+        Dim miktaimArr = TryCast(GetObj(spirala, "miktaim"), Object())
+        If miktaimArr Is Nothing Then miktaimArr = {}
 
         ' With no overall length set, the length is the sum of the section lengths.
         If lnth <= 0 Then
             Dim sum As Double = 0
-            For Each it In misArr
+            For Each it In miktaimArr
                 Dim d = TryCast(it, Dictionary(Of String, Object))
                 If d Is Nothing Then Continue For
                 sum += GetD(d, "lnth", 0)

@@ -45,8 +45,8 @@ Partial Class Klonas_edit
 
             Dim padL As Integer = 18
             Dim padR As Integer = 18
-            Dim padB As Integer = 18
-            Dim padT As Integer = 10
+            Dim padT As Integer = 18
+            Dim padB As Integer = 10
 
             ' Height reserved for one dimension lane: 22 + DimLaneSpacing + 18. With
             ' DimLaneSpacing 20 this is 60, which is taken off the drawing height.
@@ -56,7 +56,7 @@ Partial Class Klonas_edit
             ' Floored at 10 so a small control still gets a positive area instead of a negative
             ' one.
             Dim availW As Single = Math.Max(10.0F, w - padL - padR)
-            Dim availH As Single = Math.Max(10.0F, h - padB - dimH - padT)
+            Dim availH As Single = Math.Max(10.0F, h - padT - dimH - padB)
 
             ' The bitmap is RenderScale times the control size for sharper output; with w = 400
             ' and RenderScale 2 it is 800 px wide. The ScaleTransform below lets all drawing use
@@ -75,7 +75,7 @@ Partial Class Klonas_edit
                 g.ScaleTransform(RenderScale, RenderScale)
 
                 Dim centerX As Single = padL + CSng(availW) / 2.0F
-                Dim centerY As Single = padB + CSng(availH) / 2.0F
+                Dim centerY As Single = padT + CSng(availH) / 2.0F
 
                 ' -------- custom dashed graph lines --------
                 If Gridthickness <> 0 Then
@@ -102,10 +102,10 @@ Partial Class Klonas_edit
                 End If
 
                 ' -------- elipse size and center --------
-                Dim radius As Single = 10.0F
+                Dim marginPx As Single = 10.0F
                 ' d is the spiral radius in px: half the smaller free side, less a 10 px margin.
                 ' With availW 364 and availH 300 it is 140.
-                Dim d As Single = Math.Min(availW, availH) / 2.0F - radius
+                Dim d As Single = Math.Min(availW, availH) / 2.0F - marginPx
                 If d < 2.0F Then d = 2.0F ' only when graph to small so always visible
 
                 Dim cx As Single = centerX
@@ -115,12 +115,12 @@ Partial Class Klonas_edit
                 Dim hasHaramaTxt As Boolean = False
                 Dim firstHaramaLengthLabel As String = ""
 
-                Dim spRadius As Double = 0.0
-                If sp IsNot Nothing Then spRadius = GetD(sp, "koter", 0.0)
+                Dim spKoter As Double = 0.0
+                If sp IsNot Nothing Then spKoter = GetD(sp, "koter", 0.0)
 
                 ' The spiral stroke follows the bar diameter koter: koter / 10 times
                 ' thicknesslineScaling, never under 0.6 px.
-                Dim penW As Single = spRadius / 10.0R * thicknesslineScaling
+                Dim penW As Single = spKoter / 10.0R * thicknesslineScaling
                 If penW < 0.6F Then penW = 0.6F
 
                 Using p As New Pen(HelixColor, penW)
@@ -194,10 +194,10 @@ Partial Class Klonas_edit
                         If sweepDeg < 0.1F Then sweepDeg = 0.1F
                         If sweepDeg > 359.0F Then sweepDeg = 359.0F
 
-                        Dim penW2 = GetGraphicsScale(g)
+                        Dim gScale = GetGraphicsScale(g)
 
                         ' draw proportional always visible same width thickness
-                        Dim HaramaSizeToPass As Single = Math.Max(0.5F, HaramaUThickness * 2.0F) / Math.Max(0.01F, penW2)
+                        Dim HaramaSizeToPass As Single = Math.Max(0.5F, HaramaUThickness * 2.0F) / Math.Max(0.01F, gScale)
 
                         ' The width is max(0.5, HaramaUThickness x 2) divided by the
                         ' GetGraphicsScale value. That value is floored at 0.01 to avoid dividing
@@ -267,14 +267,14 @@ Partial Class Klonas_edit
                         Dim degObj = GetObj(omega0, "deg")
                         If degObj Is Nothing Then degObj = GetObj(omega0, "Deg")
                         'getting angle by phase offset global
-                        Dim okot As List(Of Double) = BuildAngles(OMGqtw, degObj)
+                        Dim omegaDegs As List(Of Double) = BuildAngles(OMGqtw, degObj)
                         ' ===== keep klonas_Json.omega[0].deg synced with what we DRAW (top view) =====
                         Try
                             ' deg is written only when the canonical text differs (ordinal
                             ' compare). Any failure here is swallowed so syncing cannot stop the
                             ' drawing.
                             If klonas_Json IsNot Nothing AndAlso klonas_Json.omega IsNot Nothing AndAlso klonas_Json.omega.Length > 0 Then
-                                Dim canon As String = BuildDegCsv(okot)
+                                Dim canon As String = BuildDegCsv(omegaDegs)
                                 Dim cur As String = If(klonas_Json.omega(0).deg, "")
                                 If Not String.Equals(cur, canon, StringComparison.Ordinal) Then
                                     klonas_Json.omega(0).deg = canon
@@ -296,8 +296,8 @@ Partial Class Klonas_edit
                             pO.EndCap = Drawing2D.LineCap.Round
 
                             ' draw each circle at its angle + support lines
-                            For iOmg As Integer = 0 To okot.Count - 1
-                                Dim angDeg As Double = okot(iOmg)
+                            For iOmg As Integer = 0 To omegaDegs.Count - 1
+                                Dim angDeg As Double = omegaDegs(iOmg)
 
                                 ' angle in standard screen space (0 Right, 90 Down, 180 Left, -90 Up)
                                 Dim toRad = (angDeg - 90.0) * (Math.PI / 180.0)
@@ -387,14 +387,14 @@ Partial Class Klonas_edit
                                     ' the centre, heading up with no sideways offset and MainR
                                     ' 140, gives a = 100, b = 0, t = -100 + 140 = 40.
                                     Dim kDiscR As Single = MainR * MainR - kProjN * kProjN
-                                    Dim kHasHit As Single = 0.0F
+                                    Dim hitLen As Single = 0.0F
                                     If kDiscR > 0.0F Then
-                                        kHasHit = -kProjU + CSng(Math.Sqrt(kDiscR))
+                                        hitLen = -kProjU + CSng(Math.Sqrt(kDiscR))
                                     End If
                                     ' A negative t means the circle edge lies behind the base
                                     ' point along u. It is clamped to 0 so the line never runs
                                     ' backwards.
-                                    If kHasHit < 0.0F Then kHasHit = 0.0F
+                                    If hitLen < 0.0F Then hitLen = 0.0F
 
                                     Dim kx2 As Single = backBaseX - cx
                                     Dim ky2 As Single = backBaseY - cy
@@ -403,21 +403,21 @@ Partial Class Klonas_edit
                                     Dim kProjN2 As Single = kx2 * n3x + ky2 * n3y
 
                                     Dim kDiscR2 As Single = MainR * MainR - kProjN2 * kProjN2
-                                    Dim kHasHit2 As Single = 0.0F
+                                    Dim hitLen2 As Single = 0.0F
                                     If kDiscR2 > 0.0F Then
-                                        kHasHit2 = -kProjU2 + CSng(Math.Sqrt(kDiscR2))
+                                        hitLen2 = -kProjU2 + CSng(Math.Sqrt(kDiscR2))
                                     End If
-                                    If kHasHit2 < 0.0F Then kHasHit2 = 0.0F
+                                    If hitLen2 < 0.0F Then hitLen2 = 0.0F
 
                                     g.DrawLine(pSup,
                                                frontBaseX, frontBaseY,
-                                               frontBaseX + u3x * kHasHit,
-                                               frontBaseY + u3y * kHasHit)
+                                               frontBaseX + u3x * hitLen,
+                                               frontBaseY + u3y * hitLen)
 
                                     g.DrawLine(pSup,
                                                backBaseX, backBaseY,
-                                               backBaseX + u3x * kHasHit2,
-                                               backBaseY + u3y * kHasHit2)
+                                               backBaseX + u3x * hitLen2,
+                                               backBaseY + u3y * hitLen2)
                                 End Using
                                 ' keep last position
                                 If Not hasOmgLast Then
@@ -442,18 +442,18 @@ Partial Class Klonas_edit
                         End Using '--------- end for omega
 
                         ' Omega dimension line (TOP) – A01, fallback omega_bars_lenght
-                        Dim omgObk As Double = GetD(omega0, "A01", 0.0)
+                        Dim omgLen As Double = GetD(omega0, "A01", 0.0)
 
                         ' The label length is A01, else the omega_bars_lenght key. If neither is
                         ' positive, no label or leader is drawn.
-                        If omgObk <= 0.0 Then
-                            omgObk = GetD(omega0, "omega_bars_lenght", 0.0)
+                        If omgLen <= 0.0 Then
+                            omgLen = GetD(omega0, "omega_bars_lenght", 0.0)
                         End If
 
-                        If omgObk > 0 Then
+                        If omgLen > 0 Then
 
                             ' Label order: x, qtw, ф, kot, L, length.
-                            Dim xText As String = "x" & OMGqtw.ToString() & "ф" & FormatNumTop(OMGkot) & "L" & FormatNumTop(omgObk)
+                            Dim xText As String = "x" & OMGqtw.ToString() & "ф" & FormatNumTop(OMGkot) & "L" & FormatNumTop(omgLen)
 
                             ' Text on RIGHT side, at the top
                             Dim omgTextX As Single = 6.0F
@@ -476,15 +476,15 @@ Partial Class Klonas_edit
                                 '----angle line
                                 ' line under the text
                                 Dim omgGap As Single = 2.0F
-                                Dim omgTextXStartP As Single = omgTextY2 + omgTextSize.Height + omgGap
+                                Dim omgUnderY As Single = omgTextY2 + omgTextSize.Height + omgGap
                                 Dim underX1 As Single = omgTextX2
                                 Dim underX2 As Single = omgTextX2 + omgTextSize.Width
                                 Using pAngTop As New Pen(omega_DrawColor, 1.0F)
                                     pAngTop.DashStyle = Drawing2D.DashStyle.Dot
-                                    g.DrawLine(pAngTop, underX1, omgTextXStartP, underX2, omgTextXStartP)
+                                    g.DrawLine(pAngTop, underX1, omgUnderY, underX2, omgUnderY)
                                 End Using
 
-                                Dim lineStart = New PointF(underX1, omgTextXStartP)
+                                Dim lineStart = New PointF(underX1, omgUnderY)
                                 Dim lineOffset As Single = 10.0F
                                 ' The leader bends 10 px left of the underline start and then runs
                                 ' to the omega circle chosen above.
@@ -602,7 +602,7 @@ Partial Class Klonas_edit
                     Dim totalWantedRowsLimited As Integer = 0
 
                     ' get everything together
-                    Dim qtwQuarters(0 To nRows - 1) As Integer
+                    Dim rowPlaces(0 To nRows - 1) As Integer
 
                     For iRow As Integer = 0 To nRows - 1
                         Dim mot = mots(iRow)
@@ -613,7 +613,7 @@ Partial Class Klonas_edit
                         ' 3.
                         Dim rowsQ As Integer = CInt(Math.Floor(rowsToShow + 0.00001))
                         If rowsQ < 0 Then rowsQ = 0
-                        qtwQuarters(iRow) = rowsQ
+                        rowPlaces(iRow) = rowsQ
                         totalWantedRowsLimited += rowsQ
 
                         ' qtwCount is qtw rounded to an integer, not divided by 360. It is the
@@ -730,7 +730,7 @@ Partial Class Klonas_edit
 
                                             ' Bar length in px uses the omega_bars_lenght member,
                                             ' floored at 0, and is the same for every row.
-                                            Dim GheaCirc As Single = (Math.Max(0, omega_bars_lenght) * visT)
+                                            Dim barLenPx As Single = (Math.Max(0, omega_bars_lenght) * visT)
 
                                             ' circle center radius: just inside the helix
                                             Dim rCenterPx As Single = d - 2.0F - diaP / 2.0F
@@ -774,7 +774,7 @@ Partial Class Klonas_edit
                                                 If iRow = 2 Then drawOutside = True
                                             End If
 
-                                            If GheaCirc > 0 AndAlso (drawInside OrElse drawOutside) Then
+                                            If barLenPx > 0 AndAlso (drawInside OrElse drawOutside) Then
                                                 Dim radXMan As Single = CSng(Math.Cos(tManTop))
                                                 Dim radYMan As Single = CSng(Math.Sin(tManTop))
 
@@ -787,14 +787,14 @@ Partial Class Klonas_edit
                                                     pLineInOut.EndCap = Drawing2D.LineCap.Round
 
                                                     If drawInside Then
-                                                        Dim inEndXM As Single = aCircleX2 - radXMan * GheaCirc
-                                                        Dim inEndYM As Single = aCircleY2 - radYMan * GheaCirc
+                                                        Dim inEndXM As Single = aCircleX2 - radXMan * barLenPx
+                                                        Dim inEndYM As Single = aCircleY2 - radYMan * barLenPx
                                                         g.DrawLine(pLineInOut, aCircleX2, aCircleY2, inEndXM, inEndYM)
                                                     End If
 
                                                     If drawOutside Then
-                                                        Dim outEndXM As Single = aCircleX2 + radXMan * GheaCirc
-                                                        Dim outEndYM As Single = aCircleY2 + radYMan * GheaCirc
+                                                        Dim outEndXM As Single = aCircleX2 + radXMan * barLenPx
+                                                        Dim outEndYM As Single = aCircleY2 + radYMan * barLenPx
                                                         g.DrawLine(pLineInOut, aCircleX2, aCircleY2, outEndXM, outEndYM)
                                                     End If
                                                 End Using
@@ -820,10 +820,10 @@ Partial Class Klonas_edit
                                 ' The deg text is rebuilt from the parsed list and stored in both
                                 ' the dictionary and the typed row. The values are written as
                                 ' parsed, not normalised.
-                                Dim sq = BuildDegCsv(rowDegs)
-                                mots(iRow)("deg") = sq
+                                Dim rowDegCsv = BuildDegCsv(rowDegs)
+                                mots(iRow)("deg") = rowDegCsv
                                 If klonas_Json IsNot Nothing AndAlso klonas_Json.motot IsNot Nothing AndAlso iRow < klonas_Json.motot.Length Then
-                                    klonas_Json.motot(iRow).deg = sq
+                                    klonas_Json.motot(iRow).deg = rowDegCsv
                                 End If
                             Next
                         Else
@@ -840,9 +840,9 @@ Partial Class Klonas_edit
 
                             Dim totalRowsFromGrid As Integer = 0
                             For iRow As Integer = 0 To nRows - 1
-                                ' A row's weight is qtwQuarters, its number of grid places;
+                                ' A row's weight is rowPlaces, its number of grid places;
                                 ' the virtual row weighs rowsLeft.
-                                Dim cap As Integer = qtwQuarters(iRow)
+                                Dim cap As Integer = rowPlaces(iRow)
                                 If cap < 0 Then cap = 0
                                 rowsPerRow(iRow) = cap
                                 totalRowsFromGrid += cap
@@ -911,7 +911,7 @@ Partial Class Klonas_edit
                                             p.StartCap = Drawing2D.LineCap.Round
                                             p.EndCap = Drawing2D.LineCap.Round
 
-                                            Dim GheaCirc As Single = (Math.Max(0, omega_bars_lenght) * visT)
+                                            Dim barLenPx As Single = (Math.Max(0, omega_bars_lenght) * visT)
 
                                             ' circle center radius: just inside the helix
                                             Dim rCenterPx As Single = d - 2.0F - diaP / 2.0F
@@ -958,7 +958,7 @@ Partial Class Klonas_edit
                                                 If autoRow = 2 Then drawOutside = True
                                             End If
 
-                                            If GheaCirc > 0 AndAlso (drawInside OrElse drawOutside) Then
+                                            If barLenPx > 0 AndAlso (drawInside OrElse drawOutside) Then
                                                 Dim radXAuto As Single = CSng(Math.Cos(tAutoTop))
                                                 Dim radYAuto As Single = CSng(Math.Sin(tAutoTop))
 
@@ -968,14 +968,14 @@ Partial Class Klonas_edit
                                                     pLineInOut.EndCap = Drawing2D.LineCap.Round
 
                                                     If drawInside Then
-                                                        Dim inEndXA As Single = aCircleX2 - radXAuto * GheaCirc
-                                                        Dim inEndYA As Single = aCircleY2 - radYAuto * GheaCirc
+                                                        Dim inEndXA As Single = aCircleX2 - radXAuto * barLenPx
+                                                        Dim inEndYA As Single = aCircleY2 - radYAuto * barLenPx
                                                         g.DrawLine(pLineInOut, aCircleX2, aCircleY2, inEndXA, inEndYA)
                                                     End If
 
                                                     If drawOutside Then
-                                                        Dim outEndXA As Single = aCircleX2 + radXAuto * GheaCirc
-                                                        Dim outEndYA As Single = aCircleY2 + radYAuto * GheaCirc
+                                                        Dim outEndXA As Single = aCircleX2 + radXAuto * barLenPx
+                                                        Dim outEndYA As Single = aCircleY2 + radYAuto * barLenPx
 
                                                         g.DrawLine(pLineInOut, aCircleX2, aCircleY2, outEndXA, outEndYA)
                                                     End If
@@ -1082,19 +1082,19 @@ Partial Class Klonas_edit
                         ' not drawn, so the two labels do not overlap.
                         If omega0 IsNot Nothing Then araTxt_sy = 44.0F ' below omega text if there
 
-                        Using arkfs As New Font(DimensionsFontFamilyName, Math.Max(8.0F, DimensionsFontSize), FontStyle.Bold)
-                            Dim arsizett As SizeF = g.MeasureString(araText, arkfs)
-                            Dim txx As Single = araTxt_right - arsizett.Width
-                            Dim tyy As Single = araTxt_sy
+                        Using araFont As New Font(DimensionsFontFamilyName, Math.Max(8.0F, DimensionsFontSize), FontStyle.Bold)
+                            Dim araTextSize As SizeF = g.MeasureString(araText, araFont)
+                            Dim araTextX As Single = araTxt_right - araTextSize.Width
+                            Dim araTextY As Single = araTxt_sy
                             ' only ONE text per araka
                             Using b As New SolidBrush(ArakaColor)
-                                g.DrawString(araText, arkfs, b, txx, tyy)
+                                g.DrawString(araText, araFont, b, araTextX, araTextY)
                             End Using
                             ' line below
                             Dim minLen As Single = 2.0F
-                            Dim underY As Single = tyy + arsizett.Height + minLen
-                            Dim txStart As Single = txx
-                            Dim txEnd As Single = txx + arsizett.Width
+                            Dim underY As Single = araTextY + araTextSize.Height + minLen
+                            Dim txStart As Single = araTextX
+                            Dim txEnd As Single = araTextX + araTextSize.Width
 
                             Using p As New Pen(ArakaColor, 1.0F)
                                 p.DashStyle = Drawing2D.DashStyle.Dot
@@ -1142,7 +1142,7 @@ Partial Class Klonas_edit
                 Dim textTopY As Single = h - 2.0F
                 ' Keeps the text block at least 8 px below the drawing area when the control is
                 ' short.
-                If textTopY < padB + availH + 8.0F Then textTopY = padB + availH + 8.0F
+                If textTopY < padT + availH + 8.0F Then textTopY = padT + availH + 8.0F
 
                 Using fsText As New Font(DimensionsFontFamilyName, Math.Max(8.0F, DimensionsFontSize), FontStyle.Bold)
                     Dim txX As Single = 2.0F
@@ -1205,13 +1205,13 @@ Partial Class Klonas_edit
 
                         Dim tabTextY As Single = tabLineY - tabSize.Height - lineGap
                         ' --- Direction vector: from the line end to the tabaout circle ---
-                        Dim omgCircleDeg As Double = 235.0
+                        Dim tabCircleDeg As Double = 235.0
                         ' 235 degrees points further toward the left than the 210-degree target
                         ' and aims at the reinforcement ring's radius.
-                        Dim omgCircleRad As Double = (omgCircleDeg - 90.0) * Math.PI / 180.0
-                        Dim omgDir As PointF = New PointF(
-                                cx + CSng(Math.Cos(omgCircleRad) * tabOutR),
-                                cy + CSng(Math.Sin(omgCircleRad) * tabOutR)
+                        Dim tabCircleRad As Double = (tabCircleDeg - 90.0) * Math.PI / 180.0
+                        Dim tabRingPoint As PointF = New PointF(
+                                cx + CSng(Math.Cos(tabCircleRad) * tabOutR),
+                                cy + CSng(Math.Sin(tabCircleRad) * tabOutR)
                             )
 
 
@@ -1225,11 +1225,11 @@ Partial Class Klonas_edit
                             Using br As New SolidBrush(EllipseColor)
 
                                 g.DrawLine(pTabT, startX, tabLineY, endX, tabLineY)
-                                g.DrawLine(pTabT, tabTextX, omgDir) ' line 
+                                g.DrawLine(pTabT, tabTextX, tabRingPoint) ' line 
 
                                 ' --- Arrow at circle end (filled) ---
-                                Dim omgArrowSize As Single = Math.Max(8.0F, Math.Min(DimArrowSize * 3.6F, 28.0F))
-                                DrawArrowFilledTop(g, br, omgDir, tabTextX, omgArrowSize)
+                                Dim tabArrowSize As Single = Math.Max(8.0F, Math.Min(DimArrowSize * 3.6F, 28.0F))
+                                DrawArrowFilledTop(g, br, tabRingPoint, tabTextX, tabArrowSize)
 
                                 g.DrawString(tabTxt, fsText, br, startX, tabTextY)
                             End Using
