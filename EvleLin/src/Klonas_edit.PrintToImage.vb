@@ -435,7 +435,7 @@ Partial Public Class Klonas_edit
         ' Continuing the example: ceil(116+18+81) = 215.
         Dim needForSpiralaDims As Integer = CInt(Math.Ceiling(spiralaStartY + dimOffset + needForMototDims))
         ' Continuing the example: 18+70+0+215+10 = 313 view units.
-        Dim totalH As Integer = CInt(dimTopPad + spiralHeightPx + dimSideGap + needForSpiralaDims + dimBottomPad)
+        Dim totalH As Integer = dimTopPad + spiralHeightPx + dimSideGap + needForSpiralaDims + dimBottomPad
         Return Math.Max(1, totalH)
     End Function
 

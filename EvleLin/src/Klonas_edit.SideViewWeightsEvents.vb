@@ -681,7 +681,7 @@ Partial Public Class Klonas_edit
         End Using
         ApplyDrawSettings(st)
         Try
-            SQcommands.set_EX_dboTBL_users_Employees_Klonas_Config_By_UserID(CStr(UsrInfo.UserID), CStr(UsrInfo.EmployeeID),
+            SQcommands.set_EX_dboTBL_users_Employees_Klonas_Config_By_UserID(UsrInfo.UserID, CStr(UsrInfo.EmployeeID),
                 "N'" & KLONAS_CFG_FORMKEY & "'", "N'" & Str_hndlr(Newtonsoft.Json.JsonConvert.SerializeObject(st)) & "'")
         Catch
         End Try
@@ -833,7 +833,7 @@ Partial Public Class Klonas_edit
     ''' </summary>
     Private Function ReadDrawSettings() As KlonasEditUserSettings
         Try
-            Dim dt = SQcommands.get_DS_TBL_users_Employees_Klonas_Config44(CStr(UsrInfo.UserID), CStr(UsrInfo.EmployeeID), "N'" & KLONAS_CFG_FORMKEY & "'")
+            Dim dt = SQcommands.get_DS_TBL_users_Employees_Klonas_Config44(UsrInfo.UserID, CStr(UsrInfo.EmployeeID), "N'" & KLONAS_CFG_FORMKEY & "'")
             If dt IsNot Nothing AndAlso dt.Rows.Count <> 0 AndAlso dt.Columns.Contains("JsonData") Then
                 Dim st = Newtonsoft.Json.JsonConvert.DeserializeObject(Of KlonasEditUserSettings)(GetIStr(dt.Rows(0)("JsonData"), False))
                 If st IsNot Nothing Then Return st
@@ -898,9 +898,9 @@ Partial Public Class Klonas_edit
         Dim json As String = SerializeKlonas(k)
         Dim res As String
         If _storedOnServer Then
-            res = SQcommands.set_EX_TBL_users_Orders_Klonas95(CStr(RowId), "2", CStr(UsrInfo.UserID), CStr(UsrInfo.EmployeeID), "N'" & Str_hndlr(json) & "'", "N'" & Str_hndlr(UID) & "'")
+            res = SQcommands.set_EX_TBL_users_Orders_Klonas95(CStr(RowId), "2", UsrInfo.UserID, CStr(UsrInfo.EmployeeID), "N'" & Str_hndlr(json) & "'", "N'" & Str_hndlr(UID) & "'")
         Else
-            res = SQcommands.set_EX_TBL_users_Orders_Klonas94(CStr(RowId), "2", CStr(UsrInfo.UserID), CStr(UsrInfo.EmployeeID), "N'" & Str_hndlr(json) & "'", "N'" & Str_hndlr(UID) & "'")
+            res = SQcommands.set_EX_TBL_users_Orders_Klonas94(CStr(RowId), "2", UsrInfo.UserID, CStr(UsrInfo.EmployeeID), "N'" & Str_hndlr(json) & "'", "N'" & Str_hndlr(UID) & "'")
         End If
         If Not GatewayOk(res) Then
             MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("בדוק חיבור לאינטרנט", LN), TrnsLN("שמירת קלונס", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -920,7 +920,7 @@ Partial Public Class Klonas_edit
         Dim k = CloneKlonas(klonas_Json)
         k.Img_frt = Nothing : k.Img_top = Nothing : k.Img_3d = Nothing
         Dim tit As String = If(Trim(TextBox1.Text) = "", TrnsLN("קלונס", LN) & " " & Date.Now.ToString("dd/MM/yyyy HH:mm"), Trim(TextBox1.Text))
-        Dim res As String = SQcommands.set_EX_TBL_users_Employees_saved_Klonas93(CStr(UsrInfo.UserID), CStr(UsrInfo.EmployeeID),
+        Dim res As String = SQcommands.set_EX_TBL_users_Employees_saved_Klonas93(UsrInfo.UserID, CStr(UsrInfo.EmployeeID),
             "N'" & Str_hndlr(tit) & "'", "N'" & Str_hndlr(notes_txt.Text) & "'", "N'" & Str_hndlr(SerializeKlonas(k)) & "'",
             "N'" & Guid.NewGuid().ToString() & "'")
         Return GatewayOk(res)

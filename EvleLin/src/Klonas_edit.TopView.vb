@@ -74,8 +74,8 @@ Partial Class Klonas_edit
                 ' logical drawing space
                 g.ScaleTransform(RenderScale, RenderScale)
 
-                Dim centerX As Single = padL + CSng(availW) / 2.0F
-                Dim centerY As Single = padT + CSng(availH) / 2.0F
+                Dim centerX As Single = padL + availW / 2.0F
+                Dim centerY As Single = padT + availH / 2.0F
 
                 ' -------- custom dashed graph lines --------
                 If Gridthickness <> 0 Then
@@ -1045,8 +1045,8 @@ Partial Class Klonas_edit
                             Dim uy As Single = CSng(Math.Sin(toRad))
 
                             ' Araka pieces sit on a ring at 92% of the spiral radius.
-                            Dim aCircleX2 As Single = cx + ux * CSng(d * 0.92F)
-                            Dim aCircleY2 As Single = cy + uy * CSng(d * 0.92F)
+                            Dim aCircleX2 As Single = cx + ux * (d * 0.92F)
+                            Dim aCircleY2 As Single = cy + uy * (d * 0.92F)
 
                             If Not hasAraFirst Then
                                 araCX = aCircleX2
