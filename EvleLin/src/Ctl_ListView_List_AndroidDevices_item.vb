@@ -18,13 +18,13 @@ Public Class Ctl_ListView_List_AndroidDevices_item
     ''' <summary>
     ''' Until row is assigned, populatedata reads this empty instance.
     ''' </summary>
-    Dim m_cust As New ws.AndroidKopuns
+    Dim m_row As New ws.AndroidKopuns
     Property row As ws.AndroidKopuns
         Get
-            Return m_cust
+            Return m_row
         End Get
         Set(ByVal value As ws.AndroidKopuns)
-            m_cust = value
+            m_row = value
         End Set
     End Property
     Dim m_ShowButtons As Boolean = True

@@ -3,13 +3,13 @@ Public Class Ctl_ListView_List_Employees_Item
     Public Event PboxClick(sender As Object, e As EventArgs)
     Public Event MenuOptionSelected(sender As Object, e As EventArgs, item As String, row As ws.TBL_users_Employees_Get, Opt As Integer)
     Friend WithEvents tmrMouseLeave As New Timer() With {.Interval = 10}
-    Private m_cust As New ws.TBL_users_Employees_Get
+    Private m_row As New ws.TBL_users_Employees_Get
     Public Property row() As ws.TBL_users_Employees_Get
         Get
-            row = m_cust
+            row = m_row
         End Get
         Set(ByVal value As ws.TBL_users_Employees_Get)
-            m_cust = value
+            m_row = value
         End Set
     End Property
 

@@ -9,15 +9,15 @@ Public Class Ctl_ListView_List_Invoice_item
     ''' outside the row's bounds.
     ''' </summary>
     Friend WithEvents tmrMouseLeave As Timer = New Timer() With {.Interval = 10}
-    Private m_cust As InvoList = New InvoList
+    Private m_row As InvoList = New InvoList
     Private m_ShowButtons As Boolean = True
 
     Public Property row As InvoList
         Get
-            Return m_cust
+            Return m_row
         End Get
         Set(value As InvoList)
-            m_cust = value
+            m_row = value
         End Set
     End Property
 

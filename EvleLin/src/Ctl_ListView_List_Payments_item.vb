@@ -6,7 +6,7 @@ Public Class Ctl_ListView_List_Payments_item
     ''' Row starts as an empty Payment_list rather than Nothing, and assigning it does not update
     ''' the labels until populatedata is called.
     ''' </summary>
-    Private m_cust As New ws.Payment_list
+    Private m_row As New ws.Payment_list
     Private m_ShowButtons As Boolean = True
     Private mSelected As Boolean
     Private bState As ButtonState
@@ -35,10 +35,10 @@ Public Class Ctl_ListView_List_Payments_item
 
     Public Property row() As EvleLin.ws.Payment_list
         Get
-            Return m_cust
+            Return m_row
         End Get
         Set(ByVal value As EvleLin.ws.Payment_list)
-            m_cust = value
+            m_row = value
         End Set
     End Property
     Public Property ShowButtons() As Boolean

@@ -8,13 +8,13 @@ Public Class Ctl_ListView_List_ShapeList_byUsage_Item
     ''' the whole item rectangle, so a cursor over a child label still counts as inside.
     ''' </summary>
     Friend WithEvents tmrMouseLeave As New Timer With {.Interval = 10}
-    Private m_cust As New ws.TBL_users_Shapes_byUsage
+    Private m_row As New ws.TBL_users_Shapes_byUsage
     Property row() As ws.TBL_users_Shapes_byUsage
         Get
-            Return m_cust
+            Return m_row
         End Get
         Set(ByVal value As ws.TBL_users_Shapes_byUsage)
-            m_cust = value
+            m_row = value
         End Set
     End Property
     Dim m_ShowButtons As Boolean = True
