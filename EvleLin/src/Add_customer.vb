@@ -11,7 +11,7 @@ Public Class Add_customer
     ''' Stays False until Load finishes, so selection changes fired while the supplier combo is
     ''' being bound do not run handledeffs early.
     ''' </summary>
-    Dim f As Boolean = False
+    Dim loaded As Boolean = False
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
         Me.Close()
     End Sub
@@ -152,7 +152,7 @@ Public Class Add_customer
         ' Called directly because the flag above kept the selection event from calling it during
         ' Load.
         handledeffs()
-        f = True
+        loaded = True
     End Sub
     Function checkInput() As Boolean
         Dim o As Boolean = True
@@ -170,7 +170,7 @@ Public Class Add_customer
     End Function
 
     Private Sub MetroSetComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MetroSetComboBox2.SelectedIndexChanged
-        If f Then
+        If loaded Then
             handledeffs()
         End If
     End Sub

@@ -34,10 +34,10 @@ Public Class Add_newOrder_MesurmentForQtw
     End Sub
 
     Private Sub L_TextChanged(sender As Object, e As EventArgs) Handles L.TextChanged
-        Dim Ss As New System.Text.RegularExpressions.Regex("[^\d]")
+        Dim nonDigits As New System.Text.RegularExpressions.Regex("[^\d]")
 
         ' Strips non-digits that arrive without a keystroke, such as pasted text.
-        L.Text = Ss.Replace(L.Text, "")
+        L.Text = nonDigits.Replace(L.Text, "")
         ' The result follows the text as typed.
         clc()
     End Sub
@@ -49,9 +49,9 @@ Public Class Add_newOrder_MesurmentForQtw
     End Sub
 
     Private Sub p_TextChanged(sender As Object, e As EventArgs) Handles P.TextChanged
-        Dim Ss As New System.Text.RegularExpressions.Regex("[^\d]")
+        Dim nonDigits As New System.Text.RegularExpressions.Regex("[^\d]")
 
-        P.Text = Ss.Replace(P.Text, "")
+        P.Text = nonDigits.Replace(P.Text, "")
         clc()
     End Sub
 

@@ -5,8 +5,8 @@ Public Class Add_newOrder_calcByMeshkal
         End If
         ' MeshYeh is set by the caller; this form never assigns it. The result is floored, so 25 /
         ' 12 = 2.08 shows as 2.
-        Dim cc As Double = CDbl(P.Text) / MeshYeh
-        SM.Text = Math.Floor(cc)
+        Dim units As Double = CDbl(P.Text) / MeshYeh
+        SM.Text = Math.Floor(units)
     End Sub
     Private Sub MetroDefaultSetButton2_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton2.Click
 

@@ -5,7 +5,7 @@ Public Class Add_newOrder_miheron
     ''' <summary>
     ''' The same per-form value is passed both to Func_Security.Enc and to W_getsapakim in Load.
     ''' </summary>
-    Dim f As Boolean = False
+    Dim loaded As Boolean = False
     ''' <summary>
     ''' The caller can set this before the form loads to preselect a list. Each run of
     ''' HandleDisablingdefs overwrites it with the selected ID, and 0 means default prices.
@@ -49,7 +49,7 @@ Public Class Add_newOrder_miheron
         End If
     End Sub
     Private Sub MetroSetComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MetroSetComboBox2.SelectedIndexChanged
-        If f Then HandleDisablingdefs()
+        If loaded Then HandleDisablingdefs()
     End Sub
     Public Sub HandleDisablingdefs()
         ' ID 0 is the row added in Load, so only that choice enables the default price fields.
@@ -215,13 +215,13 @@ Public Class Add_newOrder_miheron
         End If
 
         MetroSetComboBox2.DataSource = t2
-        ' The member names are set after DataSource while f is still False. Earlier selection
+        ' The member names are set after DataSource while loaded is still False. Earlier selection
         ' events are ignored rather than read with the wrong value.
         MetroSetComboBox2.DisplayMember = "Uname"
         MetroSetComboBox2.ValueMember = "ID"
         MetroSetComboBox2.SelectedValue = Mihiron
         ' This runs once explicitly because the change handler was suppressed during binding.
         HandleDisablingdefs()
-        f = True
+        loaded = True
     End Sub
 End Class

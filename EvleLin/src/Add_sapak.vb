@@ -146,8 +146,8 @@ Public Class Add_sapak
         ' An empty reply means the save succeeded; any other text is the error to show. A new card
         ' (UID 0) disposes the form, and an existing card closes with DialogResult OK. The cancel
         ' button follows the same rule.
-        Dim ss As String = wsxi.W_AddUpdSapak(Enc(UsrInfo.UserID, ser), ser, sapak)
-        If ss = "" Then
+        Dim saveError As String = wsxi.W_AddUpdSapak(Enc(UsrInfo.UserID, ser), ser, sapak)
+        If saveError = "" Then
             If UID = 0 Then
                 Me.Dispose()
             Else
@@ -155,7 +155,7 @@ Public Class Add_sapak
                 Me.Close()
             End If
         Else
-            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, ss, TrnsLN("שגיאה בשמירת נתונים", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, saveError, TrnsLN("שגיאה בשמירת נתונים", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 

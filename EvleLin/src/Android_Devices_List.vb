@@ -5,7 +5,7 @@ Public Class Android_Devices_List
     ''' </summary>
     Private Rows(-1) As ws.AndroidKopuns
     Private ser As String = Guid.NewGuid.ToString
-    Private f As Boolean = False
+    Private loaded As Boolean = False
     Private istat As Integer = 0
     Private NoDataPic As PictureBox = Nothing
     Private Sub Android_Devices_List_Shown(sender As Object, e As EventArgs) Handles Me.Shown
@@ -13,7 +13,7 @@ Public Class Android_Devices_List
         loadData()
         ' Set only after the first load, so the SelectedIndex assignment above updates istat
         ' without loading twice.
-        f = True
+        loaded = True
     End Sub
     Public Sub loadData()
         Ctl_ListView_List_AndroidDevices1.Clear()
@@ -62,7 +62,7 @@ Public Class Android_Devices_List
             Case Is = 2
                 istat = -1
         End Select
-        If f Then
+        If loaded Then
             loadData()
         End If
     End Sub

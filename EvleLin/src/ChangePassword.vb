@@ -43,14 +43,14 @@ Public Class ChangePassword
         pnew1.BorderColor = Color.FromArgb(65, 177, 225)
         pnew.BorderColor = Color.FromArgb(65, 177, 225)
 
-        Dim x As String = wsxi.W_UpdatePassword(Enc(UsrInfo.UserID, System_Serial), Enc(UsrInfo.EmployeeUser, System_Serial), Enc(pnew.Text, System_Serial), System_Serial)
-        If x = "סיסמה שונתה בהצלחה" Then
-            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN(x, LN) & vbNewLine &
+        Dim answer As String = wsxi.W_UpdatePassword(Enc(UsrInfo.UserID, System_Serial), Enc(UsrInfo.EmployeeUser, System_Serial), Enc(pnew.Text, System_Serial), System_Serial)
+        If answer = "סיסמה שונתה בהצלחה" Then
+            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN(answer, LN) & vbNewLine &
                                                             TrnsLN("עליך להתחבר מחדש למערכת", LN),
                                                               TrnsLN("מערכת אבטחה", LN), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Windows.Forms.Application.Exit()
         Else
-            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN(x, LN), TrnsLN("מערכת אבטחה", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN(answer, LN), TrnsLN("מערכת אבטחה", LN), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
     End Sub

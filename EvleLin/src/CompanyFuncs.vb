@@ -1,27 +1,27 @@
 Public Module CompanyFuncs
     Public Function BuildDatatableForTitleAndOrder(uid As String) As DataTable
-        Dim mes = New DataTable()
-        mes.TableName = "Title"
-        mes.Columns.Add("Email", GetType(String))
-        mes.Columns.Add("FAX", GetType(String))
-        mes.Columns.Add("TEL", GetType(String))
-        mes.Columns.Add("Title_company", GetType(String))
-        mes.Columns.Add("Title_Line1", GetType(String))
-        mes.Columns.Add("Title_Line2", GetType(String))
-        mes.Columns.Add("Title_Line3", GetType(String))
-        mes.Columns.Add("IMG", GetType(Byte()))
-        mes.Columns.Add("Emp_name", GetType(String))
-        mes.Columns.Add("UID", GetType(String))
-        mes.Columns.Add("OrderID", GetType(Int64))
-        mes.Columns.Add("CustID", GetType(Int64))
-        mes.Columns.Add("CustName", GetType(String))
-        mes.Columns.Add("Atar", GetType(String))
-        mes.Columns.Add("Kesher", GetType(String))
-        mes.Columns.Add("SapakOrderNum", GetType(String))
-        mes.Columns.Add("OrderDate", GetType(DateTime))
-        mes.Columns.Add("OrderMEshloah", GetType(DateTime))
+        Dim titleTable = New DataTable()
+        titleTable.TableName = "Title"
+        titleTable.Columns.Add("Email", GetType(String))
+        titleTable.Columns.Add("FAX", GetType(String))
+        titleTable.Columns.Add("TEL", GetType(String))
+        titleTable.Columns.Add("Title_company", GetType(String))
+        titleTable.Columns.Add("Title_Line1", GetType(String))
+        titleTable.Columns.Add("Title_Line2", GetType(String))
+        titleTable.Columns.Add("Title_Line3", GetType(String))
+        titleTable.Columns.Add("IMG", GetType(Byte()))
+        titleTable.Columns.Add("Emp_name", GetType(String))
+        titleTable.Columns.Add("UID", GetType(String))
+        titleTable.Columns.Add("OrderID", GetType(Int64))
+        titleTable.Columns.Add("CustID", GetType(Int64))
+        titleTable.Columns.Add("CustName", GetType(String))
+        titleTable.Columns.Add("Atar", GetType(String))
+        titleTable.Columns.Add("Kesher", GetType(String))
+        titleTable.Columns.Add("SapakOrderNum", GetType(String))
+        titleTable.Columns.Add("OrderDate", GetType(DateTime))
+        titleTable.Columns.Add("OrderMEshloah", GetType(DateTime))
 
-        Dim row = mes.NewRow()
+        Dim row = titleTable.NewRow()
         row("Email") = CompanyInfo.Email
         row("FAX") = CompanyInfo.FAX
         row("TEL") = CompanyInfo.TEL
@@ -40,8 +40,8 @@ Public Module CompanyFuncs
         row("SapakOrderNum") = "CD19365/12"
         row("OrderDate") = Date.Today.AddDays(-5)
         row("OrderMEshloah") = Date.Today.AddDays(3)
-        mes.Rows.Add(row.ItemArray)
-        Return mes
+        titleTable.Rows.Add(row.ItemArray)
+        Return titleTable
     End Function
 #Region "Helper"
     Function Base64ToBytes(ByVal base64String As String) As Byte()

@@ -172,15 +172,15 @@ Public Class Ctl_ListView_List_Customers_Item_PARM
 
     Private Sub PRM_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PRM.TextChanged
         ' KeyPress does not see pasted text, so characters KeyPress would refuse are stripped again here.
-        Dim x As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex("[^\d]")
+        Dim notAllowed As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex("[^\d]")
         If UCase(Mid(pn.Text, 1, 1)) = "K" Then
-            x = New Text.RegularExpressions.Regex("[^\d.]")
+            notAllowed = New Text.RegularExpressions.Regex("[^\d.]")
         Else
-            x = New Text.RegularExpressions.Regex("[^\d]")
+            notAllowed = New Text.RegularExpressions.Regex("[^\d]")
         End If
         ' Assigning Text raises TextChanged once more. That pass finds nothing to strip, so it
         ' stops.
-        PRM.Text = x.Replace(PRM.Text, "")
+        PRM.Text = notAllowed.Replace(PRM.Text, "")
     End Sub
 
 End Class

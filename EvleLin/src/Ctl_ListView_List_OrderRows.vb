@@ -65,9 +65,9 @@ Public Class Ctl_ListView_List_OrderRows
         SetupAnchors()
 
         If DoNotScrool = False Then
-            Dim hscrollPosition As Integer
-            hscrollPosition = flpListBox.VerticalScroll.Value + flpListBox.VerticalScroll.SmallChange * 30
-            flpListBox.AutoScrollPosition = New System.Drawing.Point(0, hscrollPosition)
+            Dim scrollPosition As Integer
+            scrollPosition = flpListBox.VerticalScroll.Value + flpListBox.VerticalScroll.SmallChange * 30
+            flpListBox.AutoScrollPosition = New System.Drawing.Point(0, scrollPosition)
 
         End If
 

@@ -293,14 +293,14 @@ Public Class Ctl_ListView_List_OrderRows_Item
     End Sub
 
     Private Sub IMG_Click(sender As Object, e As EventArgs) Handles IMG.Click
-        Dim removeoption As New Menu_NewOrder_Row_Selected()
+        Dim rowMenu As New Menu_NewOrder_Row_Selected()
         ' ShowDialog blocks until the menu closes. The event is raised only on OK, and Opt is read
         ' before Dispose, which a form shown with ShowDialog needs explicitly.
-        removeoption.ShowDialog()
-        If removeoption.DialogResult = DialogResult.OK Then
-            RaiseEvent MenuOptionSelected(Me, e, Name, row, removeoption.Opt)
+        rowMenu.ShowDialog()
+        If rowMenu.DialogResult = DialogResult.OK Then
+            RaiseEvent MenuOptionSelected(Me, e, Name, row, rowMenu.Opt)
         End If
-        removeoption.Dispose()
+        rowMenu.Dispose()
     End Sub
 
 End Class

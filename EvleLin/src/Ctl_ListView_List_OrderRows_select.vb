@@ -42,8 +42,8 @@ Public Class Ctl_ListView_List_OrderRows_select
     AddHandler item.MenuOptionSelected, AddressOf MenuOptionSelected
     Me.flpListBox.Controls.Add(item)
     SetupAnchors()
-    Dim bm As Integer = Me.flpListBox.VerticalScroll.Value + Me.flpListBox.VerticalScroll.SmallChange * 30
-    Me.flpListBox.AutoScrollPosition = New Point(0, bm)
+    Dim scrollPosition As Integer = Me.flpListBox.VerticalScroll.Value + Me.flpListBox.VerticalScroll.SmallChange * 30
+    Me.flpListBox.AutoScrollPosition = New Point(0, scrollPosition)
 
   End Sub
 

@@ -29,14 +29,14 @@ Public Class DoBackUP
         MetroSetProgressBar1.Maximum = 5
         MetroSetProgressBar1.Value = 0
 
-        Dim x As EvleLin.ws.BK = wsxi.W_Getbackup(Enc(CStr(UsrInfo.UserID), System_Serial), System_Serial)
+        Dim backup As EvleLin.ws.BK = wsxi.W_Getbackup(Enc(CStr(UsrInfo.UserID), System_Serial), System_Serial)
 
         ' The work runs on the UI thread; DoEvents lets the bar repaint between steps, and also
         ' lets queued clicks run.
         MetroSetProgressBar1.Value += 1 : Application.DoEvents()
 
         MetroSetProgressBar1.Value += 1 : Application.DoEvents()
-        Dim sx As String = Newtonsoft.Json.JsonConvert.SerializeObject(x)
+        Dim backupJson As String = Newtonsoft.Json.JsonConvert.SerializeObject(backup)
 
         MetroSetProgressBar1.Value += 1 : Application.DoEvents()
 
@@ -47,7 +47,7 @@ Public Class DoBackUP
 
         MetroSetProgressBar1.Value += 1 : Application.DoEvents()
 
-        WritenewFile(LocalDataPath & FileName, Enc(sx, BackupEncString))
+        WritenewFile(LocalDataPath & FileName, Enc(backupJson, BackupEncString))
 
         MetroSetProgressBar1.Value += 1 : Application.DoEvents()
 

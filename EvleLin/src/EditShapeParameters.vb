@@ -50,19 +50,19 @@ Public Class EditShapeParameters
             ' Same filter as the count above, so the rows fill PARMS exactly; num is the 1-based
             ' position in ORDR order.
             For Each dr As DataRow In TBL_Shape_Parameters.Select("SID='" & dr_shape_tmp("NID") & "'", "ORDR,SID", DataViewRowState.CurrentRows)
-                Dim url As New OrderRowsItems
-                url.bold = CInt(dr("bold"))
-                url.IsToShow = CInt(dr("IsToShow"))
-                url.L = CInt(dr("L"))
-                url.num = i + 1
-                url.ORDR = CInt(dr("ORDR"))
-                url.ParamCount = CDbl(dr("ParamCount"))
-                url.ParamName = CStr(dr("ParamName"))
-                url.PRM = 0
-                url.T = CInt(dr("T"))
+                Dim parm As New OrderRowsItems
+                parm.bold = CInt(dr("bold"))
+                parm.IsToShow = CInt(dr("IsToShow"))
+                parm.L = CInt(dr("L"))
+                parm.num = i + 1
+                parm.ORDR = CInt(dr("ORDR"))
+                parm.ParamCount = CDbl(dr("ParamCount"))
+                parm.ParamName = CStr(dr("ParamName"))
+                parm.PRM = 0
+                parm.T = CInt(dr("T"))
 
-                url.xColor = CStr(dr("xColor"))
-                PARMS(i) = url
+                parm.xColor = CStr(dr("xColor"))
+                PARMS(i) = parm
                 i = i + 1
             Next
         Else
@@ -156,12 +156,12 @@ Public Class EditShapeParameters
         Dim ar(PARMS.Length - 1) As ShapelistParameters
         Dim i As Integer = 0
         For Each u As OrderRowsItems In PARMS
-            Dim app As New ShapelistParameters
-            app.ParamName = u.ParamName
-            app.SID = Tzora.Text
-            app.T = u.T
-            app.L = u.L
-            ar(i) = app
+            Dim shapeParam As New ShapelistParameters
+            shapeParam.ParamName = u.ParamName
+            shapeParam.SID = Tzora.Text
+            shapeParam.T = u.T
+            shapeParam.L = u.L
+            ar(i) = shapeParam
             i = i + 1
         Next
         wsxi.W_UpdateParamSttings(ar)

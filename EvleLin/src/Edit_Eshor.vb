@@ -663,8 +663,8 @@ Public Class Edit_Eshor
             dlv.DeliveryQtw = Funcs.GetInum(Ctl_TextBoxBorder3.Text, False)
             ' Positive when more weight was delivered than the confirmed lines add up to.
             dlv.Diff = dlv.DeliveryQtw - dlv.OrderQtw
-            Dim aasd = JsonConvert.SerializeObject(dlv)
-            Dim txreturn As String = wsxi.W_AddTM(UsrInfo.UserID, aasd)
+            Dim dlvJson = JsonConvert.SerializeObject(dlv)
+            Dim txreturn As String = wsxi.W_AddTM(UsrInfo.UserID, dlvJson)
             ' An empty reply from W_AddTM means nothing was saved, so the form stays open with the
             ' user's input.
             If txreturn = "" Then

@@ -4,9 +4,9 @@ Public Class Elements_main_change_parm
         Me.Close()
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        okeub()
+        AcceptAndClose()
     End Sub
-    Sub okeub()
+    Sub AcceptAndClose()
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub

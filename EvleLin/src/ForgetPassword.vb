@@ -77,7 +77,7 @@ Public Class ForgetPassword
 
     End Sub
     Public Sub SendEmail_forUser(dr As DataRow)
-        Dim x As New ws.STSVS
+        Dim service As New ws.STSVS
         Dim oEmail As New Email_env
         oEmail.toAddress = GetIStr(dr!Email, False)
         oEmail.subject = "פרטי גישה למערכת ברזלית"
@@ -149,7 +149,7 @@ Public Class ForgetPassword
         }
         Dim jsonString = Newtonsoft.Json.JsonConvert.SerializeObject(oEmail, jsonSerializerSettings)
 
-        Dim y = x.SendEmail(CStr(UsrInfo.UserID), jsonString)
+        Dim y = service.SendEmail(CStr(UsrInfo.UserID), jsonString)
     End Sub
 
 

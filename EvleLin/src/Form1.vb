@@ -2,19 +2,19 @@ Imports EvleLin.ws
 Imports Newtonsoft.Json
 
 Public Class Form1
-    Dim Oroders As OrderList()
+    Dim orders As OrderList()
 
     Dim ser As String = Guid.NewGuid.ToString
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Oroders = wsxi.W_TBL_users_Orders_get(CStr(UsrInfo.UserID), "", "", "", 0, "", "")
+        orders = wsxi.W_TBL_users_Orders_get(CStr(UsrInfo.UserID), "", "", "", 0, "", "")
 
-        Dim dd = JsonConvert.SerializeObject(Oroders)
+        Dim ordersJson = JsonConvert.SerializeObject(orders)
 
 
         ' The JSON round trip turns the orders into a DataTable that the grid binds by column
         ' name.
-        Dim dt As DataTable = JsonConvert.DeserializeObject(Of DataTable)(dd)
+        Dim dt As DataTable = JsonConvert.DeserializeObject(Of DataTable)(ordersJson)
 
         dt.TableName = "TB"
 

@@ -13,15 +13,15 @@ Public Class GRPs_edit
     End Sub
 
     Private dt As DataTable = New DataTable("TBL")
-    Private dttmp As DataTable = New DataTable
+    Private loadedGroups As DataTable = New DataTable
 
     Private Sub GRPs_edit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        dttmp = SQcommands.get_DS_TBL_users_customers_groups_39(ColID, ColUname, UsrInfo.UserID, custIDx)
-        If dttmp.Rows.Count = 0 Then
+        loadedGroups = SQcommands.get_DS_TBL_users_customers_groups_39(ColID, ColUname, UsrInfo.UserID, custIDx)
+        If loadedGroups.Rows.Count = 0 Then
             dt.Columns.Add(ColID, GetType(Integer))
             dt.Columns.Add(ColUname, GetType(String))
         Else
-            dt = dttmp.Copy
+            dt = loadedGroups.Copy
         End If
         dt.TableName = "TBL"
         DataGridView1.DataMember = "TBL"
@@ -51,7 +51,7 @@ Public Class GRPs_edit
             End If
         Next
 
-        For Each exTr As DataRow In dttmp.Rows
+        For Each exTr As DataRow In loadedGroups.Rows
             If dt.Select("iser='" & exTr("iser") & "'", "", DataViewRowState.CurrentRows).Length = 0 Then
                 SQcommands.set_EX_TBL_users_customers_groups88("N'" & Str_hndlr(exTr("iser")) & "'")
             End If

@@ -140,10 +140,10 @@ Public Class Import_From_old_Miledex
 
         PR1.Value += 1
         Application.DoEvents()
-        Dim JC As String = Newtonsoft.Json.JsonConvert.SerializeObject(cust)
+        Dim custsJson As String = Newtonsoft.Json.JsonConvert.SerializeObject(cust)
         ' The old file is deleted first. deleteFile retries with elevation when access is denied.
         deleteFile(LocalDataPath & "\sCusts.sfx")
-        IO.File.WriteAllText(LocalDataPath & "\sCusts.sfx", JC, System.Text.Encoding.UTF8)
+        IO.File.WriteAllText(LocalDataPath & "\sCusts.sfx", custsJson, System.Text.Encoding.UTF8)
         PR1.Value += 1
         Application.DoEvents()
         Dim x As String = wsxi.W_TBL_users_ImportCustomers(UsrInfo.UserID, cust)
@@ -169,14 +169,14 @@ Public Class Import_From_old_Miledex
                     o.SumForMishkal = 0
                     o.Vat = 0
                     o.CustID = GetInum(row("CustID"), False)
-                    Dim str As String = ""
+                    Dim custName As String = ""
                     Try
                         ' An unknown customer ID leaves the order's customer name empty.
-                        str = tbdb.Select("CID=" & row("CustID"), "", DataViewRowState.CurrentRows)(0)("Cname")
+                        custName = tbdb.Select("CID=" & row("CustID"), "", DataViewRowState.CurrentRows)(0)("Cname")
                     Catch ex As Exception
 
                     End Try
-                    o.CustName = str
+                    o.CustName = custName
                     o.EmployeeID = UsrInfo.EmployeeID
                     o.Kesher = GetIStr(row("xContactPerson"), False)
                     o.Notes = GetIStr(row("xNOTES"), False)
@@ -350,9 +350,9 @@ Public Class Import_From_old_Miledex
         End If
         ' Failure to write the local orders copy is ignored, and the success message still shows.
         Try
-            Dim JCor As String = Newtonsoft.Json.JsonConvert.SerializeObject(ord)
+            Dim ordersJson As String = Newtonsoft.Json.JsonConvert.SerializeObject(ord)
             deleteFile(LocalDataPath & "\sOrders.sfx")
-            IO.File.WriteAllText(LocalDataPath & "\sOrders.sfx", JCor, System.Text.Encoding.UTF8)
+            IO.File.WriteAllText(LocalDataPath & "\sOrders.sfx", ordersJson, System.Text.Encoding.UTF8)
         Catch ex As Exception
 
         End Try

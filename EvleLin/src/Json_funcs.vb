@@ -29,10 +29,10 @@ Module Json_funcs
             Dim fileN As String = LocalDataPath & "\" & filex & ".sfx"
             fileN = fileN.Replace("\\", "\")
             ' Decrypts with System_Serial, the same key SaveTableFromarray passes to Enc.
-            Dim zzz As String = Func_Security.Dec(IO.File.ReadAllText(fileN), System_Serial)
-            If zzz <> "[null]" Then
+            Dim jsonText As String = Func_Security.Dec(IO.File.ReadAllText(fileN), System_Serial)
+            If jsonText <> "[null]" Then
                 Try
-                    Dt = JsonConvert.DeserializeObject(Of DataTable)(zzz)
+                    Dt = JsonConvert.DeserializeObject(Of DataTable)(jsonText)
                 Catch ex As Exception
                 End Try
             End If
