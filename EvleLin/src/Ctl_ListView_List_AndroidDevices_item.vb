@@ -135,13 +135,11 @@ Public Class Ctl_ListView_List_AndroidDevices_item
         Dim GradientColors() As Color
         Dim bBrush As System.Drawing.SolidBrush
         If (bState = ButtonState.Disabled) Then
-            ' The ColorSchemes border members must actually be SolidBrush instances, or this cast
-            ' throws InvalidCastException.
-            bBrush = CType(ColorSchemes.DisabledBorder, SolidBrush)
+            bBrush = ColorSchemes.DisabledBorder
             GradientColors = ColorSchemes.DisabledAllColor
         Else
             If mSelected Then
-                bBrush = CType(ColorSchemes.SelectedBorder, SolidBrush)
+                bBrush = ColorSchemes.SelectedBorder
                 If (bState = ButtonState.ButtonUp And bMouse = MouseCapture.Outside) Then
                     GradientColors = ColorSchemes.SelectedNormal
                 ElseIf (bState = ButtonState.ButtonUp And bMouse = MouseCapture.Inside) Then
@@ -155,11 +153,11 @@ Public Class Ctl_ListView_List_AndroidDevices_item
                     GradientColors = ColorSchemes.SelectedPressed
                 End If
             Else
-                bBrush = CType(ColorSchemes.UnSelectedBorder, SolidBrush)
+                bBrush = ColorSchemes.UnSelectedBorder
                 If (bState = ButtonState.ButtonUp And bMouse = MouseCapture.Outside) Then
                     ' At rest and unselected, the disabled border replaces the unselected border
                     ' set just above.
-                    bBrush = CType(ColorSchemes.DisabledBorder, SolidBrush)
+                    bBrush = ColorSchemes.DisabledBorder
                     GradientColors = ColorSchemes.UnSelectedNormal
                 ElseIf (bState = ButtonState.ButtonUp And bMouse = MouseCapture.Inside) Then
                     GradientColors = ColorSchemes.UnSelectedHover

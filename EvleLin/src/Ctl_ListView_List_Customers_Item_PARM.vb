@@ -152,7 +152,7 @@ Public Class Ctl_ListView_List_Customers_Item_PARM
 
     Private Sub PRM_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PRM.LostFocus
         ' This must match the border color set in the designer.
-        PRM.BorderColor = Color.FromArgb(CInt((CByte(65))), CInt((CByte(177))), CInt((CByte(225))))
+        PRM.BorderColor = Color.FromArgb(65, 177, 225)
     End Sub
     Private Sub PRM_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PRM.KeyPress
         ' On an empty name, Mid returns an empty string, so only digits are allowed. UCase lets a

@@ -89,10 +89,10 @@ Public Class Ctl_ListView_List_OrderRows_select
         Dim c As Control
         c = Me.flpListBox.Controls(i)
         If i = 0 Then
-          c.Anchor = DirectCast((AnchorStyles.Top Or AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+          c.Anchor = AnchorStyles.Top Or AnchorStyles.Left
           c.Width = Me.flpListBox.Width - SystemInformation.VerticalScrollBarWidth()
         Else
-          c.Anchor = DirectCast((AnchorStyles.Left Or AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+          c.Anchor = AnchorStyles.Left Or AnchorStyles.Right
         End If
       Next
     End If

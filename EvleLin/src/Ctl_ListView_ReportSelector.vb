@@ -66,12 +66,12 @@ Public Class Ctl_ListView_ReportSelector
     If Me.flpListBox.Controls.Count > 0 Then
       For i As Integer = 0 To Me.flpListBox.Controls.Count - 1
         Dim c As Control
-        c = CType(Me.flpListBox.Controls(i), Control)
+        c = Me.flpListBox.Controls(i)
         If i = 0 Then
-          c.Anchor = CType((AnchorStyles.Top Or AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+          c.Anchor = AnchorStyles.Top Or AnchorStyles.Left
           c.Width = Me.flpListBox.Width - SystemInformation.VerticalScrollBarWidth()
         Else
-          c.Anchor = CType((AnchorStyles.Left Or AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+          c.Anchor = AnchorStyles.Left Or AnchorStyles.Right
         End If
       Next
     End If

@@ -32,7 +32,7 @@ Public Class changeLanguage
 
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
         ' With no selection the index is -1, so no case matches and the current value is kept.
-        Select Case CType(MetroSetComboBox1.SelectedIndex(), Int32)
+        Select Case MetroSetComboBox1.SelectedIndex
             Case 0
                 Declares.LN = "he"
             Case 1
@@ -41,7 +41,7 @@ Public Class changeLanguage
                 Declares.LN = "en"
         End Select
 
-        Select Case CType(MetroSetComboBox2.SelectedIndex(), Int32)
+        Select Case MetroSetComboBox2.SelectedIndex
             Case 0
                 Declares.LN_rep = "he"
             Case 1
