@@ -224,8 +224,7 @@ Public Class Add_sapak
         MetroSetComboBox1.SelectedIndex = 0
         If UID <> 0 Then
             'טען כרטסת
-            Dim s As New ws.Sapak
-            s = wsxi.W_GetSapakCard(Enc(UsrInfo.UserID, ser), ser, UID, 0)
+            Dim s As ws.Sapak = wsxi.W_GetSapakCard(Enc(UsrInfo.UserID, ser), ser, UID, 0)
             ' An ID of 0 back from the service means no card was returned, so the fields stay
             ' empty.
             If s.ID <> 0 Then

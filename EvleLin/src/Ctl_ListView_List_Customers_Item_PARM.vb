@@ -172,7 +172,7 @@ Public Class Ctl_ListView_List_Customers_Item_PARM
 
     Private Sub PRM_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PRM.TextChanged
         ' KeyPress does not see pasted text, so characters KeyPress would refuse are stripped again here.
-        Dim notAllowed As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex("[^\d]")
+        Dim notAllowed As Text.RegularExpressions.Regex
         If UCase(Mid(pn.Text, 1, 1)) = "K" Then
             notAllowed = New Text.RegularExpressions.Regex("[^\d.]")
         Else

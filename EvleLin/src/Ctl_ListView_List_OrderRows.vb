@@ -65,8 +65,7 @@ Public Class Ctl_ListView_List_OrderRows
         SetupAnchors()
 
         If DoNotScrool = False Then
-            Dim scrollPosition As Integer
-            scrollPosition = flpListBox.VerticalScroll.Value + flpListBox.VerticalScroll.SmallChange * 30
+            Dim scrollPosition As Integer = flpListBox.VerticalScroll.Value + flpListBox.VerticalScroll.SmallChange * 30
             flpListBox.AutoScrollPosition = New System.Drawing.Point(0, scrollPosition)
 
         End If

@@ -20,9 +20,7 @@ Public Class Ctl_ListView_List_Orders
         With item
             .row = row
             .ID = row.ID
-            Dim c As Integer
-            c = flpListBox.Controls.Count + 1
-            .Name = "item" & c
+            .Name = "item" & (flpListBox.Controls.Count + 1)
 
             .populatedata()
             .Margin = New System.Windows.Forms.Padding(0)

@@ -65,8 +65,7 @@ Public Class Ctl_ListView_ReportSelector
   Private Sub SetupAnchors()
     If Me.flpListBox.Controls.Count > 0 Then
       For i As Integer = 0 To Me.flpListBox.Controls.Count - 1
-        Dim c As Control
-        c = Me.flpListBox.Controls(i)
+        Dim c As Control = Me.flpListBox.Controls(i)
         If i = 0 Then
           c.Anchor = AnchorStyles.Top Or AnchorStyles.Left
           c.Width = Me.flpListBox.Width - SystemInformation.VerticalScrollBarWidth()

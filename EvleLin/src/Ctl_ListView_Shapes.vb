@@ -22,9 +22,7 @@ Public Class Ctl_ListView_Shapes
             Dim item As New Ctl_ListView_Shapes_Item()
             With item
                 .ID = dr("NID")
-                Dim c As Integer
-                c = flpListBox.Controls.Count + 1
-                .Name = "item" & c
+                .Name = "item" & (flpListBox.Controls.Count + 1)
                 Try
                     Dim imageBytes As Byte() = Convert.FromBase64String(dr("IMG_Viw"))
                     Dim img As Image = Image.FromStream(New System.IO.MemoryStream(imageBytes))

@@ -24,8 +24,7 @@ Public Class Edit_Eshor
     ''' </summary>
     Public Sub CalcSums()
         Try
-            Dim tsum As Double = 0
-            tsum = Funcs.GetInum(DG.Compute("SUM(MS)", ""), False)
+            Dim tsum As Double = Funcs.GetInum(DG.Compute("SUM(MS)", ""), False)
             If tsum = 0 Then
             Else
                 tsum /= 1000
@@ -652,8 +651,7 @@ Public Class Edit_Eshor
                 i += 1
             Next
 
-            Dim t As Double = 0
-            t = Funcs.GetInum(DG.Compute("SUM(MS)", ""), False)
+            Dim t As Double = Funcs.GetInum(DG.Compute("SUM(MS)", ""), False)
             If t = 0 Then
             Else
                 t /= 1000

@@ -149,7 +149,7 @@ Public Class ForgetPassword
         }
         Dim jsonString = Newtonsoft.Json.JsonConvert.SerializeObject(oEmail, jsonSerializerSettings)
 
-        Dim y = service.SendEmail(CStr(UsrInfo.UserID), jsonString)
+        service.SendEmail(CStr(UsrInfo.UserID), jsonString)
     End Sub
 
 

@@ -36,7 +36,6 @@ Public Class Form1
     Private Sub DataGridView1_DoubleClick(sender As Object, e As EventArgs) Handles DataGridView1.DoubleClick
         If DataGridView1.CurrentCell Is Nothing Then Return
         Dim rowi As Integer = DataGridView1.CurrentCell.RowIndex
-        Dim coli As Integer = DataGridView1.CurrentCell.ColumnIndex
         ' Always shows the contact column, whichever cell was clicked.
         MsgBox(DataGridView1.Rows(rowi).Cells(1).Value.ToString)
     End Sub

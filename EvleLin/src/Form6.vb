@@ -333,8 +333,7 @@ Public Class Form6
         Dim y As Integer = Math.Min(p1.Y, p2.Y)
         Dim w As Integer = Math.Abs(p1.X - p2.X)
         Dim h As Integer = Math.Abs(p1.Y - p2.Y)
-        Dim rect = New Rectangle(x, y, w, h)
-        Return rect
+        Return New Rectangle(x, y, w, h)
     End Function
 
     ' ---------------------------

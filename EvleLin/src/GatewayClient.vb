@@ -59,9 +59,7 @@ Public Module GatewayClient
 
         Dim root As New JObject()
         root.Add("Action", actionsArray)
-        Dim gt_json As String = root.ToString(Newtonsoft.Json.Formatting.None)
-
-        Return gt_json
+        Return root.ToString(Newtonsoft.Json.Formatting.None)
     End Function
 
     Private Function BuildParamsObject(cmd As ExCommand) As JObject

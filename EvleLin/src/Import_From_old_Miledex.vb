@@ -94,8 +94,7 @@ Public Class Import_From_old_Miledex
         Dim tbdb = SQLConnect.DS("select * from Customers", "", SQLStringConn)
         PR1.Value += 1
         Application.DoEvents()
-        Dim tbord As DataTable
-        tbord = SQLConnect.DS("select * from HZMNOT where DateAdd>='" & Format(Convert.ToDateTime(DateTimePicker1.Value), "MM/d/yyyy") & " 00:00:00'", "", SQLStringConn)
+        Dim tbord As DataTable = SQLConnect.DS("select * from HZMNOT where DateAdd>='" & Format(Convert.ToDateTime(DateTimePicker1.Value), "MM/d/yyyy") & " 00:00:00'", "", SQLStringConn)
         PR1.Value += 1
         Application.DoEvents()
         Dim tbP = SQLConnect.DS("select * from Hzmna_Items", "", SQLStringConn)
@@ -146,7 +145,7 @@ Public Class Import_From_old_Miledex
         IO.File.WriteAllText(LocalDataPath & "\sCusts.sfx", custsJson, System.Text.Encoding.UTF8)
         PR1.Value += 1
         Application.DoEvents()
-        Dim x As String = wsxi.W_TBL_users_ImportCustomers(UsrInfo.UserID, cust)
+        wsxi.W_TBL_users_ImportCustomers(UsrInfo.UserID, cust)
         If tbord.Rows.Count <> 0 Then
             PR2.Maximum = tbord.Rows.Count
             PR2.Value = 0
@@ -288,8 +287,7 @@ Public Class Import_From_old_Miledex
                             If PRM.PRM <> 0 Then
                                 txt = PRM.PRM
                             End If
-                            Dim iGraph As Graphics
-                            iGraph = Graphics.FromImage(img1)
+                            Dim iGraph As Graphics = Graphics.FromImage(img1)
                             iGraph.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAliasGridFit
                             iGraph.DrawString(txt, f, b, PRM.L, PRM.T)
                             iGraph.Dispose()
@@ -329,7 +327,7 @@ Public Class Import_From_old_Miledex
                     ' object.
                     Dim bin_bs64 As String = Convert.ToBase64String(bin_bt)
 
-                    Dim x1 = wsxi.W_TBL_users_Orders_ImportOrder(UsrInfo.UserID, bin_bs64)
+                    wsxi.W_TBL_users_Orders_ImportOrder(UsrInfo.UserID, bin_bs64)
 
                     ord(i) = o
 

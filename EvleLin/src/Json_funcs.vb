@@ -55,13 +55,10 @@ Module Json_funcs
 
             End Try
 
-            Dim MainArray As ClassArrays.WorkstationConfig = JsonConvert.DeserializeObject(Of ClassArrays.WorkstationConfig)(JSONtext)
-
-            Return MainArray
+            Return JsonConvert.DeserializeObject(Of ClassArrays.WorkstationConfig)(JSONtext)
 
         Else
-            Dim MainArray As ClassArrays.WorkstationConfig = New ClassArrays.WorkstationConfig
-            Return MainArray
+            Return New ClassArrays.WorkstationConfig
         End If
     End Function
 

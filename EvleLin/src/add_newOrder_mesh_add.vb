@@ -76,9 +76,8 @@ Public Class Add_newOrder_mesh_add
     End Sub
 
     Private Sub cnt_places_Enter(sender As Object, e As EventArgs) Handles cnt_places.Enter
-        Dim tb As TextBox = Nothing
         ' Index 1 is the NumericUpDown's edit box; the cast throws if it is not a TextBox.
-        tb = DirectCast(cnt_places.Controls(1), TextBox)
+        Dim tb As TextBox = DirectCast(cnt_places.Controls(1), TextBox)
         tb.SelectAll()
     End Sub
 
