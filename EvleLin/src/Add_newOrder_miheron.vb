@@ -187,34 +187,34 @@ Public Class Add_newOrder_miheron
     End Sub
 
     Private Sub Add_newOrder_miheron_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim t2 As New DataTable
+        Dim dtSapakim As New DataTable
 
         Dim dtString As String = wsxi.W_getsapakim(Func_Security.Enc(UsrInfo.UserID, ser), ser)
-        ' An empty reply leaves t2 with no columns and no rows, which the check below handles.
+        ' An empty reply leaves dtSapakim with no columns and no rows, which the check below handles.
         If dtString <> "" Then
-            t2 = JsonConvert.DeserializeObject(Of DataTable)(dtString)
-            t2.TableName = "TBL"
+            dtSapakim = JsonConvert.DeserializeObject(Of DataTable)(dtString)
+            dtSapakim.TableName = "TBL"
             ' The JSON table must have ID and Uname columns for this row to be filled. The default
             ' row goes after the supplier rows.
-            If t2.Rows.Count > 0 Then
-                Dim r As DataRow = t2.NewRow
+            If dtSapakim.Rows.Count > 0 Then
+                Dim r As DataRow = dtSapakim.NewRow
                 r("ID") = 0
                 r("Uname") = "-" & Funcs.TrnsLN("השתמש בברירת מחדל", LN) & "-"
-                t2.Rows.Add(r)
+                dtSapakim.Rows.Add(r)
             End If
         End If
-        If t2.Rows.Count = 0 Then
+        If dtSapakim.Rows.Count = 0 Then
             ' The columns are created here because the table came back empty or was never
             ' deserialized.
-            t2.Columns.Add("ID", GetType(Integer))
-            t2.Columns.Add("Uname", GetType(String))
+            dtSapakim.Columns.Add("ID", GetType(Integer))
+            dtSapakim.Columns.Add("Uname", GetType(String))
 
-            t2.Rows.Add({"0", "-" & Funcs.TrnsLN("השתמש בברירת מחדל", LN) & "-"})
+            dtSapakim.Rows.Add({"0", "-" & Funcs.TrnsLN("השתמש בברירת מחדל", LN) & "-"})
             ' With only the default row there is nothing to choose, so the list is locked.
             MetroSetComboBox2.Enabled = False
         End If
 
-        MetroSetComboBox2.DataSource = t2
+        MetroSetComboBox2.DataSource = dtSapakim
         ' The member names are set after DataSource while loaded is still False. Earlier selection
         ' events are ignored rather than read with the wrong value.
         MetroSetComboBox2.DisplayMember = "Uname"

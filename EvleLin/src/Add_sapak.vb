@@ -11,7 +11,7 @@ Public Class Add_sapak
     Dim yeh As New DataTable
     Public UID As Long = 0
     Public sapak As New ws.Sapak
-    Dim dtxb As New DataTable
+    Dim dtShapePrices As New DataTable
     ''' <summary>
     ''' Requires a card name of at least 3 characters. Each grid row that is not fully blank must
     ''' have SID and Uname and at least one value in columns 2 to 7. Bad rows turn pink, and the
@@ -126,7 +126,7 @@ Public Class Add_sapak
 
         Dim arrysid() As ws.SIDItem = {}
         Dim itysid As ws.SIDItem
-        For Each Row As DataRow In dtxb.Rows
+        For Each Row As DataRow In dtShapePrices.Rows
             ' A row without a shape number is the blank row left for typing (checkInput lets no other through).
             If GetIStr(Row("SID"), False) = "" Then Continue For
             itysid = New ws.SIDItem
@@ -181,14 +181,14 @@ Public Class Add_sapak
     ''' written into their rows.
     ''' </summary>
     Private Sub Add_sapak_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        dtxb.Columns.Add("Uname", GetType(String))
-        dtxb.Columns.Add("SID", GetType(Integer))
-        dtxb.Columns.Add("Valton", GetType(Double))
-        dtxb.Columns.Add("percentHituch", GetType(Double))
-        dtxb.Columns.Add("percentKefuf", GetType(Double))
-        dtxb.Columns.Add("valkefuf", GetType(Double))
-        dtxb.Columns.Add("valhetuch", GetType(Double))
-        dtxb.Columns.Add("yeheda", GetType(Double))
+        dtShapePrices.Columns.Add("Uname", GetType(String))
+        dtShapePrices.Columns.Add("SID", GetType(Integer))
+        dtShapePrices.Columns.Add("Valton", GetType(Double))
+        dtShapePrices.Columns.Add("percentHituch", GetType(Double))
+        dtShapePrices.Columns.Add("percentKefuf", GetType(Double))
+        dtShapePrices.Columns.Add("valkefuf", GetType(Double))
+        dtShapePrices.Columns.Add("valhetuch", GetType(Double))
+        dtShapePrices.Columns.Add("yeheda", GetType(Double))
         MetroSetLabel8.ForeColor = Color.Red
 
         Kot = TBL_TYP_Kotarim.Copy
@@ -277,7 +277,7 @@ Public Class Add_sapak
                 ' SIDItem property. It replaces the empty table built at the top of Load.
                 If s.SIDItems.Length <> 0 Then
                     Dim jsonSorceTBL As String = Newtonsoft.Json.JsonConvert.SerializeObject(s.SIDItems)
-                    dtxb = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(jsonSorceTBL)
+                    dtShapePrices = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(jsonSorceTBL)
 
 
                 End If
@@ -289,9 +289,9 @@ Public Class Add_sapak
         ' matching them.
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataMember = "TBL"
-        DataGridView1.DataSource = dtxb
+        DataGridView1.DataSource = dtShapePrices
         TypeInBlankLastRow(DataGridView1)
-        dtxb.Rows.Add()
+        dtShapePrices.Rows.Add()
     End Sub
 
     Private Sub MetroDefaultSetButton4_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton4.Click

@@ -3,7 +3,7 @@ Imports Newtonsoft.Json
 Public Class ForgetPassword
     Public Usx As String = ""
     Dim eml As String = ""
-    Dim drx As DataRow
+    Dim employeeRow As DataRow
 
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
         Me.Close()
@@ -53,7 +53,7 @@ Public Class ForgetPassword
                         MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("לא קיים במערכת דוא""ל עבור משתמש שבחרת, לא ניתן להמשיך", LN), TrnsLN("משתמש לא קיים", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Me.Close()
                     Else
-                        drx = DR
+                        employeeRow = DR
                         MetroSetLabel5.Text = GetIStr(DR!EmpName, False)
                         MetroSetLabel2.Text = Mid(eml, 1, 2) + "****" + Mid(eml, eml.Length - 3, 4)
                         GroupBox1.Visible = False
@@ -67,7 +67,7 @@ Public Class ForgetPassword
         Else
 
             If eml = Ctl_TextBoxBorder1.Text Then
-                SendEmail_forUser(drx)
+                SendEmail_forUser(employeeRow)
                 MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("נשלח אליך מייל עם פרטי גישה למערכת ברזלית בדוא""ל", LN), TrnsLN("דוא""ל נשלח", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.Close()
             Else

@@ -8,13 +8,13 @@ Public Class Import_From_old_Miledex
     End Sub
 
     Private Sub Import_From_old_Miledex_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-        lod()
+        LoadSummary()
     End Sub
     ''' <summary>
     ''' Fills the grid with server, catalog, data file sizes, customer count and the count of orders
     ''' since DateTimePicker1.
     ''' </summary>
-    Public Sub lod()
+    Public Sub LoadSummary()
         ' With no server set, the grid is left unbound.
         If SQLserver = "" Then Return
         Dim tb As New DataTable
