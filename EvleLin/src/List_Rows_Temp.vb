@@ -68,10 +68,10 @@ Public Class List_Rows_Temp
         If Funcs.checkOrdersDemo() = True Then
             ' Only this exit keeps the form open; every other path reaches Close.
             If CheckTzorot(Me) = False Then Exit Sub
-            Dim AliMS As New Add_newOrder_DGV
-            AliMS.MdiParent = Application.OpenForms("StartUP")
-            AliMS.RowsInMemory = NewILs
-            AliMS.Show()
+            Dim orderForm As New Add_newOrder_DGV
+            orderForm.MdiParent = Application.OpenForms("StartUP")
+            orderForm.RowsInMemory = NewILs
+            orderForm.Show()
         Else
             MsgBox(Funcs.TrnsLN("הגעת למגבולת ההזמנות שאתה יכול לייצר במנוי נסיון", LN))
         End If

@@ -123,8 +123,8 @@ Public Class List_orders_DG
         ord.EmployeeID = UsrInfo.EmployeeID
         ord.OrderDate = FormatDateTime(DateTime.Now, DateFormat.ShortDate)
         ord.OrderLastUpdated = ord.OrderDate
-        Dim jkl = Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(ord)))
-        Dim st = wsxi.W_TBL_users_Orders_InsertOrder(UsrInfo.UserID, jkl, 0)
+        Dim orderBase64 = Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(ord)))
+        Dim st = wsxi.W_TBL_users_Orders_InsertOrder(UsrInfo.UserID, orderBase64, 0)
         If GetInum(st, False) Then
             loaddata()
         Else

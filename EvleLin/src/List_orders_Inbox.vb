@@ -41,15 +41,15 @@ Public Class List_orders_Inbox
             Exit Sub
         End If
         If Not CheckTzorot(Me) Then Exit Sub
-        Dim x As ws.Order = wsxi.W_TBL_users_Order_get(CStr(row.OrderUid), CompanyInfo.HzmnaOrder)
-        x.RowID = 0
-        x.OrderMEshloah = Format(Date.Today, "MM/d/yyyy")
-        x.EmployeeID = UsrInfo.EmployeeID
-        Dim pf As New Add_newOrder_DGV
-        pf.LoadOnlyRows = 1
-        pf.ord = x
-        pf.OrderID = GetInum(x.OrderID, False)
-        pf.MdiParent = Application.OpenForms("StartUP")
-        pf.Show()
+        Dim ord As ws.Order = wsxi.W_TBL_users_Order_get(CStr(row.OrderUid), CompanyInfo.HzmnaOrder)
+        ord.RowID = 0
+        ord.OrderMEshloah = Format(Date.Today, "MM/d/yyyy")
+        ord.EmployeeID = UsrInfo.EmployeeID
+        Dim orderForm As New Add_newOrder_DGV
+        orderForm.LoadOnlyRows = 1
+        orderForm.ord = ord
+        orderForm.OrderID = GetInum(ord.OrderID, False)
+        orderForm.MdiParent = Application.OpenForms("StartUP")
+        orderForm.Show()
     End Sub
 End Class

@@ -7,11 +7,11 @@ Public Class Manage_Users_asocate_custs
     Private Sub Manage_Users_asocate_custs_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Custs = wsXI.W_TBL_users_customers_get(Enc(UsrInfo.UserID, ser), ser, "", "", "", 0, "CustID", "EmpID=" & EmployeeID, 1)
         If Custs.Length <> 0 Then
-            Dim ttt As String = Newtonsoft.Json.JsonConvert.SerializeObject(Custs)
+            Dim custsJson As String = Newtonsoft.Json.JsonConvert.SerializeObject(Custs)
             ' Serializing an array that holds only Nothing gives "[null]", so that case leaves the
             ' grid empty.
-            If ttt <> "[null]" Then
-                dt = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(ttt)
+            If custsJson <> "[null]" Then
+                dt = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(custsJson)
                 dt.TableName = "TB"
                 dt.Columns.Add("sel", GetType(Boolean))
 
@@ -48,9 +48,9 @@ Public Class Manage_Users_asocate_custs
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
         Dim myGridView As DataGridView = CType(sender, DataGridView)
-        Dim ty As Object = myGridView.Rows(e.RowIndex).DataBoundItem
+        Dim boundItem As Object = myGridView.Rows(e.RowIndex).DataBoundItem
 
-        Dim r As DataRow = If(TypeOf ty Is DataRowView, CType(ty, DataRowView).Row, dt.Rows(e.RowIndex))
+        Dim r As DataRow = If(TypeOf boundItem Is DataRowView, CType(boundItem, DataRowView).Row, dt.Rows(e.RowIndex))
         ' The sel column is read-only in the grid, so checkboxes change only through this flip of
         ' the bound row.
         r("sel") = Not r("sel")
@@ -63,13 +63,13 @@ Public Class Manage_Users_asocate_custs
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
         ' Rows whose sel was set since the last AcceptChanges; a row clicked twice still counts as
         ' modified.
-        Dim x() = dt.Select("", "", DataViewRowState.ModifiedCurrent)
-        If x.Length <> 0 Then
-            Dim xx = dt.Select("[sel]=true", "", DataViewRowState.CurrentRows)
+        Dim changedRows() = dt.Select("", "", DataViewRowState.ModifiedCurrent)
+        If changedRows.Length <> 0 Then
+            Dim checkedRows = dt.Select("[sel]=true", "", DataViewRowState.CurrentRows)
 
             ' Sends every checked row, not only the changed ones; with none checked the array is
             ' empty.
-            Dim d(xx.Length - 1) As ws.CustsToAssocate
+            Dim d(checkedRows.Length - 1) As ws.CustsToAssocate
             Dim n As Integer = 0
             Dim s As String = ""
             For Each r As DataRow In dt.Rows

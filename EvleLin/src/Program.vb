@@ -13,18 +13,18 @@ Module Program
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
 
-        Dim sx As String = ""
-        Dim sx1 As String = ""
-        LoadLanguageHKCU(sx, sx1)
-        If sx <> "" Then
-            LN = sx
-            LN_rep = sx1
+        Dim lang As String = ""
+        Dim langRep As String = ""
+        LoadLanguageHKCU(lang, langRep)
+        If lang <> "" Then
+            LN = lang
+            LN_rep = langRep
         Else
-            Dim jj As New Lang_Selector
-            jj.ShowDialog()
-            LoadLanguageHKCU(sx, sx1)
-            LN = sx
-            LN_rep = sx1
+            Dim langSelector As New Lang_Selector
+            langSelector.ShowDialog()
+            LoadLanguageHKCU(lang, langRep)
+            LN = lang
+            LN_rep = langRep
         End If
         ' The culture is set before the splash screen and the forms are created, so they pick it
         ' up.

@@ -47,12 +47,12 @@ Public Class REP_orders
     Private Async Sub MetroSetButton3_Click(sender As Object, e As EventArgs) Handles MetroSetButton3.Click
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Dim oid As String = CStr(orders(DataGridView1.CurrentRow.Index).ID)
-        Dim oo As New Order_ReportSelector
-        oo.ShowDialog()
-        If oo.DialogResult = DialogResult.OK Then
-            Await PrintHealper.PrintOrder(Me, oid, oo.FileName, CLng(oid), 1, 0, "", oid)
+        Dim reportSelector As New Order_ReportSelector
+        reportSelector.ShowDialog()
+        If reportSelector.DialogResult = DialogResult.OK Then
+            Await PrintHealper.PrintOrder(Me, oid, reportSelector.FileName, CLng(oid), 1, 0, "", oid)
         End If
-        oo.Dispose()
+        reportSelector.Dispose()
     End Sub
 
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
