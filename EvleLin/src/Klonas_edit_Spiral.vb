@@ -1526,14 +1526,14 @@ Public Class Klonas_edit_Spiral
                     Dim y2ins As Single = y
 
                     ' add a texts strings with values
-                    Using fjoems As New Font(Me.Font.FontFamily, Math.Max(10.0F, Me.Font.Size), FontStyle.Bold)
+                    Using labelFont As New Font(Me.Font.FontFamily, Math.Max(10.0F, Me.Font.Size), FontStyle.Bold)
 
                         Dim textY As Single = y + 6
                         If cap_top > 0 Then
                             Dim tagTotop As String = cap_top.ToString("0", CultureInfo.InvariantCulture)
-                            Dim sz As SizeF = g.MeasureString(tagTotop, fjoems)
+                            Dim sz As SizeF = g.MeasureString(tagTotop, labelFont)
                             Dim tx As Single = (xStart + xUpEnd) / 2.0F - sz.Width / 2.0F
-                            g.DrawString(tagTotop, fjoems, Brushes.DarkRed, tx, textY)
+                            g.DrawString(tagTotop, labelFont, Brushes.DarkRed, tx, textY)
                         End If
 
                         Dim accLen As Double = 0
@@ -1543,17 +1543,17 @@ Public Class Klonas_edit_Spiral
                             accLen += segLen
                             Dim xPos As Single = xUpEnd + CSng(accLen) * scale
                             Dim tag As String = segLen.ToString("0", CultureInfo.InvariantCulture)
-                            Dim sz As SizeF = g.MeasureString(tag, fjoems)
+                            Dim sz As SizeF = g.MeasureString(tag, labelFont)
                             Dim tx As Single = (prevX + xPos) / 2.0F - sz.Width / 2.0F
-                            g.DrawString(tag, fjoems, Brushes.DarkRed, tx, textY)
+                            g.DrawString(tag, labelFont, Brushes.DarkRed, tx, textY)
                             prevX = xPos
                         Next
 
                         If cap_base > 0 Then
                             Dim tagTobase As String = cap_base.ToString("0", CultureInfo.InvariantCulture)
-                            Dim sz As SizeF = g.MeasureString(tagTobase, fjoems)
+                            Dim sz As SizeF = g.MeasureString(tagTobase, labelFont)
                             Dim tx As Single = (xSpiralEnd + xBasekozEnd) / 2.0F - sz.Width / 2.0F
-                            g.DrawString(tagTobase, fjoems, Brushes.DarkRed, tx, textY)
+                            g.DrawString(tagTobase, labelFont, Brushes.DarkRed, tx, textY)
                         End If
                     End Using
 

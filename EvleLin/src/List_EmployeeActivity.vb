@@ -7,7 +7,7 @@ Public Class List_EmployeeActivity
     ''' Stays False until Load finishes, so the ValueChanged and SelectedIndexChanged events raised
     ''' while the pickers and combo boxes are set up make no web calls.
     ''' </summary>
-    Dim f As Boolean = False
+    Dim ready As Boolean = False
     Private Sub List_EmployeeActivity_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         xfr.MaxDate = Date.Today
@@ -59,11 +59,11 @@ Public Class List_EmployeeActivity
 
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
 
-        f = True
+        ready = True
     End Sub
 
     Sub loaddb()
-        If f = True Then
+        If ready = True Then
             dt = wsxi.W_GetEmployeeActivityList(Enc(UsrInfo.UserID, ser), ser, EMP.SelectedValue, Format(Convert.ToDateTime(xfr.Value), "MM/d/yyyy"), Format(Convert.ToDateTime(xto.Value), "MM/d/yyyy"), "", Act.SelectedValue)
             DataGridView1.DataSource = dt
 

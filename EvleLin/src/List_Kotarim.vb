@@ -2,7 +2,7 @@ Imports Newtonsoft.Json
 
 Public Class List_Kotarim
     Dim dt As New DataTable
-    Dim f As Boolean = False
+    Dim ready As Boolean = False
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
         Me.Close()
     End Sub
@@ -22,12 +22,12 @@ Public Class List_Kotarim
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         ' Setting SelectedIndex above already raised SelectedIndexChanged; the flag keeps LoadDB
         ' from running until the grid bindings are in place.
-        f = True
+        ready = True
         LoadDB()
 
     End Sub
     Private Sub LoadDB()
-        If Not f Then Exit Sub
+        If Not ready Then Exit Sub
         dt = New DataTable
         ' SelectedIndex 0 filters Barzeltyp '1'. CopyToDataTable throws when no rows match.
         dt = TBL_TYP_Kotarim.Select("Barzeltyp='" & Act.SelectedIndex + 1 & "'", "", DataViewRowState.CurrentRows).CopyToDataTable

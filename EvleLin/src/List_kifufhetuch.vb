@@ -1,6 +1,6 @@
 Public Class List_kifufhetuch
     Dim dt As New DataTable
-    Dim f As Boolean = False
+    Dim ready As Boolean = False
     Private Sub MetroDefaultSetButton1_Click(sender As Object, e As EventArgs) Handles MetroDefaultSetButton1.Click
         Me.Close()
     End Sub
@@ -12,14 +12,14 @@ Public Class List_kifufhetuch
         DataGridView1.DataMember = "TBL"
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
 
-        f = True
+        ready = True
         LoadDB()
 
     End Sub
 
     Private Sub LoadDB()
-        ' LoadDB does nothing until Shown has set f.
-        If f = False Then Exit Sub
+        ' LoadDB does nothing until Shown has set ready.
+        If ready = False Then Exit Sub
         dt = New DataTable
         ' Working on a copy leaves TBL_DRW_CFG untouched until Save.
         dt = TBL_DRW_CFG.Copy
