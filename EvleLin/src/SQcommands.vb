@@ -19,8 +19,7 @@ Module SQcommands
     ''' </summary>
     Public Function ExecuteMultipleEXcommands(cmd As IEnumerable(Of GatewayClient.ExCommand))
         Dim cmdq As String = GatewayClient.BuildMultiActionJson("EX", cmd)
-        Dim res As String = xEx_template(cmdq)
-        Return res
+        Return xEx_template(cmdq)
     End Function
 
     Public Function getvat() As DataTable
@@ -28,64 +27,55 @@ Module SQcommands
         ' implicit conversion, which Visual Basic allows only with Option Strict Off, and it is
         ' sent as the text "1".
         Dim cmd As String = BuildActionJson("DS", "DS_AppConfig_By_id", {New KeyValuePair(Of String, String)("id", 1)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Admin_Contact_By_UserID(Usx As Long) As DataTable
         ' Usx is a Long that is converted implicitly to its decimal text, so 42 is sent as "42".
         ' This also depends on Option Strict Off.
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Admin_Contact_By_UserID", {New KeyValuePair(Of String, String)("UserID", Usx)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Employees_Shapes_Favorite_By_UserID(u1 As Long, u2 As Long) As DataTable
         ' Both Longs are converted implicitly to text. u1 is sent under the key UserID and u2
         ' under EmpID.
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Employees_Shapes_Favorite_By_UserID", {New KeyValuePair(Of String, String)("UserID", u1), New KeyValuePair(Of String, String)("EmpID", u2)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_seefTakziv_By_UserID(u1 As Long) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_seefTakziv_By_UserID", {New KeyValuePair(Of String, String)("UserID", u1)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_customers_groups_By_UserID(u1 As Long, u2 As Long) As DataTable
         ' u1 is sent under the key UserID and u2 under CustID, with both converted from Long to
         ' text.
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_customers_groups_By_UserID", {New KeyValuePair(Of String, String)("UserID", u1), New KeyValuePair(Of String, String)("CustID", u2)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_customers_groups_By_iser(u1 As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_customers_groups_By_iser", {New KeyValuePair(Of String, String)("iser", u1)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_delivery_Approvals_By_OrderUid(u1 As String) As DataTable
         ' The order uid travels under the key prm rather than OrderUid. Renaming the argument must
         ' leave the key as it is.
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals_By_OrderUid", {New KeyValuePair(Of String, String)("prm", u1)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_By_ID(u1 As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_By_ID", {New KeyValuePair(Of String, String)("ID", u1)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_By_ID_Klonas(u1 As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_By_ID_Klonas", {New KeyValuePair(Of String, String)("ID", u1)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     ''' <summary>
@@ -94,14 +84,12 @@ Module SQcommands
     ''' </summary>
     Public Function get_DS_TBL_users_Employees_saved_Klonas_By_UserID(UserID As String, EmpID As String, AllowOthersToSeeIT As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Employees_saved_Klonas_By_UserID", {New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("EmpID", EmpID), New KeyValuePair(Of String, String)("AllowOthersToSeeIT", AllowOthersToSeeIT)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders_Klonas_By_ser(ser As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Klonas_By_ser", {New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders_Klonas(p1 As String, p2 As String) As DataTable
@@ -109,57 +97,48 @@ Module SQcommands
         ' be filled before this is called. The action sent is DS_TBL_users_Orders_Klonas2, which
         ' has a trailing 2 that the method name lacks.
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Klonas2", {New KeyValuePair(Of String, String)("p1", p1), New KeyValuePair(Of String, String)("p2", p2), New KeyValuePair(Of String, String)("UserID", UsrInfo.UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_customers_GRP_byUserID(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_customers_GRP_byUserID", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
 
     Public Function get_DS_TBL_users_customers_groups_UCG(UserID As String, CustID As String, GrpName As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_customers_groups_UCG", {New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("CustID", CustID), New KeyValuePair(Of String, String)("GrpName", GrpName)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders_Klonas_ser32(ser As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Klonas_ser32", {New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders_Klonas_Img_3d_base64(ser As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Klonas_Img_3d_base64", {New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_delivery_Approvals_SapakName(UcustID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals_SapakName", {New KeyValuePair(Of String, String)("UcustID", UcustID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_delivery_Approvals_Items_ucst(DeliviryID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals_Items_ucst", {New KeyValuePair(Of String, String)("DeliviryID", DeliviryID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Employees37(prm As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Employees37", {New KeyValuePair(Of String, String)("prm", prm)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_customers_groups_39(ColID As String, ColUname As String, UserID As String, CustID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_customers_groups_39", {New KeyValuePair(Of String, String)("ColID", ColID), New KeyValuePair(Of String, String)("ColUname", ColUname), New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("CustID", CustID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_ProductIDs() As DataTable
@@ -167,38 +146,32 @@ Module SQcommands
         ' passed instead of an empty array. get_DS_ProductIDs62, get_DS_TBL_users_Orders70,
         ' get_ProductIDs62 and get_DS_ProductIDs76 send the same shape.
         Dim cmd As String = BuildActionJson("DS", "DS_ProductIDs", {New KeyValuePair(Of String, String)("", "")})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Employees_Klonas_Config44(UserID As String, EmpID As String, FormKey As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Employees_Klonas_Config44", {New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("EmpID", EmpID), New KeyValuePair(Of String, String)("FormKey", FormKey)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Employees_saved_Klonas45(ser As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Employees_saved_Klonas45", {New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Employees_saved_Klonas46(UserID As String, EmpID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Employees_saved_Klonas46", {New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("EmpID", EmpID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_delivery_Approvals50(UcustID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals50", {New KeyValuePair(Of String, String)("UcustID", UcustID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_delivery_Approvals51(OrderUid As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals51", {New KeyValuePair(Of String, String)("OrderUid", OrderUid)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     ''' <summary>
@@ -208,38 +181,32 @@ Module SQcommands
     ''' </summary>
     Public Function get_DS_TBL_users_delivery_Approvals_Items52(prm As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals_Items52", {New KeyValuePair(Of String, String)("prm", prm)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Recipt_Paypal53(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Recipt_Paypal53", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders54(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders54", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_delivery_Approvals55(OrderUid As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders54", {New KeyValuePair(Of String, String)("OrderUid", OrderUid)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_delivery_Approvals_Items56(prm As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals_Items56", {New KeyValuePair(Of String, String)("prm", prm)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_ProDuct_exportTable59(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_ProDuct_exportTable59", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     ''' <summary>
@@ -248,8 +215,7 @@ Module SQcommands
     ''' </summary>
     Public Function get_DS_TBL_users_delivery_Approvals(OrderUid As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals", {New KeyValuePair(Of String, String)("OrderUid", OrderUid)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     ''' <summary>
@@ -258,20 +224,17 @@ Module SQcommands
     ''' </summary>
     Public Function get_DS_TBL_users_delivery_Approvals_Items(prm As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals_Items", {New KeyValuePair(Of String, String)("prm", prm)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_ProDuct_exportTable(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_ProDuct_exportTable", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders_Rows_PARM_By_UOrderID(UOrderID As String, SID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Rows_PARM_By_UOrderID", {New KeyValuePair(Of String, String)("UOrderID", UOrderID), New KeyValuePair(Of String, String)("SID", SID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     ''' <summary>
@@ -280,68 +243,57 @@ Module SQcommands
     ''' </summary>
     Public Function get_DS_ProductIDs62() As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_ProductIDs62", {New KeyValuePair(Of String, String)("", "")})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders_Rows63(prm As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Rows63", {New KeyValuePair(Of String, String)("prm", prm)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders64(prm As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders64", {New KeyValuePair(Of String, String)("prm", prm)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Employees65(UserID As String, ID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Employees65", {New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("ID", ID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Employees_saved_Klonas67(UserID As String, EmpID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Employees_saved_Klonas67", {New KeyValuePair(Of String, String)("UserID", UserID), New KeyValuePair(Of String, String)("EmpID", EmpID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_DRW_CFG69(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_DRW_CFG69", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders70() As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders70", {New KeyValuePair(Of String, String)("", "")})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_ProductIDs62() As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_ProductIDs62", {New KeyValuePair(Of String, String)("", "")})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function DS_TBL_users_delivery_Approvals73(ID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals73", {New KeyValuePair(Of String, String)("ID", ID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_ProductIDs76() As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_ProductIDs76", {New KeyValuePair(Of String, String)("", "")})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_ProDuct_exportTable77(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_ProDuct_exportTable77", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     ''' <summary>
@@ -350,34 +302,29 @@ Module SQcommands
     ''' </summary>
     Public Function set_EX_TBL_users_Updates_config(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Updates_config", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_ProDuct_exportTable_By_UserID(UserID As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_ProDuct_exportTable_By_UserID", {New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
 
     Public Function get_DS_select_ProductIDs_LST(u1 As String) As DataTable
         ' u1 is sent under the key prm, not under a name of its own.
         Dim cmd As String = BuildActionJson("DS", "DS_select_ProductIDs_LST", {New KeyValuePair(Of String, String)("prm", u1)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_DS_TBL_users_Orders_Elements_By_ser(ser As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Elements_By_ser", {New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function get_TBL_users_Orders_Elements_selectID(ser As String) As DataTable
         Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders_Elements_selectID", {New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As DataTable = xDS_template(cmd)
-        Return res
+        Return xDS_template(cmd)
     End Function
 
     Public Function set_TBL_users_Orders_Elements_update(RowID As String, Jsontxt As String, ser As String, SID As String, UserID As String, ID As String) As String
@@ -392,8 +339,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("SID", SID),
                         New KeyValuePair(Of String, String)("UserID", UserID),
                         New KeyValuePair(Of String, String)("ID", ID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
 
@@ -408,24 +354,21 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("ser", "N'" & Str_hndlr(ser) & "'"),
                         New KeyValuePair(Of String, String)("SID", SID),
                         New KeyValuePair(Of String, String)("UserID", UserID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
 
     Public Function set_EX_TBL_users_Orders_Elements(ser As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_Orders_Elements", {New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_UPD_TBL_users_Orders_Elements_By_ser(UOrderID As String, ser As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_UPD_TBL_users_Orders_Elements_By_ser", {New KeyValuePair(Of String, String)("UOrderID", UOrderID),
                         New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Admin_Contact115(AdminName As String, Admin_Email As String, Admin_Tel As String, ID As String) As String
@@ -437,8 +380,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("AdminName", AdminName),
                         New KeyValuePair(Of String, String)("Admin_Email", Admin_Email),
                         New KeyValuePair(Of String, String)("Admin_Tel", Admin_Tel)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Admin_Contact114(UserID As String, AdminName As String, Admin_Email As String, Admin_Tel As String) As String
@@ -447,16 +389,14 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("AdminName", AdminName),
                         New KeyValuePair(Of String, String)("Admin_Email", Admin_Email),
                         New KeyValuePair(Of String, String)("Admin_Tel", Admin_Tel)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Orders113(StatusID As String, ID As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_Orders113", {New KeyValuePair(Of String, String)("StatusID", StatusID),
                         New KeyValuePair(Of String, String)("ID", ID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Employees_Shapes_Favorite109(UserID As String, EmpID As String, TzoraID As String) As String
@@ -464,8 +404,7 @@ Module SQcommands
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_Employees_Shapes_Favorite109", {New KeyValuePair(Of String, String)("UserID", UserID),
                         New KeyValuePair(Of String, String)("EmpID", EmpID),
                         New KeyValuePair(Of String, String)("TzoraID", TzoraID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_Gateway_err_log(url As String, jsonBody As String, headers As String, Err As String) As String
@@ -476,8 +415,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("jsonBody", "N'" & Str_hndlr(jsonBody) & "'"),
                         New KeyValuePair(Of String, String)("headers", "N'" & Str_hndlr(headers) & "'"),
                         New KeyValuePair(Of String, String)("err", "N'" & Str_hndlr(Err) & "'")})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_AppInstallLog(PackId As String, Version As String, EventType As String, InstallId As String, UserID As String, EmployeeID As String, MachineName As String, UserName As String, DomainName As String) As String
@@ -493,8 +431,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("MachineName", MachineName),
                         New KeyValuePair(Of String, String)("UserName", UserName),
                         New KeyValuePair(Of String, String)("DomainName", DomainName)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Employees_saved_Klonas96(setxx As String, ID As String, EmpID As String) As String
@@ -504,8 +441,7 @@ Module SQcommands
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_Employees_saved_Klonas96", {New KeyValuePair(Of String, String)("setxx", setxx),
                         New KeyValuePair(Of String, String)("ID", ID),
                         New KeyValuePair(Of String, String)("EmpID", EmpID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Orders_Klonas95(RowID As String, BarzelType As String, UserID As String, EmpID As String,
@@ -520,8 +456,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("EmpID", EmpID),
                         New KeyValuePair(Of String, String)("JsonData", JsonData),
                         New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Orders_Klonas94(RowID As String, BarzelType As String, UserID As String, EmpID As String,
@@ -535,8 +470,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("EmpID", EmpID),
                         New KeyValuePair(Of String, String)("JsonData", JsonData),
                         New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Employees_saved_Klonas93(UserID As String, EmpID As String, Tit As String, Notes As String, JsonData As String, ser As String) As String
@@ -547,23 +481,20 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("Notes", Notes),
                         New KeyValuePair(Of String, String)("JsonData", JsonData),
                         New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users92(PayYearly As String, ID As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users92", {New KeyValuePair(Of String, String)("PayYearly", PayYearly),
                         New KeyValuePair(Of String, String)("ID", ID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_set91(ID As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_set91", {New KeyValuePair(Of String, String)("ID", ID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Recipt_Paypal90(Curr As String, UserID As String, SM As String, StatusID As String, Statustext As String) As String
@@ -575,8 +506,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("SM", SM),
                         New KeyValuePair(Of String, String)("StatusID", StatusID),
                         New KeyValuePair(Of String, String)("Statustext", Statustext)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Recipt_Paypal89(PaypalID As String, iser As String) As String
@@ -585,30 +515,26 @@ Module SQcommands
         ' iser value.
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_Recipt_Paypal89", {New KeyValuePair(Of String, String)("PaypalID", PaypalID),
                         New KeyValuePair(Of String, String)("iser", iser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_customers_groups88(iser As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_customers_groups88", {New KeyValuePair(Of String, String)("iser", iser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_customers_groups87(GrpName As String, iser As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_customers_groups87", {New KeyValuePair(Of String, String)("GrpName", GrpName),
                         New KeyValuePair(Of String, String)("iser", iser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_customers_groups86(ID As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_customers_groups86", {New KeyValuePair(Of String, String)("ID", ID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Recipt_Paypal85(Curr As String, UserID As String, PaypalID As String, OrderID As String, SM As String, StatusID As String, Statustext As String) As String
@@ -620,23 +546,20 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("SM", SM),
                         New KeyValuePair(Of String, String)("StatusID", StatusID),
                         New KeyValuePair(Of String, String)("Statustext", Statustext)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_windows_Workstations_pth84(Wrkstation As String, Pth As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_windows_Workstations_pth84", {New KeyValuePair(Of String, String)("Wrkstation", Wrkstation),
                         New KeyValuePair(Of String, String)("Pth", Pth)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_windows_Workstations_pth82(Wrkstation As String) As String
 
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_windows_Workstations_pth82", {New KeyValuePair(Of String, String)("Wrkstation", Wrkstation)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     ''' <summary>
@@ -649,8 +572,7 @@ Module SQcommands
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_Employees_Shapes_Favorite81", {New KeyValuePair(Of String, String)("TzoraID", TzoraID),
                         New KeyValuePair(Of String, String)("UserID", UserID),
                         New KeyValuePair(Of String, String)("EmpID", EmpID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Employees_Shapes_Favorite80(UserID As String, EmpID As String, TzoraID As String) As String
@@ -658,8 +580,7 @@ Module SQcommands
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_Employees_Shapes_Favorite80", {New KeyValuePair(Of String, String)("UserID", UserID),
                         New KeyValuePair(Of String, String)("EmpID", EmpID),
                         New KeyValuePair(Of String, String)("TzoraID", TzoraID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_customers_groups79(UserID As String, CustID As String, GrpName As String, iser As String) As String
@@ -668,8 +589,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("CustID", CustID),
                         New KeyValuePair(Of String, String)("GrpName", GrpName),
                         New KeyValuePair(Of String, String)("iser", iser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Orders_Klonas_By_ser(UOrderID As String, ser As String) As String
@@ -678,8 +598,7 @@ Module SQcommands
         ' sends a different action. Callers choose by action, not by signature.
         Dim cmd As String = BuildActionJson("EX", "EX_TBL_users_Orders_Klonas_By_ser", {New KeyValuePair(Of String, String)("UOrderID", UOrderID),
                         New KeyValuePair(Of String, String)("ser", ser)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_TBL_users_Employees_saved_Klonas_By_ID(Tit As String, Notes As String, JsonData As String, ID As String) As String
@@ -688,8 +607,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("Notes", Notes),
                         New KeyValuePair(Of String, String)("JsonData", JsonData),
                         New KeyValuePair(Of String, String)("ID", ID)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
     Public Function set_EX_dboTBL_users_Employees_Klonas_Config_By_UserID(UserID As String, EmpID As String, FormKey As String, JsonData As String) As String
@@ -698,8 +616,7 @@ Module SQcommands
                         New KeyValuePair(Of String, String)("EmpID", EmpID),
                         New KeyValuePair(Of String, String)("FormKey", FormKey),
                         New KeyValuePair(Of String, String)("JsonData", JsonData)})
-        Dim res As String = xEx_template(cmd)
-        Return res
+        Return xEx_template(cmd)
     End Function
 
 End Module
