@@ -139,8 +139,7 @@ Public Class List_shapesByGroups
         ' For example, a 400-wide panel and a 100-wide control give X = 150.
         Dim Xcenter As Integer = CInt((mainCtl.Width - centeredCtl.Width) / 2 + addtoW)
         Dim Ycenter As Integer = CInt((mainCtl.Height - centeredCtl.Height) / 2 + addtoH)
-        Dim centerPoint As New Point(Xcenter, Ycenter)
-        Return centerPoint
+        Return New Point(Xcenter, Ycenter)
     End Function
 
     Private Sub List_shapesByGroups_Shown(sender As Object, e As EventArgs) Handles Me.Shown

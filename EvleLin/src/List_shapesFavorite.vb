@@ -110,8 +110,7 @@ Public Class List_shapesFavorite
         ' 20-wide control gives x = 190.
         Dim x As Integer = ((mainCtl.Width - centeredCtl.Width) / 2) + addtoW
         Dim y As Integer = ((mainCtl.Height - centeredCtl.Height) / 2) + addtoH
-        Dim tmpPoint As Point = New Point(x, y)
-        Return tmpPoint
+        Return New Point(x, y)
     End Function
     Dim tmp_dr As DataRow
     Public isFromOrder As Boolean = False

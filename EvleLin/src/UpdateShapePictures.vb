@@ -76,8 +76,7 @@ Public Class UpdateShapePictures
             ' become 4000 characters.
             roiImage.Save(ms, ImageFormat.Png)
             Dim byteImage = ms.ToArray()
-            Dim SigBase64 As String = Convert.ToBase64String(byteImage)
-            Return SigBase64
+            Return Convert.ToBase64String(byteImage)
         Else
             Return String.Empty
         End If
