@@ -662,8 +662,7 @@ Public Class PRN_Pitkit
             Dim strstartx = 50
             Dim strstarty = 120
 
-            Dim barzel As New ws.OrderRows
-            barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
+            Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
             Dim p As Pen = New Pen(Color.Black, 1)
             Dim tr As New Rectangle(strstartx + 10, strstarty + 5, 100, 30)
             args.Graphics.DrawRectangle(p, tr)
@@ -803,8 +802,7 @@ Public Class PRN_Pitkit
         ' caller keeps it to four rows.
         For Each dtr As DataRow In dt_pak.Rows
             If dtr.Item("S1").ToString <> "" Then
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + thisxq + 10, thisy0 + 5, 100, 30)
                 args.Graphics.DrawRectangle(p, tr)
@@ -866,8 +864,7 @@ Public Class PRN_Pitkit
 
             End If
             If dtr.Item("S2").ToString <> "" Then
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + bx + 10, thisy0 + 5, 100, 30)
                 args.Graphics.DrawRectangle(p, tr)
@@ -955,8 +952,7 @@ Public Class PRN_Pitkit
         Dim thisy0 As Integer = 0
         For Each dtr As DataRow In dt_pak.Rows
             If dtr.Item("S1").ToString <> "" Then
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisxq + 10, thisy0 + 5, 100, 30)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1025,8 +1021,7 @@ Public Class PRN_Pitkit
 
             End If
             If dtr.Item("S2").ToString <> "" Then
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(bx + 10, thisy0 + 5, 100, 30)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1120,8 +1115,7 @@ Public Class PRN_Pitkit
         Dim thisy0 As Integer = 0
         For Each dtr As DataRow In dt_pak.Rows
             If dtr.Item("S1").ToString <> "" Then
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisxq + 10, thisy0 + 5, 100, 30)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1206,8 +1200,7 @@ Public Class PRN_Pitkit
 
             End If
             If dtr.Item("S2").ToString <> "" Then
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(bx + 10, thisy0 + 5, 100, 30)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1319,8 +1312,7 @@ Public Class PRN_Pitkit
                 ' The column comes from cx and the row from thisy0. For example, the S3 slot of
                 ' the third table row is at x = 564, y = 400.
                 Dim thisx = w * cx
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + cx11 + 7, thisy0 + 7, 80, 20)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1406,8 +1398,7 @@ Public Class PRN_Pitkit
             cx += 1
             If dtr.Item("S2").ToString <> "" Then
                 Dim thisx = w * cx
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + cx11 + 7, thisy0 + 7, 80, 20)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1482,8 +1473,7 @@ Public Class PRN_Pitkit
             cx += 1
             If dtr.Item("S3").ToString <> "" Then
                 Dim thisx = w * cx
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S3"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S3"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + cx11 + 7, thisy0 + 7, 80, 20)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1557,8 +1547,7 @@ Public Class PRN_Pitkit
             cx += 1
             If dtr.Item("S4").ToString <> "" Then
                 Dim thisx = w * cx
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S4"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S4"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + cx11 + 7, thisy0 + 7, 80, 20)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1665,8 +1654,7 @@ Public Class PRN_Pitkit
         For Each dtr As DataRow In dt_pak.Rows
             If dtr.Item("S1").ToString <> "" Then
                 Dim thisx = w * cx
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S1"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + cx11 + 7, thisy0 + 7, 80, 20)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1741,8 +1729,7 @@ Public Class PRN_Pitkit
             cx += 1
             If dtr.Item("S2").ToString <> "" Then
                 Dim thisx = w * cx
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S2"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + cx11 + 7, thisy0 + 7, 80, 20)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1817,8 +1804,7 @@ Public Class PRN_Pitkit
             cx += 1
             If dtr.Item("S3").ToString <> "" Then
                 Dim thisx = w * cx
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S3"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S3"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + cx11 + 7, thisy0 + 7, 80, 20)
                 args.Graphics.DrawRectangle(p, tr)
@@ -1892,8 +1878,7 @@ Public Class PRN_Pitkit
             cx += 1
             If dtr.Item("S4").ToString <> "" Then
                 Dim thisx = w * cx
-                Dim barzel As New ws.OrderRows
-                barzel = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S4"))
+                Dim barzel As ws.OrderRows = JsonConvert.DeserializeObject(Of ws.OrderRows)(dtr.Item("S4"))
                 Dim p As Pen = New Pen(Color.Gray, 1)
                 Dim tr As New Rectangle(thisx + cx11 + 7, thisy0 + 7, 80, 20)
                 args.Graphics.DrawRectangle(p, tr)
