@@ -11,7 +11,7 @@ Public Class List_Invoices
     Private Sub List_Invoices_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The same per-window GUID both encrypts the user ID and is sent with it, so the two
         ' arguments must share ser.
-        Rows = wsxi.W_GetInvoList(Func_Security.Enc(CStr(UsrInfo.UserID), ser), ser)
+        Rows = wsxi.W_GetInvoList(Func_Security.Enc(UsrInfo.UserID, ser), ser)
         Call loaddata()
     End Sub
 

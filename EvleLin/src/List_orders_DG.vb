@@ -16,9 +16,9 @@ Public Class List_orders_DG
 
     Public Overrides Sub loaddata()
         If Tcust = 0 Then
-            Orders = wsxi.W_TBL_users_Orders_getn(CStr(UsrInfo.UserID), Tsrch.Text.Trim, "", "", 0, "", "")
+            Orders = wsxi.W_TBL_users_Orders_getn(UsrInfo.UserID, Tsrch.Text.Trim, "", "", 0, "", "")
         Else
-            Orders = wsxi.W_TBL_users_Orders_get_ForCustomer(CStr(UsrInfo.UserID), Tsrch.Text.Trim, "", "", 0, Tcust, "")
+            Orders = wsxi.W_TBL_users_Orders_get_ForCustomer(UsrInfo.UserID, Tsrch.Text.Trim, "", "", 0, Tcust, "")
         End If
         FL.Clear()
         For Each o As ws.OrderList In Orders
@@ -169,7 +169,7 @@ Public Class List_orders_DG
         m.Dispose()
         If Not ok Then Exit Sub
         Dim so As New ws.W_SendOrder With {.UorderID = row.ID, .ToUserID = target, .EmployeeID = UsrInfo.EmployeeID}
-        If wsxi.W_SendOrderToOtherCustomer(Enc(CStr(UsrInfo.UserID), ser), ser, so) Then
+        If wsxi.W_SendOrderToOtherCustomer(Enc(UsrInfo.UserID, ser), ser, so) Then
             MetroSetMessageBox.Show(Me, TrnsLN("ההזמנה נשלחה בהצלחה", LN), TrnsLN("שליחה ללקוח אחר", LN), MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             MetroSetMessageBox.Show(Me, TrnsLN("ההזמנה לא נשלחה", LN), TrnsLN("שליחה ללקוח אחר", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -182,7 +182,7 @@ Public Class List_orders_DG
     Private Sub ApprovalsOfProject(row As ws.OrderList)
         Dim ord = GetOrder(row)
         Dim uids As New List(Of String)
-        For Each o As ws.OrderList In wsxi.W_TBL_users_Orders_get_ForCustomer(CStr(UsrInfo.UserID), "", "", "", 0, ord.CustID, "")
+        For Each o As ws.OrderList In wsxi.W_TBL_users_Orders_get_ForCustomer(UsrInfo.UserID, "", "", "", 0, ord.CustID, "")
             If o IsNot Nothing Then uids.Add(CStr(o.ID))
         Next
         If uids.Count = 0 Then uids.Add(CStr(row.ID))

@@ -9,7 +9,7 @@ Public Class List_orders_Inbox
     Dim ser As String = Guid.NewGuid.ToString
 
     Public Overrides Sub loaddata()
-        Orders = wsxi.W_TBL_users_Orders_get_inbox(CStr(UsrInfo.UserID), Tsrch.Text.Trim, "", "", 0, "", "")
+        Orders = wsxi.W_TBL_users_Orders_get_inbox(UsrInfo.UserID, Tsrch.Text.Trim, "", "", 0, "", "")
         FL.Clear()
         For Each o As ws.OrderListInbox In Orders
             If o IsNot Nothing Then FL.Add(o, True)
@@ -24,7 +24,7 @@ Public Class List_orders_Inbox
             Case 2
                 Dim r = MetroSetMessageBox.Show(Me, TrnsLN("האם למחוק את ההזמנה?", LN) & " " & rowToDelete.ID, TrnsLN("מחיקת הזמנה", LN), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If r <> DialogResult.Yes Then Exit Sub
-                If wsxi.W_DeleteSendOrderToOtherCustomer(Enc(CStr(UsrInfo.UserID), ser), ser, rowToDelete.ID) Then
+                If wsxi.W_DeleteSendOrderToOtherCustomer(Enc(UsrInfo.UserID, ser), ser, rowToDelete.ID) Then
                     FL.Remove(item)
                     L1.Text = FL.Count
                 End If

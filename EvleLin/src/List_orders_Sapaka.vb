@@ -22,7 +22,7 @@ Public Class List_orders_Sapaka
     ''' empty string when none waits.
     ''' </summary>
     Public Overrides Sub loaddata()
-        Dim s As String = wsxi.W_TBL_users_Orders_get_aspaka(CStr(UsrInfo.UserID), Tsrch.Text.Trim, "", "", 0, "", "")
+        Dim s As String = wsxi.W_TBL_users_Orders_get_aspaka(UsrInfo.UserID, Tsrch.Text.Trim, "", "", 0, "", "")
         If s <> "" Then
             dt = JsonConvert.DeserializeObject(Of DataTable)(s)
         Else
@@ -40,7 +40,7 @@ Public Class List_orders_Sapaka
     Private Sub MetroSetButton2_Click(sender As Object, e As EventArgs) Handles MetroSetButton2.Click
         If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         Dim uid As Long = GetInum(CType(DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex).DataBoundItem, DataRowView)("ID"), False)
-        Dim r As Integer = wsxi.W_TBL_Update_OrderAspaka(Enc(CStr(UsrInfo.UserID), ser), ser, uid, 1, Format(DateTimePicker1.Value, "MM/d/yyyy"))
+        Dim r As Integer = wsxi.W_TBL_Update_OrderAspaka(Enc(UsrInfo.UserID, ser), ser, uid, 1, Format(DateTimePicker1.Value, "MM/d/yyyy"))
         If r > 0 Then loaddata()
     End Sub
 End Class

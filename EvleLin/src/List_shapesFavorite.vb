@@ -153,7 +153,7 @@ Public Class List_shapesFavorite
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If Me.SelectedDRW <> 0 Then
-            set_EX_TBL_users_Employees_Shapes_Favorite81(CStr(Me.SelectedDRW), CStr(Declares.UsrInfo.UserID), CStr(Declares.UsrInfo.EmployeeID))
+            set_EX_TBL_users_Employees_Shapes_Favorite81(CStr(Me.SelectedDRW), Declares.UsrInfo.UserID, CStr(Declares.UsrInfo.EmployeeID))
             Dim r As DataRow = Me.dt_fav.Select("TzoraID=" & Me.SelectedDRW, "", System.Data.DataViewRowState.CurrentRows)(0)
             Me.dt_fav.Rows.Remove(r)
 

@@ -13,7 +13,7 @@ Public Class List_shapes_Usage
 
     Private Sub List_shapes_Usage_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' The same per-window ser value is passed to Enc and to the service.
-        res = wsxi.W_TBL_users_Shape_usage(Enc(CStr(UsrInfo.UserID), ser), ser, "", "")
+        res = wsxi.W_TBL_users_Shape_usage(Enc(UsrInfo.UserID, ser), ser, "", "")
         For Each itmRes As TBL_users_Shapes_byUsage In res
             itmRes.IMG = getImageShape(itmRes.SID)
             FL.Add(itmRes, True)

@@ -19,7 +19,7 @@ Public Class Menu_select_cust
     Dim custId As Long
     ' Empty or too-long input fails TryParse, leaving per False so the warning is shown.
     If Long.TryParse(KEY.Text, custId) Then
-      per = wsxi.W_CheckCustomerBeforeSend(Func_Security.Enc(CStr(UsrInfo.UserID), ser), ser, custId)
+      per = wsxi.W_CheckCustomerBeforeSend(Func_Security.Enc(UsrInfo.UserID, ser), ser, custId)
     End If
     If Not per Then
       MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("מס' לקוח שבחרת אינו קיים", LN) & vbNewLine & TrnsLN("או אינו פעיל בחר לקוח אחר", LN), CStr(0), MsgBoxStyle.Exclamation)
