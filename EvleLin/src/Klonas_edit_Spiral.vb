@@ -1803,7 +1803,7 @@ Public Class Klonas_edit_Spiral
                 Try
                     ' The summed length is converted to the property's own numeric type.
                     If piL.PropertyType Is GetType(Integer) Then
-                        piL.SetValue(sp, CInt(spiralaLth), Nothing)
+                        piL.SetValue(sp, spiralaLth, Nothing)
                     ElseIf piL.PropertyType Is GetType(Double) Then
                         piL.SetValue(sp, CDbl(spiralaLth), Nothing)
                     ElseIf piL.PropertyType Is GetType(Single) Then

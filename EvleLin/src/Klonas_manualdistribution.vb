@@ -653,7 +653,7 @@ Public Class Klonas_manualdistribution
                     End If
 
                     Using BigCircle As New Pen(Color.Black, 8.0F / Math.Max(0.001F, RenderScale))
-                        g.DrawEllipse(BigCircle, cx - radius, cy - radius, CSng(maxR), CSng(maxR))
+                        g.DrawEllipse(BigCircle, cx - radius, cy - radius, maxR, maxR)
                     End Using
 
                     Using Loc As New Pen(Color.Black, 5.0F / Math.Max(0.001F, RenderScale))
