@@ -96,9 +96,9 @@ Public Module PrintHealper
     ''' and 4 does nothing here.
     ''' </summary>
     Public Sub PrintOrderinvo(sender As Object, ASM As String, Optional view As Boolean = False)
-        Dim fl1 As String = ""
-        Dim f1 As String = wsxi.W_PrepareInvo(Enc(ASM, ser), ser)
-        fl1 = SitePath & "/DATA/TMP/" & f1
+        Dim pdfUrl As String = ""
+        Dim pdfName As String = wsxi.W_PrepareInvo(Enc(ASM, ser), ser)
+        pdfUrl = SitePath & "/DATA/TMP/" & pdfName
         ' The directory must exist before the delete and the download below.
         If Not Directory.Exists(Declares.LocalDataPath & "\Download") Then Directory.CreateDirectory(Declares.LocalDataPath & "\Download")
         If IO.File.Exists(Declares.LocalDataPath & "\Download\" & ASM & ".pdf") Then
@@ -116,13 +116,13 @@ Public Module PrintHealper
                 End If
             End Try
         End If
-        DownloadFile(fl1, Declares.LocalDataPath & "\Download\" & ASM & ".pdf")
+        DownloadFile(pdfUrl, Declares.LocalDataPath & "\Download\" & ASM & ".pdf")
 
         If view = False Then
-            Dim mn As New Menu_SelectOutput
-            mn.ShowDialog()
-            If mn.DialogResult = DialogResult.OK Then
-                Select Case mn.outPut
+            Dim outputMenu As New Menu_SelectOutput
+            outputMenu.ShowDialog()
+            If outputMenu.DialogResult = DialogResult.OK Then
+                Select Case outputMenu.outPut
                     Case 1
 
                         If IO.File.Exists(Declares.LocalDataPath & "\Download\" & ASM & ".pdf") Then
@@ -139,13 +139,13 @@ Public Module PrintHealper
                         End If
                     Case 3
                         If IO.File.Exists(Declares.LocalDataPath & "\Download\" & ASM & ".pdf") Then
-                            Dim f3 As New SaveFileDialog
-                            f3.FileName = ASM & ".pdf"
-                            f3.Filter = "Pdf Files (*.pdf*)|*.pdf"
-                            If f3.ShowDialog = DialogResult.OK Then
+                            Dim saveDialog As New SaveFileDialog
+                            saveDialog.FileName = ASM & ".pdf"
+                            saveDialog.Filter = "Pdf Files (*.pdf*)|*.pdf"
+                            If saveDialog.ShowDialog = DialogResult.OK Then
                                 Try
 
-                                    IO.File.Copy(Declares.LocalDataPath & "\Download\" & ASM & ".pdf", f3.FileName, True)
+                                    IO.File.Copy(Declares.LocalDataPath & "\Download\" & ASM & ".pdf", saveDialog.FileName, True)
 
                                 Catch ex As Exception
                                     MetroSet_UI.Forms.MetroSetMessageBox.Show(GetOwnerForm(sender), ex.Message, TrnsLN("שמירה בשם", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -156,7 +156,7 @@ Public Module PrintHealper
 
                 End Select
             End If
-            mn.Dispose()
+            outputMenu.Dispose()
         Else
             If IO.File.Exists(Declares.LocalDataPath & "\Download\" & ASM & ".pdf") Then
                 Dim frm As PdfViewer = New PdfViewer
@@ -211,28 +211,28 @@ Public Module PrintHealper
                                                 ' "Order" gives "EN_Order". The lambda rewrites the
                                                 ' captured parameters xFileName and Prefferedname.
                                                 If LCase(LN_rep) <> "he" Then xFileName = UCase(LN_rep) & "_" & xFileName
-                                                Dim fl1 As String = ""
-                                                Dim fl As String
+                                                Dim pdfUrl As String = ""
+                                                Dim localPdf As String
 
                                                 If UsrInfo.IsDemo = 1 Then
-                                                    fl1 = SitePath & "/DATA/rpt/" + xFileName + ".pdf"
+                                                    pdfUrl = SitePath & "/DATA/rpt/" + xFileName + ".pdf"
                                                 Else
-                                                    ' A Typ outside 0..2 leaves fl1 empty.
+                                                    ' A Typ outside 0..2 leaves pdfUrl empty.
                                                     Select Case Typ
                                                         Case 0
-                                                            Dim f1 As String = wsxi.PreparePDFtoPrint(UsrInfo.UserID, UorderID, xFileName, UsrInfo.EmployeeID, act, Hazmna_ordr)
-                                                            fl1 = SitePath & "/DATA/TMP/" & f1
+                                                            Dim pdfName As String = wsxi.PreparePDFtoPrint(UsrInfo.UserID, UorderID, xFileName, UsrInfo.EmployeeID, act, Hazmna_ordr)
+                                                            pdfUrl = SitePath & "/DATA/TMP/" & pdfName
                                                         Case 1
                                                             Dim reportId As Long = 0
                                                             ' A failed parse leaves reportId at 0. Only the
                                                             ' parsed number goes into the SQL text.
                                                             Long.TryParse(UorderID, reportId)
                                                             Dim ssql As String = "SELECT TBL_users_WeightReport.*, TBL_users_Company.Title_company, TBL_users_Company.Title_Line1, TBL_users_Company.Title_Line2, TBL_users_Company.Title_Line3, TBL_users_Company.IMG FROM TBL_users_WeightReport LEFT OUTER JOIN TBL_users_Company ON TBL_users_WeightReport.UserID = TBL_users_Company.UserID where TBL_users_WeightReport.ID=" & reportId
-                                                            Dim f1 As String = wsxi.PreparePDFtoPrintReports(UsrInfo.UserID, ssql, xFileName, UsrInfo.EmployeeID, UID)
-                                                            fl1 = SitePath & "/DATA/TMP/" & f1
+                                                            Dim pdfName As String = wsxi.PreparePDFtoPrintReports(UsrInfo.UserID, ssql, xFileName, UsrInfo.EmployeeID, UID)
+                                                            pdfUrl = SitePath & "/DATA/TMP/" & pdfName
                                                         Case 2
-                                                            Dim flz As String = GetIStr(wsxi.PreparePDFforKlonas(UorderID, ""), False)
-                                                            fl1 = SitePath & "/DATA/TMP/" & flz
+                                                            Dim pdfName As String = GetIStr(wsxi.PreparePDFforKlonas(UorderID, ""), False)
+                                                            pdfUrl = SitePath & "/DATA/TMP/" & pdfName
                                                     End Select
                                                 End If
 
@@ -250,7 +250,7 @@ Public Module PrintHealper
                                                     System.IO.Directory.CreateDirectory(fileDir)
                                                 End If
 
-                                                fl = System.IO.Path.Combine(fileDir, Prefferedname & ".pdf")
+                                                localPdf = System.IO.Path.Combine(fileDir, Prefferedname & ".pdf")
 
                                                 ' When the file already exists, the name always
                                                 ' changes after the delete attempt, whether or not
@@ -258,24 +258,24 @@ Public Module PrintHealper
                                                 ' the short date with "/" and spaces removed, "_",
                                                 ' and the short time with ":" and spaces removed.
                                                 ' Both formats depend on the thread culture.
-                                                If IO.File.Exists(fl) Then
+                                                If IO.File.Exists(localPdf) Then
                                                     Try
-                                                        IO.File.Delete(fl)
+                                                        IO.File.Delete(localPdf)
                                                     Catch ex As Exception
                                                         If TypeOf ex Is UnauthorizedAccessException Then
                                                             Dim _dev As New DeleteWithElevatedPowerShell()
-                                                            _dev.ha(fl)
+                                                            _dev.ha(localPdf)
                                                         End If
 
                                                     End Try
                                                     Prefferedname = Prefferedname & "_Updated_" & FormatDateTime(System.DateTime.Now, vbShortDate).Replace("/", "").Replace(" ", "") & "_" & FormatDateTime(System.DateTime.Now, vbShortTime).Replace(":", "").Replace(" ", "")
-                                                    fl = System.IO.Path.Combine(fileDir, Prefferedname & ".pdf")
+                                                    localPdf = System.IO.Path.Combine(fileDir, Prefferedname & ".pdf")
                                                 Else
                                                     ' File doesn’t exist, download it
                                                 End If
-                                                DownloadFile(fl1, fl)
+                                                DownloadFile(pdfUrl, localPdf)
 
-                                                Return fl
+                                                Return localPdf
                                             End Function)
 
         Finally
@@ -331,16 +331,16 @@ Public Module PrintHealper
 
                 Case 3
                     If IO.File.Exists(downloadedFile) Then
-                        Using f3 As New SaveFileDialog With {
+                        Using saveDialog As New SaveFileDialog With {
                             .RestoreDirectory = True,
                             .FileName = System.IO.Path.GetFileName(downloadedFile),
                             .Filter = "Pdf Files (*.pdf*)|*.pdf"
                          }
-                            If f3.ShowDialog = DialogResult.OK Then
+                            If saveDialog.ShowDialog = DialogResult.OK Then
                                 Try
                                     ' Like PrintOrderinvo, this copy overwrites the chosen
                                     ' target.
-                                    IO.File.Copy(downloadedFile, f3.FileName, True)
+                                    IO.File.Copy(downloadedFile, saveDialog.FileName, True)
                                 Catch ex As Exception
                                     MetroSet_UI.Forms.MetroSetMessageBox.Show(frm, ex.Message, TrnsLN("שמירה בשם", LN), MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
