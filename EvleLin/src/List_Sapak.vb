@@ -56,14 +56,14 @@ Public Class List_Sapak
         End If
     End Sub
     Private Sub OpenForUPD()
-        Dim fleft As New Add_sapak
-        fleft.UID = Uid
-        fleft.ShowDialog()
+        Dim sapakForm As New Add_sapak
+        sapakForm.UID = Uid
+        sapakForm.ShowDialog()
         ' The list reloads only after a save returns OK.
-        If fleft.DialogResult = Windows.Forms.DialogResult.OK Then
+        If sapakForm.DialogResult = Windows.Forms.DialogResult.OK Then
             Me.loaddata()
         End If
-        fleft.Dispose()
+        sapakForm.Dispose()
     End Sub
 
 End Class
