@@ -132,13 +132,13 @@ Public Class Products_list_PickBarz_List
         ' The exclusion IDs are split into NOT IN clauses of at most 500 each, joined with AND, so
         ' 1,200 IDs give three clauses of 500, 500 and 200. The filter starts with a space and
         ' stays empty when nothing is excluded.
-        Dim colList As HashSet(Of Integer) = ParseIds(pronottoshow)
-        If colList IsNot Nothing AndAlso colList.Count > 0 Then
+        Dim excludedIds As HashSet(Of Integer) = ParseIds(pronottoshow)
+        If excludedIds IsNot Nothing AndAlso excludedIds.Count > 0 Then
 
             Dim clauses As New List(Of String)
             Dim chunk As New List(Of Integer)(500)
 
-            For Each v In colList
+            For Each v In excludedIds
                 chunk.Add(v)
 
                 If chunk.Count = 500 Then
