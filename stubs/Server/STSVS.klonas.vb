@@ -1,4 +1,4 @@
-' Part of the stand-in server (see Program.vb and STSVS.vb): the web methods of the cage designer ([16]).
+' Part of the stand-in server (see Program.vb and STSVS.vb): the web methods of the cage designer.
 ' A saved cage's JSON carries its drawings as base64 PNG text (Img_frt, Img_top, Img_3d); these methods
 ' keep them as pictures of the cage and print the cage sheet by the cage's key.
 Imports System.Drawing

@@ -1,4 +1,4 @@
-' Part of the stand-in server (see Program.vb): what the order editor (Add_newOrder_DGV, [13]) asks of the web
+' Part of the stand-in server (see Program.vb): what the order editor (Add_newOrder_DGV) asks of the web
 ' service - customers, supplier price lists, storing an order with its rows and reading it back.
 Imports System.Text.RegularExpressions
 Imports System.Web.Services

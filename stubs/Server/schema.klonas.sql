@@ -1,4 +1,4 @@
--- Stand-in server, cage and element designers ([16]): designed cages and elements by their 8-character key,
+-- Stand-in server, cage and element designers: designed cages and elements by their 8-character key,
 -- the cage drawing settings per employee, and the key and update date of the saved-cages library.
 CREATE TABLE TBL_users_Orders_Klonas (
   ID bigserial PRIMARY KEY, UserID bigint NOT NULL, EmpID bigint, RowID int, orderID bigint, BarzelType int,

@@ -1,4 +1,4 @@
--- Stand-in server, the customer and order lists' tables ([12], [14]); customers, orders and customer groups are in
+-- Stand-in server, the customer and order lists' tables; customers, orders and customer groups are in
 -- schema.orders.sql. Loaded after schema.sql, so no reference to the tables of the other schema files.
 
 -- supply status of an order ("awaiting supply": no row or AspakaStat 0)

@@ -1,4 +1,4 @@
--- h-misc: weighing records (NewShkila, List_Shkila) and the shape fields a new shape brings (AddNewShape).
+-- Stand-in server: weighing records (NewShkila, List_Shkila) and the shape fields a new shape brings (AddNewShape).
 CREATE TABLE TBL_users_WeightReport (
   ID bigserial PRIMARY KEY, UserID bigint NOT NULL, AsmID bigint NOT NULL, dateadd timestamp NOT NULL DEFAULT now(),
   OrderDate timestamp, DeliveryID bigint DEFAULT 0, DeliveryDate timestamp, TimeSent text DEFAULT '', CustID bigint DEFAULT 0,

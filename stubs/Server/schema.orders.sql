@@ -1,4 +1,4 @@
--- Stand-in server, the order editor's tables ([13]): customers (their prices and price list), supplier price lists,
+-- Stand-in server, the order editor's tables: customers (their prices and price list), supplier price lists,
 -- orders with their rows, customer groups and the group an employee last used.
 
 CREATE TABLE IF NOT EXISTS TBL_users_customers (

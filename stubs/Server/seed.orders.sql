@@ -1,4 +1,4 @@
--- Stand-in server seed for the order editor ([13]): a customer of the demo account and one supplier price list.
+-- Stand-in server seed for the order editor: a customer of the demo account and one supplier price list.
 INSERT INTO TBL_users_customers (UserID, CustID, CustName, CustType, mo1, Phat, MihirFor1TON, mihirFor1TONKifuf, mihirFor1TONHituch, mihirForyeheda)
 VALUES (1001, 100, 'לקוח הדגמה', 'לקוח', '050-1111111', 3, 3500, 400, 200, 2);
 INSERT INTO TBL_users_customers_groups (UserID, CustID, Uname, iser) VALUES (1001, 100, 'קומה א', 'seed-grp-1');

@@ -1,4 +1,4 @@
--- Stand-in server seed for the start windows ([11]): a year of each paid plan, and an employee of account 1001
+-- Stand-in server seed for the start windows: a year of each paid plan, and an employee of account 1001
 -- with a system message of its own (the main window shows it at start-up; the admin sees none).
 INSERT INTO TBL_PaymentList (MamoiType, PayName, SumToPay, typ) VALUES
   ('מנוי רגיל עמדה אחת', 'מנוי רגיל עמדה אחת - שנה', 1200, 6),
