@@ -49,12 +49,12 @@ Namespace EvleLin.Tests
         <Fact>
         Public Sub OrderRoundTripsThroughTheBase64JsonTheOrderSaveSends()
             ' As the order form builds base64data for W_TBL_users_Orders_InsertOrder (Add_newOrder_DGV.7.vb)
-            Dim oxd = JsonConvert.SerializeObject(SampleOrder())
-            Dim jkl = Convert.ToBase64String(Encoding.UTF8.GetBytes(oxd))
+            Dim orderJson = JsonConvert.SerializeObject(SampleOrder())
+            Dim base64 = Convert.ToBase64String(Encoding.UTF8.GetBytes(orderJson))
             ' and as a .Brz order file is read back (StartUP.4.vb).
-            Dim x As Order = JsonConvert.DeserializeObject(Of Order)(Encoding.UTF8.GetString(Convert.FromBase64String(jkl)))
+            Dim x As Order = JsonConvert.DeserializeObject(Of Order)(Encoding.UTF8.GetString(Convert.FromBase64String(base64)))
 
-            Assert.Contains("""PARMS"":[{""RowID"":1,""SID"":116,""num"":1,""ParamCount"":1.0,""ParamName"":""A01""", oxd)
+            Assert.Contains("""PARMS"":[{""RowID"":1,""SID"":116,""num"":1,""ParamCount"":1.0,""ParamName"":""A01""", orderJson)
             AssertSameOrder(SampleOrder(), x)
         End Sub
 
