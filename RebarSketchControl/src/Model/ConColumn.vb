@@ -100,7 +100,7 @@ Namespace Model
                         ' Closed outlines also join the last corner back to the first through Mod.
                         For i As Integer = 0 To shapePoly.Count - 1
                             Dim a As Vector3 = shapePoly(i)
-                            Dim b As Vector3 = shapePoly(CInt((i + 1) Mod shapePoly.Count))
+                            Dim b As Vector3 = shapePoly((i + 1) Mod shapePoly.Count)
 
                             result.Add(New Segment3D With {
                                 .A = New Vector3(Origin.X + a.X, Origin.Y + a.Y, Origin.Z + zStart),
@@ -324,7 +324,7 @@ Namespace Model
             Dim segLen(nSeg - 1) As Double
             For i As Integer = 0 To nSeg - 1
                 Dim a As Vector3 = poly(i)
-                Dim b As Vector3 = poly(CInt((i + 1) Mod nPoly))
+                Dim b As Vector3 = poly((i + 1) Mod nPoly)
                 Dim dx As Double = b.X - a.X
                 Dim dy As Double = b.Y - a.Y
                 segLen(i) = Math.Sqrt(dx * dx + dy * dy)
@@ -386,7 +386,7 @@ Namespace Model
                 If k <= 0 Then Continue For
 
                 Dim a As Vector3 = poly(i)
-                Dim b As Vector3 = poly(CInt((i + 1) Mod nPoly))
+                Dim b As Vector3 = poly((i + 1) Mod nPoly)
 
                 ' k bars split an edge into k + 1 equal parts (t = j / (k + 1)), so the corner
                 ' endpoints, which already hold bars, are never repeated.

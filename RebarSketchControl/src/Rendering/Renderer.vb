@@ -983,7 +983,7 @@ Public Class Renderer
                     Dim sd = ResolveStyle(scene, info.D.Style)
                     ' The row height is at least 28px. Text of 12px gives 26.8, which becomes 28;
                     ' text of 20px gives 38.
-                    Dim h As Single = Math.Max(28.0F, CSng(sd.TextSizePx * 1.4F + 10.0F))
+                    Dim h As Single = Math.Max(28.0F, sd.TextSizePx * 1.4F + 10.0F)
                     If h > maxSpacingTextHeight Then maxSpacingTextHeight = h
                 Next
 
@@ -1002,7 +1002,7 @@ Public Class Renderer
                 If groupRowIsSpacing.Count > 0 Then
                     Dim anyOuterY As Single
                     If outerRowIsTotal.Count > 0 Then
-                        anyOuterY = CSng(outerRowIsTotal(0).OffsetPx + outerRowIsTotal(0).ExtraShiftPx)
+                        anyOuterY = outerRowIsTotal(0).OffsetPx + outerRowIsTotal(0).ExtraShiftPx
                     End If
 
                     ' The spacing row goes at spacingShift plus max(36, 0.85·height): 40 + 36 =
@@ -1274,7 +1274,7 @@ Public Class Renderer
                 baseOff = outerVals.Max()
             End If
             If outerVals.Count > 0 Then
-                Dim outerAvg As Single = CSng(outerVals.Average())
+                Dim outerAvg As Single = outerVals.Average()
                 totalGap = Math.Max(10.0F, outerAvg - baseOff)
             Else
                 totalGap = 12.0F
