@@ -203,8 +203,7 @@ Public Class FormMain
                                                                       Ui(Sub()
                                                                              Dim pct As Double = 0
                                                                              If totalBytes > 0 Then pct = (CDbl(bytesReceived) / CDbl(totalBytes)) * 100.0
-                                                                             Dim value = CInt(Math.Max(0, Math.Min(1000, pct * 10.0)))
-                                                                             pb.Value = value
+                                                                             pb.Value = CInt(Math.Max(0, Math.Min(1000, pct * 10.0)))
                                                                              lblPct.Text = pct.ToString("0.0", CultureInfo.InvariantCulture) & "%"
                                                                              lblBytes.Text = FormatBytes(bytesReceived) & " / " & If(totalBytes > 0, FormatBytes(totalBytes), "?")
                                                                              lblSpeed.Text = "Speed: " & FormatBytes(CLng(Math.Max(0, bps))) & "/s"
