@@ -176,7 +176,7 @@ Namespace EvleLin.Tests
                 f.MetroSetTextBox5.Text = "4580-0000 0000 0000"
                 Assert.Equal("4580000000000000", f.MetroSetTextBox5.Text)
             End Using
-            ' What StartUP sends for the card (the menu's own code is in StartUP.4.vb).
+            ' What StartUP's own menu code sends for the card.
             Dim k = "he" & Guid.NewGuid().ToString()
             Dim card As New Global.EvleLin.ClassArrays.PaymentInfoCredit With {.UserID = 1001, .CriditCardName = "ישראל ישראלי", .OwnerZehut = "123456782",
                 .CriditNum = "4580000000000001", .CriditExpire = Date.Today.AddYears(2).ToString("MMyy"), .CSSV = "123"}

@@ -9,7 +9,7 @@ Namespace EvleLin.Tests
     Public Class WsProxyTests
 
         Private Shared Function SampleOrder() As Order
-            ' The parameters are the ones the standard-mesh row writes as JSON (Add_newOrder_DGV.6.vb).
+            ' The parameters are the ones the standard-mesh row writes as JSON (Add_newOrder_DGV).
             Dim parms = JsonConvert.DeserializeObject(Of OrderRowsItems())(
                 "[{""RowID"":1,""SID"":116,""num"":1,""ParamCount"":1.0,""ParamName"":""A01"",""PRM"":20.0,""T"":19,""L"":185,""xColor"":""BLUE"",""bold"":0,""ORDR"":1001,""IsToShow"":1}," &
                 "{""RowID"":1,""SID"":116,""num"":2,""ParamCount"":1.0,""ParamName"":""B01"",""PRM"":250.5,""T"":50,""L"":8,""xColor"":""BLACK"",""bold"":0,""ORDR"":1003,""IsToShow"":1}]")
@@ -48,10 +48,10 @@ Namespace EvleLin.Tests
 
         <Fact>
         Public Sub OrderRoundTripsThroughTheBase64JsonTheOrderSaveSends()
-            ' As the order form builds base64data for W_TBL_users_Orders_InsertOrder (Add_newOrder_DGV.7.vb)
+            ' As the order form builds base64data for W_TBL_users_Orders_InsertOrder (Add_newOrder_DGV)
             Dim orderJson = JsonConvert.SerializeObject(SampleOrder())
             Dim base64 = Convert.ToBase64String(Encoding.UTF8.GetBytes(orderJson))
-            ' and as a .Brz order file is read back (StartUP.4.vb).
+            ' and as a .Brz order file is read back (StartUP).
             Dim x As Order = JsonConvert.DeserializeObject(Of Order)(Encoding.UTF8.GetString(Convert.FromBase64String(base64)))
 
             Assert.Contains("""PARMS"":[{""RowID"":1,""SID"":116,""num"":1,""ParamCount"":1.0,""ParamName"":""A01""", orderJson)

@@ -102,7 +102,7 @@ Partial Public Class STSVS
         Dim o = JsonConvert.DeserializeObject(Of ws.Order)(CStr(dt.Rows(0)("OrderJson")))
         o.RowID = CLng(dt.Rows(0)("ID"))
         o.OrderID = CStr(dt.Rows(0)("OrderID"))
-        ' The delivery date comes in as "MM/d/yyyy" text (Add_newOrder_DGV.7.vb); it goes back the way a stored date
+        ' The delivery date comes in as "MM/d/yyyy" text (Add_newOrder_DGV); it goes back the way a stored date
         ' is read back, in ISO form, which the order form converts to a date the same way in every culture.
         Dim dm As Date
         If Date.TryParseExact(o.OrderMEshloah, "MM/d/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dm) Then
