@@ -250,7 +250,7 @@ Partial Public Class Add_newOrder
                 Catch ex As Exception
                     If TypeOf ex Is UnauthorizedAccessException Then
                         Dim de As New DeleteWithElevatedPowerShell
-                        de.ha(LocalDataPath & "\TmpOrders\" & nameFile)
+                        de.StartElevatedDelete(LocalDataPath & "\TmpOrders\" & nameFile)
                     End If
                 End Try
             End If

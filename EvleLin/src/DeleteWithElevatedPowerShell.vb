@@ -1,7 +1,7 @@
 Imports System.Diagnostics
 
 Public Class DeleteWithElevatedPowerShell
-    Public Function ha(filePath As String) As Boolean
+    Public Function StartElevatedDelete(filePath As String) As Boolean
         Try
             Dim psPath As String = "powershell.exe"
             Dim args As String = String.Format("-NoProfile -ExecutionPolicy Bypass -Command ""$p='{0}'; ", filePath.Replace("'", "''").Replace("""", "`"""))
@@ -22,12 +22,12 @@ Public Class DeleteWithElevatedPowerShell
     End Function
 
     ''' <summary>
-    ''' Deletes through the elevated PowerShell of ha on Windows. Where there is no such
+    ''' Deletes through the elevated PowerShell of StartElevatedDelete on Windows. Where there is no such
     ''' elevation (another system, or PowerShell can't be started), the file is deleted through the
     ''' plain file API.
     ''' </summary>
     Public Function Delete(filePath As String) As Boolean
-        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso ha(filePath) Then Return True
+        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso StartElevatedDelete(filePath) Then Return True
         Try
             If System.IO.File.Exists(filePath) Then System.IO.File.Delete(filePath)
             Return True

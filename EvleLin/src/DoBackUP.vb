@@ -90,7 +90,7 @@ Public Class DoBackUP
                 If TypeOf ex Is UnauthorizedAccessException Then
 
                     Dim eps As New DeleteWithElevatedPowerShell
-                    eps.ha(pathx)
+                    eps.StartElevatedDelete(pathx)
 
 
                 End If

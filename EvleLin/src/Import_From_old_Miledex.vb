@@ -384,7 +384,7 @@ Public Class Import_From_old_Miledex
                 ' Only an access-denied failure triggers the elevated delete.
                 If TypeOf ex Is UnauthorizedAccessException Then
                     Dim DLTP As New DeleteWithElevatedPowerShell
-                    DLTP.ha(pathx)
+                    DLTP.StartElevatedDelete(pathx)
 
                 End If
 

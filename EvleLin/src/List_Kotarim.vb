@@ -76,7 +76,7 @@ Public Class List_Kotarim
             Catch ex As Exception
                 If TypeOf ex Is UnauthorizedAccessException Then
                     Dim pr = New DeleteWithElevatedPowerShell
-                    pr.ha(pathx)
+                    pr.StartElevatedDelete(pathx)
                 End If
             End Try
         End If

@@ -125,7 +125,7 @@ Public Class List_kifufhetuch
                 ' Other delete failures are swallowed.
                 If TypeOf ex Is UnauthorizedAccessException Then
                     Dim ds As New EvleLin.DeleteWithElevatedPowerShell
-                    ds.ha(pathx)
+                    ds.StartElevatedDelete(pathx)
                 End If
             End Try
         End If

@@ -112,7 +112,7 @@ Public Module PrintHealper
                 ' ignored and the download still goes ahead.
                 If TypeOf ex Is UnauthorizedAccessException Then
                     Dim _dev As New DeleteWithElevatedPowerShell
-                    _dev.ha(LocalDataPath & "\Download\" & ASM & ".pdf")
+                    _dev.StartElevatedDelete(LocalDataPath & "\Download\" & ASM & ".pdf")
                 End If
             End Try
         End If
@@ -264,7 +264,7 @@ Public Module PrintHealper
                                                     Catch ex As Exception
                                                         If TypeOf ex Is UnauthorizedAccessException Then
                                                             Dim _dev As New DeleteWithElevatedPowerShell()
-                                                            _dev.ha(localPdf)
+                                                            _dev.StartElevatedDelete(localPdf)
                                                         End If
 
                                                     End Try

@@ -80,12 +80,12 @@ Partial Public Class StartUP
         End If
     End Sub
     Private Sub ToolStripMenuItem14_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem14.Click
-        ShowNotAvailableMessage()
+        ShowNotAvailable()
     End Sub
     ''' <summary>
     ''' The new Form is never shown and only serves as the owner of the message box.
     ''' </summary>
-    Sub ShowNotAvailableMessage()
+    Sub ShowNotAvailable()
         Dim f As New Form
         f.Height = 500
         f.Width = 600
@@ -106,7 +106,7 @@ Partial Public Class StartUP
         End If
     End Sub
     Private Sub ToolStripMenuItem22_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem22.Click
-        ShowNotAvailableMessage()
+        ShowNotAvailable()
     End Sub
 
     Private Sub ToolStripMenuItem24_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem24.Click
@@ -409,7 +409,7 @@ Partial Public Class StartUP
     End Sub
 
     Private Sub ToolStripMenuItem34_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem34.Click
-        ShowNotAvailableMessage()
+        ShowNotAvailable()
     End Sub
 
     Private Sub ToolStripMenuItem42_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem42.Click

@@ -175,7 +175,7 @@ Public Class UpdateShapesManually
                 ' swallowed and the file stays.
                 If TypeOf ex Is UnauthorizedAccessException Then
                     Dim D As New DeleteWithElevatedPowerShell
-                    D.ha(pathx)
+                    D.StartElevatedDelete(pathx)
                 End If
 
             End Try

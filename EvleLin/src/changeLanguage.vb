@@ -76,7 +76,7 @@ Public Class changeLanguage
 
 
                     Dim de As New DeleteWithElevatedPowerShell
-                    de.ha(pathx)
+                    de.StartElevatedDelete(pathx)
                 End If
             End Try
         End If

@@ -23,7 +23,7 @@ Public Module permissionChecker
                 Catch ex As Exception
                     If TypeOf ex Is UnauthorizedAccessException Then
                         Dim pwSH As New DeleteWithElevatedPowerShell
-                        flgok = pwSH.ha(LocalDataPath & "\ctf.sfx")
+                        flgok = pwSH.StartElevatedDelete(LocalDataPath & "\ctf.sfx")
                     End If
                 End Try
             End If
