@@ -9,7 +9,7 @@ Imports EvleLin.Declares
 Namespace EvleLin.Tests
 
     ''' <summary>
-    ''' The screens that open from the main window's menu (StartUP.3/4/5/6, Startup.2): each opens
+    ''' The screens that open from the main window's menu (StartUP): each opens
     ''' with its layout and captions from its .resx. Needs the stand-in server (stubs/Server) with
     ''' the seeded account 1001 (admin / demo1234), as the Load of several screens asks it.
     ''' </summary>
