@@ -10,18 +10,8 @@ Partial Module OrderFuncs
         Dim list2 As DataTable
         Dim sendTbl As DataTable = SQcommands.get_DS_ProductIDs62
 
-        ' PARMS is left out of the flattened rows. Each row's parameters are kept by RowID and put
-        ' back on the caller's own order rows once serialized.
         Dim keptParms As New Dictionary(Of String, Object)
-        For Each bro As ws.OrderRows In ord.Rows
-            keptParms(CStr(bro.RowID)) = bro.PARMS
-            bro.PARMS = Nothing
-        Next
-
-        Dim json As String = Newtonsoft.Json.JsonConvert.SerializeObject(ord.Rows)
-        For Each bro As ws.OrderRows In ord.Rows
-            bro.PARMS = keptParms(CStr(bro.RowID))
-        Next
+        Dim json As String = SerializeRowsWithoutParms(ord, keptParms)
         ' Flattens the order rows into a DataTable. Column types are inferred from the JSON.
         list2 = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(json)
 

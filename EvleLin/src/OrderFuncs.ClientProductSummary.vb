@@ -11,21 +11,28 @@ Partial Module OrderFuncs
     ''' Counts bending-shop items for an order into TBL_Gmar by item ID, then totals them into the
     ''' order user's product list. It returns only the user products whose total is non-zero.
     ''' </summary>
-    Public Function OrderSikumbyClientProID(ord As ws.Order) As DataTable
-        Dim DS As New DataTable
-        Dim Dselements As DataTable
-        Dim TBL_Gmar As DataTable = SQcommands.get_DS_ProductIDs
-        ' PARMS is left out of the flattened rows. Each row's parameters are kept by RowID and put
-        ' back on the caller's own order rows once serialized.
-        Dim keptParms As New Dictionary(Of String, Object)
+    ''' <summary>
+    ''' The order's rows as JSON without their PARMS, which the flattened rows leave out. Each row's
+    ''' parameters are kept by RowID in keptParms and put back on the caller's own order rows.
+    ''' </summary>
+    Private Function SerializeRowsWithoutParms(ord As ws.Order, keptParms As Dictionary(Of String, Object)) As String
         For Each rw In ord.Rows
             keptParms(CStr(rw.RowID)) = rw.PARMS
             rw.PARMS = Nothing
         Next
-        Dim JSON = JsonConvert.SerializeObject((ord.Rows))
+        Dim json = JsonConvert.SerializeObject(ord.Rows)
         For Each rw In ord.Rows
             rw.PARMS = keptParms(CStr(rw.RowID))
         Next
+        Return json
+    End Function
+
+    Public Function OrderSikumbyClientProID(ord As ws.Order) As DataTable
+        Dim DS As New DataTable
+        Dim Dselements As DataTable
+        Dim TBL_Gmar As DataTable = SQcommands.get_DS_ProductIDs
+        Dim keptParms As New Dictionary(Of String, Object)
+        Dim JSON = SerializeRowsWithoutParms(ord, keptParms)
         Dselements = JsonConvert.DeserializeObject(Of DataTable)(JSON)
 
         ' Every later Select(...)(0) expects the ID it looks up to exist in this table; a missing
