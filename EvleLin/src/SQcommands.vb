@@ -195,7 +195,7 @@ Module SQcommands
     End Function
 
     Public Function get_DS_TBL_users_delivery_Approvals55(OrderUid As String) As DataTable
-        Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_Orders54", {New KeyValuePair(Of String, String)("OrderUid", OrderUid)})
+        Dim cmd As String = BuildActionJson("DS", "DS_TBL_users_delivery_Approvals55", {New KeyValuePair(Of String, String)("OrderUid", OrderUid)})
         Return xDS_template(cmd)
     End Function
 
