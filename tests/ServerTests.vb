@@ -36,6 +36,14 @@ Namespace EvleLin.Tests
             Assert.Equal(0, unknown.Columns.Count)
         End Sub
 
+        ' What the gateway client sends for a raw SQL command, put back together the way the gateway does.
+        <Fact>
+        Public Sub GatewaySqlKeepsTheClausesAfterALineCommentAndALiteralBesideAWrittenParameter()
+            Dim restore = Function(sql As String) Global.EvleLin.SqlLosslessParamTool.RestoreFromTemplate(Global.EvleLin.SqlLosslessParamTool.Parse(sql))
+            Assert.Equal("select ID from T where Uname=N'a--b' and ID=5", restore("select ID -- key" & vbLf & "from T where Uname=N'a--b'" & vbCrLf & "and ID=5"))
+            Assert.Equal("insert into T (a, b) values (@p1, 'x')", restore("insert into T (a, b) values (@p1, 'x')"))
+        End Sub
+
         ' Through the program's proxy (its URL comes from My.Settings, tests/app.config); values Enc'd with the program's cipher.
         Private Shared Function Login(pass As String) As Global.EvleLin.ws.W_LoginIfno
             Dim k = Guid.NewGuid().ToString()

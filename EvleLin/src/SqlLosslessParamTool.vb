@@ -6,11 +6,15 @@ Public Module SqlLosslessParamTool
     ''' <summary>
     ''' Turns CR, LF and tab into spaces, collapses every run of spaces and trims. Runs inside
     ''' string literals are collapsed too, so OriginalSql and every parameter value hold the
-    ''' collapsed text. Empty or whitespace-only input comes back unchanged.
+    ''' collapsed text. Empty or whitespace-only input comes back unchanged. Line comments are
+    ''' dropped first, as on one line they would run over the clauses after them; literals, quoted
+    ''' names and block comments are matched first so a "--" inside them stays.
     ''' </summary>
     Private Function NormalizeSqlOneLine(sql As String) As String
         If String.IsNullOrWhiteSpace(sql) Then Return sql
-        Dim s = sql.Replace(vbCr, " ").Replace(vbLf, " ").Replace(vbTab, " ")
+        Dim s = Regex.Replace(sql, "'(?:[^']|'')*'?|\[[^\]]*\]?|""[^""]*""?|/\*[\s\S]*?(?:\*/|$)|--[^\n]*",
+                              Function(m) If(m.Value.StartsWith("--"), "", m.Value))
+        s = s.Replace(vbCr, " ").Replace(vbLf, " ").Replace(vbTab, " ")
         While s.Contains("  ")
             s = s.Replace("  ", " ")
         End While
@@ -118,21 +122,23 @@ Public Module SqlLosslessParamTool
         Dim outSql As New StringBuilder(sql.Length + 32)
         Dim parsed As New ParsedSql() With {.OriginalSql = sql}
 
-        ' Returns a name not yet in Params, which is case-insensitive. "Qty = 1 AND qty = 2"
-        ' yields Qty and qty_2, and a third one yields Qty_3.
+        ' Returns a name not yet in Params nor written in the text as an @-parameter, both
+        ' case-insensitive. "Qty = 1 AND qty = 2" yields Qty and qty_2, and a third one yields Qty_3.
+        Dim taken As New HashSet(Of String)(tokens.Where(Function(x) x.Kind = TokenKind.Parameter).Select(Function(x) x.Text.Substring(1)), StringComparer.OrdinalIgnoreCase)
+        Dim isTaken = Function(name As String) parsed.Params.ContainsKey(name) OrElse taken.Contains(name)
         Dim bindParams = Function(baseName As String) As String
                              Dim unique = baseName
-                             If parsed.Params.ContainsKey(unique) Then
+                             If isTaken(unique) Then
                                  For n As Integer = 2 To 99999
                                      Dim c = $"{baseName}_{n}"
-                                     If Not parsed.Params.ContainsKey(c) Then
+                                     If Not isTaken(c) Then
                                          unique = c
                                          Exit For
                                      End If
                                  Next
                                  ' The suffixes _2 to _99999 are used up, so a 32-hex-digit
                                  ' GUID suffix is appended instead.
-                                 If parsed.Params.ContainsKey(unique) Then
+                                 If isTaken(unique) Then
                                      unique = $"{baseName}_{Guid.NewGuid():N}"
                                  End If
                              End If
