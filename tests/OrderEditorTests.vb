@@ -514,6 +514,67 @@ Namespace EvleLin.Tests
             End Try
         End Sub
 
+        ''' <summary>
+        ''' The row-list order editor (Add_newOrder): a save the service answers without an order number keeps the
+        ''' order in an order file. Needs the stand-in server, as ServerTests do.
+        ''' </summary>
+        <Fact>
+        Public Sub RowListEditorKeepsTheOrderInAFileWhenTheSaveFails()
+            NewEditor().Dispose()
+            Dim site = "site " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim w = Global.EvleLin.Declares.wsxi, realUrl = w.Url
+            Dim t As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            t.Start()
+            Dim failingUrl = "http://127.0.0.1:" & CType(t.LocalEndpoint, Net.IPEndPoint).Port & "/"
+            t.Stop()
+            Dim started = Date.Now
+            Using l As New Net.HttpListener
+                ' A service that answers the save with no order number.
+                l.Prefixes.Add(failingUrl)
+                l.Start()
+                l.BeginGetContext(Sub(ar)
+                                      Dim c = l.EndGetContext(ar)
+                                      Dim b = System.Text.Encoding.UTF8.GetBytes("<soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>" &
+                                          "<W_TBL_users_Orders_InsertOrderResponse xmlns=""http://orders.service.example/""><W_TBL_users_Orders_InsertOrderResult />" &
+                                          "</W_TBL_users_Orders_InsertOrderResponse></soap:Body></soap:Envelope>")
+                                      c.Response.ContentType = "text/xml; charset=utf-8"
+                                      c.Response.OutputStream.Write(b, 0, b.Length)
+                                      c.Response.Close()
+                                  End Sub, Nothing)
+                Try
+                    Using f As New Global.EvleLin.Add_newOrder
+                        Global.EvleLin.Declares.UsrInfo.UserID = "1001"
+                        f.Show()
+                        Application.DoEvents()
+                        f.MetroSetSwitch1.Switched = False
+                        f.MetroSetSwitch2.Switched = False
+                        f.Tcust.Text = "100"
+                        f.checkCustID()
+                        f.TCustName.Text = "Other name"
+                        f.Tatar.Text = site
+                        f.Rows = {Row(1, 1, 12, 6, 10, 1000)}
+                        ' The save goes to that service once the name question is answered; the failure message is acknowledged.
+                        WhenShown("MetroSetMessageBox", Sub(q)
+                                                            w.Url = failingUrl
+                                                            q.DialogResult = DialogResult.Yes
+                                                            WhenShown("MetroSetMessageBox", Sub(m) m.DialogResult = DialogResult.OK)
+                                                        End Sub)
+                        f.dosave()
+                        Assert.True(f.IsDisposed)
+                    End Using
+                Finally
+                    w.Url = realUrl
+                End Try
+            End Using
+            ' The order file is named by the time of the save (yyyyMMddHHmmss.Brz) and holds the order as Orders > Open reads it.
+            Dim kept = Enumerable.Range(0, CInt((Date.Now - started).TotalSeconds) + 2).
+                Select(Function(s) Global.EvleLin.Declares.LocalDataPath & "\TmpOrders\" & started.AddSeconds(s).ToString("yyyyMMddHHmmss") & ".Brz").
+                Where(Function(p) File.Exists(p)).Single()
+            Dim ord = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Order)(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(File.ReadAllText(kept))))
+            Assert.Equal(site, ord.Atar)
+            Assert.Equal(1000.0, ord.Rows.Single().meshkalall)
+        End Sub
+
         ''' <summary>Needs the stand-in server, as ServerTests do.</summary>
         <Fact>
         Public Sub PricingDialogAppliesTheSeededSuppliersPriceList()

@@ -254,6 +254,8 @@ Partial Public Class Add_newOrder
                     End If
                 End Try
             End If
+            ' The order is kept in the same form an order file has (Orders > Open reads it back).
+            Funcs.WritenewFile(LocalDataPath & "\TmpOrders\" & nameFile, b64Content)
 
         End If
 
