@@ -129,6 +129,29 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub AChargeFlagChangeTheServerDidNotTakeIsNotKeptLocally()
+            Download()
+            Dim url = GetType(GatewayClient_Json).GetField("GatewayBaseUrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+            Dim served = url.GetValue(Nothing)
+            Using lst As New List_kifufhetuch()
+                lst.Show()
+                Application.DoEvents()
+                CType(lst.DataGridView1.DataSource, DataTable).Select("DRWID=2")(0)("K") = False
+                url.SetValue(Nothing, "http://127.0.0.1:9/Miledex")
+                Try
+                    Answering(Sub(f) f.DialogResult = DialogResult.OK, AddressOf lst.MetroSetButton1.PerformClick)
+                Finally
+                    url.SetValue(Nothing, served)
+                End Try
+                Assert.NotEqual(0, CInt(Declares.TBL_DRW_CFG.Select("DRWID=2")(0)("KF")))
+                ' The choice stays on screen, to be saved again.
+                Assert.False(CBool(CType(lst.DataGridView1.DataSource, DataTable).Select("DRWID=2")(0)("K")))
+            End Using
+            Call New UpdateShapesManually().UpdateTBLS()
+            Assert.NotEqual(0, CInt(Declares.TBL_DRW_CFG.Select("DRWID=2")(0)("KF")))
+        End Sub
+
+        <Fact>
         Public Sub AChargeFlagOfAShapeNoLongerServedLeavesTheOtherFlagsApplied()
             Download()
             ' The account's flags as List_kifufhetuch stores them; the first names a shape the server no longer sends.

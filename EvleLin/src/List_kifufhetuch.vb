@@ -79,6 +79,7 @@ Public Class List_kifufhetuch
         dt.Columns.Remove("K")
         dt.Columns.Remove("H")
         dt.Columns.Remove("Y")
+        Dim oldCfg As DataTable = TBL_DRW_CFG, oldUsers As DataTable = TBL_users_DRW_CFG
         TBL_DRW_CFG = dt.Copy()
         Dim dtx As DataTable = TBL_DRW_CFG.Clone
 
@@ -109,6 +110,17 @@ Public Class List_kifufhetuch
                GatewayClient.gtKV("UserID", "'" & UsrInfo.UserID & "'")}))
         Next
         Dim reply As String = SQcommands.ExecuteMultipleEXcommands(excommands)
+        Dim ok As Boolean = False
+        Try : ok = Newtonsoft.Json.Linq.JObject.Parse(reply).Value(Of Boolean)("ok") : Catch : End Try
+        If Not ok Then
+            ' The server kept the old settings, so the tables and the cache file keep them too. The
+            ' grid is rebuilt from the user's choices (TBL_DRW_CFG until restored) to save again.
+            LoadDB()
+            TBL_DRW_CFG = oldCfg : TBL_users_DRW_CFG = oldUsers
+            MetroSetButton1.Enabled = True
+            MetroSet_UI.Forms.MetroSetMessageBox.Show(Me, TrnsLN("בדוק חיבור לאינטרנט", LN), TrnsLN("שגיאה בשמירת נתונים", LN), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         Dim jsonx = Newtonsoft.Json.JsonConvert.SerializeObject(dtx)
         Call deleteFile(LocalDataPath & "\TBL_users_DRW_CFG.sfx")
         WritenewFile(LocalDataPath & "\TBL_users_DRW_CFG.sfx", Enc(jsonx, System_Serial))
