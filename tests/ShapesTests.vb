@@ -129,6 +129,24 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub AChargeFlagChangeInTheFirstRowIsSaved()
+            Download()
+            Try
+                Using lst As New List_kifufhetuch()
+                    lst.Show()
+                    Application.DoEvents()
+                    ' Clicked in the row that is selected when the list opens.
+                    lst.DataGridView1.Rows(0).Cells("H").Value = False
+                    lst.MetroSetButton1.PerformClick()
+                End Using
+                Assert.Equal(0, CInt(SQcommands.get_DS_TBL_users_DRW_CFG69("1001").Select("DRWID=1")(0)("KT")))
+            Finally
+                SQcommands.ExecuteMultipleEXcommands(New List(Of GatewayClient.ExCommand) From {
+                    New GatewayClient.ExCommand("EX_TBL_users_DRW_CFG111", {GatewayClient.gtKV("UserID", "'1001'")})})
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub AChargeFlagChangeTheServerDidNotTakeIsNotKeptLocally()
             Download()
             Dim url = GetType(GatewayClient_Json).GetField("GatewayBaseUrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)

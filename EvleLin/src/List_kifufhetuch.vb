@@ -51,9 +51,11 @@ Public Class List_kifufhetuch
 
     Private Sub MetroSetButton1_Click(sender As Object, e As EventArgs) Handles MetroSetButton1.Click
         MetroSetButton1.Enabled = False
-        ' Moving the current cell commits a pending checkbox edit to the bound row, so the last
-        ' click is saved. An empty grid throws here.
+        ' Moving the current cell commits a pending checkbox edit to the bound row, and ending that
+        ' row's edit keeps it in the values dt.Copy takes below (a click in the first row stayed
+        ' pending), so the last click is saved. An empty grid throws here.
         DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
+        CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView).EndEdit()
         Dim gid As String = Guid.NewGuid.ToString
 
         For Each row As DataRow In dt.Rows
