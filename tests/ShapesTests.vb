@@ -208,6 +208,24 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub AShapesPictureClickedInTheUsageListSelectsIt()
+            Download()
+            Dim ord As New ws.Order With {.Rows = {New ws.OrderRows With {.RowID = 1, .SID = 4, .qtw = 2, .PARMS = {}}}}
+            Declares.wsxi.W_TBL_users_Orders_InsertOrder("1001", Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(ord))), 0)
+            Using lst As New List_shapes_Usage()
+                lst.Show()
+                Application.DoEvents()
+                Dim item = lst.FL.flpListBox.Controls.Cast(Of Ctl_ListView_List_ShapeList_byUsage_Item)().First(Function(i) i.row.SID = 4)
+                Dim clicked = False
+                AddHandler item.PboxClick, Sub() clicked = True
+                GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                    Invoke(item.IMG, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                Assert.True(item.Selected)
+                Assert.True(clicked)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub UpdatingFromTheMenuLeavesTheMainWindowUsable()
             Using main As New Form()
                 main.Show()

@@ -36,7 +36,7 @@ Public Class Ctl_ListView_List_ShapeList_byUsage_Item
             Me.Refresh()
         End Set
     End Property
-    Private Sub PictureBox1_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub PictureBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles IMG.MouseClick
         sel()
         RaiseEvent PboxClick(Me, e)
     End Sub
