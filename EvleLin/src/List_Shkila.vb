@@ -56,7 +56,7 @@ Public Class List_Shkila
                 ' ID that Button1 prints.
                 ur = dt.Select("ASMID=" & rowID, "", DataViewRowState.CurrentRows)(0)("ID")
             Catch ex As Exception
-
+                ur = 0
             End Try
         End If
     End Sub
