@@ -192,6 +192,8 @@ Public Class List_eshor_tm
         Else
             CurrRowIndex = DataGridView1.CurrentCell.RowIndex
             Dim cid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
+            ' The order as stored: a new approval or an edit has left ord with the other approvals' quantities taken off.
+            ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
             Dim cw As New wrk
             ' The wait dialog runs on its own thread while the summary is built. Both branches
             ' close it through Me.Invoke.
