@@ -365,6 +365,54 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub DeliveryApprovalSummaryIsOfItsOwnOrderAsStored()
+            Dim atar As String = Nothing
+            Dim other = SavedOrderList(atar)
+            Dim l = SavedOrderList(atar)
+            Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
+            ' The whole order approved.
+            Dim e As New Edit_Eshor With {.ord = l.GetOrder(row), .OrderUid = row.ID}
+            e.Show()
+            Application.DoEvents()
+            e.sapakname.Text = "ספק בדיקה"
+            e.Ctl_TextBoxBorder1.Text = "ASM"
+            e.Ctl_TextBoxBorder3.Text = "0.02"
+            e.MetroSetSwitch1.Switched = False
+            e.MetroSetButton1.PerformClick()
+            Dim id = CLng(SQcommands.get_DS_TBL_users_delivery_Approvals51(CStr(row.ID)).Rows(0)("ID"))
+            Dim shapes = Declares.TBL_Shapes
+            Declares.TBL_Shapes = New DataTable
+            Declares.TBL_Shapes.Columns.Add("NID", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim60", GetType(Integer))
+            Declares.TBL_Shapes.Rows.Add(1, 0, 0)
+            Dim titles As New List(Of String)
+            ' Right-click → "show summary" on the approval, then the list is closed.
+            Dim summary = Sub(d As Form)
+                              Dim g = CType(d.Controls.Find("DataGridView1", True)(0), DataGridView)
+                              Dim dt = CType(g.DataSource, DataTable)
+                              g.CurrentCell = g.Rows(dt.Rows.IndexOf(dt.Select("ID=" & id)(0))).Cells("DeliveryASM")
+                              WhenShown("View_HtmlFile", Sub(v)
+                                                             titles.Add(CType(v, View_HtmlFile).MetroSetTile1.Text)
+                                                             v.Close()
+                                                         End Sub)
+                              g.ContextMenuStrip.Items("הצגסיכוםToolStripMenuItem").PerformClick()
+                              d.Close()
+                          End Sub
+            ' From the order's approvals after a new approval left unsaved, and from the project's approvals as listed
+            ' from another order of the customer, the summary is of the approval's order.
+            WhenShown("List_eshor_tm", Sub(d)
+                                           WhenShown("Edit_Eshor", Sub(n) n.Close())
+                                           CType(d, List_eshor_tm).MetroSetButton2.PerformClick()
+                                           summary(d)
+                                       End Sub)
+            l.DoAction(row, 101, "")
+            WhenShown("List_eshor_tm_by_Project", summary)
+            other.DoAction(Item(Of Ctl_ListView_List_Orders_Item)(other.FL, 0).row, 201, "")
+            Declares.TBL_Shapes = shapes
+            Assert.Equal(2, titles.Count)
+            Assert.All(titles, Sub(t) Assert.EndsWith(" " & l.GetOrder(row).OrderID, t))
+        End Sub
+
+        <Fact>
         Public Sub DeliveryApprovalTakesPartOfACageRowBesideAnElementRow()
             ' A cage stored as the cage designer stores it, with its front drawing (red here).
             Dim ser = Guid.NewGuid().ToString("N").Substring(0, 8)

@@ -172,6 +172,9 @@ Public Class List_eshor_tm_by_Project
 
         CurrRowIndex = DataGridView1.CurrentCell.RowIndex
         Dim pid As Long = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
+        ' The approval's own order as stored, as for an edit: an edit has left ord with other approvals' quantities taken off.
+        OrderUid = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("OrderUid")
+        ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
 
         Dim ps As New wrk
         ' The progress form runs on its own thread while the summary is built. It is closed before
