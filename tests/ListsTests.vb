@@ -364,14 +364,9 @@ Namespace EvleLin.Tests
             End Try
         End Sub
 
-        <Fact>
-        Public Sub DeliveryApprovalSummaryIsOfItsOwnOrderAsStored()
-            Dim atar As String = Nothing
-            Dim other = SavedOrderList(atar)
-            Dim l = SavedOrderList(atar)
-            Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
-            ' The whole order approved.
-            Dim e As New Edit_Eshor With {.ord = l.GetOrder(row), .OrderUid = row.ID}
+        ''' <summary>The whole of ord saved as an approval of order uid, without printing; its ID.</summary>
+        Private Shared Function ApproveAll(ord As ws.Order, uid As Long) As Long
+            Dim e As New Edit_Eshor With {.ord = ord, .OrderUid = uid}
             e.Show()
             Application.DoEvents()
             e.sapakname.Text = "ספק בדיקה"
@@ -379,37 +374,78 @@ Namespace EvleLin.Tests
             e.Ctl_TextBoxBorder3.Text = "0.02"
             e.MetroSetSwitch1.Switched = False
             e.MetroSetButton1.PerformClick()
-            Dim id = CLng(SQcommands.get_DS_TBL_users_delivery_Approvals51(CStr(row.ID)).Rows(0)("ID"))
+            Return CLng(SQcommands.get_DS_TBL_users_delivery_Approvals51(CStr(uid)).Rows(0)("ID"))
+        End Function
+
+        ''' <summary>Right-click → "show summary" on approval id in the approvals list d.</summary>
+        Private Shared Sub ShowSummary(d As Form, id As Long)
+            Dim g = CType(d.Controls.Find("DataGridView1", True)(0), DataGridView)
+            Dim dt = CType(g.DataSource, DataTable)
+            g.CurrentCell = g.Rows(dt.Rows.IndexOf(dt.Select("ID=" & id)(0))).Cells("DeliveryASM")
+            g.ContextMenuStrip.Items("הצגסיכוםToolStripMenuItem").PerformClick()
+        End Sub
+
+        <Fact>
+        Public Sub DeliveryApprovalSummaryIsOfItsOwnOrderAsStored()
+            Dim atar As String = Nothing
+            Dim other = SavedOrderList(atar)
+            Dim l = SavedOrderList(atar)
+            Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
+            Dim id = ApproveAll(l.GetOrder(row), row.ID)
+            ' Bends counted from the shape table.
+            Dim units = Declares.CompanyInfo.Calc_unitsBy
+            Declares.CompanyInfo.Calc_unitsBy = "1"
             Dim shapes = Declares.TBL_Shapes
-            Declares.TBL_Shapes = New DataTable
-            Declares.TBL_Shapes.Columns.Add("NID", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim", GetType(Integer)) : Declares.TBL_Shapes.Columns.Add("Kifufim60", GetType(Integer))
-            Declares.TBL_Shapes.Rows.Add(1, 0, 0)
+            Dim withShape As New DataTable
+            withShape.Columns.Add("NID", GetType(Integer)) : withShape.Columns.Add("Kifufim", GetType(Integer)) : withShape.Columns.Add("Kifufim60", GetType(Integer))
+            withShape.Rows.Add(1, 0, 0)
             Dim titles As New List(Of String)
-            ' Right-click → "show summary" on the approval, then the list is closed.
-            Dim summary = Sub(d As Form)
-                              Dim g = CType(d.Controls.Find("DataGridView1", True)(0), DataGridView)
-                              Dim dt = CType(g.DataSource, DataTable)
-                              g.CurrentCell = g.Rows(dt.Rows.IndexOf(dt.Select("ID=" & id)(0))).Cells("DeliveryASM")
-                              WhenShown("View_HtmlFile", Sub(v)
-                                                             titles.Add(CType(v, View_HtmlFile).MetroSetTile1.Text)
-                                                             v.Close()
-                                                         End Sub)
-                              g.ContextMenuStrip.Items("הצגסיכוםToolStripMenuItem").PerformClick()
-                              d.Close()
-                          End Sub
+            ' The summary's wait dialog, on its own thread, is gone once the summary is over.
+            Dim waitGone = Function() Threading.SpinWait.SpinUntil(Function() Not Application.OpenForms.OfType(Of wrk)().Any(Function(w) w.Visible), 5000)
+            Dim gone As New List(Of Boolean)
+            Dim failed As New List(Of Exception)
             ' From the order's approvals after a new approval left unsaved, and from the project's approvals as listed
-            ' from another order of the customer, the summary is of the approval's order.
+            ' from another order of the customer, the summary is of the approval's order; without the shape table it
+            ' fails, and its wait dialog is closed all the same.
+            Dim summaries = Sub(d As Form)
+                                Declares.TBL_Shapes = withShape
+                                WhenShown("View_HtmlFile", Sub(v)
+                                                               titles.Add(CType(v, View_HtmlFile).MetroSetTile1.Text)
+                                                               v.Close()
+                                                           End Sub)
+                                ShowSummary(d, id)
+                                gone.Add(waitGone())
+                                Declares.TBL_Shapes = New DataTable
+                                failed.Add(Record.Exception(Sub() ShowSummary(d, id)))
+                                gone.Add(waitGone())
+                                d.Close()
+                            End Sub
             WhenShown("List_eshor_tm", Sub(d)
                                            WhenShown("Edit_Eshor", Sub(n) n.Close())
                                            CType(d, List_eshor_tm).MetroSetButton2.PerformClick()
-                                           summary(d)
+                                           summaries(d)
                                        End Sub)
             l.DoAction(row, 101, "")
-            WhenShown("List_eshor_tm_by_Project", summary)
+            WhenShown("List_eshor_tm_by_Project", summaries)
             other.DoAction(Item(Of Ctl_ListView_List_Orders_Item)(other.FL, 0).row, 201, "")
             Declares.TBL_Shapes = shapes
+            Declares.CompanyInfo.Calc_unitsBy = units
             Assert.Equal(2, titles.Count)
             Assert.All(titles, Sub(t) Assert.EndsWith(" " & l.GetOrder(row).OrderID, t))
+            Assert.Equal(2, failed.Count)
+            Assert.All(failed, Sub(x) Assert.NotNull(x))
+
+            ' An order without rows has no summary, and the wait dialog goes at once.
+            Dim empty = SavedOrderList(atar, New ws.Order With {.CustID = 1, .Rows = {}})
+            Dim emptyRow = Item(Of Ctl_ListView_List_Orders_Item)(empty.FL, 0).row
+            Dim emptyId = ApproveAll(empty.GetOrder(emptyRow), emptyRow.ID)
+            WhenShown("List_eshor_tm", Sub(d)
+                                           ShowSummary(d, emptyId)
+                                           gone.Add(waitGone())
+                                           d.Close()
+                                       End Sub)
+            empty.DoAction(emptyRow, 101, "")
+            Assert.Equal({True, True, True, True, True}, gone)
         End Sub
 
         <Fact>
