@@ -449,6 +449,37 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub DeliveryApprovalListsPrintTheChosenApprovalsNote()
+            Dim atar As String = Nothing
+            Dim l = SavedOrderList(atar)
+            Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
+            Dim id = ApproveAll(l.GetOrder(row), row.ID)
+            Declares.LocalDataPath = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            Dim printed As New List(Of String)
+            ' With the approval chosen, the print button brings up the output menu for its note (then the list is closed).
+            For Each list In {"List_eshor_tm", "List_eshor_tm_by_Project"}
+                ' A button that prints nothing fails the test instead of hanging it.
+                Using guard As New Timer With {.Interval = 20000}
+                    WhenShown(list, Sub(d)
+                                        AddHandler guard.Tick, Sub() d.Close()
+                                        guard.Start()
+                                        Dim g = CType(d.Controls.Find("DataGridView1", True)(0), DataGridView)
+                                        Dim dt = CType(g.DataSource, DataTable)
+                                        g.CurrentCell = g.Rows(dt.Rows.IndexOf(dt.Select("ID=" & id)(0))).Cells("DeliveryASM")
+                                        WhenShown("Menu_SelectOutput", Sub(m)
+                                                                           printed.Add(list)
+                                                                           m.Close()
+                                                                           d.Close()
+                                                                       End Sub)
+                                        CType(d.Controls.Find("Button1", True)(0), Button).PerformClick()
+                                    End Sub)
+                    l.DoAction(row, If(list = "List_eshor_tm", 101, 201), "")
+                End Using
+            Next
+            Assert.Equal({"List_eshor_tm", "List_eshor_tm_by_Project"}, printed)
+        End Sub
+
+        <Fact>
         Public Sub DeliveryApprovalTakesPartOfACageRowBesideAnElementRow()
             ' A cage stored as the cage designer stores it, with its front drawing (red here).
             Dim ser = Guid.NewGuid().ToString("N").Substring(0, 8)

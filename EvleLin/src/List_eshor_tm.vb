@@ -37,6 +37,8 @@ Public Class List_eshor_tm
         Else
             Try
                 CurrRowIndex = DataGridView1.CurrentCell.RowIndex
+                ' The approval whose note the print button prints.
+                ur = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
 
             Catch ex As Exception
             End Try
@@ -64,7 +66,7 @@ Public Class List_eshor_tm
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If ur = 0 Then
         Else
-            PrintOrder(Me, ur, "R_HZMN001_ShkilaID", rowID, 1, 1, "", "")
+            PrintOrder(Me, ur, "TudatMeshloah_Eshor", ur, 1, 0, "", ur)
         End If
     End Sub
 

@@ -34,6 +34,8 @@ Public Class List_eshor_tm_by_Project
         End If
         Try
             CurrRowIndex = DataGridView1.CurrentCell.RowIndex
+            ' The approval whose note the print button prints.
+            ur = CType(DataGridView1.Rows(CurrRowIndex).DataBoundItem, DataRowView)("ID")
         Catch ex As Exception
 
         End Try
@@ -54,7 +56,7 @@ Public Class List_eshor_tm_by_Project
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Zero means nothing is chosen to print.
         If ur = 0 Then Exit Sub
-        PrintHealper.PrintOrder(Me, ur, "R_HZMN001_ShkilaID", rowID, 1, 1, "", "")
+        PrintHealper.PrintOrder(Me, ur, "TudatMeshloah_Eshor", ur, 1, 0, "", ur)
     End Sub
     ''' <summary>
     ''' Deducts the quantities already approved in this order's other approvals from the rows of
