@@ -480,6 +480,35 @@ Namespace EvleLin.Tests
         End Sub
 
         <Fact>
+        Public Sub DeliveryApprovalEditedAgainFromTheProjectListOpensWithTheFirstEdit()
+            Dim atar As String = Nothing
+            Dim l = SavedOrderList(atar)
+            Dim row = Item(Of Ctl_ListView_List_Orders_Item)(l.FL, 0).row
+            Dim id = ApproveAll(l.GetOrder(row), row.ID)
+            Dim seen As New List(Of String)
+            ' In one visit to the project's approvals the approval gets a new note number, twice.
+            WhenShown("List_eshor_tm_by_Project", Sub(d)
+                                                      Dim g = CType(d.Controls.Find("DataGridView1", True)(0), DataGridView)
+                                                      For Each asm In {"ASM2", "ASM3"}
+                                                          Dim dt = CType(g.DataSource, DataTable)
+                                                          g.CurrentCell = g.Rows(dt.Rows.IndexOf(dt.Select("ID=" & id)(0))).Cells("DeliveryASM")
+                                                          WhenShown("Edit_Eshor", Sub(e)
+                                                                                      Application.DoEvents()
+                                                                                      seen.Add(CType(e, Edit_Eshor).Ctl_TextBoxBorder1.Text)
+                                                                                      CType(e, Edit_Eshor).Ctl_TextBoxBorder1.Text = asm
+                                                                                      CType(e, Edit_Eshor).MetroSetSwitch1.Switched = False
+                                                                                      CType(e, Edit_Eshor).MetroSetButton1.PerformClick()
+                                                                                  End Sub)
+                                                          g.ContextMenuStrip.Items("ToolStripMenuItem2").PerformClick()
+                                                      Next
+                                                      d.Close()
+                                                  End Sub)
+            l.DoAction(row, 201, "")
+            Assert.Equal({"ASM", "ASM2"}, seen)
+            Assert.Equal("ASM3", CStr(SQcommands.get_DS_TBL_users_delivery_Approvals51(CStr(row.ID)).Rows(0)("DeliveryASM")))
+        End Sub
+
+        <Fact>
         Public Sub DeliveryApprovalTakesPartOfACageRowBesideAnElementRow()
             ' A cage stored as the cage designer stores it, with its front drawing (red here).
             Dim ser = Guid.NewGuid().ToString("N").Substring(0, 8)

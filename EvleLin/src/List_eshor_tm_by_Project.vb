@@ -160,6 +160,8 @@ Public Class List_eshor_tm_by_Project
         f.MetroSetTile1.Text = MetroSetTile1.Text
         f.ShowDialog()
         If f.DialogResult = Windows.Forms.DialogResult.OK Then
+            ' The listed orders' approvals as stored now: the list shows the edit, and a next edit starts from it.
+            dt = SQcommands.get_DS_TBL_users_delivery_Approvals_By_OrderUid(String.Join(",", dt.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("OrderUid"))).Distinct()))
             LoadDt()
         End If
         f.Dispose()
