@@ -198,9 +198,7 @@ Public Class List_eshor_tm
             ord = wsxi.W_TBL_users_Order_get(CStr(OrderUid), CompanyInfo.HzmnaOrder)
             Dim cw As New wrk
             ' The wait dialog runs on its own thread while the summary is built. Both branches
-            ' close it through CloseWait, also when the summary fails.
-            Dim cwShown As New ManualResetEventSlim
-            AddHandler cw.Shown, Sub() cwShown.Set()
+            ' close it through CloseWhenShown, also when the summary fails.
             Dim tr As New Thread(Sub() cw.ShowDialog())
             tr.Start()
             ' An order with no rows shows no summary.
@@ -210,7 +208,7 @@ Public Class List_eshor_tm
                     Dim tbl As DataTable = OrderSikumtm(ord, cid)
                     html = PerformHTMLFormatting_byProID_tm_eshor(tbl, ord.OrderID, ord.Phat, cid)
                 Finally
-                    CloseWait(cw, cwShown)
+                    cw.CloseWhenShown()
                 End Try
                 Dim f As New View_HtmlFile
                 f.MetroSetTile1.Text = TrnsLN("ניתוח הזמנה מס'", LN) & " " & ord.OrderID
@@ -218,18 +216,9 @@ Public Class List_eshor_tm
                 f.txt = html
                 f.ShowDialog()
             Else
-                CloseWait(cw, cwShown)
+                cw.CloseWhenShown()
             End If
         End If
-    End Sub
-
-    ''' <summary>
-    ''' Closes the wait dialog on its own thread, the one running its modal loop, once it has been
-    ''' shown: closed while it is still being shown, it would stay up.
-    ''' </summary>
-    Private Sub CloseWait(cw As wrk, shown As ManualResetEventSlim)
-        shown.Wait()
-        cw.Invoke(New MethodInvoker(AddressOf cw.Close))
     End Sub
 
     Private Sub MetroSetButton2_Click(sender As Object, e As EventArgs) Handles MetroSetButton2.Click

@@ -183,11 +183,9 @@ Public Class List_eshor_tm_by_Project
         Dim ps As New wrk
         ' The progress form runs on its own thread while the summary is built. It is closed before
         ' any exit and before the viewer opens.
-        Dim psShown As New Threading.ManualResetEventSlim
-        AddHandler ps.Shown, Sub() psShown.Set()
         Dim dg As New Threading.Thread(AddressOf ps.ShowDialog)
         dg.Start()
-        If ord.Rows.Length = 0 Then CloseWait(ps, psShown) : Exit Sub
+        If ord.Rows.Length = 0 Then ps.CloseWhenShown() : Exit Sub
 
 
         Dim dtHitnagdut As DataTable
@@ -197,7 +195,7 @@ Public Class List_eshor_tm_by_Project
             sikumHtml = OrderFuncs.PerformHTMLFormatting_byProID_tm_eshor(dtHitnagdut, ord.OrderID, ord.Phat, pid)
         Finally
             ' Also when the summary fails.
-            CloseWait(ps, psShown)
+            ps.CloseWhenShown()
         End Try
 
 
@@ -207,15 +205,6 @@ Public Class List_eshor_tm_by_Project
         f.txt = sikumHtml
         f.ShowDialog()
 
-    End Sub
-
-    ''' <summary>
-    ''' Closes the progress form on its own thread, the one running its modal loop, once it has been
-    ''' shown: closed while it is still being shown, it would stay up.
-    ''' </summary>
-    Private Sub CloseWait(ps As wrk, shown As Threading.ManualResetEventSlim)
-        shown.Wait()
-        ps.Invoke(New MethodInvoker(AddressOf ps.Close))
     End Sub
 
 
