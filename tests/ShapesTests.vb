@@ -105,6 +105,12 @@ Namespace EvleLin.Tests
             End Try
         End Sub
 
+        ' The account's stored charge flags are removed again after a test that saves some.
+        Private Shared Sub ClearAccountChargeFlags()
+            SQcommands.ExecuteMultipleEXcommands(New List(Of GatewayClient.ExCommand) From {
+                New GatewayClient.ExCommand("EX_TBL_users_DRW_CFG111", {GatewayClient.gtKV("UserID", "'1001'")})})
+        End Sub
+
         <Fact>
         Public Sub AChargeFlagChangeIsSavedForTheAccount()
             Download()
@@ -123,8 +129,7 @@ Namespace EvleLin.Tests
                 Call New UpdateShapesManually().UpdateTBLS()
                 Assert.Equal(0, CInt(Declares.TBL_DRW_CFG.Select("DRWID=2")(0)("KF")))
             Finally
-                SQcommands.ExecuteMultipleEXcommands(New List(Of GatewayClient.ExCommand) From {
-                    New GatewayClient.ExCommand("EX_TBL_users_DRW_CFG111", {GatewayClient.gtKV("UserID", "'1001'")})})
+                ClearAccountChargeFlags()
             End Try
         End Sub
 
@@ -141,8 +146,7 @@ Namespace EvleLin.Tests
                 End Using
                 Assert.Equal(0, CInt(SQcommands.get_DS_TBL_users_DRW_CFG69("1001").Select("DRWID=1")(0)("KT")))
             Finally
-                SQcommands.ExecuteMultipleEXcommands(New List(Of GatewayClient.ExCommand) From {
-                    New GatewayClient.ExCommand("EX_TBL_users_DRW_CFG111", {GatewayClient.gtKV("UserID", "'1001'")})})
+                ClearAccountChargeFlags()
             End Try
         End Sub
 
